@@ -1,0 +1,179 @@
+Public Class AudioDeviceForm
+    Private NewLanguage As UShort
+    Public Sub New()
+        MyBase.New()
+
+        InitializeComponent()
+
+    End Sub
+
+    Private Sub AudioDeviceForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+        ' Only the value 2600 fills the device list; any other value leaves it empty.
+        Select Case NativeMethods.L_Language
+            Case 2600
+                AudioDeviceForm_Resize()
+            Case Else
+                AudioDeviceForm_Paint()
+        End Select
+        AudioDeviceForm_Resize2()
+        ' Setting ComboBoxOK.Text during loading raises TextChanged, which enables Reload, so
+        ' Reload is turned off again here after the list is filled.
+        ButtonApply.Enabled = False
+
+    End Sub
+
+    Private Sub AudioDeviceForm_Paint()
+
+    End Sub
+
+    Private Sub AudioDeviceForm_Resize()
+
+        ' A failing call does not stop the dialog from opening; execution goes on with the next
+        ' statement.
+        On Error Resume Next
+
+        ComboBoxOK.Items.Clear()
+
+        Dim oEnc As New WMEncoderLib.WMEncoder
+        Dim oPlugins As WMEncoderLib.IWMEncSourcePluginInfoManager = CType(oEnc, WMEncoderLib.IWMEncoder2).SourcePluginInfoManager
+        Dim oDevices As WMEncoderLib.IWMEncDeviceControlPluginInfoManager = CType(oEnc, WMEncoderLib.IWMEncoder2).DeviceControlPluginInfoManager
+        Dim sources As WMEncoderLib.IWMEncPluginInfo
+        Dim i As Integer
+        Dim n As Integer
+        For i = 0 To oPlugins.Count - 1
+            sources = oPlugins.Item(i)
+            ' Only plugins of this scheme type that report resources are read; each of their items
+            ' is listed when the plugin's media type is audio.
+            If sources.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And sources.Resources Then
+                For n = 0 To sources.Count - 1
+                    If sources.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
+                        ComboBoxOK.Items.Add(sources.Item(n))
+                    End If
+                    If sources.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO Then
+
+                    End If
+                    If sources.MediaType = (WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Or WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) Then
+
+                    End If
+                Next
+
+            End If
+
+        Next
+        ' The saved source is "AUDIODEV:" followed by the device name; the prefix is 9 characters,
+        ' so Substring(9) gives the name used to preselect the saved device.
+        If UCase(EncoderState._profileSettings.SourceTypeAudio.Substring(0, 9)) = "AUDIODEV:" Then
+            ComboBoxOK.Text = EncoderState._profileSettings.SourceTypeAudio.Substring(9)
+        End If
+
+    End Sub
+
+    Private Sub AudioDeviceForm_Resize2()
+        Me.Text = UiStrings.Text1560
+        LabelNotice.Text = UiStrings.Msg1560
+        ButtonOK.Text = UiStrings.Msg1561
+        ToolTip1.SetToolTip(ButtonOK, UiStrings.Msg1562)
+        ButtonClose.Text = UiStrings.Msg1563
+        ToolTip1.SetToolTip(ButtonClose, UiStrings.Msg1564)
+        ButtonApply.Text = UiStrings.Msg1565
+        ToolTip1.SetToolTip(ButtonApply, UiStrings.Msg1566)
+    End Sub
+
+    Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
+
+        If ComboBoxOK.Text.Length = 0 Then Exit Sub
+        Dim request As Boolean
+        request = Reload()
+        If request = True Then
+
+            Me.Close()
+        End If
+
+    End Sub
+
+    Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
+        If ComboBoxOK.Text.Length = 0 Then Exit Sub
+        Dim request As Boolean
+        request = Reload()
+        If request = True Then
+
+            ButtonApply.Enabled = False
+
+        End If
+
+    End Sub
+
+    Private Function Reload() As Boolean
+
+        ' True unless an error jumps to Err; callers close the dialog or disable Reload only on
+        ' True.
+        Reload = True
+        On Error GoTo Err
+        ' The new source is saved before any restart, so it stays saved even when the restart
+        ' fails and False is returned.
+        EncoderState._profileSettings.SourceTypeAudio = "AUDIODEV:" & ComboBoxOK.Text
+        If EncoderState.g_WMEncoder.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
+
+            ' The device setup runs between Stop and Start, and the preview is set up and started
+            ' only after the encoder runs again.
+            EncoderState.g_WMEncoder.Stop()
+
+            EncoderState.DevConfig(EncoderState.g_geni)
+            EncoderState.g_WMEncoder.Start()
+            EncoderState.g_View.SetViewProperties(EncoderState.g_gvid, Form1.PictureBoxCam.Handle.ToInt32)
+            EncoderState.g_View.StartView(EncoderState.g_gvid)
+
+            Form1.ButtonTextAndTip("Preview is running.", 0)
+
+        Else
+
+            Form1.ButtonTextAndTip(UiStrings.Msg1329, 0)
+
+        End If
+
+        Form1.ButtonTextAndTip(UiStrings.Msg1289, 0)
+        Form1.ButtonTextAndTip(UiStrings.Msg1286, 0)
+        Exit Function
+
+Err:
+
+        Reload = False
+
+    End Function
+
+    Private Sub AudioDeviceForm_Resize2(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' Keeps a 130-pixel margin; at the minimum width of 397 the list is 267 wide.
+        ComboBoxOK.Width = Me.Width - 130
+
+    End Sub
+    Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
+        If NativeMethods.L_DotNet Then
+            Dim MyPen As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(MyPen, UiStrings.Bok_x, UiStrings.Bok_y, UiStrings.Bok_x + 9, UiStrings.Bok_y)
+
+        End If
+    End Sub
+    Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+        If NativeMethods.L_DotNet Then
+            Dim MyPen As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(MyPen, UiStrings.Bcl_x, UiStrings.Bcl_y, UiStrings.Bcl_x + 9, UiStrings.Bcl_y)
+
+        End If
+    End Sub
+    Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
+        If NativeMethods.L_DotNet Then
+            Dim MyPen As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(MyPen, UiStrings.Bap_x, UiStrings.Bap_y, UiStrings.Bap_x + 9, UiStrings.Bap_y)
+
+
+        End If
+    End Sub
+    Private Sub ComboBoxOK_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOK.TextChanged
+        ButtonApply.Enabled = True
+    End Sub
+End Class

@@ -1,0 +1,192 @@
+Public Class CameraDeviceForm
+
+    Private Sub CameraDeviceForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        '各ボタン  Tooltip関連
+        CameraDeviceForm_ButtonTipText()
+
+        Me.ComboBoxOk.Items.Clear()
+
+        ' This encoder instance is local and serves only to enumerate source plugins.
+        Dim objEncoder As New WMEncoderLib.WMEncoder
+        Dim objSourcePluginInfoManager As WMEncoderLib.IWMEncSourcePluginInfoManager
+        Dim objDeviceControlPluginInfoManager As WMEncoderLib.IWMEncDeviceControlPluginInfoManager
+        Dim sourceIndex As Integer, pluginInfo As WMEncoderLib.IWMEncPluginInfo
+        Dim itemIndex As Integer
+        objSourcePluginInfoManager = objEncoder.SourcePluginInfoManager
+        objDeviceControlPluginInfoManager = objEncoder.DeviceControlPluginInfoManager
+
+        For sourceIndex = 0 To objSourcePluginInfoManager.Count - 1
+            pluginInfo = objSourcePluginInfoManager.Item(sourceIndex)
+
+            ' Only device-scheme plugins that report available resources are listed.
+            If pluginInfo.SchemeType = "device" And pluginInfo.Resources = True Then
+
+                For itemIndex = 0 To pluginInfo.Count - 1
+                    If pluginInfo.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
+
+
+                    End If
+                    ' MediaType belongs to the plugin, so every item of a video or audio+video
+                    ' plugin is added, and audio-only plugins add nothing.
+                    If pluginInfo.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO Then
+                        Me.ComboBoxOk.Items.Add(pluginInfo.Item(itemIndex))
+                    End If
+                    If pluginInfo.MediaType = (WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Or WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) Then
+                        Me.ComboBoxOk.Items.Add(pluginInfo.Item(itemIndex))
+                    End If
+                Next
+
+            End If
+
+        Next
+
+        ' The saved value is the 9-character prefix "カメラ{name}" followed by the device name, as
+        ' written by CameraDevice_Apply. On a DropDownList, setting Text selects the matching
+        ' item, so a device that is no longer listed leaves nothing selected.
+        If EncoderState._profileSettings.registryStr06.Substring(0, 9) = "カメラ{name}" Then
+            Me.ComboBoxOk.Text = EncoderState._profileSettings.registryStr06.Substring(9)
+        End If
+
+        ' With no video-capable device there is nothing to pick, so the user is told and the
+        ' dialog closes.
+        If Me.ComboBoxOk.Items.Count < 1 Then
+            MessageBox.Show(UiStrings.cameraDeviceMessage02, NativeMethods.Titles.formMessageBox)
+            Me.Close()
+        End If
+
+        ' Setting Text above raises TextChanged, which enables Apply. It is disabled again so the
+        ' dialog opens with nothing pending.
+        Me.ButtonApply.Enabled = False
+
+    End Sub
+
+    Private Sub CameraDeviceForm_ButtonTipText()
+
+        'フォームタイトル
+        Me.Text = UiStrings.cameraDeviceTitle00
+
+        'カメラデバイス名の説明文
+        Me.LabelNotice.Text = UiStrings.cameraDeviceMessage00
+
+        'OKボタン
+        Me.ButtonOk.Text = UiStrings.cameraDeviceButton00
+        Me.ToolTip1.SetToolTip(Me.ButtonOk, UiStrings.cameraDeviceToolTip00)
+
+        'Closeボタン
+        Me.ButtonClose.Text = UiStrings.cameraDeviceButton01
+        Me.ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.cameraDeviceToolTip01)
+
+        'Applyボタン
+        Me.ButtonApply.Text = UiStrings.cameraDeviceButton02
+        Me.ToolTip1.SetToolTip(Me.ButtonApply, UiStrings.cameraDeviceToolTip02)
+
+    End Sub
+
+    Private Sub CameraDeviceForm_Close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
+
+        Me.Close()
+
+    End Sub
+
+    Private Sub CameraDeviceForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+        ' Restores the main form's always-on-top state when that option is set.
+        If NativeMethods.ShowFormOnTop = True Then
+            MyProviders.Forms().MainForm().TopMost = True
+        End If
+
+    End Sub
+
+    Private Sub CameraDevice_OKButton(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click
+
+        If Me.ComboBoxOk.Text.Length = 0 Then
+            Exit Sub
+        End If
+
+        If CameraDevice_Apply() = True Then
+            Me.Close()
+        End If
+
+    End Sub
+
+    Private Sub CameraDevice_ApplyButton(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
+
+        If Me.ComboBoxOk.Text.Length = 0 Then
+            Exit Sub
+        End If
+
+        If CameraDevice_Apply() = True Then
+            Me.ButtonApply.Enabled = False
+        End If
+
+    End Sub
+
+    'Apply適用処理
+    Private Function CameraDevice_Apply() As Boolean
+
+        CameraDevice_Apply = True
+        ' Any error in stopping or restarting jumps to error_button and returns False. OK then
+        ' keeps the dialog open and Apply stays enabled. The new name is already stored by then.
+        On Error GoTo error_button
+
+        EncoderState._profileSettings.registryStr06 = "カメラ{name}" & Me.ComboBoxOk.Text
+        If EncoderState.recordObj.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
+
+            ' The preview is rebuilt between Stop and Start. The view is bound to the main form's
+            ' camera box and started only once the encoder runs again.
+            EncoderState.recordObj.Stop()
+            EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
+
+            EncoderState.recordObj.Start()
+            EncoderState.captureView.SetViewProperties(EncoderState.cameracntint, MyProviders.Forms().MainForm().PictureBoxCam.Handle.ToInt32())
+            EncoderState.captureView.StartView(EncoderState.cameracntint)
+
+            MyProviders.Forms().MainForm().ButtonTextAndTip("", 0) 'recordObj.Start後
+
+        Else
+            EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
+        End If
+
+        Exit Function
+
+error_button:
+
+        Return False
+
+    End Function
+
+    Private Sub CameraDevice_ComboBoxOK_LineTopPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOk.Paint
+        If NativeMethods.ShowDisplayInFullScreen = True Then
+            Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
+            ' Draws a 1-pixel black horizontal line from X to X+9, only in full-screen mode.
+            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX00, UiStrings.cameraDeviceLineY00, UiStrings.cameraDeviceLineX00 + 9, UiStrings.cameraDeviceLineY00)
+        End If
+    End Sub
+
+    Private Sub CameraDevice_ComboBoxOK_LineBottomPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+        If NativeMethods.ShowDisplayInFullScreen = True Then
+            Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
+            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX01, UiStrings.cameraDeviceLineY01, UiStrings.cameraDeviceLineX01 + 9, UiStrings.cameraDeviceLineY01)
+        End If
+    End Sub
+
+    Private Sub CameraDevice_ComboBoxOK_LinePointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
+        If NativeMethods.ShowDisplayInFullScreen = True Then
+            Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
+            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX02, UiStrings.cameraDeviceLineY02, UiStrings.cameraDeviceLineX02 + 9, UiStrings.cameraDeviceLineY02)
+        End If
+    End Sub
+
+    'Sizeチェンジ
+    Private Sub Form_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' The combo box keeps a margin of twice its left offset on the right. For example, Width
+        ' 400 gives 400 − 58 × 3 = 226.
+        Me.ComboBoxOk.Width = Me.Width - Me.ComboBoxOk.Left * 3
+    End Sub
+
+    Private Sub ComboBoxOK_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOk.TextChanged
+        Me.ButtonApply.Enabled = True
+    End Sub
+
+End Class

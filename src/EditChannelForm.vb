@@ -1,0 +1,160 @@
+Imports Microsoft.Win32
+
+Public Class EditChannelForm
+
+    Private Sub EditChannelForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If Option5Topmost Then MainForm.TopMost = True
+    End Sub
+
+    Private Sub EditChannelForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        SetLanguageFile()
+
+        If SelectedChannel.Substring(0, 1) = ChannelURLTypeRadio Then Me.RadioButtonRadio.Checked = True
+        If SelectedChannel.Substring(0, 1) = ChannelURLTypeTV Then Me.RadioButtonTV.Checked = True
+
+        Me.TextBoxChannelName.Text = SelectedChannel.Substring(2)
+        Me.TextBoxChannelURL.Text = CStr(SelectedChannelURL)
+
+        ' Filling the fields above raises the change handlers, which enable Apply; this resets it
+        ' so the dialog opens with Apply disabled.
+        Me.ButtonApply.Enabled = False
+    End Sub
+
+    Private Sub SetLanguageFile()
+
+        Me.Text = FormEditChannelText
+
+        Me.ButtonSave.Text = FormEditChannelTextOK
+        Me.ToolTip1.SetToolTip(Me.ButtonSave, FormEditChannelTextTooltipOK)
+        Me.ButtonClose.Text = FormEditChannelTextCancel
+        Me.ToolTip1.SetToolTip(Me.ButtonClose, FormEditChannelTextTooltipCancel)
+        Me.ButtonApply.Text = FormEditChannelTextApply
+        Me.ToolTip1.SetToolTip(Me.ButtonApply, FormEditChannelTextTooltipApply)
+
+        Me.RadioButtonRadio.Text = RadioChannelText
+        Me.ToolTip1.SetToolTip(Me.RadioButtonRadio, RadioChannelTooltip)
+        Me.RadioButtonTV.Text = TVChannelText
+        Me.ToolTip1.SetToolTip(Me.RadioButtonTV, TVChannelTooltip)
+
+        Me.LabelChannelName.Text = LabelChannelNameText
+        Me.LabelChannelURL.Text = LabelChannelURLText
+
+    End Sub
+
+    Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+        If UnderlineHotkeys Then
+            Dim p As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(p, ButtonCloseHotkeyX, ButtonCloseHotkeyY, ButtonCloseHotkeyX + 8, ButtonCloseHotkeyY)
+        End If
+    End Sub
+
+    Private Sub ButtonSave_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSave.Paint
+        If UnderlineHotkeys Then
+            Dim p As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(p, ButtonSaveHotkeyX, ButtonSaveHotkeyY, ButtonSaveHotkeyX + 8, ButtonSaveHotkeyY)
+        End If
+    End Sub
+
+    Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
+        If UnderlineHotkeys Then
+            Dim p As New Pen(Color.Black, 1)
+            e.Graphics.DrawLine(p, ButtonApplyHotkeyX, ButtonApplyHotkeyY, ButtonApplyHotkeyX + 8, ButtonApplyHotkeyY)
+        End If
+    End Sub
+
+    Private Sub EditChannelForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+        ' The URL box follows the window width. At the minimum width of 582 it is 452 wide.
+        Me.TextBoxChannelURL.Width = Me.Width - 130
+    End Sub
+
+    Private Sub TextBoxChannelName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxChannelName.TextChanged
+        Me.ButtonApply.Enabled = True
+    End Sub
+
+    Private Sub TextBoxChannelURL_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxChannelURL.TextChanged
+        Me.ButtonApply.Enabled = True
+    End Sub
+
+    Private Sub RadioButtonRadio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonRadio.CheckedChanged
+        Me.ButtonApply.Enabled = True
+    End Sub
+
+    Private Sub RadioButtonTV_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTV.CheckedChanged
+        Me.ButtonApply.Enabled = True
+    End Sub
+
+    Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
+        If SaveForm() = True Then
+            Me.ButtonApply.Enabled = False
+        Else
+            Me.ButtonApply.Enabled = True
+        End If
+    End Sub
+
+    Private Sub ButtonClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ButtonSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
+        If SaveForm() = True Then Me.Close()
+    End Sub
+
+    Private Function SaveForm() As Boolean
+        Dim RKey As RegistryKey
+        SaveForm = True
+        ' Any failure below jumps to L0 and returns False, so Apply stays enabled.
+        On Error GoTo L0
+        ' A name made only of spaces counts as empty.
+        If Trim(Me.TextBoxChannelName.Text).Length = 0 Then
+            ' The trailing spaces widen the message box.
+            MessageBox.Show(FormEditChannelErrortextxEmpty + Space(100), CurrentProgramm.ProgramName)
+            SaveForm = False
+            Exit Function
+        End If
+        If Trim(Me.TextBoxChannelURL.Text).Length = 0 Then
+            MessageBox.Show(FormEditChannelErrortextURLEmpty + Space(100), CurrentProgramm.ProgramName)
+            SaveForm = False
+            Exit Function
+        End If
+
+        Dim _KeyToSave As String
+        _KeyToSave = String.Empty
+
+        ' With neither button checked, the entry is saved as a TV channel.
+        If Me.RadioButtonRadio.Checked Then
+            _KeyToSave = _KeyToSave + ChannelURLTypeRadio
+        Else
+            _KeyToSave = _KeyToSave + ChannelURLTypeTV
+        End If
+        ' The key is the one-character type marker, then "- ", then the name. Load reads that
+        ' first character to pick the radio button.
+        _KeyToSave = _KeyToSave + "- " + Me.TextBoxChannelName.Text
+
+        RKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
+        ' Creates the settings key on first use.
+        If RKey Is Nothing Then RKey = Registry.CurrentUser.CreateSubKey(RegKey)
+        RKey.SetValue(Trim(_KeyToSave), Trim(Me.TextBoxChannelURL.Text), RegistryValueKind.String)
+        RKey.Close()
+
+        ' A change of name or type gives a new key. The new value is written before the old one is
+        ' deleted, so a failure in between leaves both entries rather than none. The list item is
+        ' replaced at the same index to keep its position.
+        If SelectedChannel <> Trim(_KeyToSave) Then
+            MainForm.ListBoxChannels.Items.RemoveAt(SelectedChannelIndex)
+            MainForm.ListBoxChannels.Items.Insert(SelectedChannelIndex, Trim(_KeyToSave))
+            RKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
+            ' If the old value no longer exists this throws, and SaveForm returns False although
+            ' the new value is already stored.
+            RKey.DeleteValue(SelectedChannel)
+            RKey.Close()
+        End If
+        MainForm.ListBoxChannels.SelectedIndex = SelectedChannelIndex
+        Exit Function
+L0:
+        SaveForm = False
+        MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, CurrentProgramm.ProgramName)
+        Exit Function
+    End Function
+
+
+End Class

@@ -1,0 +1,315 @@
+Imports WMEncoderLib
+''' <summary>
+''' Dialog that cuts the start-to-end range chosen in the combo boxes out of the player's current
+''' file into a numbered copy in the output folder.
+''' </summary>
+Public Class GetPartOfForm
+
+#Region "Global definitions"
+    Private WithEvents GetPartOfBasicEdit As WMEncBasicEdit
+    Private Stopping As Boolean
+
+    Private StrartTime As Decimal
+    Private EndTime As Decimal
+    Private SourceDuration As Decimal
+
+    Private OutputFile As String
+    Private OutputExtension As String
+    Private Finished As Boolean
+
+    Private BegunTime As Date
+#End Region
+
+#Region "Form Handlers"
+    Private Sub GetPartOfForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Stopping = False
+        ' The file name must end in a four-character extension including the dot: "rec.wmv"
+        ' (length 7) gives 3, so the stem is "rec" and the extension ".wmv".
+        Dim sLastPosition As Integer = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Length - 4
+
+        LabelSourceFileName.Text = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(0, sLastPosition)
+        LabelSourceFileName.Text = NativeMethods.CommonFolder.OutputFilePath & "\" & My.Forms.MainForm.PlayerControl.CurrentFile.FileName
+        LabelOutputFolderName.Text = NativeMethods.CommonFolder.OutputFilePath & "\"
+
+        OutputFile = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(0, sLastPosition)
+        OutputExtension = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(sLastPosition, 4)
+
+        ' set default data.
+        SetComboBox()
+        EventLabel()
+
+        ProgressBar.Value = 0
+    End Sub
+    ''' <summary>
+    ''' Hours run from 0 to 23, and minutes and seconds from 0 to 59. This caps a range at 23:59:59.
+    ''' </summary>
+    Private Sub SetComboBox()
+        ' set default data.
+        Dim i As UShort = 0
+
+        For i = 0 To 23
+            ComboBoxStartHour.Items.Add(i.ToString())
+        Next
+        For i = 0 To 59
+            ComboBoxStartMinute.Items.Add(i.ToString())
+        Next
+        For i = 0 To 59
+            ComboBoxStartSecond.Items.Add(i.ToString())
+        Next
+
+        ComboBoxStartHour.Text = "00"
+        ComboBoxStartMinute.Text = "00"
+        ComboBoxStartSecond.Text = "00"
+
+        For i = 0 To 23
+            ComboBoxEndHour.Items.Add(i.ToString())
+        Next
+        For i = 0 To 59
+            ComboBoxEndMinute.Items.Add(i.ToString())
+        Next
+        For i = 0 To 59
+            ComboBoxEndSecond.Items.Add(i.ToString())
+        Next
+
+        ComboBoxEndHour.Text = "00"
+        ComboBoxEndMinute.Text = "00"
+        ComboBoxEndSecond.Text = "00"
+    End Sub
+    Private Sub EventLabel()
+
+        ' Changing Display Language
+        Me.Text = UiStrings.Textshukakiribetsu
+
+        LabelSourceFile.Text = UiStrings.Textfilename
+        LabelOutputFolder.Text = UiStrings.Textsavefilepass
+        LabelSplitHour.Text = UiStrings.TextHour
+        LabelSplitMinute.Text = UiStrings.TextMinute
+        LabelSplitSecond.Text = UiStrings.TextSecond
+        LabelStartPosition.Text = UiStrings.Texthyojikaishi
+        LabelEndPosition.Text = UiStrings.Texthyojishuryo
+        LabelSplitState.Text = UiStrings.TextProgress
+        LabelElapsedtimeText.Text = UiStrings.Textkiribetsuojikan
+        ButtonSplit.Text = UiStrings.TextSplit
+        ButtonStop.Text = UiStrings.Texttyuusi
+        ButtonClose.Text = UiStrings.Texttojiru
+
+        ToolTip1.SetToolTip(ButtonSplit, UiStrings.Textkiribetsutooltip)
+        ToolTip1.SetToolTip(ButtonStop, UiStrings.Texttyuusitooltip)
+        ToolTip1.SetToolTip(ButtonClose, UiStrings.TextCloseTooltip)
+    End Sub
+
+#Region "Exit"
+    Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
+        Me.Close()
+    End Sub
+#Region "CreateSplitControl"
+    Private Sub ButtonStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonStop.Click
+        Stopping = True
+        ButtonSplit.Enabled = True
+        ButtonStop.Enabled = False
+        ButtonClose.Enabled = True
+
+        ' The stopped state that follows sets Finished, which ends the wait loop in
+        ' ExecuteEntropyCoding.
+        GetPartOfBasicEdit.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Formats seconds as hh:mm:ss. For example, 3723 gives "01:02:03". Hours keep only their last
+    ''' two digits, so 100 hours shows "00".
+    ''' </summary>
+    Public Function GetTimeStr(ByVal lTime As Long) As String
+        Dim a_strSecond As String
+        Dim a_strMinute As String
+        Dim a_strHour As String
+        Dim a_strTime As String
+
+        a_strSecond = "0" & CStr(lTime Mod 60)
+        a_strSecond = a_strSecond.Substring(a_strSecond.Length - 2)
+        a_strMinute = "0" & CStr(Int(lTime / 60) Mod 60)
+        a_strMinute = a_strMinute.Substring(a_strMinute.Length - 2)
+        a_strHour = "0" & CStr(Int(lTime / 3600))
+        a_strHour = a_strHour.Substring(a_strHour.Length - 2)
+        a_strTime = a_strHour & ":" & a_strMinute & ":" & a_strSecond
+
+        Return a_strTime
+    End Function
+#End Region
+#End Region
+#End Region
+
+#Region "Starting to Split"
+    Private Sub ButtonSplit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSplit.Click
+        ' return when stopping
+        If Stopping = True Then
+            Return
+        End If
+
+        '// Get Start Time.
+        StrartTime = CDec(CUShort(ComboBoxStartHour.Text) * 3600 + CUShort(ComboBoxStartMinute.Text) * 60 + CUShort(ComboBoxStartSecond.Text))
+        StrartTime = StrartTime * 1000
+        EndTime = CDec(CUShort(ComboBoxEndHour.Text) * 3600 + CUShort(ComboBoxEndMinute.Text) * 60 + CUShort(ComboBoxEndSecond.Text))
+        EndTime = EndTime * 1000
+        ' Both times zero means there is nothing to cut.
+        If StrartTime <= 0 And EndTime <= 0 Then
+            Return
+        End If
+        ' A zero end means "to the end of the source". Any other end must lie after the start.
+        If StrartTime >= EndTime And EndTime > 0 Then
+            Return
+        End If
+
+        Stopping = False
+
+        ButtonStop.Enabled = True
+        ButtonClose.Enabled = False
+
+        BegunTime = Now
+
+        ExecuteEntropyCoding()
+    End Sub
+    Private Function ExecuteEntropyCoding() As Boolean
+        ExecuteEntropyCoding = False
+        Dim Counter As Integer
+
+        If Stopping = True Then
+            Return False
+        End If
+
+        ExecuteEntropyCoding = False
+        ' The timer stays off until Start, so no tick reads the new edit object before it is
+        ' running.
+        Timer1.Enabled = False
+        Finished = False
+
+        GetPartOfBasicEdit = New WMEncBasicEdit
+
+        '// set file
+        GetPartOfBasicEdit.MediaFile() = LabelSourceFileName.Text
+        SourceDuration = GetPartOfBasicEdit.Duration()
+
+        ' A zero end can only be replaced here, once the media file is set and Duration can be
+        ' read.
+        If EndTime = 0 Then
+            EndTime = SourceDuration
+        End If
+
+        '// set output file
+        Dim TmpOutputfile As String = ""
+        ' Takes the first free suffix from _001 to _999. Counter 7 gives "0007", trimmed to "007",
+        ' so the name is stem_007.ext.
+        For Counter = 1 To 999
+            TmpOutputfile = "000" & Counter
+            TmpOutputfile = TmpOutputfile.Substring(TmpOutputfile.Length - 3)
+            TmpOutputfile = LabelOutputFolderName.Text & OutputFile & "_" & TmpOutputfile & OutputExtension
+            If System.IO.File.Exists(TmpOutputfile) = False Then
+                Exit For
+            End If
+        Next
+
+        GetPartOfBasicEdit.OutputFile() = TmpOutputfile
+        GetPartOfBasicEdit.Index() = True
+        GetPartOfBasicEdit.MarkIn() = StrartTime
+        GetPartOfBasicEdit.MarkOut() = EndTime
+        GetPartOfBasicEdit.Start()
+
+        ' start timer
+        Timer1.Enabled = True
+
+        ' waiting while running
+        Do Until Finished = True
+            Application.DoEvents()
+        Loop
+        ProgressBar.Value = 100
+
+        LabelSplitState.Text = UiStrings.TextFinish
+
+        ' complete and set button status
+        ButtonStop.Enabled = False
+        ExecuteEntropyCoding = True
+    End Function
+
+#Region "Spliting Event Handlers"
+    ' handle state_change event
+    Private Sub GetPartOfBasicEdit_OnStateChange(ByVal NewState As WMEncoderLib.WMENC_BASICEDIT_STATE) Handles GetPartOfBasicEdit.OnStateChange
+
+        ' If editting is stopped.
+        If NewState = WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED Then
+            ' Setting Stopping as well makes the next timer tick switch the timer off, and blocks
+            ' further ButtonSplit runs.
+            Finished = True
+            Stopping = True
+
+            '1 * Disable timer
+            Timer1.Enabled = False
+
+            '2 * Change display of Encoding state to Finish.
+            LabelSplitState.Text = UiStrings.TextFinish
+
+            '3 * Reflesh the player control
+            Call My.Forms.MainForm.PlayerControl.Refresh()
+            ButtonSplit.Enabled = True
+            ButtonClose.Enabled = True
+        End If
+
+    End Sub
+
+    ' handle timer event
+    Private Sub Timer1_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        ' Ticks can still arrive after stopping, so the timer turns itself off here.
+        If Stopping = True Then
+            Timer1.Enabled = False
+            Return
+        End If
+
+        '1* Reflesh the status of ProgressBar
+        Me.ProgressBar.Value = GetPartOfBasicEdit.ProgressPercent()
+
+        '2* Reflesh the status of Encoding state.
+        Select Case GetPartOfBasicEdit.RunState()
+
+            Case WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_RUNNING
+                Me.LabelSplitState.Text = UiStrings.Textkiribetsuchu
+
+            Case WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED
+                Me.LabelSplitState.Text = UiStrings.TextFinish
+        End Select
+
+        '3* Reflesh elapsed Time
+        Me.LabelElapsedtime.Text = GetTimeStr(DateDiff("s", BegunTime, Now))
+    End Sub
+#End Region
+#End Region
+
+#Region "Event Handler 'LineShape'"
+    '文字列にアンダーラインを描画するButton.PaintのEventハンドラ. 
+    Private Sub LineShape1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
+        ' Draws a 9-pixel underline at the position given in UiStrings, and only when
+        ' UnderlineFlag is set.
+        If NativeMethods.UnderlineFlag = True Then
+            'ペンを描画する
+            Dim p As New System.Drawing.Pen(Color.Black, 1)
+            'アンダーラインを描画する
+            e.Graphics.DrawLine(p, UiStrings.Textexit_lineShapelocationx, UiStrings.Textexit_lineShapelocationy, UiStrings.Textexit_lineShapelocationx + 9, UiStrings.Textexit_lineShapelocationy)
+        End If
+    End Sub
+    Private Sub LineShape2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
+        If NativeMethods.UnderlineFlag = True Then
+            'ペンを描画する
+            Dim p As New System.Drawing.Pen(Color.Black, 1)
+            'アンダーラインを描画する
+            e.Graphics.DrawLine(p, UiStrings.Textexit2_lineShapelocationx, UiStrings.Textexit2_lineShapelocationy, UiStrings.Textexit2_lineShapelocationx + 9, UiStrings.Textexit2_lineShapelocationy)
+        End If
+    End Sub
+    Private Sub LineShape_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+        If NativeMethods.UnderlineFlag = True Then
+            'ペンを描画する
+            Dim p As New System.Drawing.Pen(Color.Black, 1)
+            'アンダーラインを描画する
+            e.Graphics.DrawLine(p, UiStrings.FormStatetextxNow_lineShapeEndlocationx, UiStrings.FormStatetextxNow_lineShapeEndlocationy, UiStrings.FormStatetextxNow_lineShapeEndlocationx + 9, UiStrings.FormStatetextxNow_lineShapeEndlocationy)
+        End If
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,743 @@
+Imports System.IO
+Imports WMPLib
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+#Region "字段"
+    '音量调节是否按下
+    '音量调节按下的时候鼠标位置
+    '进度调节是否按下
+    '进度调节按下的时候鼠标位置
+    '状态事件
+    '状态事件变量
+    '状态事件文本
+    '最小尺寸
+    '最大尺寸
+    '运行状态
+#End Region
+
+#Region "自定义函数过程"
+
+
+
+    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        If NativeMethods.ProRun Then
+
+            Dim sgPen As New Pen(Color.Black, 1)
+            ' The marker is a horizontal line from X to X + 9, placed by which text the play
+            ' button shows.
+            If Me.ToolStripButtonPlay.Text = UiStrings.TimeNowEnd Then
+
+                e.Graphics.DrawLine(sgPen, UiStrings.TimeNowEndX, UiStrings.TimeNowEndY, UiStrings.TimeNowEndX + 9, UiStrings.TimeNowEndY)
+
+            Else
+
+                e.Graphics.DrawLine(sgPen, UiStrings.TimeNowStartX, UiStrings.TimeNowStartY, UiStrings.TimeNowStartX + 9, UiStrings.TimeNowStartY)
+            End If
+
+        End If
+    End Sub
+
+    Private Sub OnToolStripItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    End Sub
+    '音量调节
+    Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me._isRestricted = False
+        ' The thumb X is kept between 90 and 140, which gives a volume of 0 to 100. For example, X
+        ' = 115 gives 50.
+        MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+    End Sub
+
+    Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Me._isRestricted Then
+            ' deltaY is never assigned, so it stays 0 and the thumb moves only horizontally.
+            Dim deltaX As Integer = Me._savedCursorPosition.X - e.X
+            Dim deltaY As Integer
+
+            If Me.PictureBoxVolume.Location.X > 89 And Me.PictureBoxVolume.Location.X < 141 Then
+                Me.PictureBoxVolume.Location = New Point(Me.PictureBoxVolume.Location.X - deltaX, Me.PictureBoxVolume.Location.Y - deltaY)
+            End If
+            ' After the move, the thumb is pulled back into 90 to 140 so the volume formula stays
+            ' within 0 to 100.
+            If Me.PictureBoxVolume.Location.X <= 89 Then
+                Me.PictureBoxVolume.Location = New Point(90, Me.PictureBoxVolume.Location.Y - deltaY)
+            End If
+            If Me.PictureBoxVolume.Location.X >= 141 Then
+                Me.PictureBoxVolume.Location = New Point(140, Me.PictureBoxVolume.Location.Y - deltaY)
+            End If
+        End If
+    End Sub
+    '关闭
+    Private Sub StopPlaybackClick(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        ' Tag 2 allows the stop. Setting Tag to 1 makes later clicks do nothing until the tag is
+        ' set back to 2.
+        If Me.ToolStripButtonStop.Tag = 2 Then
+            Me.MediaPlayer.close()
+            NativeMethods.Playback.AutoReconnect = False
+            Me.ToolStripButtonStop.Tag = 1
+        End If
+
+    End Sub
+    '静音
+    Private Sub MuteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The tooltip text is the only mute state, so UiStrings.MuteTip must keep matching the
+        ' text set here and in ApplyIdleState.
+        If voice.ToolTipText = UiStrings.MuteTip Then
+            voice.ToolTipText = UiStrings.UnmuteTip
+            voice.Image = ButtonImages.VolumeUpImage()
+            Me.MediaPlayer.settings.volume = 0
+        Else
+            voice.ToolTipText = UiStrings.MuteTip
+            voice.Image = ButtonImages.NoVoiceImage()
+            Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+        End If
+    End Sub
+
+
+    Private Sub PlayPauseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Tag 2 pauses and Tag 3 resumes. Resuming also turns auto-reconnect and its timer on or
+        ' off to match UpdateMenuItem.
+        Select Case Me.ToolStripButtonPlayPause.Tag
+            Case 2
+                Me.MediaPlayer.Ctlcontrols.pause()
+            Case 3
+                NativeMethods.Playback.AutoReconnect = Me.UpdateMenuItem.Checked
+                Me.TimerReconnect.Enabled = Me.UpdateMenuItem.Checked
+                Me.MediaPlayer.Ctlcontrols.play()
+        End Select
+    End Sub
+
+    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.voice.Image = ButtonImages.NoVoiceImage()
+        Me.voice.ToolTipText = UiStrings.MuteTip
+        ' e.X is relative to panelSound, so the panel's X is added to place the thumb in form
+        ' coordinates. The volume itself changes on click or mouse up.
+        Me.PictureBoxVolume.Location = New Point(e.X + Me.panelSound.Location.X, Me.PictureBoxVolume.Location.Y)
+    End Sub
+
+    Private Sub VolumeSliderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+    End Sub
+
+    Private Sub PlaybackRateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error GoTo ResetRate
+        If Me.NumericUpDownRate.Value = 0 Then
+            Me.MediaPlayer.settings.rate = 1
+        Else
+            ' Each step is 0.1 of speed. For example, a value of 5 gives a rate of 1.5. Any error
+            ' sets the rate back to 1.
+            Me.MediaPlayer.settings.rate = 1 + Me.NumericUpDownRate.Value / 10
+        End If
+        Me.LabelRate.Text = CStr(Me.NumericUpDownRate.Value)
+        Return
+
+ResetRate:
+        Me.MediaPlayer.settings.rate = 1
+    End Sub
+
+    Private Sub UpdateProgressTick(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' This reverses the speed formula. A rate of 1.5 gives 15 - 10 = 5. Only rates from 0.1 to
+        ' 1.9 are mapped, which gives -9 to 9.
+        If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying AndAlso (Me.MediaPlayer.settings.rate >= 0.1 And Me.MediaPlayer.settings.rate <= 1.9) Then
+            Me.NumericUpDownRate.Value = CInt(Me.MediaPlayer.settings.rate * 10) - 10
+        End If
+        If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying Or Me.MediaPlayer.playState = WMPPlayState.wmppsPaused Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanReverse Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanForward Then
+            Me.ChannelLabel.Text = FormatTimecode(CLng(Me.MediaPlayer.Ctlcontrols.currentPosition))
+            ' Media with no positive duration leave the seek thumb where it is, which avoids
+            ' dividing by zero.
+            If Me.MediaPlayer.currentMedia.duration > 0 Then
+                Me.PictureBoxSeek.Left = panelSeek.Left + CInt(panelSeek.Width * Me.MediaPlayer.Ctlcontrols.currentPosition / Me.MediaPlayer.currentMedia.duration)
+            End If
+        End If
+    End Sub
+
+    Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.ToolStripButtonClose.Tag = 2 Then
+            ToolStripButtonClose.Image = ButtonImages.StopHoverImage()
+        End If
+    End Sub
+
+    Private Sub RewindMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The hover image stays while reverse scanning so the button still shows that it is
+        ' active.
+        If Me.ToolStripButtonClose.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanReverse Then
+            ToolStripButtonClose.Image = ButtonImages.StopImage()
+        End If
+    End Sub
+
+    Private Sub ForwardMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The hover image stays while forward scanning so the button still shows that it is
+        ' active.
+        If Me.ToolStripPause.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanForward Then
+            ToolStripPause.Image = ButtonImages.PauseImage()
+        End If
+    End Sub
+
+    Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.ToolStripPause.Tag = 2 Then
+            ToolStripPause.Image = ButtonImages.PauseHoverImage()
+        End If
+    End Sub
+
+    '快退
+
+    Private Sub RewindClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.ToolStripButtonClose.Tag = 2 Then
+            Me.MediaPlayer.Ctlcontrols.fastReverse()
+        End If
+    End Sub
+    '快进
+    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.ToolStripPause.Tag = 2 Then
+            Me.MediaPlayer.Ctlcontrols.fastForward()
+        End If
+    End Sub
+
+
+    Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        On Error Resume Next
+        Me._isLimitedUser = False
+        ' The thumb offset becomes a position. For example, width 200, offset 50 and duration 400
+        ' give 100 seconds. Any error, such as no current media, is ignored.
+        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.PictureBoxSeek.Left - panelSeek.Left)) / panelSeek.Width
+    End Sub
+
+    Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        If Me._isLimitedUser Then
+            Dim deltaX As Integer = Me._formLocation.X - e.X
+            ' The thumb follows the drag and is then limited to panelSeek.Left through
+            ' panelSeek.Left + panelSeek.Width.
+            If Me.PictureBoxSeek.Left >= panelSeek.Left And Me.PictureBoxSeek.Left <= panelSeek.Left + panelSeek.Width Then
+                Me.PictureBoxSeek.Location = New Point(Me.PictureBoxSeek.Location.X - deltaX, Me.PictureBoxSeek.Location.Y)
+            End If
+            If Me.PictureBoxSeek.Left < panelSeek.Left Then Me.PictureBoxSeek.Left = panelSeek.Left
+            If Me.PictureBoxSeek.Left > panelSeek.Left + panelSeek.Width Then Me.PictureBoxSeek.Left = panelSeek.Left + panelSeek.Width
+        End If
+    End Sub
+
+    Private Sub SeekSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        On Error GoTo ErrorExit
+        ' A click only moves the thumb when the media has a known length. The seek happens on
+        ' mouse up or click.
+        If MediaPlayer.currentMedia.duration > 0 Then
+            Me.PictureBoxSeek.Left = e.X + panelSeek.Left
+        End If
+        Return
+
+ErrorExit:
+
+    End Sub
+
+    Private Sub SeekBarClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        On Error Resume Next
+        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.PictureBoxSeek.Left - panelSeek.Left)) / panelSeek.Width
+    End Sub
+
+#End Region
+
+#Region "引用事件"
+
+    '状态事件显示
+    Private Sub CycleMediaInfoTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        If MediaPlayer.playState <> WMPPlayState.wmppsPlaying Then Exit Sub
+
+
+        ' _captions must hold at least 8 entries (0 to 7). Each tick shows the first non-empty
+        ' item from the current index and saves the next index. If all remaining items are empty,
+        ' the index stays and the search repeats on the next tick.
+        If _mediaInfoIndex > 7 Then _mediaInfoIndex = 0
+
+        For index As UShort = _mediaInfoIndex To 7
+
+            _currentMediaInfo = String.Empty
+            _currentMediaInfo = Me.MediaPlayer.currentMedia.getItemInfo(CStr(_captions(index)))
+            If _currentMediaInfo.Length > 0 Then
+                Me.StatusLabel.Text = Space(4) + _currentMediaInfo
+                _mediaInfoIndex = index + 1
+                Exit Sub
+            End If
+
+        Next
+
+    End Sub
+
+    Private Sub NoOpEventHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    End Sub
+
+    ''' <summary>
+    ''' The local names are shifted by one unit: secondTemp ends as whole minutes, minuteTemp as
+    ''' whole hours and hourTemp as whole days, while totalSeconds keeps only the leftover seconds.
+    ''' For 3725 seconds: secondTemp = 62, minuteTemp = 1, hourTemp = 0; after the Mod steps the
+    ''' parts are 5 s, 2 min, 1 h, 0 days.
+    ''' </summary>
+    Private Function FormatTimecode(ByVal totalSeconds As Double) As String
+        Dim secondTemp As Double
+        Dim minuteTemp As Double
+        Dim hourTemp As Double
+        secondTemp = Fix(totalSeconds / 60)
+        minuteTemp = Fix(secondTemp / 60)
+        hourTemp = Fix(minuteTemp / 24)
+        totalSeconds = totalSeconds Mod 60
+        secondTemp = secondTemp Mod 60
+        minuteTemp = minuteTemp Mod 24
+
+        Dim secondResult As String
+        Dim minuteResult As String
+        Dim hourResult As String
+        Dim dayResult As String
+        Dim timeResult As String
+
+        ' Each part below 10 gets the string for 2131697767 in front, and the days part gets it
+        ' once more if still shorter than 3 characters. The string for 2131701409 follows days,
+        ' hours and minutes.
+        If totalSeconds < 10 Then
+            secondResult = StringResolver.GetString(2131697767) & totalSeconds
+        Else
+            secondResult = totalSeconds
+
+        End If
+
+        If secondTemp < 10 Then
+            minuteResult = StringResolver.GetString(2131697767) & secondTemp & StringResolver.GetString(2131701409)
+        Else
+            minuteResult = secondTemp & StringResolver.GetString(2131701409)
+        End If
+
+        If minuteTemp < 10 Then
+            hourResult = StringResolver.GetString(2131697767) & minuteTemp
+        Else
+            hourResult = minuteTemp
+        End If
+        hourResult = hourResult & StringResolver.GetString(2131701409)
+
+        If hourTemp < 10 Then
+            dayResult = StringResolver.GetString(2131697767) & hourTemp
+        Else
+            dayResult = hourTemp
+        End If
+
+        If dayResult.Length < 3 Then
+            dayResult = StringResolver.GetString(2131697767) & dayResult
+
+        End If
+
+        dayResult = dayResult & StringResolver.GetString(2131701409)
+
+        timeResult = dayResult & hourResult & minuteResult & secondResult
+
+        Return timeResult
+
+    End Function
+
+
+    Private Sub ApplyRecordingState(ByVal PlayState As UShort)
+
+        ' Both branches start a new Stopwatch but enable different timers. With a FileSize of 0,
+        ' the second branch starts nothing.
+        If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize And (NativeMethods.RecordSettings.FileSize = 0 Or CLng(NativeMethods.RecordSettings.FileSize) >= UiStrings.MaxIntValue) Then
+            _elapsedWatch = New Stopwatch
+            _elapsedWatch.Start()
+            Me.TimerElapsed.Enabled = True
+        Else
+
+            If CLng(NativeMethods.RecordSettings.FileSize) > 0 Then
+                _elapsedWatch = New Stopwatch
+                _elapsedWatch.Start()
+                Me.ReconnectRetryTimer.Enabled = True
+            End If
+        End If
+
+        ' PlayState 1 to 4 selects which control group is locked. ApplyIdleState with the same
+        ' value reverses it, so both must be called with matching numbers.
+        Select Case PlayState
+            Case 1
+                Me.ToolStripButtonPlay.BackColor = Color.Red
+                ButtonTextAndTip(StringResolver.GetString(2131698664), 1)
+                Me.ToolStripButtonPausePlay.BackColor = Color.White
+                Me.ToolStripButtonPausePlay.Enabled = False
+                Me.ToolStripButtonRecord.BackColor = Color.White
+                Me.ToolStripButtonRecord.Enabled = False
+                Me.SettingsMenuItem.Enabled = False
+                Me.HelpMenuItem.Enabled = False
+            Case 2
+                Me.MainMenu.Enabled = False
+                Me.TopMost = True
+                Me.ToolStripButtonRecord.BackColor = Color.Red
+                ButtonTextAndTip(StringResolver.GetString(2131698673), 1)
+                Me.ToolStripButtonPausePlay.BackColor = Color.White
+                Me.ToolStripButtonPausePlay.Enabled = False
+                Me.ToolStripButtonPlay.BackColor = Color.White
+                Me.ToolStripButtonPlay.Enabled = False
+                Me.ListBoxChannels.Enabled = False
+                Me.SkinListShow.Enabled = False
+                Me.MinimizeBox = False
+                Me.MaximizeBox = False
+                Me.ControlBox = False
+                NativeMethods.RecordAllowed = False
+                ' MinimumSize and MaximumSize are set to the current size, which stops resizing
+                ' while this state is active.
+                _normalSize.Height = Me.Height
+                _normalSize.Width = Me.Width
+                Me.MinimumSize = _normalSize
+                _formSize.Height = Me.Height
+                _formSize.Width = Me.Width
+                Me.MaximumSize = _formSize
+                NativeMethods.RecordAllowed = False
+            Case 3
+                Me.ToolStripButtonPausePlay.BackColor = Color.Red
+                ButtonTextAndTip(StringResolver.GetString(2131698660), 1)
+                Me.voice.Image = ButtonImages.VolumeUpImage()
+                Me.voice.ToolTipText = UiStrings.UnmuteTip
+                ' Muting is done through volume 0. ApplyIdleState case 3 restores it from the
+                ' slider position.
+                Me.MediaPlayer.settings.volume = 0
+                Me.ToolStripButtonPlay.BackColor = Color.White
+                Me.ToolStripButtonPlay.Enabled = False
+                Me.ToolStripButtonRecord.BackColor = Color.White
+                Me.ToolStripButtonRecord.Enabled = False
+                Me.SettingsMenuItem.Enabled = False
+                Me.StartMenuItem.Enabled = False
+                Me.voice.Enabled = False
+                Me.PictureBoxVolume.Enabled = False
+                Me.panelSound.Enabled = False
+                Me.Text = NativeMethods.RecordInfo.AllRecordText & StringResolver.GetString(2131693546) & NativeMethods.RecordInfo.FormatText
+            Case 4
+                Me.ToolStripButtonRecord.BackColor = Color.Red
+                ButtonTextAndTip(StringResolver.GetString(2131698183), 1)
+                Me.ToolStripButtonPausePlay.BackColor = Color.White
+                Me.ToolStripButtonPausePlay.Enabled = False
+                Me.ToolStripButtonPlay.BackColor = Color.White
+                Me.ToolStripButtonPlay.Enabled = False
+                Me.ListBoxChannels.Enabled = False
+                Me.SkinListShow.Enabled = False
+                Me.OpenMenuItem.Enabled = False
+                Me.FolderMenuItem.Enabled = False
+                Me.LogMenuItem.Enabled = False
+                Me.PauseMenuItem.Enabled = False
+                Me.StopMenuItem.Enabled = False
+        End Select
+
+        ' The file-size timer runs only between ApplyRecordingState and ApplyIdleState.
+        Me.TimerRecFileSize.Enabled = True
+    End Sub
+    Private Sub ApplyIdleState(ByVal PlayState As UShort)
+
+        ' This mirrors the start conditions in ApplyRecordingState, so _elapsedWatch is expected
+        ' to exist whenever this test passes.
+        If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Or CLng(NativeMethods.RecordSettings.FileSize) > 0 Then
+            _elapsedWatch.Stop()
+            _elapsedWatch = Nothing
+            Me.TimerElapsed.Enabled = False
+            Me.ReconnectRetryTimer.Enabled = False
+
+        End If
+        Select Case PlayState
+            Case 1
+                Me.ToolStripButtonPlay.BackColor = Color.LightGray
+
+                ButtonTextAndTip(StringResolver.GetString(2131698664), 0)
+
+                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
+                Me.ToolStripButtonPausePlay.Enabled = True
+                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                Me.ToolStripButtonRecord.Enabled = True
+                Me.SettingsMenuItem.Enabled = True
+                Me.HelpMenuItem.Enabled = True
+            Case 2
+
+                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
+                Me.MainMenu.Enabled = True
+                If Not Me.ClearMenuItem.Checked Then Me.TopMost = False
+
+                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
+                Me.ToolStripButtonPausePlay.Enabled = True
+                Me.ToolStripButtonPlay.BackColor = Color.LightGray
+                Me.ToolStripButtonPlay.Enabled = True
+                Me.ListBoxChannels.Enabled = True
+                Me.SkinListShow.Enabled = True
+                Me.MinimizeBox = True
+                Me.MaximizeBox = True
+                Me.ControlBox = True
+                ' A size of 0 by 0 removes the limits set in ApplyRecordingState.
+                _normalSize.Height = 0
+                _normalSize.Width = 0
+                Me.MinimumSize = _normalSize
+                _formSize.Height = 0
+                _formSize.Width = 0
+                Me.MaximumSize = _formSize
+                NativeMethods.RecordAllowed = True
+            Case 3
+                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
+                ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
+                Me.voice.Image = ButtonImages.NoVoiceImage()
+                Me.voice.ToolTipText = UiStrings.MuteTip
+                Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+                Me.ToolStripButtonPlay.BackColor = Color.LightGray
+                Me.ToolStripButtonPlay.Enabled = True
+                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                Me.ToolStripButtonRecord.Enabled = True
+                Me.SettingsMenuItem.Enabled = True
+                Me.StartMenuItem.Enabled = True
+                Me.voice.Enabled = True
+                Me.PictureBoxVolume.Enabled = True
+                Me.panelSound.Enabled = True
+                Me.WindowState = FormWindowState.Normal
+
+                ' If any edge is off screen, the window moves to the nearer horizontal and
+                ' vertical screen edge, chosen by which half holds its centre.
+                If Me.Left < 0 Or Me.Top < 0 Or Me.Bottom > Screen.PrimaryScreen.WorkingArea.Height Or Me.Right > Screen.PrimaryScreen.Bounds.Width Then
+                    If Me.Left + CInt(Me.Width / 2) > CInt(Screen.PrimaryScreen.Bounds.Width / 2) Then
+                        Me.Left = Screen.PrimaryScreen.Bounds.Width - Me.Width
+
+                    Else
+                        Me.Left = 0
+                    End If
+                    If Me.Top + CInt(Me.Height / 2) > CInt(Screen.PrimaryScreen.Bounds.Height / 2) Then
+                        Me.Top = Screen.PrimaryScreen.Bounds.Height - Me.Height
+
+                    Else
+                        Me.Top = 0
+
+                    End If
+
+                End If
+
+                Me.TopMost = True
+                ' The final TopMost value always follows ClearMenuItem.
+                Me.TopMost = Me.ClearMenuItem.Checked
+                Me.Text = NativeMethods.AppInfo.Title
+            Case 4
+                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                ButtonTextAndTip(StringResolver.GetString(2131698183), 0)
+                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
+                Me.ToolStripButtonPausePlay.Enabled = True
+                Me.ToolStripButtonPlay.BackColor = Color.LightGray
+                Me.ToolStripButtonPlay.Enabled = True
+                Me.ListBoxChannels.Enabled = True
+                Me.SkinListShow.Enabled = True
+                Me.OpenMenuItem.Enabled = True
+                Me.FolderMenuItem.Enabled = True
+                Me.LogMenuItem.Enabled = True
+                Me.PauseMenuItem.Enabled = True
+                Me.StopMenuItem.Enabled = True
+
+
+        End Select
+
+        Me.TimerRecFileSize.Enabled = False
+
+    End Sub
+
+    ''' <summary>
+    ''' Top and Bottom act as the rectangle's x and width, and Left and Right as its y and height.
+    ''' Every branch moves only Me.Left: 10 pixels right of the rectangle when its centre x is in
+    ''' the left half of the primary screen, otherwise 10 pixels left of it.
+    ''' </summary>
+    Private Sub PlaceBesideRect(ByVal Left As Integer, ByVal Top As Integer, ByVal Right As Integer, ByVal Bottom As Integer)
+
+        If IsWindowInsideRect(Left, Top, Right, Bottom) Then
+            ' Bottom / 2 is evaluated before the addition, so this compares the rectangle's centre
+            ' x with half the screen width.
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If WindowEnclosesRect(Left, Top, Right, Bottom) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        ' Only the first matching test applies, because each branch returns. If none matches, the
+        ' window is not moved.
+        If EdgesFitWithin(Top, Left, Top + Bottom, Left, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Top, Left, Top + Bottom, Left, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Top, Left + Right, Top + Bottom, Left + Right, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Top, Left + Right, Top + Bottom, Left + Right, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Me.Left, Me.Top, Me.Right, Me.Top, Top, Left, Top, Left + Right) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top, Left, Top, Left + Right) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Me.Left, Me.Top, Me.Right, Me.Top, Top + Bottom, Left, Top + Bottom, Left + Right) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+        If EdgesFitWithin(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top + Bottom, Left, Top + Bottom, Left + Right) Then
+            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = Top + Bottom + 10
+                Return
+            End If
+            Me.Left = Top - Me.Width - 10
+            Return
+        End If
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Parameters are read as Top = x, Bottom = width, Right = y and Left = height. The result is
+    ''' True only when the whole window lies inside that rectangle, edges included.
+    ''' </summary>
+    Private Function IsWindowInsideRect(ByVal Right As Integer, ByVal Top As Integer, ByVal Left As Integer, ByVal Bottom As Integer) As Boolean
+        Dim flag As Boolean
+        If Me.Left >= Top And Me.Left + Me.Width <= Top + Bottom And Me.Top >= Right And Me.Top + Me.Height <= Right + Left Then
+            flag = True
+            Return flag
+        End If
+        flag = False
+        Return flag
+    End Function
+
+    ''' <summary>
+    ''' Same parameter reading as IsWindowInsideRect. The result is True when the window covers the
+    ''' whole rectangle, edges included.
+    ''' </summary>
+    Private Function WindowEnclosesRect(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer) As Boolean
+        Dim flag As Boolean
+        If Me.Left <= RectTop And Me.Left + Me.Width >= RectTop + RectBottom And Me.Top <= Rectright And Me.Top + Me.Height >= Rectright + RectLeft Then
+            flag = True
+            Return flag
+        End If
+        flag = False
+        Return flag
+    End Function
+
+    Private Function WindowEnclosesRectAlt(ByVal Right As Integer, ByVal Top As Integer, ByVal Left As Integer, ByVal Bottom As Integer) As Boolean
+        Dim flag As Boolean
+        If Me.Left <= Top And Me.Left + Me.Width >= Top + Bottom And Me.Top <= Right And Me.Top + Me.Height >= Right + Left Then
+            flag = True
+            Return flag
+        End If
+        flag = False
+        Return flag
+    End Function
+
+    ''' <summary>
+    ''' True when the segment's x range lies within Rectright..RectLeft and its y range within
+    ''' RectTop..RectBottom, edges included.
+    ''' </summary>
+    Private Function EdgesFitWithin(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer, ByVal LineStartX As Integer, ByVal LineStartY As Integer, ByVal LineEndX As Integer, ByVal LineEndY As Integer) As Boolean
+        Dim flag As Boolean = False
+        If Rectright <= LineStartX And RectLeft >= LineEndX And RectTop >= LineStartY And RectBottom <= LineEndY Then
+            flag = True
+        End If
+        Return flag
+    End Function
+
+
+    ''' <summary>
+    ''' Each delete ignores its own failure, so a missing file does not stop the update check. The
+    ''' page result is handled in OnBrowserDocumentCompleted.
+    ''' </summary>
+    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131700590))
+        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131693538))
+        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131693517))
+        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131700612))
+
+        Me.ChannelTimer.Enabled = False
+        Me.WebBrowserCheck.Navigate(UiStrings.UpdateCheckUrl)
+
+    End Sub
+    ''' <summary>
+    ''' The version is the 8 characters starting 16 characters after the start of the marker string.
+    ''' A missing marker leaves the labels unchanged. A short page, non-numeric text or a value that
+    ''' does not fit ends at ErrorExit without changes.
+    ''' </summary>
+    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+        On Error GoTo ErrorExit
+        Dim htmlResult As String = Me.WebBrowserCheck.DocumentText
+        Dim originPoint As Integer = htmlResult.IndexOf(StringResolver.GetString(2131693495))
+
+        If originPoint >= 0 Then
+            htmlResult = htmlResult.Substring(originPoint + 16, 8)
+            Dim httpresult2 As UInteger = CInt(htmlResult)
+            ' The update link appears only for a strictly greater number. An equal version keeps
+            ' the current labels.
+            If httpresult2 > NativeMethods.AppInfo.Version Then
+                Me.LinkLabelUpdate.Visible = True
+                Me.LabelUpdate.Visible = False
+                Me.LabelUpdateExit.Visible = False
+            End If
+        End If
+        Return
+
+ErrorExit:
+
+    End Sub
+
+    Private Sub OpenLinkLabelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+        If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Then
+            Diagnostics.Process.Start(UiStrings.BuyPageUrl)
+        Else
+            Diagnostics.Process.Start(UiStrings.DownloadPageUrl)
+        End If
+
+    End Sub
+#End Region
+
+End Class

@@ -1,0 +1,176 @@
+Imports System.Threading
+Imports System.Text
+Imports System.IO
+Imports System.Runtime.InteropServices
+
+Partial Public Class MainForm
+   Inherits System.Windows.Forms.Form
+
+#Region "开始录像"
+
+   ''' <summary>
+   ''' 开始录像
+   ''' </summary>
+   Private Function StartCroppedRecording() As Long
+      On Error GoTo DoErr
+
+      Dim clientRect As New Rectangle(PointToScreen(Me.MediaPlayer.Location), Me.MediaPlayer.Size)
+      ' Centres the recorded area inside the player, using _fileSizeMb as the height to keep. For
+      ' example, a player height of 480 and _fileSizeMb of 360 add 60 to the top edge.
+      Dim H_i As Integer = clientRect.Top + CInt((MediaPlayer.Height - _fileSizeMb) / 2) '防止视频拉伸变形
+
+      Dim H_y As Integer = Screen.PrimaryScreen.Bounds.Height - clientRect.Bottom + CInt((MediaPlayer.Height - _fileSizeMb) / 2)
+
+      Dim V_i As Integer = clientRect.Left + CInt((MediaPlayer.Width - _elapsedSeconds) / 2)
+
+      Dim V_y As Integer = Screen.PrimaryScreen.Bounds.Width - clientRect.Right + CInt((MediaPlayer.Width - _elapsedSeconds) / 2)
+
+      ' These bounds are taken from the offsets before they are made even below, so they can
+      ' differ from the crop margins by one pixel.
+      NativeMethods.MIDLE_responLeft = V_i - 16
+      NativeMethods.MIDLE_responRight = V_i + _elapsedSeconds + 2
+      NativeMethods.MIDLE_responXAxis = V_i + CInt(_elapsedSeconds / 2)
+      NativeMethods.MIDLE_responUp = H_i - 28
+      NativeMethods.MIDLE_responDown = H_i + _fileSizeMb + 2
+      NativeMethods.MIDLE_responYAxis = H_i + CInt(_fileSizeMb / 2)
+
+      ' Each crop margin is made even by dropping one pixel, so 61 becomes 60.
+      If H_y Mod 2 <> 0 Then
+         H_y -= 1
+      End If
+      If H_i Mod 2 <> 0 Then
+         H_i -= 1
+      End If
+
+      If V_i Mod 2 <> 0 Then
+         V_i -= 1
+      End If
+      If V_y Mod 2 <> 0 Then
+         V_y -= 1
+      End If
+
+      EncoderState.VideoSource.CroppingBottomMargin = H_y
+      EncoderState.VideoSource.CroppingTopMargin = H_i
+      EncoderState.VideoSource.CroppingLeftMargin = V_i
+      EncoderState.VideoSource.CroppingRightMargin = V_y
+
+      EncoderState.OutputFile = EncoderState.Encoder.File
+
+      Dim yy, MM, dd, HH, mi, ss As String
+      yy = ZeroPad(Year(Now), 2)
+      MM = ZeroPad(Month(Now), 2)
+      dd = ZeroPad(Day(Now), 2)
+      HH = ZeroPad(Hour(Now), 2)
+      mi = ZeroPad(Minute(Now), 2)
+      ss = ZeroPad(Second(Now), 2)
+
+      Dim endfix As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
+      NativeMethods.REC_WMEncoderFileName = NativeMethods.RecConfig.OutputPath & StringResolver.GetString(2131697972) & endfix
+
+      EncoderState.OutputFile.LocalFileName = NativeMethods.REC_WMEncoderFileName
+
+      '开始录像
+      EncoderState.Encoder.PrepareToEncode(True)
+      EncoderState.Encoder.Start()
+      If NativeMethods.PreviewConfig.IsDisplayPreview = True Then
+
+         Dim TT As String
+         ' Each coordinate keeps only the last five characters of its prefixed text. A combined
+         ' length under five raises an error that ends in DoErr.
+         TT = StringResolver.GetString(2131693280) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responLeft).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responLeft).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responUp).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responUp).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Length - 5, 5)
+
+         StatusTimer.Enabled = True
+
+         If System.IO.File.Exists(NativeMethods.AppConfig.MediaPlayerPath & StringResolver.GetString(2131693263)) Then
+            _encoderProcess = New Process()
+            _encoderProcess.StartInfo.FileName = NativeMethods.AppConfig.MediaPlayerPath & StringResolver.GetString(2131693263)
+            _encoderProcess.StartInfo.Arguments = TT
+
+            StartProcess()
+
+         End If
+      End If
+      ApplyRecordingState(2)
+      TimerRecFileSize.Enabled = True
+
+      ' Keeps the form responsive until the encoder has created the output file. There is no time
+      ' limit.
+      While True
+         If System.IO.File.Exists(EncoderState.OutputFile.LocalFileName) Then
+            Exit While
+         End If
+         System.Windows.Forms.Application.DoEvents()
+      End While
+
+      RecList.Refresh()
+
+      '设置选中项
+      For m As UInt16 = 0 To RecList.Items.Count - 1
+         RecList.SelectedIndex = m
+
+         ' If no entry matches, the last entry stays selected.
+         If RecList.FileName = endfix Then
+            Exit For
+         End If
+
+      Next m
+
+      Return 0
+DoErr:
+      ' A return of 0 means success. Any other value is the error number.
+      Return Err.Number
+   End Function
+   ''' <summary>
+   ''' 开始录像前
+   ''' </summary>
+   Public Sub StartRec_AS_Pre()
+      On Error GoTo GOER
+
+      ' With no capture input, the user is offered the driver download and nothing is recorded.
+      If EncoderState.InputCount = 0 Then
+         If MessageBox.Show(UiStrings.DriverMissingMessage, _
+          NativeMethods.AppConfig.MessageBoxTitle, _
+          MessageBoxButtons.YesNo, _
+          MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+            System.Diagnostics.Process.Start(UiStrings.DriverDownloadUrl)
+         End If
+         Return
+      End If
+
+      ' The position is copied before the selection form is closed.
+      NativeMethods.RecView.Top = MyProviders.Forms.SelectPlayForm.Top
+      NativeMethods.RecView.Left = MyProviders.Forms.SelectPlayForm.Left
+      NativeMethods.RecView.Height = MyProviders.Forms.SelectPlayForm.Height
+      NativeMethods.RecView.Width = MyProviders.Forms.SelectPlayForm.Width
+
+      MyProviders.Forms.SelectPlayForm.Close()
+      Dim R As Long
+      Dim StartingTime As UInt32
+      StartingTime = 0
+Starting:
+      R = 0
+
+      R = StartRec_AS(NativeMethods.RecView.Top, NativeMethods.RecView.Left, NativeMethods.RecView.Height, NativeMethods.RecView.Width)
+      If R = 0 Then
+         Return
+      End If
+
+' A nonzero result or any error lands here and restarts the attempt, with no limit on retries.
+GOER:
+      TimerRecFileSize.Enabled = False
+
+      ApplyTimerAction(StringResolver.GetString(2131693289), String.Empty)
+
+      ' Shows the retry count before this retry, so the first failure shows 0.
+      RetryCountBox.Text = StartingTime
+      StartingTime += 1
+
+      GoTo Starting
+
+   End Sub
+#End Region
+End Class

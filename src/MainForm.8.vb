@@ -1,0 +1,339 @@
+Imports WMEncoderLib
+Imports System.IO
+
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Starts recording the overlay rectangle and returns 0 on success or Err.Number if any step
+    ''' fails. The rectangle arguments are overwritten in full-screen mode.
+    ''' </summary>
+    Public Function StartRec_AS(ByVal RecScreenOverlayFormTop As Integer, ByVal RecScreenOverlayFormLeft As Integer, ByVal RecScreenOverlayFormHeight As Integer, ByVal RecScreenOverlayFormWidth As Integer) As Long
+        On Error GoTo MainErrHandle
+
+        ' Full-screen mode ignores the passed rectangle and uses the primary screen's bounds,
+        ' which also drive the cropping margins below.
+        If NativeMethods.FullScreen Then
+            RecScreenOverlayFormTop = 0
+            RecScreenOverlayFormLeft = 0
+            RecScreenOverlayFormHeight = Screen.PrimaryScreen.Bounds.Height
+            RecScreenOverlayFormWidth = Screen.PrimaryScreen.Bounds.Width
+        End If
+
+        PlaceBesideRect(RecScreenOverlayFormTop, RecScreenOverlayFormLeft, RecScreenOverlayFormHeight, RecScreenOverlayFormWidth)
+
+        ' The output video size depends on the profile's mode name. Each Case lists several names
+        ' that share one size. If no name matches, the size fields keep the values from the
+        ' previous call, or 0 on the first call.
+        Dim RecFileSize_AS As String = EncoderState._profileInfo.ModeName
+        Select Case RecFileSize_AS
+            Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
+                ' A 1000 x 600 region gives 500 x 300. CInt rounds halves to even, so a width of
+                ' 1001 gives 500 and 1003 gives 502.
+                _captureWidth = CInt(RecScreenOverlayFormWidth / 2)
+                _captureHeight = CInt(RecScreenOverlayFormHeight / 2)
+            Case StringResolver.GetString(2131704206), StringResolver.GetString(2131704160), StringResolver.GetString(2131704131), StringResolver.GetString(2131704098), StringResolver.GetString(2131704069), StringResolver.GetString(2131691236), StringResolver.GetString(2131691207)
+                ' An 800 x 600 region gives 600 x 450.
+                _captureWidth = CInt(RecScreenOverlayFormWidth * 3 / 4)
+                _captureHeight = CInt(RecScreenOverlayFormHeight * 3 / 4)
+            Case StringResolver.GetString(2131691174), StringResolver.GetString(2131691131), StringResolver.GetString(2131691101), StringResolver.GetString(2131691071), StringResolver.GetString(2131691025), StringResolver.GetString(2131691507), StringResolver.GetString(2131691477)
+                _captureWidth = RecScreenOverlayFormWidth
+                _captureHeight = RecScreenOverlayFormHeight
+            Case StringResolver.GetString(2131691447), StringResolver.GetString(2131691420), StringResolver.GetString(2131691394), StringResolver.GetString(2131691368), StringResolver.GetString(2131691358), StringResolver.GetString(2131691332)
+                _captureWidth = 640
+                _captureHeight = 480
+            Case StringResolver.GetString(2131691290), StringResolver.GetString(2131691267), StringResolver.GetString(2131690729), StringResolver.GetString(2131690719), StringResolver.GetString(2131690693), StringResolver.GetString(2131690667), StringResolver.GetString(2131690641)
+                _captureWidth = 480
+                _captureHeight = 320
+            Case StringResolver.GetString(2131690631), StringResolver.GetString(2131690604), StringResolver.GetString(2131690578), StringResolver.GetString(2131690552), StringResolver.GetString(2131690542), StringResolver.GetString(2131690516), StringResolver.GetString(2131691002)
+                _captureWidth = 400
+                _captureHeight = 240
+            Case StringResolver.GetString(2131690976), StringResolver.GetString(2131690953), StringResolver.GetString(2131690943), StringResolver.GetString(2131690917), StringResolver.GetString(2131690891), StringResolver.GetString(2131690865), StringResolver.GetString(2131690855)
+                _captureWidth = 352
+                _captureHeight = 288
+            Case StringResolver.GetString(2131690829), StringResolver.GetString(2131690802), StringResolver.GetString(2131690776), StringResolver.GetString(2131690766), StringResolver.GetString(2131690228), StringResolver.GetString(2131690202), StringResolver.GetString(2131690176)
+                _captureWidth = 320
+                _captureHeight = 240
+            Case StringResolver.GetString(2131690166), StringResolver.GetString(2131690143), StringResolver.GetString(2131690117), StringResolver.GetString(2131690091), StringResolver.GetString(2131690065), StringResolver.GetString(2131690055), StringResolver.GetString(2131690029)
+                _captureWidth = 220
+                _captureHeight = 176
+            Case StringResolver.GetString(2131690003), StringResolver.GetString(2131690488), StringResolver.GetString(2131690478), StringResolver.GetString(2131690452), StringResolver.GetString(2131690426), StringResolver.GetString(2131690400), StringResolver.GetString(2131690390)
+                _captureWidth = 208
+                _captureHeight = 160
+            Case StringResolver.GetString(2131690364), StringResolver.GetString(2131690341), StringResolver.GetString(2131690315), StringResolver.GetString(2131690289), StringResolver.GetString(2131690279), StringResolver.GetString(2131690253), StringResolver.GetString(2131689715)
+                _captureWidth = 176
+                _captureHeight = 144
+            Case StringResolver.GetString(2131689689), StringResolver.GetString(2131689678), StringResolver.GetString(2131689652), StringResolver.GetString(2131689626), StringResolver.GetString(2131689600), StringResolver.GetString(2131689590), StringResolver.GetString(2131689564)
+                _captureWidth = 160
+                _captureHeight = 120
+            Case StringResolver.GetString(2131689538), StringResolver.GetString(2131689515), StringResolver.GetString(2131689489), StringResolver.GetString(2131689479), StringResolver.GetString(2131689965), StringResolver.GetString(2131689939), StringResolver.GetString(2131689913)
+                _captureWidth = 128
+                _captureHeight = 128
+            Case StringResolver.GetString(2131689903), StringResolver.GetString(2131689877), StringResolver.GetString(2131689848), StringResolver.GetString(2131689839), StringResolver.GetString(2131689810), StringResolver.GetString(2131689785), StringResolver.GetString(2131689772)
+                _captureWidth = 128
+                _captureHeight = 96
+        End Select
+        ' CUShort throws on negative values or values above 65535, which sends control to
+        ' MainErrHandle.
+        EncoderState.SetVideoSize(CUShort(EncoderState.StreamIndex), CUShort(_captureWidth), CUShort(_captureHeight))
+
+        ' Each margin is the distance from a screen edge to the region plus a per-edge adjustment.
+        ' On a 1080-high screen, a region at top 100 with height 500 leaves a bottom margin of
+        ' 1080 - 100 - 500 = 480 before adjustment.
+        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenRecTopAdd
+        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenRecBottomAdd
+        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenRecLeftAdd
+        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenRecRightAdd
+        ' A region that reaches past a screen edge would give a negative margin, so margins are
+        ' clamped to zero.
+        If RecPixelLeftTop_AS < 0 Then RecPixelLeftTop_AS = 0
+        If RecPixelRightBottom_AS < 0 Then RecPixelRightBottom_AS = 0
+        If RecPixelLeftRight_AS < 0 Then RecPixelLeftRight_AS = 0
+        If RecPixelLeftBottom_AS <= 0 Then RecPixelLeftBottom_AS = 0
+
+        ' Each margin is rounded down to an even number, so 481 becomes 480. Zero stays zero.
+        If RecPixelRightBottom_AS Mod 2 <> 0 Then RecPixelRightBottom_AS = RecPixelRightBottom_AS - 1
+        If RecPixelLeftTop_AS Mod 2 <> 0 Then RecPixelLeftTop_AS = RecPixelLeftTop_AS - 1
+        If RecPixelLeftRight_AS Mod 2 <> 0 Then RecPixelLeftRight_AS = RecPixelLeftRight_AS - 1
+        If RecPixelLeftBottom_AS Mod 2 <> 0 Then RecPixelLeftBottom_AS = RecPixelLeftBottom_AS - 1
+        EncoderState.VideoSource.CroppingTopMargin = RecPixelLeftTop_AS
+        EncoderState.VideoSource.CroppingBottomMargin = RecPixelRightBottom_AS
+        EncoderState.VideoSource.CroppingLeftMargin = RecPixelLeftRight_AS
+        EncoderState.VideoSource.CroppingRightMargin = RecPixelLeftBottom_AS
+
+        EncoderState.EncoderFile = EncoderState.Encoder.File
+
+        ' The file name is built from year, month, day, hour, minute and second, so two recordings
+        ' started in the same second get the same name.
+        Dim YearNow_AS As String, MonNow_AS As String, DayNow_AS As String, HourNow_As As String, MinuteNow_AS As String, SecondNow_AS As String
+        YearNow_AS = ZeroPad(CStr(Year(Now)), 2)
+        MonNow_AS = ZeroPad(CStr(Month(Now)), 2)
+        DayNow_AS = ZeroPad(CStr(Day(Now)), 2)
+        HourNow_As = ZeroPad(CStr(Hour(Now)), 2)
+        MinuteNow_AS = ZeroPad(CStr(Minute(Now)), 2)
+        SecondNow_AS = ZeroPad(CStr(Second(Now)), 2)
+        Dim RecFileNameAS As String = YearNow_AS & MonNow_AS & DayNow_AS & HourNow_As & MinuteNow_AS & SecondNow_AS & StringResolver.GetString(2131689747) 'For the file rec.name.
+        ' The full path is kept in gFullDefaultRecPath because playback below reads it after
+        ' recording starts.
+        NativeMethods.gFullDefaultRecPath = NativeMethods.Setting.RecPath & StringResolver.GetString(2131697972) & RecFileNameAS
+        ' The output file is set before PrepareToEncode so that the prepared session writes to it.
+        EncoderState.EncoderFile.LocalFileName = NativeMethods.gFullDefaultRecPath
+        EncoderState.Encoder.PrepareToEncode(True)
+        EncoderState.Encoder.Start()
+
+        ' The recording state is applied only after Start has returned without error.
+        ApplyRecordingState(3)
+
+        NativeMethods.RecScreenOverlayFormLeftMinusDelta = RecScreenOverlayFormLeft - 10
+        NativeMethods.RecScreenOverlayFormRightPlusDelta = NativeMethods.RecScreenOverlayFormLeftMinusDelta + RecScreenOverlayFormWidth + 10
+        ' The centre lines are the middle of the region. A left edge of 100 with width 800 gives a
+        ' vertical line at x = 500.
+        NativeMethods.RecScreenOverlayFormLeftPlusHorLine = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
+
+        NativeMethods.RecScreenOverlayFormTopMinusDelta = RecScreenOverlayFormTop - 10
+        NativeMethods.RecScreenOverlayFormBottomPlusDelta = NativeMethods.RecScreenOverlayFormTopMinusDelta + RecScreenOverlayFormHeight + 10
+        NativeMethods.RecScreenOverlayFormTopPlusVerLine = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
+
+        If NativeMethods.LayoutSetting.ExtendedLogging Then
+            Dim DelimCoords As String
+            ' Each coordinate is joined to a prefix and cut to its last five characters, so every
+            ' field has the same width. Substring throws if the joined text is shorter than five
+            ' characters.
+            DelimCoords = StringResolver.GetString(2131693280) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormLeftMinusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormLeftMinusDelta)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormTopMinusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormTopMinusDelta)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormRightPlusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormRightPlusDelta)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormBottomPlusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormBottomPlusDelta)).Length - 5, 5)
+            StatusTimer.Enabled = True
+            ' The helper program is started only when it exists in the installation directory. It
+            ' receives the coordinate string as its arguments.
+            If File.Exists(NativeMethods.AppInfo.InstallationDirectory & StringResolver.GetString(2131693263)) Then
+                _encoderProcess = New Process
+                _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.InstallationDirectory & StringResolver.GetString(2131693263)
+                _encoderProcess.StartInfo.Arguments = DelimCoords
+                StartProcess()
+            End If
+        End If
+
+        MediaPlayer.close()
+
+        If HideMenuItem.Checked Then ToPlay(NativeMethods.gFullDefaultRecPath)
+        ' Start does not guarantee the file exists yet. This loop keeps the UI responsive and
+        ' returns only once the file appears.
+        Do Until (File.Exists(EncoderState.EncoderFile.LocalFileName))
+            Application.DoEvents()
+        Loop
+        RecordingsFileList.Refresh()
+        Dim IAS As UShort
+        ' Items are selected one at a time until the new file's name matches. If none matches, the
+        ' last item stays selected.
+        For IAS = 0 To RecordingsFileList.Items.Count - 1
+            CType(RecordingsFileList, System.Windows.Forms.ListBox).SelectedIndex = IAS
+            If RecordingsFileList.FileName = RecFileNameAS Then Exit For
+        Next IAS
+        ' The file-size timer starts only after the file exists.
+        TimerRecFileSize.Enabled = True
+
+        Exit Function
+MainErrHandle:
+        ' Any failure above ends up here, and the error number becomes the return value.
+        StartRec_AS = Err.Number
+        Exit Function
+    End Function
+
+    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ' Errors are ignored so that the remaining stop steps still run after one of them fails.
+        On Error Resume Next
+        ' The button text decides which branch runs: the preview branch or the recording branch.
+        If ButtonPreviewPauseAndResume.Text = UiStrings.StartPreviewText Then
+            PictureBoxCam.Visible = False
+            LogMenuItem.Checked = False
+            NativeMethods.Setting.PreviewCam = False
+            Me.MediaPlayer.Visible = True
+            ' Stop is called only when the preview encoder is not already stopped.
+            If EncoderState.PreviewEncoder.RunState <> WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then
+                EncoderState.PreviewEncoder.Stop()
+            End If
+            My.Forms.PreviewForm.Show()
+        Else
+            ' The encoder is stopped before the status timer and the helper process.
+            EncoderState.Encoder.Stop()
+            StatusTimer.Enabled = False
+            StopProcess()
+            ApplyIdleState(3)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Toggles the export column. When checked, the panel shrinks to width 1 and the form narrows
+    ''' by Ofset - 1. When unchecked, both are restored. With an Ofset of 200, the form changes by
+    ''' 199 and the panel switches between 1 and 200.
+    ''' </summary>
+    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If ExportMenuItem.Checked Then
+            ExportMenuItem.Checked = False
+            NativeMethods.LayoutSetting.ExportVisible = False
+            Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
+            ExportColumnPanel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+        Else
+            ExportMenuItem.Checked = True
+            NativeMethods.LayoutSetting.ExportVisible = True
+            Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
+            ExportColumnPanel.Width = 1
+        End If
+        UpdateLayoutFlags()
+        LayoutControls()
+    End Sub
+
+    ''' <summary>
+    ''' Same toggle as the export column, applied to the import column.
+    ''' </summary>
+    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If ImportMenuItem.Checked Then
+            Me.ImportMenuItem.Checked = False
+            NativeMethods.LayoutSetting.ImportVisible = False
+            Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
+            ImportColumnPanel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+        Else
+            Me.ImportMenuItem.Checked = True
+            NativeMethods.LayoutSetting.ImportVisible = True
+            Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
+            ImportColumnPanel.Width = 1
+        End If
+        UpdateLayoutFlags()
+        LayoutControls()
+    End Sub
+
+    Private Sub UpdateLayoutFlags()
+        If ExportMenuItem.Checked And ImportMenuItem.Checked Then
+        End If
+    End Sub
+
+    Private Sub OnAboutClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+
+        ' Below this version threshold, About falls back to opening help.
+        If NativeMethods.MediaPlayerVersion >= 2600 Then
+            ' ChangeMainFormTopMost is called before each modal dialog on this form.
+            ChangeMainFormTopMost()
+            My.Forms.AboutForm.ShowDialog()
+        Else
+            OpenHelpFile()
+        End If
+    End Sub
+
+    Private Sub OpenHelpFile()
+        ' The help command is chosen by the same version threshold as About.
+        If NativeMethods.MediaPlayerVersion >= 2600 Then
+            Shell(StringResolver.GetString(2131693239), AppWinStyle.NormalFocus)
+        Else
+            Shell(StringResolver.GetString(2131693202), AppWinStyle.NormalFocus)
+        End If
+    End Sub
+
+    Private Sub OnExitClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ExitTheApp()
+    End Sub
+
+    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+
+        ChangeMainFormTopMost()
+
+        My.Forms.OptionsForm.ShowDialog()
+
+    End Sub
+
+    Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs)
+        Dim objOpenDialog As New System.Windows.Forms.OpenFileDialog()
+
+        objOpenDialog.InitialDirectory = NativeMethods.Setting.OpenInitialDirectoryName
+        objOpenDialog.Title = UiStrings.OpenTitle
+
+        objOpenDialog.Filter = UiStrings.FilesFilter
+
+        If objOpenDialog.ShowDialog() = DialogResult.OK Then
+            ' A fixed substring is removed from the chosen path, and the result is trimmed.
+            NativeMethods.RecFile = Trim(Replace(objOpenDialog.FileName, StringResolver.GetString(2131693176), ""))
+            ' Dir returns an empty string when no file matches. Folders skip this check.
+            If Not NativeMethods.IsFolder(NativeMethods.RecFile) AndAlso Dir(Trim(NativeMethods.RecFile)) = "" Then
+                MessageBox.Show(UiStrings.FileNotFound & StringResolver.GetString(2131693168) & Trim(NativeMethods.RecFile), NativeMethods.AppInfo.Title)
+                Exit Sub
+            End If
+            ' The chosen file's directory becomes the starting folder for the next Open dialog.
+            NativeMethods.Setting.OpenInitialDirectoryName = My.Computer.FileSystem.GetFileInfo(objOpenDialog.FileName).DirectoryName
+            NativeMethods.RecFile = Trim(NativeMethods.RecFile)
+
+            ToPlay(NativeMethods.RecFile)
+
+        End If
+    End Sub
+
+#Region "SelectingWindowText"
+    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ChangeMainFormTopMost()
+        My.Forms.SettingsForm.ShowDialog()
+    End Sub
+
+
+    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ChangeMainFormTopMost()
+        UiStrings.ActionOnSelection = StringResolver.GetString(2131693163)
+        My.Forms.HelpForm.ShowDialog()
+    End Sub
+
+
+    Private Sub OnWebsiteClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        System.Diagnostics.Process.Start(UiStrings.WebsiteAddress)
+    End Sub
+
+
+    Private Sub OnAboutBoxClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        ChangeMainFormTopMost()
+        My.Forms.AboutBox.ShowDialog()
+    End Sub
+
+    Private Sub OnSupportClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        System.Diagnostics.Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131693147))
+    End Sub
+#End Region
+
+End Class
