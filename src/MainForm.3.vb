@@ -76,5 +76,7 @@ Partial Public Class MainForm
     Friend WithEvents FullscreenMenuItem As ToolStripMenuItem
     Public WithEvents TimerReconnect As Timer
     Friend WithEvents ScreenshotMenuItem As ToolStripMenuItem
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents PictureBoxCam As System.Windows.Forms.PictureBox
 
 End Class

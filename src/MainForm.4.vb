@@ -9,9 +9,6 @@ Imports Microsoft.Win32
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Public WithEvents PictureBoxCam As System.Windows.Forms.PictureBox
-
     ''' <summary>
     ''' Runs on every resize but does nothing while _isRecording is set, so the layout stays fixed
     ''' during a recording. When LayoutMode is 2600 the player is 8 px narrower and Video_Div is

@@ -45,3 +45,17 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        Friend ReadOnly Property Settings() As Global.LivePlayRecorder32.My.MySettings
+            Get
+                Return Global.LivePlayRecorder32.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

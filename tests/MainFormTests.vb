@@ -1,0 +1,17 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class MainFormTests
+    <Fact>
+    Public Sub MainWindowOpensWithItsControls()
+        Using f As New MainForm()
+            f.Show()
+            Application.DoEvents()
+            Assert.True(f.Visible)
+            Assert.True(f.MainMenu.Items.Count >= 4)
+            Assert.Contains(f.ListBoxChannels, f.PreviewPanel.Controls.Cast(Of Control)())
+            Assert.Contains(f.FileListBoxLog, f.Panel4.Controls.Cast(Of Control)())
+            Assert.Same(f, f.MediaPlayer.FindForm())
+            f.Close()
+        End Using
+    End Sub
+End Class
