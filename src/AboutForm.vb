@@ -21,7 +21,7 @@ Public Class AboutForm
 #Region "Form events"
 
     Private Sub AboutForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If NativeMethods.qa = True Then MyProviders.arc.arr.TopMost = True
+        If NativeMethods.qa = True Then MainForm.TopMost = True
     End Sub
 
     Private Sub Form_AboutForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -38,7 +38,7 @@ Public Class AboutForm
         ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.jk)
 
         LabelAppName.Text = UiStrings.ja
-        LabelVersion.Text = UiStrings.jb & NativeMethods.qz.wq
+        LabelVersion.Text = UiStrings.jb & NativeMethods.AppInfo.BuildText
         LabelOS.Text = UiStrings.jc
         LabelAppEmail.Text = UiStrings.jd
         ToolTip1.SetToolTip(Me.TextBoxAppEmail, UiStrings.je)
@@ -46,9 +46,9 @@ Public Class AboutForm
         ToolTip1.SetToolTip(Me.TextBoxAppSite, UiStrings.jg)
 
         NativeMethods.pu = True
-        TextBoxAppEmail.Text = NativeMethods.qz.wl
-        TextBoxAppSite.Text = NativeMethods.qz.wo
-        LabelAppCompany.Text = Mid(NativeMethods.qz.wo, 12) & UiStrings.jh
+        TextBoxAppEmail.Text = NativeMethods.AppInfo.Description
+        TextBoxAppSite.Text = NativeMethods.AppInfo.WebSite
+        LabelAppCompany.Text = Mid(NativeMethods.AppInfo.WebSite, 12) & UiStrings.jh
         LabelAuthor.Text = UiStrings.ji
     End Sub
 
@@ -64,7 +64,7 @@ Public Class AboutForm
         Me.Close()
         Exit Sub
 MARKER1:
-        MessageBox.Show(Err.Number & UiStrings.ip & Err.Description, NativeMethods.qz.ww)
+        MessageBox.Show(Err.Number & UiStrings.ip & Err.Description, NativeMethods.AppInfo.Title)
     End Sub
 
     Private Sub TextBoxAppEmail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxAppEmail.DoubleClick

@@ -10,7 +10,7 @@ Public Class AudioDeviceForm
     Private Sub AudioDeviceForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         ' Only the value 2600 fills the device list; any other value leaves it empty.
-        Select Case NativeMethods.L_Language
+        Select Case NativeMethods.MediaPlayerVersion
             Case 2600
                 AudioDeviceForm_Resize()
             Case Else
@@ -63,8 +63,8 @@ Public Class AudioDeviceForm
         Next
         ' The saved source is "AUDIODEV:" followed by the device name; the prefix is 9 characters,
         ' so Substring(9) gives the name used to preselect the saved device.
-        If UCase(EncoderState._profileSettings.SourceTypeAudio.Substring(0, 9)) = "AUDIODEV:" Then
-            ComboBoxOK.Text = EncoderState._profileSettings.SourceTypeAudio.Substring(9)
+        If UCase(EncoderState._profileSettings.AudioInputDevice.Substring(0, 9)) = "AUDIODEV:" Then
+            ComboBoxOK.Text = EncoderState._profileSettings.AudioInputDevice.Substring(9)
         End If
 
     End Sub
@@ -116,28 +116,28 @@ Public Class AudioDeviceForm
         On Error GoTo Err
         ' The new source is saved before any restart, so it stays saved even when the restart
         ' fails and False is returned.
-        EncoderState._profileSettings.SourceTypeAudio = "AUDIODEV:" & ComboBoxOK.Text
-        If EncoderState.g_WMEncoder.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
+        EncoderState._profileSettings.AudioInputDevice = "AUDIODEV:" & ComboBoxOK.Text
+        If EncoderState.WmeCam.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
 
             ' The device setup runs between Stop and Start, and the preview is set up and started
             ' only after the encoder runs again.
-            EncoderState.g_WMEncoder.Stop()
+            EncoderState.WmeCam.Stop()
 
-            EncoderState.DevConfig(EncoderState.g_geni)
-            EncoderState.g_WMEncoder.Start()
-            EncoderState.g_View.SetViewProperties(EncoderState.g_gvid, Form1.PictureBoxCam.Handle.ToInt32)
-            EncoderState.g_View.StartView(EncoderState.g_gvid)
+            EncoderState.UpdateCapturePreview(EncoderState.registryInt02)
+            EncoderState.WmeCam.Start()
+            EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32)
+            EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            Form1.ButtonTextAndTip("Preview is running.", 0)
+            MainForm.ButtonTextAndTip("Preview is running.", 0)
 
         Else
 
-            Form1.ButtonTextAndTip(UiStrings.Msg1329, 0)
+            MainForm.ButtonTextAndTip(UiStrings.Msg1329, 0)
 
         End If
 
-        Form1.ButtonTextAndTip(UiStrings.Msg1289, 0)
-        Form1.ButtonTextAndTip(UiStrings.Msg1286, 0)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1289, 0)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1286, 0)
         Exit Function
 
 Err:
@@ -152,21 +152,21 @@ Err:
 
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
-        If NativeMethods.L_DotNet Then
+        If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bok_x, UiStrings.Bok_y, UiStrings.Bok_x + 9, UiStrings.Bok_y)
 
         End If
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.L_DotNet Then
+        If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bcl_x, UiStrings.Bcl_y, UiStrings.Bcl_x + 9, UiStrings.Bcl_y)
 
         End If
     End Sub
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If NativeMethods.L_DotNet Then
+        If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bap_x, UiStrings.Bap_y, UiStrings.Bap_x + 9, UiStrings.Bap_y)
 

@@ -22,16 +22,16 @@ Public Class AverageSplitForm
         Dim L As Integer '
         IsCancel = False '初始化
         '
-        L = Form1.FileSource.FileName.Length - 4
+        L = MainForm.ListBoxFile.FileName.Length - 4
         '
-        LabelSourceFileName.Text = Form1.FileSource.FileName.Substring(0, L) '录制文件名
+        LabelSourceFileName.Text = MainForm.ListBoxFile.FileName.Substring(0, L) '录制文件名
         '设置控件文本
-        LabelSourceFileName.Text = NativeMethods.ConfigData.m_FileUpperPath & HandlePublicConst.StringFileName & Form1.FileSource.FileName
-        LabelOutputFolderName.Text = NativeMethods.ConfigData.m_FileUpperPath & HandlePublicConst.StringFileName
-        OutputSourceFileNameOnly = Form1.FileSource.FileName.Substring(0, L)
+        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName & MainForm.ListBoxFile.FileName
+        LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName
+        OutputSourceFileNameOnly = MainForm.ListBoxFile.FileName.Substring(0, L)
         ' This takes the last four characters as the extension with its dot, such as ".wmv". The
         ' rest of the name is the output prefix.
-        OutputSourceFileExtendOnly = Form1.FileSource.FileName.Substring(L, 4)
+        OutputSourceFileExtendOnly = MainForm.ListBoxFile.FileName.Substring(L, 4)
 
         ' Saved values must be read before LoadComboDate, which selects them in the combo boxes.
         GetSplitMediaFileParams()
@@ -101,7 +101,7 @@ Public Class AverageSplitForm
                 Timer1.Enabled = False
                 ' This branch runs both when the last clip is done and after a stop.
                 LabelSplitState.Text = UiStrings.StringSplitState
-                Form1.FileSource.Refresh()
+                MainForm.ListBoxFile.Refresh()
                 ButtonSplit.Enabled = True
                 ButtonClose.Enabled = True
 
@@ -252,7 +252,7 @@ Save_failure:
 
     Private Sub ButtonSplit_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
         Dim Mypen As Pen
-        If NativeMethods.FontSystem Then
+        If NativeMethods.qo Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.SplitUnderlineLeft, _
@@ -264,7 +264,7 @@ Save_failure:
 
     Private Sub ButtonStop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
         Dim Mypen As Pen
-        If NativeMethods.FontSystem Then
+        If NativeMethods.qo Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.StopUnderlineLeft, _
@@ -276,7 +276,7 @@ Save_failure:
 
     Private Sub ButtonClose_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         Dim Mypen As Pen
-        If NativeMethods.FontSystem Then
+        If NativeMethods.qo Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.CloseUnderlineLeft, _

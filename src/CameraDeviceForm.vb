@@ -44,14 +44,14 @@ Public Class CameraDeviceForm
         ' The saved value is the 9-character prefix "カメラ{name}" followed by the device name, as
         ' written by CameraDevice_Apply. On a DropDownList, setting Text selects the matching
         ' item, so a device that is no longer listed leaves nothing selected.
-        If EncoderState._profileSettings.registryStr06.Substring(0, 9) = "カメラ{name}" Then
-            Me.ComboBoxOk.Text = EncoderState._profileSettings.registryStr06.Substring(9)
+        If EncoderState._profileSettings.VideoInputDevice.Substring(0, 9) = "カメラ{name}" Then
+            Me.ComboBoxOk.Text = EncoderState._profileSettings.VideoInputDevice.Substring(9)
         End If
 
         ' With no video-capable device there is nothing to pick, so the user is told and the
         ' dialog closes.
         If Me.ComboBoxOk.Items.Count < 1 Then
-            MessageBox.Show(UiStrings.cameraDeviceMessage02, NativeMethods.Titles.formMessageBox)
+            MessageBox.Show(UiStrings.cameraDeviceMessage02, NativeMethods.AppInfo.Title)
             Me.Close()
         End If
 
@@ -92,8 +92,8 @@ Public Class CameraDeviceForm
     Private Sub CameraDeviceForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Restores the main form's always-on-top state when that option is set.
-        If NativeMethods.ShowFormOnTop = True Then
-            MyProviders.Forms().MainForm().TopMost = True
+        If NativeMethods.qa = True Then
+            MainForm.TopMost = True
         End If
 
     End Sub
@@ -130,19 +130,19 @@ Public Class CameraDeviceForm
         ' keeps the dialog open and Apply stays enabled. The new name is already stored by then.
         On Error GoTo error_button
 
-        EncoderState._profileSettings.registryStr06 = "カメラ{name}" & Me.ComboBoxOk.Text
-        If EncoderState.recordObj.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
+        EncoderState._profileSettings.VideoInputDevice = "カメラ{name}" & Me.ComboBoxOk.Text
+        If EncoderState.WmeCam.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
 
             ' The preview is rebuilt between Stop and Start. The view is bound to the main form's
             ' camera box and started only once the encoder runs again.
-            EncoderState.recordObj.Stop()
+            EncoderState.WmeCam.Stop()
             EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
 
-            EncoderState.recordObj.Start()
-            EncoderState.captureView.SetViewProperties(EncoderState.cameracntint, MyProviders.Forms().MainForm().PictureBoxCam.Handle.ToInt32())
-            EncoderState.captureView.StartView(EncoderState.cameracntint)
+            EncoderState.WmeCam.Start()
+            EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32())
+            EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            MyProviders.Forms().MainForm().ButtonTextAndTip("", 0) 'recordObj.Start後
+            MainForm.ButtonTextAndTip("", 0) 'recordObj.Start後
 
         Else
             EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
@@ -157,7 +157,7 @@ error_button:
     End Function
 
     Private Sub CameraDevice_ComboBoxOK_LineTopPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOk.Paint
-        If NativeMethods.ShowDisplayInFullScreen = True Then
+        If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             ' Draws a 1-pixel black horizontal line from X to X+9, only in full-screen mode.
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX00, UiStrings.cameraDeviceLineY00, UiStrings.cameraDeviceLineX00 + 9, UiStrings.cameraDeviceLineY00)
@@ -165,14 +165,14 @@ error_button:
     End Sub
 
     Private Sub CameraDevice_ComboBoxOK_LineBottomPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.ShowDisplayInFullScreen = True Then
+        If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX01, UiStrings.cameraDeviceLineY01, UiStrings.cameraDeviceLineX01 + 9, UiStrings.cameraDeviceLineY01)
         End If
     End Sub
 
     Private Sub CameraDevice_ComboBoxOK_LinePointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If NativeMethods.ShowDisplayInFullScreen = True Then
+        If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX02, UiStrings.cameraDeviceLineY02, UiStrings.cameraDeviceLineX02 + 9, UiStrings.cameraDeviceLineY02)
         End If

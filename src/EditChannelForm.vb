@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 Public Class EditChannelForm
 
     Private Sub EditChannelForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Option5Topmost Then MainForm.TopMost = True
+        If qa Then MainForm.TopMost = True
     End Sub
 
     Private Sub EditChannelForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -42,21 +42,21 @@ Public Class EditChannelForm
     End Sub
 
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If UnderlineHotkeys Then
+        If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonCloseHotkeyX, ButtonCloseHotkeyY, ButtonCloseHotkeyX + 8, ButtonCloseHotkeyY)
         End If
     End Sub
 
     Private Sub ButtonSave_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSave.Paint
-        If UnderlineHotkeys Then
+        If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonSaveHotkeyX, ButtonSaveHotkeyY, ButtonSaveHotkeyX + 8, ButtonSaveHotkeyY)
         End If
     End Sub
 
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If UnderlineHotkeys Then
+        If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonApplyHotkeyX, ButtonApplyHotkeyY, ButtonApplyHotkeyX + 8, ButtonApplyHotkeyY)
         End If
@@ -107,12 +107,12 @@ Public Class EditChannelForm
         ' A name made only of spaces counts as empty.
         If Trim(Me.TextBoxChannelName.Text).Length = 0 Then
             ' The trailing spaces widen the message box.
-            MessageBox.Show(FormEditChannelErrortextxEmpty + Space(100), CurrentProgramm.ProgramName)
+            MessageBox.Show(FormEditChannelErrortextxEmpty + Space(100), AppInfo.Title)
             SaveForm = False
             Exit Function
         End If
         If Trim(Me.TextBoxChannelURL.Text).Length = 0 Then
-            MessageBox.Show(FormEditChannelErrortextURLEmpty + Space(100), CurrentProgramm.ProgramName)
+            MessageBox.Show(FormEditChannelErrortextURLEmpty + Space(100), AppInfo.Title)
             SaveForm = False
             Exit Function
         End If
@@ -152,7 +152,7 @@ Public Class EditChannelForm
         Exit Function
 L0:
         SaveForm = False
-        MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, CurrentProgramm.ProgramName)
+        MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, AppInfo.Title)
         Exit Function
     End Function
 

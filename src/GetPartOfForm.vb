@@ -25,14 +25,14 @@ Public Class GetPartOfForm
         Stopping = False
         ' The file name must end in a four-character extension including the dot: "rec.wmv"
         ' (length 7) gives 3, so the stem is "rec" and the extension ".wmv".
-        Dim sLastPosition As Integer = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Length - 4
+        Dim sLastPosition As Integer = My.Forms.MainForm.ListBoxFile.FileName.Length - 4
 
-        LabelSourceFileName.Text = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(0, sLastPosition)
-        LabelSourceFileName.Text = NativeMethods.CommonFolder.OutputFilePath & "\" & My.Forms.MainForm.PlayerControl.CurrentFile.FileName
-        LabelOutputFolderName.Text = NativeMethods.CommonFolder.OutputFilePath & "\"
+        LabelSourceFileName.Text = My.Forms.MainForm.ListBoxFile.FileName.Substring(0, sLastPosition)
+        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & "\" & My.Forms.MainForm.ListBoxFile.FileName
+        LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & "\"
 
-        OutputFile = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(0, sLastPosition)
-        OutputExtension = My.Forms.MainForm.PlayerControl.CurrentFile.FileName.Substring(sLastPosition, 4)
+        OutputFile = My.Forms.MainForm.ListBoxFile.FileName.Substring(0, sLastPosition)
+        OutputExtension = My.Forms.MainForm.ListBoxFile.FileName.Substring(sLastPosition, 4)
 
         ' set default data.
         SetComboBox()
@@ -247,7 +247,7 @@ Public Class GetPartOfForm
             LabelSplitState.Text = UiStrings.TextFinish
 
             '3 * Reflesh the player control
-            Call My.Forms.MainForm.PlayerControl.Refresh()
+            Call My.Forms.MainForm.ListBoxFile.Refresh()
             ButtonSplit.Enabled = True
             ButtonClose.Enabled = True
         End If
@@ -287,7 +287,7 @@ Public Class GetPartOfForm
     Private Sub LineShape1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
         ' Draws a 9-pixel underline at the position given in UiStrings, and only when
         ' UnderlineFlag is set.
-        If NativeMethods.UnderlineFlag = True Then
+        If NativeMethods.qo = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
@@ -295,7 +295,7 @@ Public Class GetPartOfForm
         End If
     End Sub
     Private Sub LineShape2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
-        If NativeMethods.UnderlineFlag = True Then
+        If NativeMethods.qo = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
@@ -303,7 +303,7 @@ Public Class GetPartOfForm
         End If
     End Sub
     Private Sub LineShape_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.UnderlineFlag = True Then
+        If NativeMethods.qo = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する

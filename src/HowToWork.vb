@@ -13,11 +13,11 @@ Public Class HowToWork
         FormTextsLoad()
         ' Places the window 80 pixels below the main window's top, on its left edge; main at (100,
         ' 50) puts this at (100, 130).
-        Me.Left = Form1.Left
-        Me.Top = Form1.Top + 80
+        Me.Left = MainForm.Left
+        Me.Top = MainForm.Top + 80
 
-        File.Delete(NativeMethods.AppInfo.strAppPath & StringResolver.GetString(2131700612))
-        File.Delete(NativeMethods.AppInfo.strAppPath & StringResolver.GetString(2131700590))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700612))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700590))
 
     End Sub
 
@@ -64,7 +64,7 @@ Public Class HowToWork
 
     Private Sub WhyBlackScreenLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles WhyBlackScreenLink.LinkClicked
         ' Process.Start on a web address opens it in the default browser.
-        Process.Start(NativeMethods.AppInfo.strAppWebToRun & StringResolver.GetString(2131700565))
+        Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131700565))
     End Sub
 
 End Class

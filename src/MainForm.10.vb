@@ -21,8 +21,8 @@ Partial Public Class MainForm
 
 
 
-    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-        If NativeMethods.ProRun Then
+    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ToolStripButtonPlay.Paint
+        If NativeMethods.qo Then
 
             Dim sgPen As New Pen(Color.Black, 1)
             ' The marker is a horizontal line from X to X + 9, placed by which text the play
@@ -39,49 +39,54 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnToolStripItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub OnToolStripItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStrip1.ItemClicked
     End Sub
     '音量调节
-    Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub VolumeSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseDown
+        Me._isRestricted = True
+        Me._savedCursorPosition = e.Location
+    End Sub
+
+    Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseUp
         Me._isRestricted = False
         ' The thumb X is kept between 90 and 140, which gives a volume of 0 to 100. For example, X
         ' = 115 gives 50.
-        MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+        MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
     End Sub
 
-    Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseMove
         If Me._isRestricted Then
             ' deltaY is never assigned, so it stays 0 and the thumb moves only horizontally.
             Dim deltaX As Integer = Me._savedCursorPosition.X - e.X
             Dim deltaY As Integer
 
-            If Me.PictureBoxVolume.Location.X > 89 And Me.PictureBoxVolume.Location.X < 141 Then
-                Me.PictureBoxVolume.Location = New Point(Me.PictureBoxVolume.Location.X - deltaX, Me.PictureBoxVolume.Location.Y - deltaY)
+            If Me.PictureBoxPause.Location.X > 89 And Me.PictureBoxPause.Location.X < 141 Then
+                Me.PictureBoxPause.Location = New Point(Me.PictureBoxPause.Location.X - deltaX, Me.PictureBoxPause.Location.Y - deltaY)
             End If
             ' After the move, the thumb is pulled back into 90 to 140 so the volume formula stays
             ' within 0 to 100.
-            If Me.PictureBoxVolume.Location.X <= 89 Then
-                Me.PictureBoxVolume.Location = New Point(90, Me.PictureBoxVolume.Location.Y - deltaY)
+            If Me.PictureBoxPause.Location.X <= 89 Then
+                Me.PictureBoxPause.Location = New Point(90, Me.PictureBoxPause.Location.Y - deltaY)
             End If
-            If Me.PictureBoxVolume.Location.X >= 141 Then
-                Me.PictureBoxVolume.Location = New Point(140, Me.PictureBoxVolume.Location.Y - deltaY)
+            If Me.PictureBoxPause.Location.X >= 141 Then
+                Me.PictureBoxPause.Location = New Point(140, Me.PictureBoxPause.Location.Y - deltaY)
             End If
         End If
     End Sub
     '关闭
-    Private Sub StopPlaybackClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StopPlaybackClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPlayPos.Click
 
         ' Tag 2 allows the stop. Setting Tag to 1 makes later clicks do nothing until the tag is
         ' set back to 2.
-        If Me.ToolStripButtonStop.Tag = 2 Then
+        If Me.ClearPlayPos.Tag = 2 Then
             Me.MediaPlayer.close()
-            NativeMethods.Playback.AutoReconnect = False
-            Me.ToolStripButtonStop.Tag = 1
+            NativeMethods.Options.ReadyPlay = False
+            Me.ClearPlayPos.Tag = 1
         End If
 
     End Sub
     '静音
-    Private Sub MuteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MuteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles voice.Click
         ' The tooltip text is the only mute state, so UiStrings.MuteTip must keep matching the
         ' text set here and in ApplyIdleState.
         If voice.ToolTipText = UiStrings.MuteTip Then
@@ -91,139 +96,144 @@ Partial Public Class MainForm
         Else
             voice.ToolTipText = UiStrings.MuteTip
             voice.Image = ButtonImages.NoVoiceImage()
-            Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+            Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
         End If
     End Sub
 
 
-    Private Sub PlayPauseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PlayPauseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearReStart.Click
         ' Tag 2 pauses and Tag 3 resumes. Resuming also turns auto-reconnect and its timer on or
         ' off to match UpdateMenuItem.
-        Select Case Me.ToolStripButtonPlayPause.Tag
+        Select Case Me.ClearReStart.Tag
             Case 2
                 Me.MediaPlayer.Ctlcontrols.pause()
             Case 3
-                NativeMethods.Playback.AutoReconnect = Me.UpdateMenuItem.Checked
+                NativeMethods.Options.ReadyPlay = Me.UpdateMenuItem.Checked
                 Me.TimerReconnect.Enabled = Me.UpdateMenuItem.Checked
                 Me.MediaPlayer.Ctlcontrols.play()
         End Select
     End Sub
 
-    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChangeNomeUtente.MouseDown
         Me.voice.Image = ButtonImages.NoVoiceImage()
         Me.voice.ToolTipText = UiStrings.MuteTip
         ' e.X is relative to panelSound, so the panel's X is added to place the thumb in form
         ' coordinates. The volume itself changes on click or mouse up.
-        Me.PictureBoxVolume.Location = New Point(e.X + Me.panelSound.Location.X, Me.PictureBoxVolume.Location.Y)
+        Me.PictureBoxPause.Location = New Point(e.X + Me.btnChangeNomeUtente.Location.X, Me.PictureBoxPause.Location.Y)
     End Sub
 
-    Private Sub VolumeSliderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+    Private Sub VolumeSliderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChangeNomeUtente.MouseClick
+        Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
     End Sub
 
-    Private Sub PlaybackRateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PlaybackRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UsersUpDown.ValueChanged
         On Error GoTo ResetRate
-        If Me.NumericUpDownRate.Value = 0 Then
+        If Me.UsersUpDown.Value = 0 Then
             Me.MediaPlayer.settings.rate = 1
         Else
             ' Each step is 0.1 of speed. For example, a value of 5 gives a rate of 1.5. Any error
             ' sets the rate back to 1.
-            Me.MediaPlayer.settings.rate = 1 + Me.NumericUpDownRate.Value / 10
+            Me.MediaPlayer.settings.rate = 1 + Me.UsersUpDown.Value / 10
         End If
-        Me.LabelRate.Text = CStr(Me.NumericUpDownRate.Value)
+        Me.lblUsersOnline.Text = CStr(Me.UsersUpDown.Value)
         Return
 
 ResetRate:
         Me.MediaPlayer.settings.rate = 1
     End Sub
 
-    Private Sub UpdateProgressTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UpdateProgressTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerIntervalOperazioni.Tick
         ' This reverses the speed formula. A rate of 1.5 gives 15 - 10 = 5. Only rates from 0.1 to
         ' 1.9 are mapped, which gives -9 to 9.
         If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying AndAlso (Me.MediaPlayer.settings.rate >= 0.1 And Me.MediaPlayer.settings.rate <= 1.9) Then
-            Me.NumericUpDownRate.Value = CInt(Me.MediaPlayer.settings.rate * 10) - 10
+            Me.UsersUpDown.Value = CInt(Me.MediaPlayer.settings.rate * 10) - 10
         End If
         If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying Or Me.MediaPlayer.playState = WMPPlayState.wmppsPaused Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanReverse Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanForward Then
             Me.ChannelLabel.Text = FormatTimecode(CLng(Me.MediaPlayer.Ctlcontrols.currentPosition))
             ' Media with no positive duration leave the seek thumb where it is, which avoids
             ' dividing by zero.
             If Me.MediaPlayer.currentMedia.duration > 0 Then
-                Me.PictureBoxSeek.Left = panelSeek.Left + CInt(panelSeek.Width * Me.MediaPlayer.Ctlcontrols.currentPosition / Me.MediaPlayer.currentMedia.duration)
+                Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left + CInt(btnInfoMostraPanel1.Width * Me.MediaPlayer.Ctlcontrols.currentPosition / Me.MediaPlayer.currentMedia.duration)
             End If
         End If
     End Sub
 
-    Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.ToolStripButtonClose.Tag = 2 Then
-            ToolStripButtonClose.Image = ButtonImages.StopHoverImage()
+    Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.MouseEnter
+        If Me.ClearPause.Tag = 2 Then
+            ClearPause.Image = ButtonImages.StopHoverImage()
         End If
     End Sub
 
-    Private Sub RewindMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RewindMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.MouseLeave
         ' The hover image stays while reverse scanning so the button still shows that it is
         ' active.
-        If Me.ToolStripButtonClose.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanReverse Then
-            ToolStripButtonClose.Image = ButtonImages.StopImage()
+        If Me.ClearPause.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanReverse Then
+            ClearPause.Image = ButtonImages.StopImage()
         End If
     End Sub
 
-    Private Sub ForwardMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.MouseLeave
         ' The hover image stays while forward scanning so the button still shows that it is
         ' active.
-        If Me.ToolStripPause.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanForward Then
-            ToolStripPause.Image = ButtonImages.PauseImage()
+        If Me.ClearStop.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanForward Then
+            ClearStop.Image = ButtonImages.PauseImage()
         End If
     End Sub
 
-    Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.ToolStripPause.Tag = 2 Then
-            ToolStripPause.Image = ButtonImages.PauseHoverImage()
+    Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.MouseEnter
+        If Me.ClearStop.Tag = 2 Then
+            ClearStop.Image = ButtonImages.PauseHoverImage()
         End If
     End Sub
 
     '快退
 
-    Private Sub RewindClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.ToolStripButtonClose.Tag = 2 Then
+    Private Sub RewindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.Click
+        If Me.ClearPause.Tag = 2 Then
             Me.MediaPlayer.Ctlcontrols.fastReverse()
         End If
     End Sub
     '快进
-    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Me.ToolStripPause.Tag = 2 Then
+    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.Click
+        If Me.ClearStop.Tag = 2 Then
             Me.MediaPlayer.Ctlcontrols.fastForward()
         End If
     End Sub
 
 
-    Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SeekThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseDown
+        Me._isLimitedUser = True
+        Me._formLocation = e.Location
+    End Sub
+
+    Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseUp
         On Error Resume Next
         Me._isLimitedUser = False
         ' The thumb offset becomes a position. For example, width 200, offset 50 and duration 400
         ' give 100 seconds. Any error, such as no current media, is ignored.
-        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.PictureBoxSeek.Left - panelSeek.Left)) / panelSeek.Width
+        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.LabelVersioneAggiornamentoRecente.Left - btnInfoMostraPanel1.Left)) / btnInfoMostraPanel1.Width
     End Sub
 
-    Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseMove
 
         If Me._isLimitedUser Then
             Dim deltaX As Integer = Me._formLocation.X - e.X
             ' The thumb follows the drag and is then limited to panelSeek.Left through
             ' panelSeek.Left + panelSeek.Width.
-            If Me.PictureBoxSeek.Left >= panelSeek.Left And Me.PictureBoxSeek.Left <= panelSeek.Left + panelSeek.Width Then
-                Me.PictureBoxSeek.Location = New Point(Me.PictureBoxSeek.Location.X - deltaX, Me.PictureBoxSeek.Location.Y)
+            If Me.LabelVersioneAggiornamentoRecente.Left >= btnInfoMostraPanel1.Left And Me.LabelVersioneAggiornamentoRecente.Left <= btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width Then
+                Me.LabelVersioneAggiornamentoRecente.Location = New Point(Me.LabelVersioneAggiornamentoRecente.Location.X - deltaX, Me.LabelVersioneAggiornamentoRecente.Location.Y)
             End If
-            If Me.PictureBoxSeek.Left < panelSeek.Left Then Me.PictureBoxSeek.Left = panelSeek.Left
-            If Me.PictureBoxSeek.Left > panelSeek.Left + panelSeek.Width Then Me.PictureBoxSeek.Left = panelSeek.Left + panelSeek.Width
+            If Me.LabelVersioneAggiornamentoRecente.Left < btnInfoMostraPanel1.Left Then Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+            If Me.LabelVersioneAggiornamentoRecente.Left > btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width Then Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width
         End If
     End Sub
 
-    Private Sub SeekSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SeekSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnInfoMostraPanel1.MouseDown
         On Error GoTo ErrorExit
         ' A click only moves the thumb when the media has a known length. The seek happens on
         ' mouse up or click.
         If MediaPlayer.currentMedia.duration > 0 Then
-            Me.PictureBoxSeek.Left = e.X + panelSeek.Left
+            Me.LabelVersioneAggiornamentoRecente.Left = e.X + btnInfoMostraPanel1.Left
         End If
         Return
 
@@ -231,9 +241,9 @@ ErrorExit:
 
     End Sub
 
-    Private Sub SeekBarClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub SeekBarClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnInfoMostraPanel1.MouseClick
         On Error Resume Next
-        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.PictureBoxSeek.Left - panelSeek.Left)) / panelSeek.Width
+        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.LabelVersioneAggiornamentoRecente.Left - btnInfoMostraPanel1.Left)) / btnInfoMostraPanel1.Width
     End Sub
 
 #End Region
@@ -241,7 +251,7 @@ ErrorExit:
 #Region "引用事件"
 
     '状态事件显示
-    Private Sub CycleMediaInfoTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CycleMediaInfoTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
         On Error Resume Next
         If MediaPlayer.playState <> WMPPlayState.wmppsPlaying Then Exit Sub
 
@@ -341,7 +351,7 @@ ErrorExit:
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize And (NativeMethods.RecordSettings.FileSize = 0 Or CLng(NativeMethods.RecordSettings.FileSize) >= UiStrings.MaxIntValue) Then
             _elapsedWatch = New Stopwatch
             _elapsedWatch.Start()
-            Me.TimerElapsed.Enabled = True
+            Me.BufferTimer.Enabled = True
         Else
 
             If CLng(NativeMethods.RecordSettings.FileSize) > 0 Then
@@ -359,21 +369,21 @@ ErrorExit:
                 ButtonTextAndTip(StringResolver.GetString(2131698664), 1)
                 Me.ToolStripButtonPausePlay.BackColor = Color.White
                 Me.ToolStripButtonPausePlay.Enabled = False
-                Me.ToolStripButtonRecord.BackColor = Color.White
-                Me.ToolStripButtonRecord.Enabled = False
+                Me.btnRequestTorrent_esci.BackColor = Color.White
+                Me.btnRequestTorrent_esci.Enabled = False
                 Me.SettingsMenuItem.Enabled = False
                 Me.HelpMenuItem.Enabled = False
             Case 2
                 Me.MainMenu.Enabled = False
                 Me.TopMost = True
-                Me.ToolStripButtonRecord.BackColor = Color.Red
+                Me.btnRequestTorrent_esci.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698673), 1)
                 Me.ToolStripButtonPausePlay.BackColor = Color.White
                 Me.ToolStripButtonPausePlay.Enabled = False
                 Me.ToolStripButtonPlay.BackColor = Color.White
                 Me.ToolStripButtonPlay.Enabled = False
                 Me.ListBoxChannels.Enabled = False
-                Me.SkinListShow.Enabled = False
+                Me.ListBoxFile.Enabled = False
                 Me.MinimizeBox = False
                 Me.MaximizeBox = False
                 Me.ControlBox = False
@@ -397,23 +407,23 @@ ErrorExit:
                 Me.MediaPlayer.settings.volume = 0
                 Me.ToolStripButtonPlay.BackColor = Color.White
                 Me.ToolStripButtonPlay.Enabled = False
-                Me.ToolStripButtonRecord.BackColor = Color.White
-                Me.ToolStripButtonRecord.Enabled = False
+                Me.btnRequestTorrent_esci.BackColor = Color.White
+                Me.btnRequestTorrent_esci.Enabled = False
                 Me.SettingsMenuItem.Enabled = False
                 Me.StartMenuItem.Enabled = False
                 Me.voice.Enabled = False
-                Me.PictureBoxVolume.Enabled = False
-                Me.panelSound.Enabled = False
-                Me.Text = NativeMethods.RecordInfo.AllRecordText & StringResolver.GetString(2131693546) & NativeMethods.RecordInfo.FormatText
+                Me.PictureBoxPause.Enabled = False
+                Me.btnChangeNomeUtente.Enabled = False
+                Me.Text = NativeMethods.AppInfo.Title & StringResolver.GetString(2131693546) & NativeMethods.AppInfo.Edition
             Case 4
-                Me.ToolStripButtonRecord.BackColor = Color.Red
+                Me.btnRequestTorrent_esci.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698183), 1)
                 Me.ToolStripButtonPausePlay.BackColor = Color.White
                 Me.ToolStripButtonPausePlay.Enabled = False
                 Me.ToolStripButtonPlay.BackColor = Color.White
                 Me.ToolStripButtonPlay.Enabled = False
                 Me.ListBoxChannels.Enabled = False
-                Me.SkinListShow.Enabled = False
+                Me.ListBoxFile.Enabled = False
                 Me.OpenMenuItem.Enabled = False
                 Me.FolderMenuItem.Enabled = False
                 Me.LogMenuItem.Enabled = False
@@ -431,7 +441,7 @@ ErrorExit:
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Or CLng(NativeMethods.RecordSettings.FileSize) > 0 Then
             _elapsedWatch.Stop()
             _elapsedWatch = Nothing
-            Me.TimerElapsed.Enabled = False
+            Me.BufferTimer.Enabled = False
             Me.ReconnectRetryTimer.Enabled = False
 
         End If
@@ -443,13 +453,13 @@ ErrorExit:
 
                 Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
                 Me.ToolStripButtonPausePlay.Enabled = True
-                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
-                Me.ToolStripButtonRecord.Enabled = True
+                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
+                Me.btnRequestTorrent_esci.Enabled = True
                 Me.SettingsMenuItem.Enabled = True
                 Me.HelpMenuItem.Enabled = True
             Case 2
 
-                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
                 ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
                 Me.MainMenu.Enabled = True
                 If Not Me.ClearMenuItem.Checked Then Me.TopMost = False
@@ -459,7 +469,7 @@ ErrorExit:
                 Me.ToolStripButtonPlay.BackColor = Color.LightGray
                 Me.ToolStripButtonPlay.Enabled = True
                 Me.ListBoxChannels.Enabled = True
-                Me.SkinListShow.Enabled = True
+                Me.ListBoxFile.Enabled = True
                 Me.MinimizeBox = True
                 Me.MaximizeBox = True
                 Me.ControlBox = True
@@ -476,16 +486,16 @@ ErrorExit:
                 ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
                 Me.voice.Image = ButtonImages.NoVoiceImage()
                 Me.voice.ToolTipText = UiStrings.MuteTip
-                Me.MediaPlayer.settings.volume = (Me.PictureBoxVolume.Location.X - 90) * 2
+                Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
                 Me.ToolStripButtonPlay.BackColor = Color.LightGray
                 Me.ToolStripButtonPlay.Enabled = True
-                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
-                Me.ToolStripButtonRecord.Enabled = True
+                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
+                Me.btnRequestTorrent_esci.Enabled = True
                 Me.SettingsMenuItem.Enabled = True
                 Me.StartMenuItem.Enabled = True
                 Me.voice.Enabled = True
-                Me.PictureBoxVolume.Enabled = True
-                Me.panelSound.Enabled = True
+                Me.PictureBoxPause.Enabled = True
+                Me.btnChangeNomeUtente.Enabled = True
                 Me.WindowState = FormWindowState.Normal
 
                 ' If any edge is off screen, the window moves to the nearer horizontal and
@@ -512,14 +522,14 @@ ErrorExit:
                 Me.TopMost = Me.ClearMenuItem.Checked
                 Me.Text = NativeMethods.AppInfo.Title
             Case 4
-                Me.ToolStripButtonRecord.BackColor = Color.CornflowerBlue
+                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
                 ButtonTextAndTip(StringResolver.GetString(2131698183), 0)
                 Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
                 Me.ToolStripButtonPausePlay.Enabled = True
                 Me.ToolStripButtonPlay.BackColor = Color.LightGray
                 Me.ToolStripButtonPlay.Enabled = True
                 Me.ListBoxChannels.Enabled = True
-                Me.SkinListShow.Enabled = True
+                Me.ListBoxFile.Enabled = True
                 Me.OpenMenuItem.Enabled = True
                 Me.FolderMenuItem.Enabled = True
                 Me.LogMenuItem.Enabled = True
@@ -692,15 +702,15 @@ ErrorExit:
     ''' Each delete ignores its own failure, so a missing file does not stop the update check. The
     ''' page result is handled in OnBrowserDocumentCompleted.
     ''' </summary>
-    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChannelTimer.Tick
         On Error Resume Next
-        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131700590))
-        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131693538))
-        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131693517))
-        File.Delete(NativeMethods.AppInfo.Folder & StringResolver.GetString(2131700612))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700590))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693538))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693517))
+        File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700612))
 
         Me.ChannelTimer.Enabled = False
-        Me.WebBrowserCheck.Navigate(UiStrings.UpdateCheckUrl)
+        Me.WebBrowserSitoTV.Navigate(UiStrings.UpdateCheckUrl)
 
     End Sub
     ''' <summary>
@@ -708,9 +718,9 @@ ErrorExit:
     ''' A missing marker leaves the labels unchanged. A short page, non-numeric text or a value that
     ''' does not fit ends at ErrorExit without changes.
     ''' </summary>
-    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserSitoTV.DocumentCompleted
         On Error GoTo ErrorExit
-        Dim htmlResult As String = Me.WebBrowserCheck.DocumentText
+        Dim htmlResult As String = Me.WebBrowserSitoTV.DocumentText
         Dim originPoint As Integer = htmlResult.IndexOf(StringResolver.GetString(2131693495))
 
         If originPoint >= 0 Then
@@ -718,10 +728,10 @@ ErrorExit:
             Dim httpresult2 As UInteger = CInt(htmlResult)
             ' The update link appears only for a strictly greater number. An equal version keeps
             ' the current labels.
-            If httpresult2 > NativeMethods.AppInfo.Version Then
-                Me.LinkLabelUpdate.Visible = True
-                Me.LabelUpdate.Visible = False
-                Me.LabelUpdateExit.Visible = False
+            If httpresult2 > NativeMethods.AppInfo.BuildNumber Then
+                Me.VisualLinkLabelBottomRight.Visible = True
+                Me.PictureBoxLogo.Visible = False
+                Me.WebBrowserAggiorna_TV.Visible = False
             End If
         End If
         Return
@@ -730,7 +740,7 @@ ErrorExit:
 
     End Sub
 
-    Private Sub OpenLinkLabelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub OpenLinkLabelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles VisualLinkLabelBottomRight.LinkClicked
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Then
             Diagnostics.Process.Start(UiStrings.BuyPageUrl)
         Else

@@ -3,13 +3,13 @@ Imports Microsoft.Win32
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub LoadChannelsFromFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LoadChannelsFromFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpMenuItem.Click
         Dim myOpenFileDialog As System.Windows.Forms.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         Dim myString(1000) As String
         Dim myString_r As String = String.Empty
         Dim i As Integer = 0
         Dim i_EI As Integer = 0
-        myOpenFileDialog.InitialDirectory = NativeMethods.CommonInfo.LastFilePath
+        myOpenFileDialog.InitialDirectory = NativeMethods.Display.MusicFolder
         myOpenFileDialog.Filter = UiStrings.TextFilesFilter + StringResolver.GetString(2131693468)
         If (myOpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Using myStream As System.IO.StreamReader = New System.IO.StreamReader(myOpenFileDialog.FileName)
@@ -28,11 +28,11 @@ Partial Public Class MainForm
             End Using
             ' The file needs at least 3 non-empty lines: the header and one name/value pair.
             If i_EI < 3 Then
-                System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.VersionInfo.ProductName)
+                System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.AppInfo.ProductName)
                 Exit Sub
             End If
             If myString(0) <> StringResolver.GetString(2131693440) Then
-                System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.VersionInfo.ProductName)
+                System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.AppInfo.ProductName)
                 Exit Sub
             End If
             i = 1
@@ -50,15 +50,15 @@ Partial Public Class MainForm
                 ListBoxChannels.Items.Add(myKey.GetValueNames()(i - 1))
             Next
             myKey.Close()
-            NativeMethods.CommonInfo.LastFilePath = My.Computer.FileSystem.GetFileInfo(myOpenFileDialog.FileName).DirectoryName
+            NativeMethods.Display.MusicFolder = My.Computer.FileSystem.GetFileInfo(myOpenFileDialog.FileName).DirectoryName
         End If
     End Sub
 
-    Private Sub SaveChannelsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveChannelsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownMenuItem.Click
         ' Export needs at least two channels.
         If Me.ListBoxChannels.Items.Count < 2 Then Exit Sub
         Dim mySaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
-        mySaveFileDialog.InitialDirectory = NativeMethods.CommonInfo.LastFilePath
+        mySaveFileDialog.InitialDirectory = NativeMethods.Display.MusicFolder
         mySaveFileDialog.Filter = UiStrings.TextFilesFilter + StringResolver.GetString(2131693468)
         If (mySaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
@@ -77,11 +77,11 @@ Partial Public Class MainForm
                 myKey.Close()
                 myStream.Close()
             End Using
-            NativeMethods.CommonInfo.LastFilePath = My.Computer.FileSystem.GetFileInfo(mySaveFileDialog.FileName).DirectoryName
+            NativeMethods.Display.MusicFolder = My.Computer.FileSystem.GetFileInfo(mySaveFileDialog.FileName).DirectoryName
         End If
     End Sub
 
-    Private Sub OpenHomePage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenHomePage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameMenuItem.Click
         System.Diagnostics.Process.Start(UiStrings.HomeSite + StringResolver.GetString(2131693431))
     End Sub
 
@@ -100,45 +100,45 @@ Partial Public Class MainForm
                 ' unchanged.
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.Button_StartVoiceRec.Text = UiStrings.VoiceRecStartText
+                        Me.ToolStripButtonPlay.Text = UiStrings.VoiceRecStartText
                         ' PlayerSource must be at least 9 characters long, or Substring(9) throws.
                         ' Only the text after the first 9 characters is shown.
-                        Me.ToolTip1.SetToolTip(Me.Button_StartVoiceRec, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceOutputDir + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPlay, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.Button_StartVoiceRec.Text = UiStrings.VoiceRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.Button_StartVoiceRec, UiStrings.VoiceRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceOutputDir + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolStripButtonPlay.Text = UiStrings.VoiceRecStartTextEng
+                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPlay, UiStrings.VoiceRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698673)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.Button_StopRec.Text = UiStrings.StopRecText
-                        Me.ToolTip1.SetToolTip(Me.Button_StopRec, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceOutputFile)
+                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecText
+                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
                     Case e0Language.English
-                        Me.Button_StopRec.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.Button_StopRec, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceOutputFile)
+                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecTextEng
+                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698660)
                 If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenMainKey.Length > 0 Then strOften = NativeMethods.HotKeys.ScreenMainKey + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenOtherKey Else strOften = String.Empty
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.Button_StartScreenRec.Text = UiStrings.ScreenRecStartText
-                        Me.ToolTip1.SetToolTip(Me.Button_StartScreenRec, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenOutputDir + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolStripButtonPausePlay.Text = UiStrings.ScreenRecStartText
+                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPausePlay, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.Button_StartScreenRec.Text = UiStrings.ScreenRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.Button_StartScreenRec, UiStrings.ScreenRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenOutputDir + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolStripButtonPausePlay.Text = UiStrings.ScreenRecStartTextEng
+                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPausePlay, UiStrings.ScreenRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698183)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.Button_StopRec.Text = UiStrings.StopRecText
+                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecText
                         ' LiveSource carries the same 9-character minimum as PlayerSource.
-                        Me.ToolTip1.SetToolTip(Me.Button_StopRec, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.LiveSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.LiveOutputFile)
+                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
                     Case e0Language.English
-                        Me.Button_StopRec.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.Button_StopRec, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.LiveSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.PlayerSource.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.LiveOutputFile)
+                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecTextEng
+                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
                 End Select
                 Exit Sub
             Case Else
@@ -147,7 +147,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub OnBrowserDocumentCompleted2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub OnBrowserDocumentCompleted2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles InfoBrowser.DocumentCompleted
 
         On Error GoTo ErrExit_Sub
 
@@ -184,7 +184,7 @@ ErrExit_Sub:
 
     End Sub
 
-    Private Sub RefreshBrowserTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshBrowserTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlaybackTimer.Tick
         On Error GoTo ErrExit_Sub
         If UiStrings.UseAutoConnectLive = False Then
             Me.PlaybackTimer.Enabled = False
@@ -209,9 +209,9 @@ ErrExit_Sub:
         ' Str puts a leading space before positive numbers, and Trim$ removes it, so count 3
         ' yields "3". The checks before and after this line keep the count within 0 to 5.
         NativeMethods.RefreshUrl = UiStrings.NoscriptUrl + StringResolver.GetString(2131693351) + Trim$(Str(NativeMethods.RefreshCount)) + StringResolver.GetString(2131693330)
-        Me.AxShockwaveFlashToDo.Visible = False
-        Me.WebBrowserNetPics.Visible = True
-        Me.AxShockwaveFlashToDo.Navigate(NativeMethods.RefreshUrl)
+        Me.WebBrowserAggiorna_TV.Visible = False
+        Me.PictureBoxLogo.Visible = True
+        Me.WebBrowserAggiorna_TV.Navigate(NativeMethods.RefreshUrl)
 
         NativeMethods.RefreshCount = NativeMethods.RefreshCount + 1
         If NativeMethods.RefreshCount > 5 Then NativeMethods.RefreshCount = 0
@@ -219,7 +219,7 @@ ErrExit_Sub:
 ErrExit_Sub:
     End Sub
 
-    Private Sub UpdateBrowserVisibility(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)
+    Private Sub UpdateBrowserVisibility(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAggiorna_TV.DocumentCompleted
         If (LCase(e.Url.ToString()) = StringResolver.GetString(2131693326)) Then Exit Sub
         ' URLs of 10 characters or fewer are ignored, which also keeps the 8-character Substring
         ' below in range.
@@ -251,13 +251,13 @@ ErrExit_Sub:
             Case Else
                 ' A completed page outside the prefix list shows the Flash control again, undoing
                 ' the swap made when the timer started a refresh.
-                Me.AxShockwaveFlashToDo.Visible = True
-                Me.WebBrowserNetPics.Visible = False
+                Me.WebBrowserAggiorna_TV.Visible = True
+                Me.PictureBoxLogo.Visible = False
         End Select
 
     End Sub
 
-    Private Sub HandleBrowserNavigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs)
+    Private Sub HandleBrowserNavigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowserAggiorna_TV.Navigating
         On Error GoTo ErrExit_Sub
         If e.Url.ToString().Length <= 10 Then Exit Sub
         ' This check is case-sensitive, unlike the lowercased prefix match below.
@@ -300,7 +300,7 @@ ErrExit_Sub:
                 ' Before the page has finished loading, navigation is allowed. After that it is
                 ' cancelled, and only absolute http or https links are handed to the default
                 ' browser. Other schemes are dropped.
-                If (Me.AxShockwaveFlashToDo.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete) Then
+                If (Me.WebBrowserAggiorna_TV.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete) Then
                     e.Cancel = True
                     If e.Url.IsAbsoluteUri AndAlso (e.Url.Scheme = System.Uri.UriSchemeHttp OrElse e.Url.Scheme = System.Uri.UriSchemeHttps) Then
                         System.Diagnostics.Process.Start(e.Url.ToString())
@@ -312,13 +312,18 @@ ErrExit_Sub:
         Exit Sub
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchMenuItem.Click
         System.Diagnostics.Process.Start(UiStrings.HomeSite + StringResolver.GetString(2131700565))
     End Sub
 
-    Private Sub OpenOptionsDialog2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenOptionsDialog2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowMenuItem.Click
         ChangeMainFormTopMost()
-        My.Forms.frmOperateRegexpLivePicLink.ShowDialog()
+        My.Forms.SystemWideHotkeyForm.ShowDialog()
+    End Sub
+
+    Private Sub OpenRecordTimeLengthDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinimizeMenuItem.Click
+        ChangeMainFormTopMost()
+        My.Forms.RecordTimeLengthForm.ShowDialog()
     End Sub
 
     Public Sub ReadSystemWideHotKeyRecVoice()
@@ -474,7 +479,7 @@ ErrExit_Sub:
         NativeMethods.RecordSettings.Second = CUShort(key.GetValue(StringResolver.GetString(2131701437)))
         ' The UShort fields widen to Integer in this sum, so it overflows beyond about 24855 days.
         ' For example, 1 day 2 h 3 min 4 s = 86400 + 7200 + 180 + 4 = 93784 seconds.
-        NativeMethods.RecordSettings.RecTimeAllowSecs = CUInt(NativeMethods.RecordSettings.Day * 24 * 3600 + NativeMethods.RecordSettings.Hour * 3600 + NativeMethods.RecordSettings.Minute * 60 + NativeMethods.RecordSettings.Second)
+        NativeMethods.RecordSettings.FileSize = CUInt(NativeMethods.RecordSettings.Day * 24 * 3600 + NativeMethods.RecordSettings.Hour * 3600 + NativeMethods.RecordSettings.Minute * 60 + NativeMethods.RecordSettings.Second)
 
         Exit Sub
 

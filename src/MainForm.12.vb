@@ -142,29 +142,29 @@ Partial Public Class MainForm
     End Function
 #End Region
 
-    Private Sub OnShowFormClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowFormClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatchdogTimer.Tick
         ' Every error in this handler is skipped silently, including a failure to show the
         ' settings form.
         On Error Resume Next
         ' This handler only turns the watchdog off; nothing here turns it back on after the
         ' settings form closes.
         WatchdogTimer.Enabled = False
-        My.Forms.SettingsForm.Show()
+        My.Forms.HowToWork.Show()
     End Sub
 
-    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideMenuItem.Click
         ' The menu check mark and the stored option are always flipped together, so they stay in
         ' step.
         If HideMenuItem.Checked Then
             HideMenuItem.Checked = False
-            NativeMethods.Options.HideMainWindow = False
+            NativeMethods.Options.OpenWindows = False
         Else
             HideMenuItem.Checked = True
-            NativeMethods.Options.HideMainWindow = True
+            NativeMethods.Options.OpenWindows = True
         End If
     End Sub
 
-    Private Sub OnShowDialogClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteMenuItem.Click
         ChangeMainFormTopMost()
         My.Forms.AboutForm.ShowDialog()
     End Sub
@@ -173,16 +173,16 @@ Partial Public Class MainForm
     ''' The limit is held in seconds and the stopwatch counts milliseconds, hence the factor of
     ''' 1000.
     ''' </summary>
-    Private Sub OnCheckTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCheckTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles BufferTimer.Tick
         If _elapsedWatch.ElapsedMilliseconds > UiStrings.MaxIntValue * 1000 Then
             ' The timer is disabled before the message box because a Windows Forms timer keeps
             ' ticking during a modal dialog. Left on, it would stop recording and show the box
             ' again on every later tick.
-            CheckTimer.Enabled = False
+            BufferTimer.Enabled = False
             ' Only the first enabled button in this order is acted on. If none is enabled, the
             ' timer still ends up disabled.
-            If ButtonRecord.Enabled Then
-                ToggleRecording(ButtonRecord, New System.EventArgs)
+            If ToolStripButtonPlay.Enabled Then
+                ToggleRecording(ToolStripButtonPlay, New System.EventArgs)
                 ' Topmost is dropped so the message box is not hidden behind this window. It is
                 ' restored only when ClearMenuItem is checked.
                 TopMost = False
@@ -192,8 +192,8 @@ Partial Public Class MainForm
                 If ClearMenuItem.Checked Then
                     TopMost = True
                 End If
-            ElseIf ButtonRecord2.Enabled Then
-                ToggleRecording2(ButtonRecord2, New System.EventArgs)
+            ElseIf btnRequestTorrent_esci.Enabled Then
+                ToggleRecording2(btnRequestTorrent_esci, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
@@ -201,8 +201,8 @@ Partial Public Class MainForm
                 If ClearMenuItem.Checked Then
                     TopMost = True
                 End If
-            ElseIf ButtonStop.Enabled Then
-                OnStopClick(ButtonStop, New System.EventArgs)
+            ElseIf ToolStripButtonPausePlay.Enabled Then
+                OnStopClick(ToolStripButtonPausePlay, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
@@ -214,25 +214,25 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnQuickTimerTick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnQuickTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReconnectRetryTimer.Tick
         ' StopAfterSeconds is in seconds. For example, 90 becomes 90000 ms against the stopwatch.
-        If _elapsedWatch.ElapsedMilliseconds > NativeMethods.RecordSettings.StopAfterSeconds * 1000 Then
+        If _elapsedWatch.ElapsedMilliseconds > NativeMethods.RecordSettings.FileSize * 1000 Then
             ReconnectRetryTimer.Enabled = False
             ' Uses the same button order as the trial check, but shows no message box.
-            If ButtonRecord.Enabled Then
-                ToggleRecording(ButtonRecord, New System.EventArgs)
+            If ToolStripButtonPlay.Enabled Then
+                ToggleRecording(ToolStripButtonPlay, New System.EventArgs)
                 TopMost = False
                 If ClearMenuItem.Checked Then
                     TopMost = True
                 End If
-            ElseIf ButtonRecord2.Enabled Then
-                ToggleRecording2(ButtonRecord2, New System.EventArgs)
+            ElseIf btnRequestTorrent_esci.Enabled Then
+                ToggleRecording2(btnRequestTorrent_esci, New System.EventArgs)
                 TopMost = False
                 If ClearMenuItem.Checked Then
                     TopMost = True
                 End If
-            ElseIf ButtonStop.Enabled Then
-                OnStopClick(ButtonStop, New System.EventArgs)
+            ElseIf ToolStripButtonPausePlay.Enabled Then
+                OnStopClick(ToolStripButtonPausePlay, New System.EventArgs)
                 TopMost = False
                 If ClearMenuItem.Checked Then
                     TopMost = True
@@ -241,11 +241,11 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBoxFile.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' The Delete key goes through the delete-file menu action, so it behaves the same as
             ' the menu item.
-            DeleteSelectedFile(DeleteFileMenuItem, New System.EventArgs)
+            DeleteSelectedFile(ToolStripMenuItemFromMe, New System.EventArgs)
         End If
     End Sub
 
@@ -264,6 +264,69 @@ Partial Public Class MainForm
         ' they are.
         NativeMethods.SelectedChannelIndex = ListBoxChannels.SelectedIndex
         _selectedChannel = ListBoxChannels.Text
+    End Sub
+
+    ''' <summary>
+    ''' Start-up: the saved settings, the texts, the channel list from the registry, then the
+    ''' window state and the timers that the designer leaves off.
+    ''' </summary>
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        InitializeAppInfo()
+        ReadOptions()
+        ReadMainFormSet()
+        ReadInputDevice()
+        ReadRecFormat()
+        LoadTimingSettings()
+        LoadRecordTimeLength()
+        ReadSystemWideHotKeyRecVoice()
+        ReadSystemWideHotKeyRecScreen()
+        RegSystemWideHotKeyRecVoice()
+        RegSystemWideHotKeyRecScreen()
+        ApplyLocalizedTexts()
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
+        If key IsNot Nothing Then
+            ListBoxChannels.Items.AddRange(key.GetValueNames())
+            key.Close()
+        End If
+        RestoreUiState()
+        RefreshTimer.Enabled = True
+        TimerIntervalOperazioni.Enabled = True
+        HeartbeatTimer.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Shut-down: the window's bounds go into the display record, every settings group is saved
+    ''' and the hot keys are given back.
+    ''' </summary>
+    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If WindowState = FormWindowState.Normal Then
+            NativeMethods.Display.Left = Left
+            NativeMethods.Display.Top = Top
+            NativeMethods.Display.Width = CUInt(Width)
+            NativeMethods.Display.Height = CUInt(Height)
+        End If
+        NativeMethods.Display.Maximized = (WindowState = FormWindowState.Maximized)
+        SaveMainFormSettings()
+        SaveInputDevice()
+        SaveRecFormat()
+        SaveOptions()
+        SaveTimingSettings()
+        SaveSystemWideHotKeyRecVoice()
+        SaveSystemWideHotKeyRecScreen()
+        On Error Resume Next
+        NativeMethods.UnregisterHotKey(Handle.ToInt32(), NativeMethods.HotKeys.VoiceAtomId)
+        NativeMethods.UnregisterHotKey(Handle.ToInt32(), NativeMethods.HotKeys.ScreenAtomId)
+    End Sub
+
+    ''' <summary>
+    ''' WM_HOTKEY: the registered system-wide keys start or stop the matching recording.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = &H312 Then
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId Then ToggleRecording(ToolStripButtonPlay, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId Then OnStopClick(ToolStripButtonPausePlay, EventArgs.Empty)
+        End If
+        MyBase.WndProc(m)
     End Sub
 
 End Class

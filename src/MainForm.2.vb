@@ -44,7 +44,7 @@ Partial Public Class MainForm
         Me.StatusTimer = New System.Windows.Forms.Timer(Me._components)
         Me.ChannelTimer = New System.Windows.Forms.Timer(Me._components)
         Me.ChannelLabel = New System.Windows.Forms.Label()
-        Me.PreviewPanel = New System.Windows.Forms.Panel()
+        Me.TabControlRlated = New System.Windows.Forms.Panel()
         Me.ListBoxChannels = New System.Windows.Forms.ListBox()
         Me.ChannelContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
         Me.ChannelRemoveItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -65,50 +65,50 @@ Partial Public Class MainForm
         Me.ScreenshotMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItemFromMe = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.ContextMenuItem_OpenURL = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ContextMenuItem_Copy = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ContextOpenDefEventLogToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ContextOpenDefEventLogFolderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ContextMenuItem_Refresh = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.PanelBroadcast = New System.Windows.Forms.Panel()
         Me.VisualLinkLabelBottomRight = New System.Windows.Forms.LinkLabel()
         Me.PictureBoxLogo = New System.Windows.Forms.PictureBox()
         Me.WebBrowserAggiorna_TV = New System.Windows.Forms.WebBrowser()
         Me.LabelDescrizioneTV = New System.Windows.Forms.Label()
-        Me.Panel4 = New System.Windows.Forms.Panel()
-        Me.FileListBoxLog = New Microsoft.VisualBasic.Compatibility.VB6.FileListBox()
+        Me.PanelPlayVideo = New System.Windows.Forms.Panel()
+        Me.ListBoxFile = New Microsoft.VisualBasic.Compatibility.VB6.FileListBox()
         Me.FilesTitleLabel = New System.Windows.Forms.Label()
         Me.LabelVersioneAggiornamentoPresente = New System.Windows.Forms.Label()
         Me.lblFTPstato = New System.Windows.Forms.Label()
-        Me.btnInfoMostraPanel2 = New System.Windows.Forms.ToolStripButton()
-        Me.btnImportFTPbackup = New System.Windows.Forms.ToolStripButton()
+        Me.voice = New System.Windows.Forms.ToolStripButton()
+        Me.ClearPlayPos = New System.Windows.Forms.ToolStripButton()
         Me.LabelVersioneAggiornamentoRecente = New System.Windows.Forms.Label()
         Me.btnInfoMostraPanel1 = New System.Windows.Forms.Label()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._components)
-        Me.btnChangeAreaTV = New System.Windows.Forms.Label()
-        Me.LabelVersio = New System.Windows.Forms.Label()
+        Me.ClearStop = New System.Windows.Forms.Label()
+        Me.ClearPause = New System.Windows.Forms.Label()
         Me.lblUsersOnline = New System.Windows.Forms.Label()
         Me.UsersUpDown = New System.Windows.Forms.NumericUpDown()
         Me.TimerIntervalOperazioni = New System.Windows.Forms.Timer(Me._components)
-        Me.btnPlayStreaming = New System.Windows.Forms.ToolStripButton()
+        Me.ClearReStart = New System.Windows.Forms.ToolStripButton()
         Me.PictureBoxPause = New System.Windows.Forms.PictureBox()
         Me.WebBrowserSitoTV = New System.Windows.Forms.WebBrowser()
-        Me.PanelInputNomeUtente = New System.Windows.Forms.Panel()
+        Me.PanelSliderRewind = New System.Windows.Forms.Panel()
         Me.btnChangeNomeUtente = New System.Windows.Forms.Label()
-        Me.btnRequestTorrent_ok = New System.Windows.Forms.Button()
+        Me.ToolStripButtonPausePlay = New System.Windows.Forms.Button()
         Me.btnRequestTorrent_esci = New System.Windows.Forms.Button()
-        Me.btnForceNewTV = New System.Windows.Forms.Button()
+        Me.ToolStripButtonPlay = New System.Windows.Forms.Button()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.PictureBoxCam = New System.Windows.Forms.PictureBox()
         Me.MediaPlayer = New AxWMPLib.AxWindowsMediaPlayer()
         Me.MainMenu.SuspendLayout()
-        Me.PreviewPanel.SuspendLayout()
+        Me.TabControlRlated.SuspendLayout()
         Me.ChannelContextMenu.SuspendLayout()
         Me.ContextMenuStrip2.SuspendLayout()
-        Me.Panel3.SuspendLayout()
+        Me.PanelBroadcast.SuspendLayout()
         CType(Me.PictureBoxLogo, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.Panel4.SuspendLayout()
+        Me.PanelPlayVideo.SuspendLayout()
         CType(Me.UsersUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBoxPause, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.PanelInputNomeUtente.SuspendLayout()
+        Me.PanelSliderRewind.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
         CType(Me.PictureBoxCam, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.MediaPlayer, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -359,15 +359,15 @@ Partial Public Class MainForm
         '
         'PreviewPanel
         '
-        Me.PreviewPanel.BackColor = System.Drawing.Color.CornflowerBlue
-        Me.PreviewPanel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.PreviewPanel.Controls.Add(Me.ListBoxChannels)
-        Me.PreviewPanel.Controls.Add(Me.RecordingLabel)
-        Me.PreviewPanel.Location = New System.Drawing.Point(493, 89)
-        Me.PreviewPanel.Margin = New System.Windows.Forms.Padding(0)
-        Me.PreviewPanel.Name = StringResolver.GetString(2131703169)
-        Me.PreviewPanel.Size = New System.Drawing.Size(140, 244)
-        Me.PreviewPanel.TabIndex = 95
+        Me.TabControlRlated.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.TabControlRlated.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TabControlRlated.Controls.Add(Me.ListBoxChannels)
+        Me.TabControlRlated.Controls.Add(Me.RecordingLabel)
+        Me.TabControlRlated.Location = New System.Drawing.Point(493, 89)
+        Me.TabControlRlated.Margin = New System.Windows.Forms.Padding(0)
+        Me.TabControlRlated.Name = StringResolver.GetString(2131703169)
+        Me.TabControlRlated.Size = New System.Drawing.Size(140, 244)
+        Me.TabControlRlated.TabIndex = 95
         '
         'ListBoxChannels
         '
@@ -489,21 +489,21 @@ Partial Public Class MainForm
         '
         'ContextMenuStrip2
         '
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ScreenshotMenuItem, Me.FullscreenMenuItem, Me.ToolStripMenuItemFromMe, Me.ContextMenuItem_OpenURL, Me.ContextMenuItem_Copy, Me.ContextMenuItem_Refresh})
+        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ScreenshotMenuItem, Me.FullscreenMenuItem, Me.ToolStripMenuItemFromMe, Me.ContextOpenDefEventLogToolStripMenuItem, Me.ContextOpenDefEventLogFolderToolStripMenuItem, Me.ContextMenuItem_Refresh})
         Me.ContextMenuStrip2.Name = StringResolver.GetString(2131702611)
         Me.ContextMenuStrip2.Size = New System.Drawing.Size(179, 136)
         '
         'ContextMenuItem_OpenURL
         '
-        Me.ContextMenuItem_OpenURL.Name = StringResolver.GetString(2131702587)
-        Me.ContextMenuItem_OpenURL.Size = New System.Drawing.Size(178, 22)
-        Me.ContextMenuItem_OpenURL.Text = StringResolver.GetString(2131702554)
+        Me.ContextOpenDefEventLogToolStripMenuItem.Name = StringResolver.GetString(2131702587)
+        Me.ContextOpenDefEventLogToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
+        Me.ContextOpenDefEventLogToolStripMenuItem.Text = StringResolver.GetString(2131702554)
         '
         'ContextMenuItem_Copy
         '
-        Me.ContextMenuItem_Copy.Name = StringResolver.GetString(2131702542)
-        Me.ContextMenuItem_Copy.Size = New System.Drawing.Size(178, 22)
-        Me.ContextMenuItem_Copy.Text = StringResolver.GetString(2131701996)
+        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Name = StringResolver.GetString(2131702542)
+        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
+        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Text = StringResolver.GetString(2131701996)
         '
         'ContextMenuItem_Refresh
         '
@@ -513,14 +513,14 @@ Partial Public Class MainForm
         '
         'Panel3
         '
-        Me.Panel3.BackColor = System.Drawing.Color.Maroon
-        Me.Panel3.Controls.Add(Me.VisualLinkLabelBottomRight)
-        Me.Panel3.Controls.Add(Me.PictureBoxLogo)
-        Me.Panel3.Controls.Add(Me.WebBrowserAggiorna_TV)
-        Me.Panel3.Location = New System.Drawing.Point(437, 348)
-        Me.Panel3.Name = StringResolver.GetString(2131701919)
-        Me.Panel3.Size = New System.Drawing.Size(179, 72)
-        Me.Panel3.TabIndex = 96
+        Me.PanelBroadcast.BackColor = System.Drawing.Color.Maroon
+        Me.PanelBroadcast.Controls.Add(Me.VisualLinkLabelBottomRight)
+        Me.PanelBroadcast.Controls.Add(Me.PictureBoxLogo)
+        Me.PanelBroadcast.Controls.Add(Me.WebBrowserAggiorna_TV)
+        Me.PanelBroadcast.Location = New System.Drawing.Point(437, 348)
+        Me.PanelBroadcast.Name = StringResolver.GetString(2131701919)
+        Me.PanelBroadcast.Size = New System.Drawing.Size(179, 72)
+        Me.PanelBroadcast.TabIndex = 96
         '
         'VisualLinkLabelBottomRight
         '
@@ -576,29 +576,29 @@ Partial Public Class MainForm
         '
         'Panel4
         '
-        Me.Panel4.BackColor = System.Drawing.Color.AntiqueWhite
-        Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel4.Controls.Add(Me.FileListBoxLog)
-        Me.Panel4.Controls.Add(Me.LabelDescrizioneTV)
-        Me.Panel4.Controls.Add(Me.FilesTitleLabel)
-        Me.Panel4.Location = New System.Drawing.Point(353, 89)
-        Me.Panel4.Margin = New System.Windows.Forms.Padding(0)
-        Me.Panel4.Name = StringResolver.GetString(2131701773)
-        Me.Panel4.Size = New System.Drawing.Size(140, 244)
-        Me.Panel4.TabIndex = 94
+        Me.PanelPlayVideo.BackColor = System.Drawing.Color.AntiqueWhite
+        Me.PanelPlayVideo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelPlayVideo.Controls.Add(Me.ListBoxFile)
+        Me.PanelPlayVideo.Controls.Add(Me.LabelDescrizioneTV)
+        Me.PanelPlayVideo.Controls.Add(Me.FilesTitleLabel)
+        Me.PanelPlayVideo.Location = New System.Drawing.Point(353, 89)
+        Me.PanelPlayVideo.Margin = New System.Windows.Forms.Padding(0)
+        Me.PanelPlayVideo.Name = StringResolver.GetString(2131701773)
+        Me.PanelPlayVideo.Size = New System.Drawing.Size(140, 244)
+        Me.PanelPlayVideo.TabIndex = 94
         '
         'FileListBoxLog
         '
-        Me.FileListBoxLog.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.FileListBoxLog.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.FileListBoxLog.FormattingEnabled = True
-        Me.FileListBoxLog.Location = New System.Drawing.Point(2, 37)
-        Me.FileListBoxLog.Margin = New System.Windows.Forms.Padding(0)
-        Me.FileListBoxLog.Name = StringResolver.GetString(2131702270)
-        Me.FileListBoxLog.Pattern = StringResolver.GetString(2131702237)
-        Me.FileListBoxLog.Size = New System.Drawing.Size(135, 169)
-        Me.FileListBoxLog.System = True
-        Me.FileListBoxLog.TabIndex = 18
+        Me.ListBoxFile.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.ListBoxFile.ContextMenuStrip = Me.ContextMenuStrip2
+        Me.ListBoxFile.FormattingEnabled = True
+        Me.ListBoxFile.Location = New System.Drawing.Point(2, 37)
+        Me.ListBoxFile.Margin = New System.Windows.Forms.Padding(0)
+        Me.ListBoxFile.Name = StringResolver.GetString(2131702270)
+        Me.ListBoxFile.Pattern = StringResolver.GetString(2131702237)
+        Me.ListBoxFile.Size = New System.Drawing.Size(135, 169)
+        Me.ListBoxFile.System = True
+        Me.ListBoxFile.TabIndex = 18
         '
         'FilesTitleLabel
         '
@@ -630,23 +630,23 @@ Partial Public Class MainForm
         '
         'btnInfoMostraPanel2
         '
-        Me.btnInfoMostraPanel2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnInfoMostraPanel2.Image = CType(ButtonImages.tt(), System.Drawing.Image)
-        Me.btnInfoMostraPanel2.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btnInfoMostraPanel2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btnInfoMostraPanel2.Name = StringResolver.GetString(2131702128)
-        Me.btnInfoMostraPanel2.Size = New System.Drawing.Size(25, 33)
-        Me.btnInfoMostraPanel2.Text = StringResolver.GetString(2131702115)
+        Me.voice.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.voice.Image = CType(ButtonImages.tt(), System.Drawing.Image)
+        Me.voice.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.voice.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.voice.Name = StringResolver.GetString(2131702128)
+        Me.voice.Size = New System.Drawing.Size(25, 33)
+        Me.voice.Text = StringResolver.GetString(2131702115)
         '
         'btnImportFTPbackup
         '
-        Me.btnImportFTPbackup.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnImportFTPbackup.Image = CType(ButtonImages.ub(), System.Drawing.Image)
-        Me.btnImportFTPbackup.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btnImportFTPbackup.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btnImportFTPbackup.Name = StringResolver.GetString(2131698123)
-        Me.btnImportFTPbackup.Size = New System.Drawing.Size(23, 33)
-        Me.btnImportFTPbackup.Text = StringResolver.GetString(2131702115)
+        Me.ClearPlayPos.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ClearPlayPos.Image = CType(ButtonImages.ub(), System.Drawing.Image)
+        Me.ClearPlayPos.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ClearPlayPos.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ClearPlayPos.Name = StringResolver.GetString(2131698123)
+        Me.ClearPlayPos.Size = New System.Drawing.Size(23, 33)
+        Me.ClearPlayPos.Text = StringResolver.GetString(2131702115)
         '
         'LabelVersioneAggiornamentoRecente
         '
@@ -671,25 +671,25 @@ Partial Public Class MainForm
         '
         'btnChangeAreaTV
         '
-        Me.btnChangeAreaTV.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.btnChangeAreaTV.Location = New System.Drawing.Point(300, 10)
-        Me.btnChangeAreaTV.Margin = New System.Windows.Forms.Padding(0)
-        Me.btnChangeAreaTV.Name = StringResolver.GetString(2131702033)
-        Me.btnChangeAreaTV.Size = New System.Drawing.Size(21, 12)
-        Me.btnChangeAreaTV.TabIndex = 44
-        Me.btnChangeAreaTV.Tag = StringResolver.GetString(2131702065)
-        Me.ToolTip1.SetToolTip(Me.btnChangeAreaTV, StringResolver.GetString(2131702022))
+        Me.ClearStop.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ClearStop.Location = New System.Drawing.Point(300, 10)
+        Me.ClearStop.Margin = New System.Windows.Forms.Padding(0)
+        Me.ClearStop.Name = StringResolver.GetString(2131702033)
+        Me.ClearStop.Size = New System.Drawing.Size(21, 12)
+        Me.ClearStop.TabIndex = 44
+        Me.ClearStop.Tag = StringResolver.GetString(2131702065)
+        Me.ToolTip1.SetToolTip(Me.ClearStop, StringResolver.GetString(2131702022))
         '
         'LabelVersio
         '
-        Me.LabelVersio.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.LabelVersio.Location = New System.Drawing.Point(206, 10)
-        Me.LabelVersio.Margin = New System.Windows.Forms.Padding(0)
-        Me.LabelVersio.Name = StringResolver.GetString(2131705579)
-        Me.LabelVersio.Size = New System.Drawing.Size(21, 12)
-        Me.LabelVersio.TabIndex = 43
-        Me.LabelVersio.Tag = StringResolver.GetString(2131702065)
-        Me.ToolTip1.SetToolTip(Me.LabelVersio, StringResolver.GetString(2131705552))
+        Me.ClearPause.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ClearPause.Location = New System.Drawing.Point(206, 10)
+        Me.ClearPause.Margin = New System.Windows.Forms.Padding(0)
+        Me.ClearPause.Name = StringResolver.GetString(2131705579)
+        Me.ClearPause.Size = New System.Drawing.Size(21, 12)
+        Me.ClearPause.TabIndex = 43
+        Me.ClearPause.Tag = StringResolver.GetString(2131702065)
+        Me.ToolTip1.SetToolTip(Me.ClearPause, StringResolver.GetString(2131705552))
         '
         'lblUsersOnline
         '
@@ -723,13 +723,13 @@ Partial Public Class MainForm
         '
         'btnPlayStreaming
         '
-        Me.btnPlayStreaming.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.btnPlayStreaming.Image = CType(ButtonImages.tx(), System.Drawing.Image)
-        Me.btnPlayStreaming.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.btnPlayStreaming.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.btnPlayStreaming.Name = StringResolver.GetString(2131705472)
-        Me.btnPlayStreaming.Size = New System.Drawing.Size(34, 33)
-        Me.btnPlayStreaming.Text = StringResolver.GetString(2131702115)
+        Me.ClearReStart.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ClearReStart.Image = CType(ButtonImages.tx(), System.Drawing.Image)
+        Me.ClearReStart.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ClearReStart.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ClearReStart.Name = StringResolver.GetString(2131705472)
+        Me.ClearReStart.Size = New System.Drawing.Size(34, 33)
+        Me.ClearReStart.Text = StringResolver.GetString(2131702115)
         '
         'PictureBoxPause
         '
@@ -757,26 +757,26 @@ Partial Public Class MainForm
         '
         'PanelInputNomeUtente
         '
-        Me.PanelInputNomeUtente.BackColor = System.Drawing.Color.LightGray
-        Me.PanelInputNomeUtente.Controls.Add(Me.LabelVersioneAggiornamentoPresente)
-        Me.PanelInputNomeUtente.Controls.Add(Me.lblFTPstato)
-        Me.PanelInputNomeUtente.Controls.Add(Me.LabelVersioneAggiornamentoRecente)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnInfoMostraPanel1)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnChangeAreaTV)
-        Me.PanelInputNomeUtente.Controls.Add(Me.LabelVersio)
-        Me.PanelInputNomeUtente.Controls.Add(Me.lblUsersOnline)
-        Me.PanelInputNomeUtente.Controls.Add(Me.UsersUpDown)
-        Me.PanelInputNomeUtente.Controls.Add(Me.PictureBoxPause)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnChangeNomeUtente)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnRequestTorrent_ok)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnRequestTorrent_esci)
-        Me.PanelInputNomeUtente.Controls.Add(Me.btnForceNewTV)
-        Me.PanelInputNomeUtente.Controls.Add(Me.ToolStrip1)
-        Me.PanelInputNomeUtente.Location = New System.Drawing.Point(0, 324)
-        Me.PanelInputNomeUtente.Margin = New System.Windows.Forms.Padding(0)
-        Me.PanelInputNomeUtente.Name = StringResolver.GetString(2131705410)
-        Me.PanelInputNomeUtente.Size = New System.Drawing.Size(432, 72)
-        Me.PanelInputNomeUtente.TabIndex = 97
+        Me.PanelSliderRewind.BackColor = System.Drawing.Color.LightGray
+        Me.PanelSliderRewind.Controls.Add(Me.LabelVersioneAggiornamentoPresente)
+        Me.PanelSliderRewind.Controls.Add(Me.lblFTPstato)
+        Me.PanelSliderRewind.Controls.Add(Me.LabelVersioneAggiornamentoRecente)
+        Me.PanelSliderRewind.Controls.Add(Me.btnInfoMostraPanel1)
+        Me.PanelSliderRewind.Controls.Add(Me.ClearStop)
+        Me.PanelSliderRewind.Controls.Add(Me.ClearPause)
+        Me.PanelSliderRewind.Controls.Add(Me.lblUsersOnline)
+        Me.PanelSliderRewind.Controls.Add(Me.UsersUpDown)
+        Me.PanelSliderRewind.Controls.Add(Me.PictureBoxPause)
+        Me.PanelSliderRewind.Controls.Add(Me.btnChangeNomeUtente)
+        Me.PanelSliderRewind.Controls.Add(Me.ToolStripButtonPausePlay)
+        Me.PanelSliderRewind.Controls.Add(Me.btnRequestTorrent_esci)
+        Me.PanelSliderRewind.Controls.Add(Me.ToolStripButtonPlay)
+        Me.PanelSliderRewind.Controls.Add(Me.ToolStrip1)
+        Me.PanelSliderRewind.Location = New System.Drawing.Point(0, 324)
+        Me.PanelSliderRewind.Margin = New System.Windows.Forms.Padding(0)
+        Me.PanelSliderRewind.Name = StringResolver.GetString(2131705410)
+        Me.PanelSliderRewind.Size = New System.Drawing.Size(432, 72)
+        Me.PanelSliderRewind.TabIndex = 97
         '
         'btnChangeNomeUtente
         '
@@ -790,15 +790,15 @@ Partial Public Class MainForm
         '
         'btnRequestTorrent_ok
         '
-        Me.btnRequestTorrent_ok.BackColor = System.Drawing.Color.LimeGreen
-        Me.btnRequestTorrent_ok.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnRequestTorrent_ok.ForeColor = System.Drawing.Color.Black
-        Me.btnRequestTorrent_ok.Location = New System.Drawing.Point(0, 38)
-        Me.btnRequestTorrent_ok.Name = StringResolver.GetString(2131705370)
-        Me.btnRequestTorrent_ok.Size = New System.Drawing.Size(100, 30)
-        Me.btnRequestTorrent_ok.TabIndex = 20
-        Me.btnRequestTorrent_ok.Text = StringResolver.GetString(2131705344)
-        Me.btnRequestTorrent_ok.UseVisualStyleBackColor = False
+        Me.ToolStripButtonPausePlay.BackColor = System.Drawing.Color.LimeGreen
+        Me.ToolStripButtonPausePlay.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ToolStripButtonPausePlay.ForeColor = System.Drawing.Color.Black
+        Me.ToolStripButtonPausePlay.Location = New System.Drawing.Point(0, 38)
+        Me.ToolStripButtonPausePlay.Name = StringResolver.GetString(2131705370)
+        Me.ToolStripButtonPausePlay.Size = New System.Drawing.Size(100, 30)
+        Me.ToolStripButtonPausePlay.TabIndex = 20
+        Me.ToolStripButtonPausePlay.Text = StringResolver.GetString(2131705344)
+        Me.ToolStripButtonPausePlay.UseVisualStyleBackColor = False
         '
         'btnRequestTorrent_esci
         '
@@ -814,21 +814,21 @@ Partial Public Class MainForm
         '
         'btnForceNewTV
         '
-        Me.btnForceNewTV.BackColor = System.Drawing.Color.LightGray
-        Me.btnForceNewTV.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnForceNewTV.ForeColor = System.Drawing.Color.Black
-        Me.btnForceNewTV.Location = New System.Drawing.Point(244, 38)
-        Me.btnForceNewTV.Name = StringResolver.GetString(2131705819)
-        Me.btnForceNewTV.Size = New System.Drawing.Size(100, 30)
-        Me.btnForceNewTV.TabIndex = 18
-        Me.btnForceNewTV.Text = StringResolver.GetString(2131700447)
-        Me.btnForceNewTV.UseVisualStyleBackColor = False
+        Me.ToolStripButtonPlay.BackColor = System.Drawing.Color.LightGray
+        Me.ToolStripButtonPlay.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ToolStripButtonPlay.ForeColor = System.Drawing.Color.Black
+        Me.ToolStripButtonPlay.Location = New System.Drawing.Point(244, 38)
+        Me.ToolStripButtonPlay.Name = StringResolver.GetString(2131705819)
+        Me.ToolStripButtonPlay.Size = New System.Drawing.Size(100, 30)
+        Me.ToolStripButtonPlay.TabIndex = 18
+        Me.ToolStripButtonPlay.Text = StringResolver.GetString(2131700447)
+        Me.ToolStripButtonPlay.UseVisualStyleBackColor = False
         '
         'ToolStrip1
         '
         Me.ToolStrip1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.ToolStrip1.GripMargin = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnPlayStreaming, Me.btnImportFTPbackup, Me.btnInfoMostraPanel2})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ClearReStart, Me.ClearPlayPos, Me.voice})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = StringResolver.GetString(2131705806)
         Me.ToolStrip1.Size = New System.Drawing.Size(432, 36)
@@ -868,29 +868,29 @@ Partial Public Class MainForm
         Me.Controls.Add(Me.StatusLabel)
         Me.Controls.Add(Me.MainMenu)
         Me.Controls.Add(Me.ChannelLabel)
-        Me.Controls.Add(Me.PreviewPanel)
+        Me.Controls.Add(Me.TabControlRlated)
         Me.Controls.Add(Me.InfoBrowser)
         Me.Controls.Add(Me.MediaPlayer)
-        Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Panel4)
+        Me.Controls.Add(Me.PanelBroadcast)
+        Me.Controls.Add(Me.PanelPlayVideo)
         Me.Controls.Add(Me.WebBrowserSitoTV)
-        Me.Controls.Add(Me.PanelInputNomeUtente)
+        Me.Controls.Add(Me.PanelSliderRewind)
         Me.Controls.Add(Me.PictureBoxCam)
         Me.Icon = CType(resources.GetObject(StringResolver.GetString(2131698834)), System.Drawing.Icon)
         Me.Name = StringResolver.GetString(2131705700)
         Me.MainMenu.ResumeLayout(False)
         Me.MainMenu.PerformLayout()
-        Me.PreviewPanel.ResumeLayout(False)
+        Me.TabControlRlated.ResumeLayout(False)
         Me.ChannelContextMenu.ResumeLayout(False)
         Me.ContextMenuStrip2.ResumeLayout(False)
-        Me.Panel3.ResumeLayout(False)
-        Me.Panel3.PerformLayout()
+        Me.PanelBroadcast.ResumeLayout(False)
+        Me.PanelBroadcast.PerformLayout()
         CType(Me.PictureBoxLogo, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.Panel4.ResumeLayout(False)
+        Me.PanelPlayVideo.ResumeLayout(False)
         CType(Me.UsersUpDown, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.PictureBoxPause, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.PanelInputNomeUtente.ResumeLayout(False)
-        Me.PanelInputNomeUtente.PerformLayout()
+        Me.PanelSliderRewind.ResumeLayout(False)
+        Me.PanelSliderRewind.PerformLayout()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
         CType(Me.PictureBoxCam, System.ComponentModel.ISupportInitialize).EndInit()

@@ -49,7 +49,7 @@ Partial Public Class MainForm
     Friend WithEvents StatusTimer As Timer
     Friend WithEvents ChannelTimer As Timer
     Friend WithEvents ChannelLabel As Label
-    Friend WithEvents PreviewPanel As Panel
+    Friend WithEvents TabControlRlated As Panel
     Public WithEvents ListBoxChannels As ListBox
     Friend WithEvents ChannelContextMenu As ContextMenuStrip
     Friend WithEvents ChannelRemoveItem As ToolStripMenuItem
@@ -78,5 +78,40 @@ Partial Public Class MainForm
     Friend WithEvents ScreenshotMenuItem As ToolStripMenuItem
     Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents PictureBoxCam As System.Windows.Forms.PictureBox
+    Friend WithEvents VarieApriCartellaRegistrazioni As ToolStripMenuItem
+    Friend WithEvents AdvancedMenuItem As ToolStripMenuItem
+    Friend WithEvents OrdineAlfabeticoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItemFromMe As ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip2 As ContextMenuStrip
+    Friend WithEvents ContextOpenDefEventLogToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextOpenDefEventLogFolderToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuItem_Refresh As ToolStripMenuItem
+    Friend WithEvents PanelBroadcast As Panel
+    Friend WithEvents VisualLinkLabelBottomRight As LinkLabel
+    Friend WithEvents PictureBoxLogo As PictureBox
+    Friend WithEvents WebBrowserAggiorna_TV As WebBrowser
+    Friend WithEvents LabelDescrizioneTV As Label
+    Friend WithEvents PanelPlayVideo As Panel
+    Friend WithEvents FilesTitleLabel As Label
+    Friend WithEvents LabelVersioneAggiornamentoPresente As Label
+    Friend WithEvents lblFTPstato As Label
+    Friend WithEvents voice As ToolStripButton
+    Friend WithEvents ClearPlayPos As ToolStripButton
+    Friend WithEvents LabelVersioneAggiornamentoRecente As Label
+    Friend WithEvents btnInfoMostraPanel1 As Label
+    Friend WithEvents ClearStop As Label
+    Friend WithEvents ClearPause As Label
+    Friend WithEvents lblUsersOnline As Label
+    Friend WithEvents UsersUpDown As NumericUpDown
+    Friend WithEvents TimerIntervalOperazioni As Timer
+    Friend WithEvents ClearReStart As ToolStripButton
+    Friend WithEvents PictureBoxPause As PictureBox
+    Friend WithEvents WebBrowserSitoTV As WebBrowser
+    Friend WithEvents PanelSliderRewind As Panel
+    Friend WithEvents btnChangeNomeUtente As Label
+    Friend WithEvents ToolStripButtonPausePlay As Button
+    Friend WithEvents btnRequestTorrent_esci As Button
+    Friend WithEvents ToolStripButtonPlay As Button
+    Friend WithEvents ListBoxFile As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
 
 End Class

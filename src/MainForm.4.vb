@@ -16,7 +16,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub LayoutControls() Handles Me.Resize
         If _isRecording Then Exit Sub
-        If NativeMethods.LayoutMode = 2600 Then
+        If NativeMethods.MediaPlayerVersion = 2600 Then
             MediaPlayer.Top = MainMenu.Height
             ' The player fills the height left after the channel label, the slider panel, twice
             ' system metric 69 and twice the menu height. The labels and panels below are then
@@ -32,8 +32,8 @@ Partial Public Class MainForm
             ListBoxChannels.Height = TabControlRlated.Height - ListBoxChannels.Location.Y
             Me.PanelPlayVideo.Top = MainMenu.Height
             Me.PanelPlayVideo.Height = TabControlRlated.Height
-            FileListRecordings.Height = Me.PanelPlayVideo.Height - FileListRecordings.Location.Y - LabelDirURL.Height
-            LabelDirURL.Top = FileListRecordings.Bottom
+            ListBoxFile.Height = Me.PanelPlayVideo.Height - ListBoxFile.Location.Y - LabelDescrizioneTV.Height
+            LabelDescrizioneTV.Top = ListBoxFile.Bottom
             If PictureBoxCam.Visible = False Then
                 PictureBoxCam.Height = MediaPlayer.Height
             Else
@@ -42,20 +42,20 @@ Partial Public Class MainForm
                 ' height.
                 PictureBoxCam.Top = CInt(((MediaPlayer.Height - PictureBoxCam.Height) / 2)) + MainMenu.Height
             End If
-            PlayVolume_transBar.Top = CInt(((PanelBroadcast.Height - PlayVolume_transBar.Height) / 2))
-            NowPlayingLabel.Top = CInt(((PanelBroadcast.Height - NowPlayingLabel.Height) / 2))
+            PictureBoxLogo.Top = CInt(((PanelBroadcast.Height - PictureBoxLogo.Height) / 2))
+            VisualLinkLabelBottomRight.Top = CInt(((PanelBroadcast.Height - VisualLinkLabelBottomRight.Height) / 2))
             Me.MediaPlayer.Width = Me.Width - TabControlRlated.Width - Me.PanelPlayVideo.Width - NativeMethods.GetSystemMetrics(68) * 2 - 8
             Me.PanelSliderRewind.Width = MediaPlayer.Width
             ' At 10 px or less the slider grows by one pixel per resize rather than being
             ' recomputed.
-            If SlideCurrent22.Width > 10 Then
+            If btnInfoMostraPanel1.Width > 10 Then
                 ' Abs keeps the width positive. With a 600 px panel and an 80 px volume slider the
                 ' width is 600-230-160 = 210. With a 300 px panel it is |-90| = 90.
-                SlideCurrent22.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - SlideVolume.Width * 2)
-                Me.SlideVolume.Left = Me.SlideCurrent22.Right + 3
+                btnInfoMostraPanel1.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - ClearStop.Width * 2)
+                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
             Else
-                SlideCurrent22.Width = SlideCurrent22.Width + 1
-                Me.SlideVolume.Left = Me.SlideCurrent22.Right + 3
+                btnInfoMostraPanel1.Width = btnInfoMostraPanel1.Width + 1
+                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
             End If
 
             ' Side panels go on whichever side is nearer the primary screen's centre. With a 1920
@@ -73,9 +73,9 @@ Partial Public Class MainForm
                 Else
                     PictureBoxCam.Left = Me.PanelSliderRewind.Left + CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.LabelTipText.Left = Me.PanelSliderRewind.Width - LabelTipText.Width
-                Me.PlaySongTitme_lab.Left = CInt(((Me.PanelSliderRewind.Width - PlaySongTitme_lab.Width) / 2))
-                Me.LabelFirstTime.Left = 0
+                Me.ToolStripButtonPausePlay.Left = Me.PanelSliderRewind.Width - ToolStripButtonPausePlay.Width
+                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
+                Me.ToolStripButtonPlay.Left = 0
             Else
                 Me.MediaPlayer.Left = 0
                 Me.PanelSliderRewind.Left = 0
@@ -87,9 +87,9 @@ Partial Public Class MainForm
                 Else
                     PictureBoxCam.Left = CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.LabelTipText.Left = 0
-                Me.PlaySongTitme_lab.Left = CInt(((Me.PanelSliderRewind.Width - PlaySongTitme_lab.Width) / 2))
-                Me.LabelFirstTime.Left = Me.PanelSliderRewind.Width - Me.LabelFirstTime.Width
+                Me.ToolStripButtonPausePlay.Left = 0
+                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
+                Me.ToolStripButtonPlay.Left = Me.PanelSliderRewind.Width - Me.ToolStripButtonPlay.Width
             End If
 
             Me.ChannelLabel.Left = Me.PanelSliderRewind.Left + Me.PanelSliderRewind.Width - Me.ChannelLabel.Width
@@ -101,8 +101,8 @@ Partial Public Class MainForm
             ' is (330-130)/2 = 100. At 130 px or less, the bar and label keep their previous
             ' positions.
             If Me.PanelBroadcast.Width > 130 Then
-                Me.PlayVolume_transBar.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
-                Me.NowPlayingLabel.Left = CInt(((Me.PanelBroadcast.Width - NowPlayingLabel.Width) / 2))
+                Me.PictureBoxLogo.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
+                Me.VisualLinkLabelBottomRight.Left = CInt(((Me.PanelBroadcast.Width - VisualLinkLabelBottomRight.Width) / 2))
             End If
         Else
 
@@ -121,27 +121,27 @@ Partial Public Class MainForm
             Me.ListBoxChannels.Height = TabControlRlated.Height - ListBoxChannels.Location.Y
             Me.PanelPlayVideo.Top = MainMenu.Height
             Me.PanelPlayVideo.Height = TabControlRlated.Height
-            Me.FileListRecordings.Height = Me.PanelPlayVideo.Height - Me.FileListRecordings.Location.Y - Me.LabelDirURL.Height
+            Me.ListBoxFile.Height = Me.PanelPlayVideo.Height - Me.ListBoxFile.Location.Y - Me.LabelDescrizioneTV.Height
 
 
-            Me.LabelDirURL.Top = Me.FileListRecordings.Bottom
+            Me.LabelDescrizioneTV.Top = Me.ListBoxFile.Bottom
             If PictureBoxCam.Visible = False Then
                 PictureBoxCam.Height = MediaPlayer.Height
             Else
                 PictureBoxCam.Top = CInt(((MediaPlayer.Height - PictureBoxCam.Height) / 2)) + MainMenu.Height
             End If
-            Me.PlayVolume_transBar.Top = CInt(((Me.PanelBroadcast.Height - PlayVolume_transBar.Height) / 2))
-            Me.NowPlayingLabel.Top = CInt(((Me.PanelBroadcast.Height - NowPlayingLabel.Height) / 2))
+            Me.PictureBoxLogo.Top = CInt(((Me.PanelBroadcast.Height - PictureBoxLogo.Height) / 2))
+            Me.VisualLinkLabelBottomRight.Top = CInt(((Me.PanelBroadcast.Height - VisualLinkLabelBottomRight.Height) / 2))
 
 
             Me.MediaPlayer.Width = Me.Width - Me.TabControlRlated.Width - Me.PanelPlayVideo.Width - NativeMethods.GetSystemMetrics(68) * 2
             Me.PanelSliderRewind.Width = MediaPlayer.Width
-            If SlideCurrent22.Width > 10 Then
-                SlideCurrent22.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - SlideVolume.Width * 2)
-                Me.SlideVolume.Left = Me.SlideCurrent22.Right + 3
+            If btnInfoMostraPanel1.Width > 10 Then
+                btnInfoMostraPanel1.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - ClearStop.Width * 2)
+                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
             Else
-                SlideCurrent22.Width = SlideCurrent22.Width + 1
-                Me.SlideVolume.Left = Me.SlideCurrent22.Right + 3
+                btnInfoMostraPanel1.Width = btnInfoMostraPanel1.Width + 1
+                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
             End If
 
             If Me.Left + CInt((Me.Width / 2)) < (Screen.PrimaryScreen.Bounds.Width / 2) Then
@@ -155,9 +155,9 @@ Partial Public Class MainForm
                 Else
                     PictureBoxCam.Left = Me.PanelSliderRewind.Left + CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.LabelTipText.Left = Me.PanelSliderRewind.Width - LabelTipText.Width
-                Me.PlaySongTitme_lab.Left = CInt(((Me.PanelSliderRewind.Width - PlaySongTitme_lab.Width) / 2))
-                Me.LabelFirstTime.Left = 0
+                Me.ToolStripButtonPausePlay.Left = Me.PanelSliderRewind.Width - ToolStripButtonPausePlay.Width
+                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
+                Me.ToolStripButtonPlay.Left = 0
             Else
                 Me.MediaPlayer.Left = 0
                 Me.PanelSliderRewind.Left = 0
@@ -170,9 +170,9 @@ Partial Public Class MainForm
                     PictureBoxCam.Left = CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
                 End If
 
-                Me.LabelTipText.Left = 0
-                Me.PlaySongTitme_lab.Left = CInt(((Me.PanelSliderRewind.Width - PlaySongTitme_lab.Width) / 2))
-                Me.LabelFirstTime.Left = Me.PanelSliderRewind.Width - Me.LabelFirstTime.Width
+                Me.ToolStripButtonPausePlay.Left = 0
+                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
+                Me.ToolStripButtonPlay.Left = Me.PanelSliderRewind.Width - Me.ToolStripButtonPlay.Width
             End If
             Me.ChannelLabel.Left = Me.PanelSliderRewind.Left + Me.PanelSliderRewind.Width - Me.ChannelLabel.Width
             Me.StatusLabel.Left = Me.PanelSliderRewind.Left
@@ -181,13 +181,13 @@ Partial Public Class MainForm
             Me.PanelBroadcast.Width = Me.PanelPlayVideo.Width + Me.TabControlRlated.Width
 
             If Me.PanelBroadcast.Width > 130 Then
-                Me.PlayVolume_transBar.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
-                Me.NowPlayingLabel.Left = CInt(((Me.PanelBroadcast.Width - NowPlayingLabel.Width) / 2))
+                Me.PictureBoxLogo.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
+                Me.VisualLinkLabelBottomRight.Left = CInt(((Me.PanelBroadcast.Width - VisualLinkLabelBottomRight.Width) / 2))
 
             End If
 
-            Me.Video_Div.Width = Me.PanelBroadcast.Width + 10
-            Video_Div.Height = PanelBroadcast.Height + 100
+            Me.WebBrowserAggiorna_TV.Width = Me.PanelBroadcast.Width + 10
+            WebBrowserAggiorna_TV.Height = PanelBroadcast.Height + 100
         End If
     End Sub
 
@@ -204,7 +204,7 @@ Partial Public Class MainForm
     ''' title to be set.
     ''' </summary>
     Private Sub ApplyLocalizedTexts()
-        Me.Text = NativeMethods.AppInfo.WindowTitle
+        Me.Text = NativeMethods.AppInfo.Title
         ToolsMenuItem.Text = UiStrings.ToolsMenuText
         OpenMenuItem.Text = UiStrings.OpenMenuText
         FolderMenuItem.Text = UiStrings.FolderMenuText
@@ -218,12 +218,12 @@ Partial Public Class MainForm
         ExitMenuItem.Text = UiStrings.ExitMenuText
         StopMenuItem.Text = UiStrings.StopMenuText
         StartMenuItem.Text = UiStrings.StartMenuText
-        PlaylistMenuItem.Text = UiStrings.PlaylistMenuText
+        VarieApriCartellaRegistrazioni.Text = UiStrings.PlaylistMenuText
         ClearMenuItem.Text = UiStrings.ClearMenuText
         ExportMenuItem.Text = UiStrings.ExportMenuText
         ImportMenuItem.Text = UiStrings.ImportMenuText
         UpdateMenuItem.Text = UiStrings.UpdateMenuText
-        AutoPlayMenuItem.Text = UiStrings.AutoPlayMenuText
+        AdvancedMenuItem.Text = UiStrings.AutoPlayMenuText
         ThemeMenuItem.Text = UiStrings.ThemeMenuText
         FilterMenuItem.Text = UiStrings.FilterMenuText
         HideMenuItem.Text = UiStrings.HideMenuText
@@ -235,23 +235,23 @@ Partial Public Class MainForm
         CopyMenuItem.Text = UiStrings.CopyMenuText
         PasteMenuItem.Text = UiStrings.PasteMenuText
         DeleteMenuItem.Text = UiStrings.DeleteMenuText
-        CaptureMenuItem.Text = UiStrings.CaptureMenuText
+        FilesTitleLabel.Text = UiStrings.CaptureMenuText
         RecordingLabel.Text = UiStrings.RecordingLabelText
         ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698664), 0)
-        ChannelDownButton.ToolTipText = UiStrings.ChannelDownTip
-        ChannelUpButton.ToolTipText = UiStrings.ChannelUpTip
-        MuteButton.ToolTipText = UiStrings.MuteTip
+        ClearReStart.ToolTipText = UiStrings.ChannelDownTip
+        ClearPlayPos.ToolTipText = UiStrings.ChannelUpTip
+        voice.ToolTipText = UiStrings.MuteTip
 
-        ToolTip1.SetToolTip(Me.VolumeUpButton, UiStrings.VolumeUpTip)
-        ToolTip1.SetToolTip(Me.VolumeDownButton, UiStrings.VolumeDownTip)
-        ToolTip1.SetToolTip(Me.VolumeIcon, UiStrings.VolumeIconTip)
-        ToolTip1.SetToolTip(Me.SlideVolume, UiStrings.VolumeSliderTip)
+        ToolTip1.SetToolTip(Me.UsersUpDown, UiStrings.VolumeUpTip)
+        ToolTip1.SetToolTip(Me.ClearPause, UiStrings.VolumeDownTip)
+        ToolTip1.SetToolTip(Me.lblUsersOnline, UiStrings.VolumeIconTip)
+        ToolTip1.SetToolTip(Me.ClearStop, UiStrings.VolumeSliderTip)
         ToolTip1.SetToolTip(Me.ListBoxChannels, UiStrings.ChannelListTip)
-        ToolTip1.SetToolTip(Me.FileListRecordings, UiStrings.FileListTip)
-        Me.NowPlayingLabel.Text = UiStrings.NowPlayingText
-        ToolTip1.SetToolTip(Me.NowPlayingLabel, UiStrings.NowPlayingTip)
+        ToolTip1.SetToolTip(Me.ListBoxFile, UiStrings.FileListTip)
+        Me.VisualLinkLabelBottomRight.Text = UiStrings.NowPlayingText
+        ToolTip1.SetToolTip(Me.VisualLinkLabelBottomRight, UiStrings.NowPlayingTip)
     End Sub
 
     Private Sub InitializeAppInfo()
@@ -270,12 +270,12 @@ Partial Public Class MainForm
             NativeMethods.AppInfo.Edition = UiStrings.EditionB
         End If
         NativeMethods.AppInfo.Description = UiStrings.Description
-        NativeMethods.AppInfo.Copyright = UiStrings.Copyright
+        NativeMethods.AppInfo.WebSite = UiStrings.Copyright
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Then
-            NativeMethods.AppInfo.WindowTitle = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText & StringResolver.GetString(2131705066)
+            NativeMethods.AppInfo.Title = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText & StringResolver.GetString(2131705066)
             NativeMethods.AppInfo.ShortTitle = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText & StringResolver.GetString(2131705066)
         Else
-            NativeMethods.AppInfo.WindowTitle = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText
+            NativeMethods.AppInfo.Title = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText
             NativeMethods.AppInfo.ShortTitle = UiStrings.ShortName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText
         End If
         NativeMethods.AppInfo.AppPath = Application.StartupPath
@@ -297,12 +297,12 @@ Partial Public Class MainForm
     Public Sub ToPlay(ByRef tmpFileURL As String)
         On Error Resume Next
         ' Saves the auto-reconnect menu state each time playback starts.
-        NativeMethods.UiState.AutoReconnect = UpdateMenuItem.Checked
+        NativeMethods.Options.ReadyPlay = UpdateMenuItem.Checked
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         LogMenuItem.Checked = False
         PictureBoxCam.Visible = False
         ' Webcam capture is hidden and stopped before the new URL is assigned.
-        EncoderState.Encoder.Stop()
+        EncoderState.WmeCam.Stop()
         StatusLabel.Visible = True
         ChannelLabel.Visible = True
         MediaPlayer.Visible = True
@@ -330,50 +330,50 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub RestoreUiState()
         On Error Resume Next
-        UpdateMenuItem.Checked = NativeMethods.UiState.AutoReconnect
-        AutoPlayMenuItem.Checked = NativeMethods.UiState.AutoPlayLast
-        ThemeMenuItem.Checked = NativeMethods.UiState.ThemeEnabled
-        HideMenuItem.Checked = NativeMethods.UiState.HideEnabled
-        FilterMenuItem.Checked = NativeMethods.UiState.FilterEnabled
+        UpdateMenuItem.Checked = NativeMethods.Options.ReadyPlay
+        AdvancedMenuItem.Checked = NativeMethods.Options.CloseDialog
+        ThemeMenuItem.Checked = NativeMethods.Options.DisplayInBlack
+        HideMenuItem.Checked = NativeMethods.Options.OpenWindows
+        FilterMenuItem.Checked = NativeMethods.Options.ShowDvr
         Dim cuServKey As RegistryKey
         Dim i As Integer
         ' The thumb moves half a pixel per volume unit. Volume 100 puts it 50 px right of the
         ' track's X.
-        VolumeThumb.Left = VolumeTrack.Location.X + CInt(NativeMethods.PlayerSettings.Volume / 2)
-        MediaPlayer.settings.volume = CInt(NativeMethods.PlayerSettings.Volume)
-        FileListRecordings.Path = NativeMethods.PlayerSettings.RecordPath
+        PictureBoxPause.Left = btnChangeNomeUtente.Location.X + CInt(NativeMethods.Display.ListBoxPercent / 2)
+        MediaPlayer.settings.volume = CInt(NativeMethods.Display.ListBoxPercent)
+        ListBoxFile.Path = NativeMethods.Display.RecordFolder
         LogMenuItem.Checked = False
-        ClearMenuItem.Checked = NativeMethods.UiState.AlwaysOnTop
+        ClearMenuItem.Checked = NativeMethods.Options.AutoArrange
         TopMost = ClearMenuItem.Checked
-        ExportMenuItem.Checked = NativeMethods.UiState.HideChannelPanel
-        ImportMenuItem.Checked = NativeMethods.UiState.HideVideoPanel
+        ExportMenuItem.Checked = NativeMethods.Options.SaveLogin
+        ImportMenuItem.Checked = NativeMethods.Options.AutoPlay
         ' A hidden panel gets 1 px, not 0. The layout subtracts these widths from the player
         ' width.
         If ExportMenuItem.Checked = False Then
-            TabControlRlated.Width = CInt(NativeMethods.PanelWidth)
+            TabControlRlated.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
             TabControlRlated.Width = 1
         End If
         If ImportMenuItem.Checked = False Then
-            PanelPlayVideo.Width = CInt(NativeMethods.PanelWidth)
+            PanelPlayVideo.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
             PanelPlayVideo.Width = 1
         End If
         ' At startup the reconnect timer follows the auto-play option. After a channel is
         ' double-clicked it follows the auto-reconnect option instead.
-        TimerReconnect.Enabled = AutoPlayMenuItem.Checked
-        If AutoPlayMenuItem.Checked Then
+        TimerReconnect.Enabled = AdvancedMenuItem.Checked
+        If AdvancedMenuItem.Checked Then
             ' The loop does not stop at a match, so with duplicate names the last match stays
             ' selected. With no match, the selection is left unchanged.
             For i = 0 To ListBoxChannels.Items.Count - 1
-                If ListBoxChannels.Items(i).ToString() = NativeMethods.UiState.LastChannel Then
+                If ListBoxChannels.Items(i).ToString() = NativeMethods.Options.AutoReg Then
                     ListBoxChannels.SelectedIndex = i
                 End If
             Next
             cuServKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
-            NativeMethods.CurrentChannelURL = CStr(cuServKey.GetValue(NativeMethods.UiState.LastChannel))
+            NativeMethods.PlayFile = CStr(cuServKey.GetValue(NativeMethods.Options.AutoReg))
             cuServKey.Close()
-            ToPlay(NativeMethods.CurrentChannelURL)
+            ToPlay(NativeMethods.PlayFile)
         End If
     End Sub
 
@@ -399,8 +399,8 @@ Partial Public Class MainForm
         If ListBoxChannels.SelectedIndex < 0 Then Exit Sub
 
         ' Picking a channel clears the recording selection and its path label.
-        Me.FileListRecordings.SelectedIndex = -1
-        Me.LabelDirURL.Text = String.Empty
+        Me.ListBoxFile.SelectedIndex = -1
+        Me.LabelDescrizioneTV.Text = String.Empty
 
         Dim tmpSelectedChannel As String
         ' The name is captured before the item is moved, because RemoveAt changes the selection
@@ -413,17 +413,17 @@ Partial Public Class MainForm
         ' name, so the move does not affect it.
         If ListBoxChannels.SelectedIndex > 19 Then
             ListBoxChannels.Items.RemoveAt(ListBoxChannels.SelectedIndex)
-            NativeMethods.CurrentChannelURL = GetChannelURL(tmpSelectedChannel)
+            NativeMethods.PlayFile = GetChannelURL(tmpSelectedChannel)
             ListBoxChannels.Items.Insert(0, tmpSelectedChannel)
             ListBoxChannels.Refresh()
             ListBoxChannels.SelectedIndex = 0
         Else
-            NativeMethods.CurrentChannelURL = GetChannelURL(tmpSelectedChannel)
+            NativeMethods.PlayFile = GetChannelURL(tmpSelectedChannel)
         End If
 
         ' Stops webcam capture and shows the player again before the channel plays.
         If PictureBoxCam.Visible Then
-            EncoderState.Encoder.Stop()
+            EncoderState.WmeCam.Stop()
             LogMenuItem.Checked = False
             PictureBoxCam.Visible = False
             MediaPlayer.Visible = True
@@ -432,15 +432,15 @@ Partial Public Class MainForm
         ' Closes the current media before ToPlay sets the new URL.
         MediaPlayer.close()
         ' Saved so that RestoreUiState can reselect and replay this channel.
-        NativeMethods.UiState.LastChannel = tmpSelectedChannel
+        NativeMethods.Options.AutoReg = tmpSelectedChannel
         TimerReconnect.Enabled = UpdateMenuItem.Checked
 
-        ToPlay(NativeMethods.CurrentChannelURL)
+        ToPlay(NativeMethods.PlayFile)
 
     End Sub
 
-    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FolderMenuItem.Click
         ChangeMainFormTopMost()
-        MyProviders.Forms.OptionsDialog.ShowDialog()
+        My.Forms.OpenURLForm.ShowDialog()
     End Sub
 End Class

@@ -11,7 +11,7 @@ Partial Public Class MainForm
     '>>>>>Local Variable
 
     '''''''''Record begin and end
-    Private Sub ToggleRecording(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToggleRecording(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonPlay.Click
         On Error GoTo ERR_H
 
         ' Without registration, recording never starts. The user is only offered the page, and
@@ -28,7 +28,7 @@ Partial Public Class MainForm
 
         ' The button text alone decides the direction: RECVALUE means start recording, and any
         ' other text means stop.
-        If SubmitButton1.Text = UiStrings.RECVALUE Then
+        If ToolStripButtonPlay.Text = UiStrings.RECVALUE Then
             EncoderState.SetRecordFlag(CUShort(EncoderState.RecordIndex))
             EncoderState.RecFile = EncoderState._encoder.File
             'record code begin
@@ -118,16 +118,16 @@ ERR_H:
             ' plain labels.
             If _selectedChannel.Length > 0 Then
                 ChannelAddItem.Enabled = True
-                DeleteAllListMenu.Enabled = True
+                OrdineAlfabeticoToolStripMenuItem.Enabled = True
                 ChannelAddItem.Text = UiStrings.DELLIST & StringResolver.GetString(2131704981) & _selectedChannel
                 ChannelAddItem.ToolTipText = UiStrings.DELLISTTOOLTIP
-                DeleteAllListMenu.Text = UiStrings.DELLISTALL & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
-                DeleteAllListMenu.ToolTipText = UiStrings.DELLISTALLTOOLTIP
+                OrdineAlfabeticoToolStripMenuItem.Text = UiStrings.DELLISTALL & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
+                OrdineAlfabeticoToolStripMenuItem.ToolTipText = UiStrings.DELLISTALLTOOLTIP
             Else
                 ChannelAddItem.Text = UiStrings.DELLIST
-                DeleteAllListMenu.Text = UiStrings.DELLISTALL
+                OrdineAlfabeticoToolStripMenuItem.Text = UiStrings.DELLISTALL
                 ChannelAddItem.Enabled = False
-                DeleteAllListMenu.Enabled = False
+                OrdineAlfabeticoToolStripMenuItem.Enabled = False
             End If
 
             MoveUpMenuItem.Text = UiStrings.OPENFOLDER
@@ -137,7 +137,7 @@ ERR_H:
         End If
     End Sub
 
-    Private Sub RemoveChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub RemoveChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChannelAddItem.Click
         On Error GoTo ERR_H
         _selectedChannel = ListBoxChannels.Text
         If _selectedChannel.Length = 0 Then
@@ -179,7 +179,7 @@ ERR_H:
 
     End Sub
 
-    Private Sub ShowChannelSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ShowChannelSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OrdineAlfabeticoToolStripMenuItem.Click
         On Error GoTo ERR_H
         If NativeMethods.SelectedChannel.Length = 0 Then
             Exit Sub
@@ -188,11 +188,11 @@ ERR_H:
         key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
         ' The stored value for the channel is loaded before the dialog opens, so the dialog
         ' can read it from SelectedChannelQuality. A missing key ends the sub silently.
-        NativeMethods.SelectedChannelQuality = key.GetValue(NativeMethods.SelectedChannel)
+        NativeMethods.SelectedChannelURL = key.GetValue(NativeMethods.SelectedChannel)
         key.Close()
         ChangeMainFormTopMost()
 
-        MyProviders.Forms.Set_URL_Mediaplay.ShowDialog()
+        My.Forms.EditChannelForm.ShowDialog()
 
         Exit Sub
 
@@ -230,7 +230,7 @@ ERR_H:
         With NativeMethods.Display
             ' The distance of the splitter from 90 is doubled. X = 110 and X = 70 both give
             ' 40, because of Abs.
-            .ListBoxPercent = CUInt(Math.Abs(SplitterBar.Location.X - 90) * 2)
+            .ListBoxPercent = CUInt(Math.Abs(PictureBoxPause.Location.X - 90) * 2)
         End With
 
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704973))
@@ -543,7 +543,7 @@ ERR_H:
 
     End Sub
 
-    Private Sub ApplyWindowLayout(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ApplyWindowLayout(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HeartbeatTimer.Tick
         HeartbeatTimer.Enabled = False
 
         ' The form is hidden while its bounds change and shown again afterwards.
@@ -558,7 +558,7 @@ ERR_H:
     Private Sub OnRecFileSizeTick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerRecFileSize.Tick
         ' The size is shown only once the recording file exists.
         If Dir(NativeMethods.RecFileName, FileAttribute.Normal) <> String.Empty Then
-            LabelStatusBar.Text = FormatFileSize(NativeMethods.RecFileName)
+            LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.RecFileName)
         End If
 
     End Sub
@@ -571,11 +571,11 @@ ERR_H:
         Return Int(FileLen(filename) / 1024) + 1 & StringResolver.GetString(2131703978)
     End Function
 
-    Private Sub UpdateFileSizeLabel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        LabelStatusBar.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
+    Private Sub UpdateFileSizeLabel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBoxFile.SelectedIndexChanged
+        LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
     End Sub
 
-    Private Sub PlaySelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub PlaySelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBoxFile.DoubleClick
         On Error Resume Next
         If ListBoxFile.Items.Count = 0 Then
             Exit Sub
@@ -597,7 +597,7 @@ ERR_H:
         ' If the camera preview is showing, it is stopped and the player is shown in its place
         ' before playing.
         If PictureBoxCam.Visible = True Then
-            EncoderState.CamEncoder.Stop()
+            EncoderState.WmeCam.Stop()
 
             LogMenuItem.Checked = False
             PictureBoxCam.Visible = False
@@ -609,10 +609,10 @@ ERR_H:
         ' timer skips paths that exist on disk.
         NativeMethods.PlayFile = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName
         ToPlay(NativeMethods.PlayFile)           '将正要播放的通道参数设为File名
-        LabelStatusBar.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
+        LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
     End Sub
 
-    Private Sub ShowFileInfo(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ShowFileInfo(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FullscreenMenuItem.Click
         If ListBoxFile.FileName.Length = 0 Then
             Exit Sub
         End If
@@ -621,7 +621,7 @@ ERR_H:
             Exit Sub
         Else
             ChangeMainFormTopMost()
-            MyProviders.Forms.FileRename.ShowDialog()
+            My.Forms.FileRename.ShowDialog()
         End If
     End Sub
 
@@ -643,7 +643,7 @@ ERR_H:
         Return True
     End Function
 
-    Private Sub DeleteSelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub DeleteSelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripMenuItemFromMe.Click
         Dim tmp_index As Integer
         If ListBoxFile.FileName.Length = 0 Then     '未选定文件，即->文件个数为0，或未选中可删除的文件，直接退出
             Exit Sub
@@ -684,23 +684,23 @@ ERR_H:
 
     End Sub
 
-    Private Sub ShowEncoderSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ShowEncoderSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextOpenDefEventLogToolStripMenuItem.Click
         If ListBoxFile.FileName.Length = 0 Then
             Exit Sub
         End If
         ChangeMainFormTopMost()
-        MyProviders.Forms.FileProperty.ShowDialog()
+        My.Forms.AverageSplitForm.ShowDialog()
     End Sub
 
-    Private Sub ShowProfileSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ShowProfileSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextOpenDefEventLogFolderToolStripMenuItem.Click
         If ListBoxFile.FileName.Length = 0 Then
             Exit Sub
         End If
         ChangeMainFormTopMost()
-        MyProviders.Forms.FileSaveAs.ShowDialog()
+        My.Forms.GetPartOfForm.ShowDialog()
     End Sub
 
-    Private Sub OpenFileInExplorer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OpenFileInExplorer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ScreenshotMenuItem.Click
         ' With no file selected, the recording folder is opened. Otherwise a different command
         ' is run with the file's full path.
         If ListBoxFile.FileName.Length = 0 Then '未选则默认路径
@@ -710,7 +710,7 @@ ERR_H:
         End If
     End Sub
 
-    Private Sub ChooseSaveFolder(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub ChooseSaveFolder(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextMenuItem_Refresh.Click
         Dim fbd As New System.Windows.Forms.FolderBrowserDialog()
         fbd.SelectedPath = NativeMethods.Display.RecordFolder
         If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then

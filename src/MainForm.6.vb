@@ -8,7 +8,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
     ' MINE GLOBALS
 
-    Private Sub ToggleRecording2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToggleRecording2(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRequestTorrent_esci.Click
         Dim heightSav As Integer
         Dim widthSav As Integer
         ' The camera path runs only when the player is hidden and the camera preview is shown;
@@ -17,16 +17,16 @@ Partial Public Class MainForm
             ' A source value of 0 counts as no device selected. The user may then open the help
             ' link.
             If EncoderState.CamVideoSourceValue = 0 Then
-                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.Lang.CaptionError, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
+                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
             Else
                 ' This button text means no recording is running, so a click starts one.
-                If ButtonEasyCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If btnRequestTorrent_esci.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
                     StartNewRecording()
                 Else
                     ' Otherwise the camera encoder is stopped, prepared again and restarted. As in
                     ' StartNewRecording, the preview is attached after Start.
                     EncoderState.WmeCam.Stop()
-                    EncoderState.PrepareEncoder(9998)
+                    EncoderState.UpdateCapturePreview(9998)
                     EncoderState.WmeCam.Start()
                     '---
                     EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, PictureBoxCam.Handle.ToInt32())
@@ -36,17 +36,17 @@ Partial Public Class MainForm
             End If
         Else
             If EncoderState.PBarVideoSourceValue = 0 Then
-                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.Lang.CaptionError, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
+                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
             Else
                 ' With no file, or nothing playing, or no known source size, there is nothing to
                 ' size from and the click does nothing.
-                If NativeMethods.Files.Length = 0 Then Exit Sub
+                If NativeMethods.PlayFile.Length = 0 Then Exit Sub
                 If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsUndefined Then Exit Sub
                 If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsStopped Then Exit Sub
                 If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsReady Then Exit Sub
                 If MediaPlayer.currentMedia.imageSourceHeight <= 0 Or MediaPlayer.currentMedia.imageSourceWidth <= 0 Then Exit Sub
                 ' -------------- GET AND SET WIDTH ETC -----------------------
-                If ButtonEasyCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If btnRequestTorrent_esci.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
                     ' Returns a maximized form to normal state at the same size and pins it at 0,0
                     ' before NudgeWindowUntilReady shifts Top and Left.
                     If Me.WindowState = FormWindowState.Maximized Then
@@ -62,7 +62,7 @@ Partial Public Class MainForm
                     ' the full-size case below starts from them.
                     _fileSizeMb = MediaPlayer.currentMedia.imageSourceHeight
                     _elapsedSeconds = MediaPlayer.currentMedia.imageSourceWidth
-                    Select Case EncoderState._profileInfo.VideoCapToolItemValue
+                    Select Case EncoderState._profileInfo.OutputAudioFormat
                         Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                             ' Half size: 1280x720 gives 640x360. CInt rounds half to even, so a
                             ' 641-pixel width gives 320.
@@ -128,7 +128,7 @@ Partial Public Class MainForm
                     ' encoder stops.
                     ApplyIdleState(2)
                     TimerRecFileSize.Enabled = False
-                    EncoderState.WmeCamFile.Stop()
+                    EncoderState.Encoder3.Stop()
                     StatusTimer.Enabled = False
                     StopProcess()
                 End If
@@ -146,17 +146,17 @@ Partial Public Class MainForm
         Dim fileName As String
         Dim yearText As String = ZeroPad(CStr(Year(Now)), 2)
         monthText = ZeroPad(CStr(Month(Now)), 2)
-        dayText = ZeroPad(CStr(Day(Now)), 2)
+        dayText = ZeroPad(CStr(DateAndTime.Day(Now)), 2)
         hourText = ZeroPad(CStr(Hour(Now)), 2)
         minuteText = ZeroPad(CStr(Minute(Now)), 2)
         secondText = ZeroPad(CStr(Second(Now)), 2)
         ' Names only go down to the second, so two starts within the same second produce the same
         ' path.
         fileName = yearText & monthText & dayText & hourText & minuteText & secondText & StringResolver.GetString(2131689747)
-        NativeMethods.RecordFilePath = NativeMethods.Paths.RecordFolder & StringResolver.GetString(2131697972) & fileName
+        NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & fileName
         ' The local file name is set before the encoder is stopped and started again below.
-        EncoderState.EncoderFile = EncoderState.WmeCam.File
-        EncoderState.EncoderFile.LocalFileName = NativeMethods.RecordFilePath
+        EncoderState.OutputFile4 = EncoderState.WmeCam.File
+        EncoderState.OutputFile4.LocalFileName = NativeMethods.RecFileName
         EncoderState.WmeCam.Stop()
         EncoderState.WmeCam.Start()
         EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, PictureBoxCam.Handle.ToInt32())
@@ -165,15 +165,15 @@ Partial Public Class MainForm
         ' Blocks here until the encoder has created the new file, pumping window messages so the
         ' form stays responsive. The list refresh below needs the file to exist before it can be
         ' selected.
-        While Not File.Exists(EncoderState.EncoderFile.LocalFileName)
+        While Not File.Exists(EncoderState.OutputFile4.LocalFileName)
             Application.DoEvents()
         End While
-        RecordingsFileList.Refresh()
+        ListBoxFile.Refresh()
         ' Selects each entry in turn and stops at the new file. If none matches, the last entry
         ' stays selected; with an empty list nothing is selected.
-        For index = 0 To RecordingsFileList.Items.Count - 1
-            RecordingsFileList.SelectedIndex = index
-            If RecordingsFileList.FileName = fileName Then Exit For
+        For index = 0 To ListBoxFile.Items.Count - 1
+            ListBoxFile.SelectedIndex = index
+            If ListBoxFile.FileName = fileName Then Exit For
         Next
     End Sub
 
@@ -207,7 +207,7 @@ Partial Public Class MainForm
                 End If
                 ApplyTimerAction(StringResolver.GetString(2131693310), _currentUrl)
                 ' Shows 0 to 20, because the count goes back to 0 at each direction flip.
-                ButtonEasyCamWait.Text = CStr(waitCount)
+                lblFTPstato.Text = CStr(waitCount)
             Else
                 Exit Do
             End If
@@ -229,8 +229,8 @@ Partial Public Class MainForm
                 End Select
             Case StringResolver.GetString(2131693289)
                 ' Both counters step together on each tick.
-                NativeMethods.CamRecorded.Value = NativeMethods.CamRecorded.Value + 1
-                NativeMethods.CamRecorded.TickCount = CUInt(NativeMethods.CamRecorded.TickCount + 1)
+                NativeMethods.Timing.Left = NativeMethods.Timing.Left + 1
+                NativeMethods.Timing.Width = CUInt(NativeMethods.Timing.Width + 1)
         End Select
     End Sub
 End Class

@@ -49,30 +49,30 @@ Partial Public Class MainForm
          V_y -= 1
       End If
 
-      EncoderState.VideoSource.CroppingBottomMargin = H_y
-      EncoderState.VideoSource.CroppingTopMargin = H_i
-      EncoderState.VideoSource.CroppingLeftMargin = V_i
-      EncoderState.VideoSource.CroppingRightMargin = V_y
+      EncoderState.VideoSource3.CroppingBottomMargin = H_y
+      EncoderState.VideoSource3.CroppingTopMargin = H_i
+      EncoderState.VideoSource3.CroppingLeftMargin = V_i
+      EncoderState.VideoSource3.CroppingRightMargin = V_y
 
-      EncoderState.OutputFile = EncoderState.Encoder.File
+      EncoderState.OutputFile = EncoderState.Encoder3.File
 
       Dim yy, MM, dd, HH, mi, ss As String
       yy = ZeroPad(Year(Now), 2)
       MM = ZeroPad(Month(Now), 2)
-      dd = ZeroPad(Day(Now), 2)
+      dd = ZeroPad(DateAndTime.Day(Now), 2)
       HH = ZeroPad(Hour(Now), 2)
       mi = ZeroPad(Minute(Now), 2)
       ss = ZeroPad(Second(Now), 2)
 
       Dim endfix As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
-      NativeMethods.REC_WMEncoderFileName = NativeMethods.RecConfig.OutputPath & StringResolver.GetString(2131697972) & endfix
+      NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & endfix
 
-      EncoderState.OutputFile.LocalFileName = NativeMethods.REC_WMEncoderFileName
+      EncoderState.OutputFile.LocalFileName = NativeMethods.RecFileName
 
       '开始录像
-      EncoderState.Encoder.PrepareToEncode(True)
-      EncoderState.Encoder.Start()
-      If NativeMethods.PreviewConfig.IsDisplayPreview = True Then
+      EncoderState.Encoder3.PrepareToEncode(True)
+      EncoderState.Encoder3.Start()
+      If NativeMethods.Options.DisplayInBlack = True Then
 
          Dim TT As String
          ' Each coordinate keeps only the last five characters of its prefixed text. A combined
@@ -85,9 +85,9 @@ Partial Public Class MainForm
 
          StatusTimer.Enabled = True
 
-         If System.IO.File.Exists(NativeMethods.AppConfig.MediaPlayerPath & StringResolver.GetString(2131693263)) Then
+         If System.IO.File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
             _encoderProcess = New Process()
-            _encoderProcess.StartInfo.FileName = NativeMethods.AppConfig.MediaPlayerPath & StringResolver.GetString(2131693263)
+            _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
             _encoderProcess.StartInfo.Arguments = TT
 
             StartProcess()
@@ -106,14 +106,14 @@ Partial Public Class MainForm
          System.Windows.Forms.Application.DoEvents()
       End While
 
-      RecList.Refresh()
+      ListBoxFile.Refresh()
 
       '设置选中项
-      For m As UInt16 = 0 To RecList.Items.Count - 1
-         RecList.SelectedIndex = m
+      For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
+         ListBoxFile.SelectedIndex = m
 
          ' If no entry matches, the last entry stays selected.
-         If RecList.FileName = endfix Then
+         If ListBoxFile.FileName = endfix Then
             Exit For
          End If
 
@@ -133,7 +133,7 @@ DoErr:
       ' With no capture input, the user is offered the driver download and nothing is recorded.
       If EncoderState.InputCount = 0 Then
          If MessageBox.Show(UiStrings.DriverMissingMessage, _
-          NativeMethods.AppConfig.MessageBoxTitle, _
+          NativeMethods.AppInfo.Title, _
           MessageBoxButtons.YesNo, _
           MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
             System.Diagnostics.Process.Start(UiStrings.DriverDownloadUrl)
@@ -142,19 +142,19 @@ DoErr:
       End If
 
       ' The position is copied before the selection form is closed.
-      NativeMethods.RecView.Top = MyProviders.Forms.SelectPlayForm.Top
-      NativeMethods.RecView.Left = MyProviders.Forms.SelectPlayForm.Left
-      NativeMethods.RecView.Height = MyProviders.Forms.SelectPlayForm.Height
-      NativeMethods.RecView.Width = MyProviders.Forms.SelectPlayForm.Width
+      NativeMethods.Timing.Top = My.Forms.RecScreenOverlayForm.Top
+      NativeMethods.Timing.Left = My.Forms.RecScreenOverlayForm.Left
+      NativeMethods.Timing.Height = My.Forms.RecScreenOverlayForm.Height
+      NativeMethods.Timing.Width = My.Forms.RecScreenOverlayForm.Width
 
-      MyProviders.Forms.SelectPlayForm.Close()
+      My.Forms.RecScreenOverlayForm.Close()
       Dim R As Long
       Dim StartingTime As UInt32
       StartingTime = 0
 Starting:
       R = 0
 
-      R = StartRec_AS(NativeMethods.RecView.Top, NativeMethods.RecView.Left, NativeMethods.RecView.Height, NativeMethods.RecView.Width)
+      R = StartRec_AS(NativeMethods.Timing.Top, NativeMethods.Timing.Left, NativeMethods.Timing.Height, NativeMethods.Timing.Width)
       If R = 0 Then
          Return
       End If
@@ -166,7 +166,7 @@ GOER:
       ApplyTimerAction(StringResolver.GetString(2131693289), String.Empty)
 
       ' Shows the retry count before this retry, so the first failure shows 0.
-      RetryCountBox.Text = StartingTime
+      lblFTPstato.Text = StartingTime
       StartingTime += 1
 
       GoTo Starting

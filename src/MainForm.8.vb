@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
         ' Full-screen mode ignores the passed rectangle and uses the primary screen's bounds,
         ' which also drive the cropping margins below.
-        If NativeMethods.FullScreen Then
+        If NativeMethods.DesignationArea Then
             RecScreenOverlayFormTop = 0
             RecScreenOverlayFormLeft = 0
             RecScreenOverlayFormHeight = Screen.PrimaryScreen.Bounds.Height
@@ -25,7 +25,7 @@ Partial Public Class MainForm
         ' The output video size depends on the profile's mode name. Each Case lists several names
         ' that share one size. If no name matches, the size fields keep the values from the
         ' previous call, or 0 on the first call.
-        Dim RecFileSize_AS As String = EncoderState._profileInfo.ModeName
+        Dim RecFileSize_AS As String = EncoderState._profileInfo.File
         Select Case RecFileSize_AS
             Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                 ' A 1000 x 600 region gives 500 x 300. CInt rounds halves to even, so a width of
@@ -80,10 +80,10 @@ Partial Public Class MainForm
         ' Each margin is the distance from a screen edge to the region plus a per-edge adjustment.
         ' On a 1080-high screen, a region at top 100 with height 500 leaves a bottom margin of
         ' 1080 - 100 - 500 = 480 before adjustment.
-        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenRecTopAdd
-        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenRecBottomAdd
-        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenRecLeftAdd
-        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenRecRightAdd
+        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenTop1
+        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenHeight1
+        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenLeft1
+        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenWidth1
         ' A region that reaches past a screen edge would give a negative margin, so margins are
         ' clamped to zero.
         If RecPixelLeftTop_AS < 0 Then RecPixelLeftTop_AS = 0
@@ -108,48 +108,48 @@ Partial Public Class MainForm
         Dim YearNow_AS As String, MonNow_AS As String, DayNow_AS As String, HourNow_As As String, MinuteNow_AS As String, SecondNow_AS As String
         YearNow_AS = ZeroPad(CStr(Year(Now)), 2)
         MonNow_AS = ZeroPad(CStr(Month(Now)), 2)
-        DayNow_AS = ZeroPad(CStr(Day(Now)), 2)
+        DayNow_AS = ZeroPad(CStr(DateAndTime.Day(Now)), 2)
         HourNow_As = ZeroPad(CStr(Hour(Now)), 2)
         MinuteNow_AS = ZeroPad(CStr(Minute(Now)), 2)
         SecondNow_AS = ZeroPad(CStr(Second(Now)), 2)
         Dim RecFileNameAS As String = YearNow_AS & MonNow_AS & DayNow_AS & HourNow_As & MinuteNow_AS & SecondNow_AS & StringResolver.GetString(2131689747) 'For the file rec.name.
         ' The full path is kept in gFullDefaultRecPath because playback below reads it after
         ' recording starts.
-        NativeMethods.gFullDefaultRecPath = NativeMethods.Setting.RecPath & StringResolver.GetString(2131697972) & RecFileNameAS
+        NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & RecFileNameAS
         ' The output file is set before PrepareToEncode so that the prepared session writes to it.
-        EncoderState.EncoderFile.LocalFileName = NativeMethods.gFullDefaultRecPath
+        EncoderState.EncoderFile.LocalFileName = NativeMethods.RecFileName
         EncoderState.Encoder.PrepareToEncode(True)
         EncoderState.Encoder.Start()
 
         ' The recording state is applied only after Start has returned without error.
         ApplyRecordingState(3)
 
-        NativeMethods.RecScreenOverlayFormLeftMinusDelta = RecScreenOverlayFormLeft - 10
-        NativeMethods.RecScreenOverlayFormRightPlusDelta = NativeMethods.RecScreenOverlayFormLeftMinusDelta + RecScreenOverlayFormWidth + 10
+        NativeMethods.MIDLE_responLeft = RecScreenOverlayFormLeft - 10
+        NativeMethods.MIDLE_responRight = NativeMethods.MIDLE_responLeft + RecScreenOverlayFormWidth + 10
         ' The centre lines are the middle of the region. A left edge of 100 with width 800 gives a
         ' vertical line at x = 500.
-        NativeMethods.RecScreenOverlayFormLeftPlusHorLine = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
+        NativeMethods.MIDLE_responXAxis = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
 
-        NativeMethods.RecScreenOverlayFormTopMinusDelta = RecScreenOverlayFormTop - 10
-        NativeMethods.RecScreenOverlayFormBottomPlusDelta = NativeMethods.RecScreenOverlayFormTopMinusDelta + RecScreenOverlayFormHeight + 10
-        NativeMethods.RecScreenOverlayFormTopPlusVerLine = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
+        NativeMethods.MIDLE_responUp = RecScreenOverlayFormTop - 10
+        NativeMethods.MIDLE_responDown = NativeMethods.MIDLE_responUp + RecScreenOverlayFormHeight + 10
+        NativeMethods.MIDLE_responYAxis = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
 
-        If NativeMethods.LayoutSetting.ExtendedLogging Then
+        If NativeMethods.Options.DisplayInBlack Then
             Dim DelimCoords As String
             ' Each coordinate is joined to a prefix and cut to its last five characters, so every
             ' field has the same width. Substring throws if the joined text is shorter than five
             ' characters.
             DelimCoords = StringResolver.GetString(2131693280) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormLeftMinusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormLeftMinusDelta)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormTopMinusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormTopMinusDelta)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormRightPlusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormRightPlusDelta)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormBottomPlusDelta)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.RecScreenOverlayFormBottomPlusDelta)).Length - 5, 5)
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responLeft)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responLeft)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Length - 5, 5)
             StatusTimer.Enabled = True
             ' The helper program is started only when it exists in the installation directory. It
             ' receives the coordinate string as its arguments.
-            If File.Exists(NativeMethods.AppInfo.InstallationDirectory & StringResolver.GetString(2131693263)) Then
+            If File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
                 _encoderProcess = New Process
-                _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.InstallationDirectory & StringResolver.GetString(2131693263)
+                _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
                 _encoderProcess.StartInfo.Arguments = DelimCoords
                 StartProcess()
             End If
@@ -157,19 +157,19 @@ Partial Public Class MainForm
 
         MediaPlayer.close()
 
-        If HideMenuItem.Checked Then ToPlay(NativeMethods.gFullDefaultRecPath)
+        If HideMenuItem.Checked Then ToPlay(NativeMethods.RecFileName)
         ' Start does not guarantee the file exists yet. This loop keeps the UI responsive and
         ' returns only once the file appears.
         Do Until (File.Exists(EncoderState.EncoderFile.LocalFileName))
             Application.DoEvents()
         Loop
-        RecordingsFileList.Refresh()
+        ListBoxFile.Refresh()
         Dim IAS As UShort
         ' Items are selected one at a time until the new file's name matches. If none matches, the
         ' last item stays selected.
-        For IAS = 0 To RecordingsFileList.Items.Count - 1
-            CType(RecordingsFileList, System.Windows.Forms.ListBox).SelectedIndex = IAS
-            If RecordingsFileList.FileName = RecFileNameAS Then Exit For
+        For IAS = 0 To ListBoxFile.Items.Count - 1
+            CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS
+            If ListBoxFile.FileName = RecFileNameAS Then Exit For
         Next IAS
         ' The file-size timer starts only after the file exists.
         TimerRecFileSize.Enabled = True
@@ -181,20 +181,20 @@ MainErrHandle:
         Exit Function
     End Function
 
-    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripButtonPausePlay.Click
         ' Errors are ignored so that the remaining stop steps still run after one of them fails.
         On Error Resume Next
         ' The button text decides which branch runs: the preview branch or the recording branch.
-        If ButtonPreviewPauseAndResume.Text = UiStrings.StartPreviewText Then
+        If ToolStripButtonPausePlay.Text = UiStrings.StartPreviewText Then
             PictureBoxCam.Visible = False
             LogMenuItem.Checked = False
-            NativeMethods.Setting.PreviewCam = False
+            NativeMethods.Display.AutoRecord = False
             Me.MediaPlayer.Visible = True
             ' Stop is called only when the preview encoder is not already stopped.
-            If EncoderState.PreviewEncoder.RunState <> WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then
-                EncoderState.PreviewEncoder.Stop()
+            If EncoderState.WmeCam.RunState <> WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then
+                EncoderState.WmeCam.Stop()
             End If
-            My.Forms.PreviewForm.Show()
+            My.Forms.RecScreenOverlayForm.Show()
         Else
             ' The encoder is stopped before the status timer and the helper process.
             EncoderState.Encoder.Stop()
@@ -209,17 +209,17 @@ MainErrHandle:
     ''' by Ofset - 1. When unchecked, both are restored. With an Ofset of 200, the form changes by
     ''' 199 and the panel switches between 1 and 200.
     ''' </summary>
-    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExportMenuItem.Click
         If ExportMenuItem.Checked Then
             ExportMenuItem.Checked = False
-            NativeMethods.LayoutSetting.ExportVisible = False
+            NativeMethods.Options.SaveLogin = False
             Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            ExportColumnPanel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            TabControlRlated.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
             ExportMenuItem.Checked = True
-            NativeMethods.LayoutSetting.ExportVisible = True
+            NativeMethods.Options.SaveLogin = True
             Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
-            ExportColumnPanel.Width = 1
+            TabControlRlated.Width = 1
         End If
         UpdateLayoutFlags()
         LayoutControls()
@@ -228,17 +228,17 @@ MainErrHandle:
     ''' <summary>
     ''' Same toggle as the export column, applied to the import column.
     ''' </summary>
-    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImportMenuItem.Click
         If ImportMenuItem.Checked Then
             Me.ImportMenuItem.Checked = False
-            NativeMethods.LayoutSetting.ImportVisible = False
+            NativeMethods.Options.AutoPlay = False
             Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            ImportColumnPanel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            PanelPlayVideo.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
             Me.ImportMenuItem.Checked = True
-            NativeMethods.LayoutSetting.ImportVisible = True
+            NativeMethods.Options.AutoPlay = True
             Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
-            ImportColumnPanel.Width = 1
+            PanelPlayVideo.Width = 1
         End If
         UpdateLayoutFlags()
         LayoutControls()
@@ -270,68 +270,68 @@ MainErrHandle:
         End If
     End Sub
 
-    Private Sub OnExitClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnExitClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AboutMenuItem.Click
         ExitTheApp()
     End Sub
 
-    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SettingsMenuItem.Click
 
         ChangeMainFormTopMost()
 
-        My.Forms.OptionsForm.ShowDialog()
+        My.Forms.AudioDeviceForm.ShowDialog()
 
     End Sub
 
-    Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs)
+    Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
         Dim objOpenDialog As New System.Windows.Forms.OpenFileDialog()
 
-        objOpenDialog.InitialDirectory = NativeMethods.Setting.OpenInitialDirectoryName
+        objOpenDialog.InitialDirectory = NativeMethods.Display.MovieFolder
         objOpenDialog.Title = UiStrings.OpenTitle
 
         objOpenDialog.Filter = UiStrings.FilesFilter
 
         If objOpenDialog.ShowDialog() = DialogResult.OK Then
             ' A fixed substring is removed from the chosen path, and the result is trimmed.
-            NativeMethods.RecFile = Trim(Replace(objOpenDialog.FileName, StringResolver.GetString(2131693176), ""))
+            NativeMethods.PlayFile = Trim(Replace(objOpenDialog.FileName, StringResolver.GetString(2131693176), ""))
             ' Dir returns an empty string when no file matches. Folders skip this check.
-            If Not NativeMethods.IsFolder(NativeMethods.RecFile) AndAlso Dir(Trim(NativeMethods.RecFile)) = "" Then
-                MessageBox.Show(UiStrings.FileNotFound & StringResolver.GetString(2131693168) & Trim(NativeMethods.RecFile), NativeMethods.AppInfo.Title)
+            If Not NativeMethods.IsFolder(NativeMethods.PlayFile) AndAlso Dir(Trim(NativeMethods.PlayFile)) = "" Then
+                MessageBox.Show(UiStrings.FileNotFound & StringResolver.GetString(2131693168) & Trim(NativeMethods.PlayFile), NativeMethods.AppInfo.Title)
                 Exit Sub
             End If
             ' The chosen file's directory becomes the starting folder for the next Open dialog.
-            NativeMethods.Setting.OpenInitialDirectoryName = My.Computer.FileSystem.GetFileInfo(objOpenDialog.FileName).DirectoryName
-            NativeMethods.RecFile = Trim(NativeMethods.RecFile)
+            NativeMethods.Display.MovieFolder = My.Computer.FileSystem.GetFileInfo(objOpenDialog.FileName).DirectoryName
+            NativeMethods.PlayFile = Trim(NativeMethods.PlayFile)
 
-            ToPlay(NativeMethods.RecFile)
+            ToPlay(NativeMethods.PlayFile)
 
         End If
     End Sub
 
 #Region "SelectingWindowText"
-    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NotifyMenuItem.Click
         ChangeMainFormTopMost()
-        My.Forms.SettingsForm.ShowDialog()
+        My.Forms.HowToWork.ShowDialog()
     End Sub
 
 
-    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HelpMenuItem.Click
         ChangeMainFormTopMost()
-        UiStrings.ActionOnSelection = StringResolver.GetString(2131693163)
-        My.Forms.HelpForm.ShowDialog()
+        UiStrings.gl = StringResolver.GetString(2131693163)
+        My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
 
-    Private Sub OnWebsiteClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnWebsiteClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PasteMenuItem.Click
         System.Diagnostics.Process.Start(UiStrings.WebsiteAddress)
     End Sub
 
 
     Private Sub OnAboutBoxClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         ChangeMainFormTopMost()
-        My.Forms.AboutBox.ShowDialog()
+        My.Forms.AboutForm.ShowDialog()
     End Sub
 
-    Private Sub OnSupportClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub OnSupportClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CopyMenuItem.Click
         System.Diagnostics.Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131693147))
     End Sub
 #End Region

@@ -37,12 +37,12 @@ Partial Public Class MainForm
     Friend WithEvents m_M As System.Windows.Forms.MenuStrip
     Friend WithEvents m_M_File As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_Open As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents VarieApriCartellaRegistrazioni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_M_Options As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_TopMost As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_HideRecFiles As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_HideChannels As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_AutoReconnect As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AdvancedMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_M_AutoPlayLastChannel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_RestrictMouseAreaOnScreen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_RecordingMute As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_LivePlaybackRecScreen As System.Windows.Forms.ToolStripMenuItem
@@ -61,7 +61,7 @@ Partial Public Class MainForm
     Friend WithEvents m_ListBoxChannels As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents m_ListBoxChannels_Add As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_Delete As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OrdineAlfabeticoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_ListBoxChannels_Edit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_ImportChannels As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_ExportChannels As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_SearchMoreChannel As System.Windows.Forms.ToolStripMenuItem
@@ -75,39 +75,39 @@ Partial Public Class MainForm
     Friend WithEvents TimerLoadMainFormState As System.Windows.Forms.Timer
     Friend WithEvents m_RecFileList_Rename As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_RecFileList_OpenFolder As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItemFromMe As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents ContextMenuItem_OpenURL As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ContextMenuItem_Copy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ContextMenuItem_Refresh As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents VisualLinkLabelBottomRight As System.Windows.Forms.LinkLabel
-    Friend WithEvents PictureBoxLogo As System.Windows.Forms.PictureBox
-    Friend WithEvents WebBrowserAggiorna_TV As System.Windows.Forms.WebBrowser
-    Friend WithEvents LabelDescrizioneTV As System.Windows.Forms.Label
-    Friend WithEvents Panel4 As System.Windows.Forms.Panel
-    Friend WithEvents FilesTitleLabel As System.Windows.Forms.Label
-    Friend WithEvents LabelVersioneAggiornamentoPresente As System.Windows.Forms.Label
-    Friend WithEvents lblFTPstato As System.Windows.Forms.Label
-    Friend WithEvents btnInfoMostraPanel2 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents btnImportFTPbackup As System.Windows.Forms.ToolStripButton
-    Friend WithEvents LabelVersioneAggiornamentoRecente As System.Windows.Forms.Label
-    Friend WithEvents btnInfoMostraPanel1 As System.Windows.Forms.Label
-    Friend WithEvents btnChangeAreaTV As System.Windows.Forms.Label
-    Friend WithEvents LabelVersio As System.Windows.Forms.Label
-    Friend WithEvents lblUsersOnline As System.Windows.Forms.Label
-    Friend WithEvents UsersUpDown As System.Windows.Forms.NumericUpDown
-    Friend WithEvents TimerIntervalOperazioni As System.Windows.Forms.Timer
-    Friend WithEvents btnPlayStreaming As System.Windows.Forms.ToolStripButton
-    Friend WithEvents PictureBoxPause As System.Windows.Forms.PictureBox
-    Friend WithEvents WebBrowserSitoTV As System.Windows.Forms.WebBrowser
-    Friend WithEvents PanelInputNomeUtente As System.Windows.Forms.Panel
-    Friend WithEvents btnChangeNomeUtente As System.Windows.Forms.Label
-    Friend WithEvents btnRequestTorrent_ok As System.Windows.Forms.Button
-    Friend WithEvents btnRequestTorrent_esci As System.Windows.Forms.Button
-    Friend WithEvents btnForceNewTV As System.Windows.Forms.Button
+    Friend WithEvents m_RecFileList_Delete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_RecFileList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents m_RecFileList_AverageSplit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_RecFileList_GetPartOf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_RecFileList_SelectOutFolder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PanelAds As System.Windows.Forms.Panel
+    Friend WithEvents LinkLabelNewVersion As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBoxOS As System.Windows.Forms.PictureBox
+    Friend WithEvents WebBrowserAds As System.Windows.Forms.WebBrowser
+    Friend WithEvents LabelRecFileSize As System.Windows.Forms.Label
+    Friend WithEvents PanelRecFile As System.Windows.Forms.Panel
+    Friend WithEvents LabelOutputFiles As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents ButtonMute As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ButtonStop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LabelProgressTop As System.Windows.Forms.Label
+    Friend WithEvents LabelProgressBack As System.Windows.Forms.Label
+    Friend WithEvents LabelFastForward As System.Windows.Forms.Label
+    Friend WithEvents LabelFastReverse As System.Windows.Forms.Label
+    Friend WithEvents LabelPlaySpeed As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDownPlaySpeed As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TimerPlaying As System.Windows.Forms.Timer
+    Friend WithEvents ButtonPlay As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PictureBoxVolumeTop As System.Windows.Forms.PictureBox
+    Friend WithEvents WebBrowserUpdate As System.Windows.Forms.WebBrowser
+    Friend WithEvents PanelButton As System.Windows.Forms.Panel
+    Friend WithEvents LabelVolumeBack As System.Windows.Forms.Label
+    Friend WithEvents ButtonRecScreen As System.Windows.Forms.Button
+    Friend WithEvents ButtonRecTVCam As System.Windows.Forms.Button
+    Friend WithEvents ButtonRecVoice As System.Windows.Forms.Button
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-    Friend WithEvents FileListBoxLog As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents FileListBoxRecFileList As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
 
     ''' <summary>
     ''' A single Random is kept for the form's lifetime. On .NET Framework, Random instances created

@@ -22,23 +22,24 @@ Module UiStrings
     ''' and reassigning one leaves the others unchanged.
     ''' </summary>
     Public Text2 As String = StringResolver.GetString(2131694691)
-    Public Text3 As String = StringResolver.GetString(2131694654)
-    Public Text4 As String = StringResolver.GetString(2131694654)
-    Public Text5 As String = StringResolver.GetString(2131694639)
-    Public Text6 As String = StringResolver.GetString(2131694639)
-    Public Text7 As String = StringResolver.GetString(2131692939)
-    Public Text8 As String = StringResolver.GetString(2131694601)
-    Public Text9 As String = StringResolver.GetString(2131694601)
-    Public Text10 As String = StringResolver.GetString(2131694601)
+    Public ProductName As String = StringResolver.GetString(2131694654)
+    Public ShortName As String = StringResolver.GetString(2131694654)
+    Public EditionA As String = StringResolver.GetString(2131694639)
+    Public EditionB As String = StringResolver.GetString(2131694639)
+    Public Description As String = StringResolver.GetString(2131692939)
+    Public Copyright As String = StringResolver.GetString(2131694601)
+    Public HomeSite As String = StringResolver.GetString(2131694601)
+    Public WebsiteAddress As String = StringResolver.GetString(2131694601)
+    Public URL As String = StringResolver.GetString(2131694601)
     Public Text11 As String = StringResolver.GetString(2131695066)
     Public Text12 As String = StringResolver.GetString(2131694998)
     ''' <summary>
     ''' Flag1 starts True. A Boolean field with no initializer, like those in NativeMethods, starts
     ''' False.
     ''' </summary>
-    Public Flag1 As Boolean = True
-    Public Text13 As String = StringResolver.GetString(2131694910)
-    Public Text14 As String = StringResolver.GetString(2131694910)
+    Public UseAutoConnectLive As Boolean = True
+    Public BuyPageUrl As String = StringResolver.GetString(2131694910)
+    Public DownloadPageUrl As String = StringResolver.GetString(2131694910)
     Public Text15 As String = StringResolver.GetString(2131694331)
     Public Text16 As String = StringResolver.GetString(2131694280)
     Public Text17 As String = StringResolver.GetString(2131694239)
@@ -46,41 +47,41 @@ Module UiStrings
     Public Text19 As String = StringResolver.GetString(2131694129)
     Public Text20 As String = StringResolver.GetString(2131694528)
     Public Text21 As String = StringResolver.GetString(2131694527)
-    Public Text22 As String = StringResolver.GetString(2131694504)
-    Public Text23 As String = StringResolver.GetString(2131694501)
-    Public Text24 As String = StringResolver.GetString(2131693923)
-    Public Text25 As String = StringResolver.GetString(2131693908)
-    Public Text26 As String = StringResolver.GetString(2131693893)
-    Public Text27 As String = StringResolver.GetString(2131693872)
-    Public Text28 As String = StringResolver.GetString(2131693861)
-    Public Text29 As String = StringResolver.GetString(2131693826)
-    Public Text30 As String = StringResolver.GetString(2131697407)
-    Public Text31 As String = StringResolver.GetString(2131697388)
-    Public Text32 As String = StringResolver.GetString(2131697373)
-    Public Text33 As String = StringResolver.GetString(2131697344)
-    Public Text34 As String = StringResolver.GetString(2131697329)
-    Public Text35 As String = StringResolver.GetString(2131697326)
-    Public Text36 As String = StringResolver.GetString(2131697297)
-    Public Text37 As String = StringResolver.GetString(2131697284)
-    Public Text38 As String = StringResolver.GetString(2131697271)
-    Public Text39 As String = StringResolver.GetString(2131697248)
-    Public Text40 As String = StringResolver.GetString(2131697233)
-    Public Text41 As String = StringResolver.GetString(2131697222)
-    Public Text42 As String = StringResolver.GetString(2131697199)
-    Public Text43 As String = StringResolver.GetString(2131697170)
-    Public Text44 As String = StringResolver.GetString(2131697653)
-    Public Text45 As String = StringResolver.GetString(2131697608)
-    Public Text46 As String = StringResolver.GetString(2131697593)
-    Public Text47 As String = StringResolver.GetString(2131697578)
-    Public Text48 As String = StringResolver.GetString(2131697567)
-    Public Text49 As String = StringResolver.GetString(2131697548)
-    Public Text50 As String = StringResolver.GetString(2131697548)
-    Public Text51 As String = StringResolver.GetString(2131697529)
-    Public Text52 As String = StringResolver.GetString(2131697526)
-    Public Text53 As String = StringResolver.GetString(2131697509)
-    Public Text54 As String = StringResolver.GetString(2131697502)
-    Public Text55 As String = StringResolver.GetString(2131697475)
-    Public Text56 As String = StringResolver.GetString(2131697460)
+    Public ToolsMenuText As String = StringResolver.GetString(2131694504)
+    Public OpenMenuText As String = StringResolver.GetString(2131694501)
+    Public FolderMenuText As String = StringResolver.GetString(2131693923)
+    Public bi As String = StringResolver.GetString(2131693908)
+    Public bj As String = StringResolver.GetString(2131693893)
+    Public bk As String = StringResolver.GetString(2131693872)
+    Public LogMenuText As String = StringResolver.GetString(2131693861)
+    Public AboutMenuText As String = StringResolver.GetString(2131693826)
+    Public PauseMenuText As String = StringResolver.GetString(2131697407)
+    Public SettingsMenuText As String = StringResolver.GetString(2131697388)
+    Public RecordMenuText As String = StringResolver.GetString(2131697373)
+    Public ViewMenuText As String = StringResolver.GetString(2131697344)
+    Public HelpMenuText As String = StringResolver.GetString(2131697329)
+    Public ExitMenuText As String = StringResolver.GetString(2131697326)
+    Public StopMenuText As String = StringResolver.GetString(2131697297)
+    Public StartMenuText As String = StringResolver.GetString(2131697284)
+    Public PlaylistMenuText As String = StringResolver.GetString(2131697271)
+    Public ClearMenuText As String = StringResolver.GetString(2131697248)
+    Public ExportMenuText As String = StringResolver.GetString(2131697233)
+    Public ImportMenuText As String = StringResolver.GetString(2131697222)
+    Public UpdateMenuText As String = StringResolver.GetString(2131697199)
+    Public AutoPlayMenuText As String = StringResolver.GetString(2131697170)
+    Public ThemeMenuText As String = StringResolver.GetString(2131697653)
+    Public FilterMenuText As String = StringResolver.GetString(2131697608)
+    Public HideMenuText As String = StringResolver.GetString(2131697593)
+    Public ShowMenuText As String = StringResolver.GetString(2131697578)
+    Public MinimizeMenuText As String = StringResolver.GetString(2131697567)
+    Public SoundMenuText As String = StringResolver.GetString(2131697548)
+    Public NotifyMenuText As String = StringResolver.GetString(2131697548)
+    Public SearchMenuText As String = StringResolver.GetString(2131697529)
+    Public CopyMenuText As String = StringResolver.GetString(2131697526)
+    Public PasteMenuText As String = StringResolver.GetString(2131697509)
+    Public DeleteMenuText As String = StringResolver.GetString(2131697502)
+    Public CaptureMenuText As String = StringResolver.GetString(2131697475)
+    Public RecordingLabelText As String = StringResolver.GetString(2131697460)
     Public Text57 As String = StringResolver.GetString(2131694504)
     Public Text58 As String = StringResolver.GetString(2131697433)
     Public Text59 As String = StringResolver.GetString(2131694654)
@@ -88,7 +89,7 @@ Module UiStrings
     Public Text61 As String = StringResolver.GetString(2131696887)
     Public Text62 As String = StringResolver.GetString(2131696858)
     Public Text63 As String = StringResolver.GetString(2131696845)
-    Public Text64 As String = StringResolver.GetString(2131696828)
+    Public cv As String = StringResolver.GetString(2131696828)
     Public Text65 As String = StringResolver.GetString(2131696803)
     Public Text66 As String = StringResolver.GetString(2131696770)
     Public Text67 As String = StringResolver.GetString(2131696759)
@@ -97,31 +98,31 @@ Module UiStrings
     ''' Integer throws OverflowException; for example, CShort(40000) fails. Each pair is a separate
     ''' public field, so changing one size does not affect any other pair.
     ''' </summary>
-    Public Width1 As Short = 27
-    Public Height1 As Short = 20
-    Public Width2 As Short = 32
-    Public Height2 As Short = 20
-    Public Text68 As String = StringResolver.GetString(2131696726)
+    Public cz As Short = 27
+    Public da As Short = 20
+    Public db As Short = 32
+    Public dc As Short = 20
+    Public dd As String = StringResolver.GetString(2131696726)
     Public Text69 As String = StringResolver.GetString(2131696693)
-    Public Text70 As String = StringResolver.GetString(2131696656)
+    Public df As String = StringResolver.GetString(2131696656)
     Public Text71 As String = StringResolver.GetString(2131696645)
-    Public Width3 As Short = 16
-    Public Height3 As Short = 20
-    Public Width4 As Short = 43
-    Public Height4 As Short = 20
+    Public dh As Short = 16
+    Public di As Short = 20
+    Public dj As Short = 43
+    Public dk As Short = 20
     ''' <summary>
     ''' Text72 is declared Object even though it holds a String. Under Option Strict On, callers
     ''' must convert it, for example with CStr, before passing it where a String is expected. Under
     ''' Option Strict Off, operations on it bind late.
     ''' </summary>
-    Public Text72 As Object = StringResolver.GetString(2131697114)
+    Public TimeNowEnd As Object = StringResolver.GetString(2131697114)
     Public Text73 As String = StringResolver.GetString(2131697103)
     Public Text74 As String = StringResolver.GetString(2131697072)
     Public Text75 As String = StringResolver.GetString(2131697061)
-    Public Width5 As Short = 33
-    Public Height5 As Short = 20
-    Public Width6 As Short = 33
-    Public Height6 As Short = 20
+    Public TimeNowEndX As Short = 33
+    Public TimeNowEndY As Short = 20
+    Public TimeNowStartX As Short = 33
+    Public TimeNowStartY As Short = 20
     Public Text76 As String = StringResolver.GetString(2131697032)
     Public Text77 As String = StringResolver.GetString(2131696995)
     Public Text78 As String = StringResolver.GetString(2131696976)
@@ -136,71 +137,133 @@ Module UiStrings
     Public Text87 As String = StringResolver.GetString(2131696285)
     Public Text88 As String = StringResolver.GetString(2131696244)
     Public Text89 As String = StringResolver.GetString(2131696177)
-    Public Text90 As String = StringResolver.GetString(2131696160)
-    Public Text91 As String = StringResolver.GetString(2131696151)
-    Public Text92 As String = StringResolver.GetString(2131696130)
+    Public eh As String = StringResolver.GetString(2131696160)
+    Public ei As String = StringResolver.GetString(2131696151)
+    Public ej As String = StringResolver.GetString(2131696130)
     ''' <summary>
     ''' Space(30) appends thirty spaces after the looked-up text, so a 12-character result becomes
     ''' 42 characters. Trimming the value removes that padding.
     ''' </summary>
-    Public Text93 As String = StringResolver.GetString(2131696631) & Space(30)
+    Public ek As String = StringResolver.GetString(2131696631) & Space(30)
     Public Text94 As String = StringResolver.GetString(2131696953)
-    Public Text95 As String = StringResolver.GetString(2131696946)
+    Public em As String = StringResolver.GetString(2131696946)
     ''' <summary>
     ''' This field gets the same thirty-space padding as Text93. For example, a 20-character result
     ''' becomes 50 characters.
     ''' </summary>
-    Public Text96 As String = StringResolver.GetString(2131696598) & Space(30)
+    Public en As String = StringResolver.GetString(2131696598) & Space(30)
     Public Text97 As String = StringResolver.GetString(2131696565)
-    Public Text98 As String = StringResolver.GetString(2131696546)
-    Public Text99 As String = StringResolver.GetString(2131696535)
-    Public Text100 As String = StringResolver.GetString(2131696516)
-    Public Text101 As String = StringResolver.GetString(2131696489)
-    Public Text102 As String = StringResolver.GetString(2131696489)
-    Public Text103 As String = StringResolver.GetString(2131696476)
+    Public ep As String = StringResolver.GetString(2131696546)
+    Public eq As String = StringResolver.GetString(2131696535)
+    Public er As String = StringResolver.GetString(2131696516)
+    Public es As String = StringResolver.GetString(2131696489)
+    Public et As String = StringResolver.GetString(2131696489)
+    Public eu As String = StringResolver.GetString(2131696476)
     Public Text104 As String = StringResolver.GetString(2131696449)
     Public Text105 As String = StringResolver.GetString(2131696440)
     Public Text106 As String = StringResolver.GetString(2131696437)
-    Public Text107 As String = StringResolver.GetString(2131696430)
-    Public Text108 As String = StringResolver.GetString(2131696411)
-    Public Text109 As String = StringResolver.GetString(2131696404)
+    Public ey As String = StringResolver.GetString(2131696430)
+    Public ez As String = StringResolver.GetString(2131696411)
+    Public fa As String = StringResolver.GetString(2131696404)
     Public Text110 As String = StringResolver.GetString(2131696385)
     Public Text111 As String = StringResolver.GetString(2131695866)
     Public Text112 As String = StringResolver.GetString(2131695866)
     Public Text113 As String = StringResolver.GetString(2131695851)
     Public Text114 As String = StringResolver.GetString(2131695844)
     Public Text115 As String = StringResolver.GetString(2131695825)
-    Public Text116 As String = StringResolver.GetString(2131695808)
-    Public Text117 As String = StringResolver.GetString(2131697373)
-    Public Text118 As String = StringResolver.GetString(2131695779)
-    Public Text119 As String = StringResolver.GetString(2131695748)
-    Public Text120 As String = StringResolver.GetString(2131695721)
-    Public Width7 As Short = 32
-    Public Height7 As Short = 20
-    Public Text121 As String = StringResolver.GetString(2131695664)
-    Public Text122 As String = StringResolver.GetString(2131695653)
-    Public Width8 As Short = 32
-    Public Height8 As Short = 20
-    Public Text123 As String = StringResolver.GetString(2131695636)
-    Public Text124 As String = StringResolver.GetString(2131696121)
-    Public Width9 As Short = 32
-    Public Height9 As Short = 20
-    Public Text125 As String = StringResolver.GetString(2131697388)
-    Public Text126 As String = StringResolver.GetString(2131695779)
-    Public Text127 As String = StringResolver.GetString(2131695748)
-    Public Text128 As String = StringResolver.GetString(2131695721)
-    Public Width10 As Short = 32
-    Public Height10 As Short = 20
-    Public Text129 As String = StringResolver.GetString(2131695664)
-    Public Text130 As String = StringResolver.GetString(2131695653)
-    Public Width11 As Short = 32
-    Public Height11 As Short = 20
-    Public Text131 As String = StringResolver.GetString(2131695636)
-    Public Text132 As String = StringResolver.GetString(2131696121)
-    Public Width12 As Short = 32
-    Public Height12 As Short = 20
+    Public ChannelDownTip As String = String.Empty
+    Public ChannelUpTip As String = String.Empty
+    Public MuteTip As String = String.Empty
+    Public VolumeUpTip As String = String.Empty
+    Public VolumeDownTip As String = String.Empty
+    Public VolumeIconTip As String = String.Empty
+    Public VolumeSliderTip As String = String.Empty
+    Public ChannelListTip As String = String.Empty
+    Public FileListTip As String = String.Empty
+    Public NowPlayingText As String = String.Empty
+    Public NowPlayingTip As String = String.Empty
+    Public NOTREGMSG1 As String = String.Empty
+    Public RECVALUE As String = String.Empty
+    Public SETALL As String = String.Empty
+    Public SETALLTOOLTIP As String = String.Empty
+    Public DELLIST As String = String.Empty
+    Public DELLISTTOOLTIP As String = String.Empty
+    Public DELLISTALL As String = String.Empty
+    Public DELLISTALLTOOLTIP As String = String.Empty
+    Public OPENFOLDER As String = String.Empty
+    Public FULLSCREENMENU As String = String.Empty
+    Public HELPMENU As String = String.Empty
+    Public REALYDELETESTR1 As String = String.Empty
+    Public REALYDELETESTR2 As String = String.Empty
+    Public REMIND3 As String = String.Empty
+    Public REMIND1 As String = String.Empty
+    Public MsgE003String As String = String.Empty
+    Public mePBarFormHelpLnkLblHyperlink As String = String.Empty
+    Public PBarButtonEasyCamWaitTextNo As String = String.Empty
+    Public DriverMissingMessage As String = String.Empty
+    Public DriverDownloadUrl As String = String.Empty
+    Public StartPreviewText As String = String.Empty
+    Public OpenTitle As String = String.Empty
+    Public FilesFilter As String = String.Empty
+    Public FileNotFound As String = String.Empty
+    Public UnmuteTip As String = Space(1)
+    Public UpdateCheckUrl As String = String.Empty
+    Public TextFilesFilter As String = String.Empty
+    Public OnlyTextFileMessage As String = String.Empty
+    Public VoiceRecStartText As String = String.Empty
+    Public VoiceRecStartTip As String = String.Empty
+    Public VoiceRecStartTextEng As String = String.Empty
+    Public VoiceRecStartTipEng As String = String.Empty
+    Public SourceLabel As String = String.Empty
+    Public OutputLabel As String = String.Empty
+    Public HotKeyLabel As String = String.Empty
+    Public StopRecText As String = String.Empty
+    Public StopRecTip As String = String.Empty
+    Public StopRecTextEng As String = String.Empty
+    Public StopRecTipEng As String = String.Empty
+    Public RecordTypeLabel As String = String.Empty
+    Public VoiceTypeName As String = String.Empty
+    Public ScreenRecStartText As String = String.Empty
+    Public ScreenRecStartTip As String = String.Empty
+    Public ScreenRecStartTextEng As String = String.Empty
+    Public ScreenRecStartTipEng As String = String.Empty
+    Public ScreenTypeName As String = String.Empty
+    Public NoscriptUrl As String = String.Empty
+    Public TrialLimitMessage As String = String.Empty
+    Public cameraDeviceMessage02 As String = StringResolver.GetString(2131695808)
+    Public cameraDeviceTitle00 As String = StringResolver.GetString(2131697373)
+    Public cameraDeviceMessage00 As String = StringResolver.GetString(2131695779)
+    Public cameraDeviceButton00 As String = StringResolver.GetString(2131695748)
+    Public cameraDeviceToolTip00 As String = StringResolver.GetString(2131695721)
+    Public cameraDeviceLineX00 As Short = 32
+    Public cameraDeviceLineY00 As Short = 20
+    Public cameraDeviceButton01 As String = StringResolver.GetString(2131695664)
+    Public cameraDeviceToolTip01 As String = StringResolver.GetString(2131695653)
+    Public cameraDeviceLineX01 As Short = 32
+    Public cameraDeviceLineY01 As Short = 20
+    Public cameraDeviceButton02 As String = StringResolver.GetString(2131695636)
+    Public cameraDeviceToolTip02 As String = StringResolver.GetString(2131696121)
+    Public cameraDeviceLineX02 As Short = 32
+    Public cameraDeviceLineY02 As Short = 20
+    Public Text1560 As String = StringResolver.GetString(2131697388)
+    Public Msg1560 As String = StringResolver.GetString(2131695779)
+    Public Msg1561 As String = StringResolver.GetString(2131695748)
+    Public Msg1562 As String = StringResolver.GetString(2131695721)
+    Public Bok_x As Short = 32
+    Public Bok_y As Short = 20
+    Public Msg1563 As String = StringResolver.GetString(2131695664)
+    Public Msg1564 As String = StringResolver.GetString(2131695653)
+    Public Bcl_x As Short = 32
+    Public Bcl_y As Short = 20
+    Public Msg1565 As String = StringResolver.GetString(2131695636)
+    Public Msg1566 As String = StringResolver.GetString(2131696121)
+    Public Bap_x As Short = 32
+    Public Bap_y As Short = 20
+    Public Msg1329 As String = String.Empty
+    Public Msg1289 As String = String.Empty
+    Public Msg1286 As String = String.Empty
     Public Text133 As String = StringResolver.GetString(2131696114)
-    Public Text134 As String = StringResolver.GetString(2131696089)
+    Public gl As String = StringResolver.GetString(2131696089)
     Public Text135 As String = StringResolver.GetString(2131696078)
     Public Text136 As String = StringResolver.GetString(2131696055)
     Public Text137 As String = StringResolver.GetString(2131696016)
@@ -216,40 +279,40 @@ Module UiStrings
     Public Text143 As String = StringResolver.GetString(2131696121)
     Public Width15 As Short = 32
     Public Height15 As Short = 20
-    Public Text144 As String = StringResolver.GetString(2131695956)
+    Public RecScreenMessage As String = StringResolver.GetString(2131695956)
     Public Text145 As String = StringResolver.GetString(2131695927)
-    Public Text146 As String = StringResolver.GetString(2131715720)
-    Public Text147 As String = StringResolver.GetString(2131715631)
-    Public Text148 As String = StringResolver.GetString(2131715600)
-    Public Width16 As Short = 23
-    Public Height16 As Short = 18
-    Public Text149 As String = StringResolver.GetString(2131695664)
-    Public Text150 As String = StringResolver.GetString(2131716095)
-    Public Width17 As Short = 23
-    Public Height17 As Short = 18
-    Public Text151 As String = StringResolver.GetString(2131716076)
-    Public Text152 As String = StringResolver.GetString(2131716071)
-    Public Text153 As String = StringResolver.GetString(2131716062)
-    Public Text154 As String = StringResolver.GetString(2131716041)
-    Public Text155 As String = StringResolver.GetString(2131693923)
-    Public Text156 As String = StringResolver.GetString(2131716032)
-    Public Text157 As String = StringResolver.GetString(2131694504)
-    Public Text158 As String = StringResolver.GetString(2131695748)
+    Public OverlayToolTip As String = StringResolver.GetString(2131715720)
+    Public StartText As String = StringResolver.GetString(2131715631)
+    Public StartToolTip As String = StringResolver.GetString(2131715600)
+    Public RecButtonX1 As Short = 23
+    Public RecButtonY1 As Short = 18
+    Public CancelText As String = StringResolver.GetString(2131695664)
+    Public CancelToolTip As String = StringResolver.GetString(2131716095)
+    Public CancelButtonX1 As Short = 23
+    Public CancelButtonY1 As Short = 18
+    Public TopText As String = StringResolver.GetString(2131716076)
+    Public HeightText As String = StringResolver.GetString(2131716071)
+    Public LeftText As String = StringResolver.GetString(2131716062)
+    Public WidthText As String = StringResolver.GetString(2131716041)
+    Public OpenURLForm_TitleLable As String = StringResolver.GetString(2131693923)
+    Public OpenURLForm_PleaseLable As String = StringResolver.GetString(2131716032)
+    Public OpenURLForm_OpenLable As String = StringResolver.GetString(2131694504)
+    Public OpenURLForm_OkButton As String = StringResolver.GetString(2131695748)
     ''' <summary>
     ''' Text159 starts as String.Empty, not a lookup result. Unlike Text1, it is never Nothing at
     ''' startup, so .Length returns 0 instead of throwing.
     ''' </summary>
-    Public Text159 As String = String.Empty
-    Public Width18 As Short = 32
-    Public Height18 As Short = 20
-    Public Text160 As String = StringResolver.GetString(2131695664)
-    Public Text161 As String = String.Empty
-    Public Width19 As Short = 33
-    Public Height19 As Short = 20
-    Public Text162 As String = StringResolver.GetString(2131715957)
-    Public Text163 As String = String.Empty
-    Public Width20 As Short = 33
-    Public Height20 As Short = 20
+    Public OpenURLForm_OkButtonTTip As String = String.Empty
+    Public ButtonOK_x As Short = 32
+    Public ButtonOK_y As Short = 20
+    Public OpenURLForm_CancelButton As String = StringResolver.GetString(2131695664)
+    Public OpenURLForm_CancelButtonTTip As String = String.Empty
+    Public ButtonCancel_x As Short = 33
+    Public ButtonCancel_y As Short = 20
+    Public OpenURLForm_BrowseButton As String = StringResolver.GetString(2131715957)
+    Public OpenURLForm_BrowseButtonTTip As String = String.Empty
+    Public ButtonBrowse_x As Short = 33
+    Public ButtonBrowse_y As Short = 20
     Public Text164 As String = StringResolver.GetString(2131715942)
     Public Text165 As String = StringResolver.GetString(2131695748)
     Public Text166 As String = StringResolver.GetString(2131715913)
@@ -263,45 +326,45 @@ Module UiStrings
     Public Text170 As String = StringResolver.GetString(2131696121)
     Public Width23 As Short = 43
     Public Height23 As Short = 20
-    Public Text171 As String = StringResolver.GetString(2131715910)
-    Public Text172 As String = StringResolver.GetString(2131715881)
-    Public Text173 As String = StringResolver.GetString(2131697502)
-    Public Text174 As String = StringResolver.GetString(2131694654)
-    Public Text175 As String = StringResolver.GetString(2131715864)
-    Public Text176 As String = StringResolver.GetString(2131715849)
-    Public Text177 As String = StringResolver.GetString(2131715298)
-    Public Text178 As String = StringResolver.GetString(2131715281)
-    Public Text179 As String = StringResolver.GetString(2131715248)
-    Public Text180 As String = StringResolver.GetString(2131715247)
-    Public Text181 As String = StringResolver.GetString(2131715212)
-    Public Text182 As String = StringResolver.GetString(2131715195)
-    Public Text183 As String = StringResolver.GetString(2131715174)
-    Public Text184 As String = StringResolver.GetString(2131695653)
-    Public Width24 As Short = 32
-    Public Height24 As Short = 20
-    Public Text185 As String = StringResolver.GetString(2131696995)
-    Public Text186 As String = StringResolver.GetString(2131715147)
-    Public Text187 As String = StringResolver.GetString(2131715132)
-    Public Width25 As Short = 33
-    Public Height25 As Short = 20
-    Public Text188 As String = StringResolver.GetString(2131695664)
-    Public Text189 As String = StringResolver.GetString(2131695653)
-    Public Width26 As Short = 33
-    Public Height26 As Short = 20
-    Public Text190 As String = StringResolver.GetString(2131695636)
-    Public Text191 As String = StringResolver.GetString(2131696121)
-    Public Width27 As Short = 33
-    Public Height27 As Short = 20
-    Public Text192 As String = StringResolver.GetString(2131715103)
-    Public Text193 As String = String.Empty
-    Public Text194 As String = StringResolver.GetString(2131715074)
-    Public Text195 As String = String.Empty
-    Public Text196 As String = StringResolver.GetString(2131715561)
-    Public Text197 As String = StringResolver.GetString(2131715558)
-    Public Text198 As String = StringResolver.GetString(2131715543)
-    Public Text199 As String = StringResolver.GetString(2131715514)
-    Public Text200 As String = StringResolver.GetString(2131715489)
-    Public Text201 As String = StringResolver.GetString(2131715478)
+    Public ip As String = StringResolver.GetString(2131715910)
+    Public iq As String = StringResolver.GetString(2131715881)
+    Public iz As String = StringResolver.GetString(2131697502)
+    Public ja As String = StringResolver.GetString(2131694654)
+    Public jb As String = StringResolver.GetString(2131715864)
+    Public jc As String = StringResolver.GetString(2131715849)
+    Public jd As String = StringResolver.GetString(2131715298)
+    Public je As String = StringResolver.GetString(2131715281)
+    Public jf As String = StringResolver.GetString(2131715248)
+    Public jg As String = StringResolver.GetString(2131715247)
+    Public jh As String = StringResolver.GetString(2131715212)
+    Public ji As String = StringResolver.GetString(2131715195)
+    Public jj As String = StringResolver.GetString(2131715174)
+    Public jk As String = StringResolver.GetString(2131695653)
+    Public jl As Short = 32
+    Public jm As Short = 20
+    Public sSysWideHotFormText As String = StringResolver.GetString(2131696995)
+    Public sSysWideHotOkText As String = StringResolver.GetString(2131715147)
+    Public sSysWideHotOkTip As String = StringResolver.GetString(2131715132)
+    Public intButtonOKStart As Short = 33
+    Public intButtonOKBackgroundLineTop As Short = 20
+    Public sSysWideHotCloseText As String = StringResolver.GetString(2131695664)
+    Public sSysWideHotCloseTip As String = StringResolver.GetString(2131695653)
+    Public intButtonCloseStart As Short = 33
+    Public intButtonCloseBackgroundLineTop As Short = 20
+    Public sSysWideHotApplyText As String = StringResolver.GetString(2131695636)
+    Public sSysWideHotApplyTip As String = StringResolver.GetString(2131696121)
+    Public intButtonApplyStart As Short = 33
+    Public intButtonApplyBackgroundLineTop As Short = 20
+    Public sSysWideHotRecVoiceText As String = StringResolver.GetString(2131715103)
+    Public sSysWideHotRecVoiceKeyText As String = String.Empty
+    Public sSysWideHotRecScreenText As String = StringResolver.GetString(2131715074)
+    Public sSysWideHotRecScreenKeyText As String = String.Empty
+    Public sSysWideHotRecScreenMessage As String = StringResolver.GetString(2131715561)
+    Public sSysWideHotModifiersText As String = StringResolver.GetString(2131715558)
+    Public sSysWideHotMessageText As String = StringResolver.GetString(2131715543)
+    Public sSysWideHotRecScreenMessageEnd As String = StringResolver.GetString(2131715514)
+    Public sSysWideHotRecVoiceMessage As String = StringResolver.GetString(2131715489)
+    Public sSysWideHotRecVoiceMessageEnd As String = StringResolver.GetString(2131715478)
     Public Text202 As String = StringResolver.GetString(2131715147)
     Public Text203 As String = StringResolver.GetString(2131715463)
     Public Width28 As Short = 33
@@ -322,124 +385,125 @@ Module UiStrings
     Public Text213 As String = StringResolver.GetString(2131715558)
     Public Text214 As String = StringResolver.GetString(2131715428)
     Public Text215 As String = StringResolver.GetString(2131715514)
-    Public Text216 As String = StringResolver.GetString(2131697548)
-    Public Text217 As String = StringResolver.GetString(2131715405)
-    Public Text218 As String = StringResolver.GetString(2131715364)
-    Public Text219 As String = StringResolver.GetString(2131715345)
+    Public strConHowToWorkWindowTitel As String = StringResolver.GetString(2131697548)
+    Public strConHowToWorkYouTubeTitle As String = StringResolver.GetString(2131715405)
+    Public strConHowToWorkYouTube01 As String = StringResolver.GetString(2131715364)
+    Public strConHowToWorkYouTubeButton As String = StringResolver.GetString(2131715345)
     ''' <summary>
     ''' The LayoutValue fields are plain Integers with no range check. The pair 30 and 120 appears
     ''' twice, at LayoutValue1/2 and LayoutValue5/6, as independent fields.
     ''' </summary>
-    Public LayoutValue1 As Integer = 30
-    Public Text220 As String = StringResolver.GetString(2131715330)
-    Public LayoutValue2 As Integer = 120
-    Public Text221 As String = StringResolver.GetString(2131714805)
-    Public Text222 As String = StringResolver.GetString(2131714776)
-    Public Text223 As String = StringResolver.GetString(2131714731)
-    Public LayoutValue3 As Integer = 260
-    Public Text224 As String = StringResolver.GetString(2131715330)
-    Public LayoutValue4 As Integer = 370
-    Public Text225 As String = StringResolver.GetString(2131714708)
-    Public Text226 As String = StringResolver.GetString(2131715364)
-    Public Text227 As String = StringResolver.GetString(2131714695)
-    Public LayoutValue5 As Integer = 30
-    Public Text228 As String = StringResolver.GetString(2131714678)
-    Public LayoutValue6 As Integer = 120
-    Public Text229 As String = StringResolver.GetString(2131714649)
-    Public Text230 As String = StringResolver.GetString(2131714638)
-    Public Text231 As String = StringResolver.GetString(2131714731)
-    Public LayoutValue7 As Integer = 142
-    Public Text232 As String = StringResolver.GetString(2131715330)
-    Public LayoutValue8 As Integer = 254
-    Public Text233 As String = StringResolver.GetString(2131714607)
-    Public Text234 As String = StringResolver.GetString(2131714574)
-    Public Text235 As String = StringResolver.GetString(2131715033)
-    Public Text236 As String = StringResolver.GetString(2131697578)
-    Public Text237 As String = StringResolver.GetString(2131715008)
-    Public Text238 As String = StringResolver.GetString(2131714987)
+    Public intConHowToWorkYouTubeButtonLeft As Integer = 30
+    Public strConHowToWorkYouTube02 As String = StringResolver.GetString(2131715330)
+    Public intConHowToWorkYouTube02Left As Integer = 120
+    Public strConHowToWorkTVTitle As String = StringResolver.GetString(2131714805)
+    Public strConHowToWorkTV01 As String = StringResolver.GetString(2131714776)
+    Public strConHowToWorkTVButton As String = StringResolver.GetString(2131714731)
+    Public intConHowToWorkTVButtonLeft As Integer = 260
+    Public strConHowToWorkTV02 As String = StringResolver.GetString(2131715330)
+    Public intConHowToWorkTV02Left As Integer = 370
+    Public strConHowToWorkVoiceTitle As String = StringResolver.GetString(2131714708)
+    Public strConHowToWorkVoice01 As String = StringResolver.GetString(2131715364)
+    Public strConHowToWorkVoiceButton As String = StringResolver.GetString(2131714695)
+    Public intConHowToWorkVoiceButtonLeft As Integer = 30
+    Public strConHowToWorkVoice02 As String = StringResolver.GetString(2131714678)
+    Public intConHowToWorkVoice02Left As Integer = 120
+    Public strConHowToWorkCamVideoTitle As String = StringResolver.GetString(2131714649)
+    Public strConHowToWorkCamVideo01 As String = StringResolver.GetString(2131714638)
+    Public strConHowToWorkCamVideoButton As String = StringResolver.GetString(2131714731)
+    Public intConHowToWorkCamVideoButtonLeft As Integer = 142
+    Public strConHowToWorkCamVideo02 As String = StringResolver.GetString(2131715330)
+    Public intConHowToWorkCamVideo02Left As Integer = 254
+    Public strConHowToWorkWhyBlackScreen As String = StringResolver.GetString(2131714607)
+    Public strConHowToWorkNoSound As String = StringResolver.GetString(2131714574)
+    Public strConHowToWorkLinkLabelWhyBlackScreen As String = StringResolver.GetString(2131715033)
+    Public FormEditChannelText As String = StringResolver.GetString(2131697578)
+    Public FormEditChannelErrortextxEmpty As String = StringResolver.GetString(2131715008)
+    Public FormEditChannelErrortextURLEmpty As String = StringResolver.GetString(2131714987)
     Public Text239 As String = StringResolver.GetString(2131714980)
     Public Text240 As String = StringResolver.GetString(2131714987)
-    Public Text241 As String = StringResolver.GetString(2131715147)
-    Public Text242 As String = StringResolver.GetString(2131714945)
-    Public Width31 As Short = 33
-    Public Height31 As Short = 20
-    Public Text243 As String = StringResolver.GetString(2131714922)
-    Public Text244 As String = StringResolver.GetString(2131714895)
-    Public Text245 As String = StringResolver.GetString(2131714276)
-    Public Text246 As String = StringResolver.GetString(2131714247)
-    Public Text247 As String = StringResolver.GetString(2131714120)
-    Public Text248 As String = StringResolver.GetString(2131714105)
-    Public Text249 As String = StringResolver.GetString(2131695664)
-    Public Text250 As String = StringResolver.GetString(2131695653)
-    Public Width32 As Short = 33
-    Public Height32 As Short = 20
-    Public Text251 As String = StringResolver.GetString(2131695636)
-    Public Text252 As String = StringResolver.GetString(2131696121)
-    Public Width33 As Short = 32
-    Public Height33 As Short = 20
-    Public Text253 As String = StringResolver.GetString(2131697567)
-    Public Text254 As String = StringResolver.GetString(2131714084)
-    Public Text255 As String = StringResolver.GetString(2131714079)
-    Public Text256 As String = StringResolver.GetString(2131714056)
-    Public Text257 As String = StringResolver.GetString(2131714053)
-    Public Text258 As String = StringResolver.GetString(2131714556)
-    Public Text259 As String = StringResolver.GetString(2131715147)
-    Public Text260 As String = StringResolver.GetString(2131714945)
-    Public Width34 As Short = 32
-    Public Height34 As Short = 20
-    Public Text261 As String = StringResolver.GetString(2131695664)
-    Public Text262 As String = StringResolver.GetString(2131695653)
-    Public Width35 As Short = 32
-    Public Height35 As Short = 20
-    Public Text263 As String = StringResolver.GetString(2131695636)
-    Public Text264 As String = StringResolver.GetString(2131696121)
-    Public Width36 As Short = 32
-    Public Height36 As Short = 20
-    Public Text265 As String = StringResolver.GetString(2131696546)
-    Public Text266 As String = StringResolver.GetString(2131714527)
-    Public Text267 As String = StringResolver.GetString(2131714510)
-    Public Text268 As String = StringResolver.GetString(2131714079)
-    Public Text269 As String = StringResolver.GetString(2131714056)
-    Public Text270 As String = StringResolver.GetString(2131714053)
-    Public Text271 As String = StringResolver.GetString(2131714483)
-    Public Text272 As String = StringResolver.GetString(2131696440)
-    Public Text273 As String = StringResolver.GetString(2131714476)
-    Public Text274 As String = StringResolver.GetString(2131714461)
-    Public Text275 As String = StringResolver.GetString(2131714454)
-    Public Text276 As String = StringResolver.GetString(2131714427)
-    Public Width37 As Short = 33
-    Public Height37 As Short = 19
-    Public Text277 As String = StringResolver.GetString(2131696770)
-    Public Text278 As String = StringResolver.GetString(2131714408)
-    Public Width38 As Short = 33
-    Public Height38 As Short = 20
-    Public Text279 As String = StringResolver.GetString(2131695664)
-    Public Text280 As String = StringResolver.GetString(2131695653)
-    Public Width39 As Short = 33
-    Public Height39 As Short = 20
-    Public Text281 As String = StringResolver.GetString(2131696535)
-    Public Text282 As String = StringResolver.GetString(2131714527)
-    Public Text283 As String = StringResolver.GetString(2131714510)
-    Public Text284 As String = StringResolver.GetString(2131714079)
-    Public Text285 As String = StringResolver.GetString(2131714056)
-    Public Text286 As String = StringResolver.GetString(2131714053)
-    Public Text287 As String = StringResolver.GetString(2131714393)
-    Public Text288 As String = StringResolver.GetString(2131714390)
-    Public Text289 As String = StringResolver.GetString(2131696440)
-    Public Text290 As String = StringResolver.GetString(2131714476)
-    Public Text291 As String = StringResolver.GetString(2131714461)
-    Public Text292 As String = StringResolver.GetString(2131714454)
-    Public Text293 As String = StringResolver.GetString(2131714427)
-    Public Width40 As Short = 33
-    Public Height40 As Short = 19
-    Public Text294 As String = StringResolver.GetString(2131696770)
-    Public Text295 As String = StringResolver.GetString(2131714408)
-    Public Width41 As Short = 33
-    Public Height41 As Short = 20
-    Public Text296 As String = StringResolver.GetString(2131695664)
-    Public Text297 As String = StringResolver.GetString(2131695653)
-    Public Width42 As Short = 33
-    Public Height42 As Short = 20
+    Public FormEditChannelTextOK As String = StringResolver.GetString(2131715147)
+    Public FormEditChannelTextTooltipOK As String = StringResolver.GetString(2131714945)
+    Public ButtonSaveHotkeyX As Short = 33
+    Public ButtonSaveHotkeyY As Short = 20
+    Public RadioChannelText As String = StringResolver.GetString(2131714922)
+    Public RadioChannelTooltip As String = StringResolver.GetString(2131714895)
+    Public TVChannelText As String = StringResolver.GetString(2131714276)
+    Public TVChannelTooltip As String = StringResolver.GetString(2131714247)
+    Public LabelChannelNameText As String = StringResolver.GetString(2131714120)
+    Public LabelChannelURLText As String = StringResolver.GetString(2131714105)
+    Public FormEditChannelTextCancel As String = StringResolver.GetString(2131695664)
+    Public FormEditChannelTextTooltipCancel As String = StringResolver.GetString(2131695653)
+    Public ButtonCloseHotkeyX As Short = 33
+    Public ButtonCloseHotkeyY As Short = 20
+    Public FormEditChannelTextApply As String = StringResolver.GetString(2131695636)
+    Public FormEditChannelTextTooltipApply As String = StringResolver.GetString(2131696121)
+    Public ButtonApplyHotkeyX As Short = 32
+    Public ButtonApplyHotkeyY As Short = 20
+    Public RecordTimeLengthFormText As String = StringResolver.GetString(2131697567)
+    Public RecordTimeLengthDayText As String = StringResolver.GetString(2131714084)
+    Public RecordTimeLengthHourText As String = StringResolver.GetString(2131714079)
+    Public RecordTimeLengthMinuteText As String = StringResolver.GetString(2131714056)
+    Public RecordTimeLengthSecondText As String = StringResolver.GetString(2131714053)
+    Public RecordTimeLengthNoticeText As String = StringResolver.GetString(2131714556)
+    Public RecordTimeLengthOkText As String = StringResolver.GetString(2131715147)
+    Public RecordTimeLengthOkToolTip As String = StringResolver.GetString(2131714945)
+    Public RecordTimeLengthOkLineX As Short = 32
+    Public RecordTimeLengthOkLineY As Short = 20
+    Public RecordTimeLengthCloseText As String = StringResolver.GetString(2131695664)
+    Public RecordTimeLengthCloseToolTip As String = StringResolver.GetString(2131695653)
+    Public RecordTimeLengthCloseLineX As Short = 32
+    Public RecordTimeLengthCloseLineY As Short = 20
+    Public RecordTimeLengthApplyText As String = StringResolver.GetString(2131695636)
+    Public RecordTimeLengthApplyToolTip As String = StringResolver.GetString(2131696121)
+    Public RecordTimeLengthApplyLineX As Short = 32
+    Public RecordTimeLengthApplyLineY As Short = 20
+    Public StringSplitVideoCaption As String = StringResolver.GetString(2131696546)
+    Public StringSourceFileName As String = StringResolver.GetString(2131714527)
+    Public StringOutputDir As String = StringResolver.GetString(2131714510)
+    Public StringHour As String = StringResolver.GetString(2131714079)
+    Public StringMinute As String = StringResolver.GetString(2131714056)
+    Public StringSecond As String = StringResolver.GetString(2131714053)
+    Public StringPerClip As String = StringResolver.GetString(2131714483)
+    Public StringSplitState As String = StringResolver.GetString(2131696440)
+    Public StringElapsedtime As String = StringResolver.GetString(2131714476)
+    Public StringBeginSplit As String = StringResolver.GetString(2131714461)
+    Public StringToolTip1 As String = StringResolver.GetString(2131714454)
+    Public StringSplitDoing As String = StringResolver.GetString(2131714427)
+    Public SplitUnderlineLeft As Short = 33
+    Public SplitUnderlineTop As Short = 19
+    Public StringStopSplit As String = StringResolver.GetString(2131696770)
+    Public StringToolTip4 As String = StringResolver.GetString(2131714408)
+    Public StopUnderlineLeft As Short = 33
+    Public StopUnderlineTop As Short = 20
+    Public StringClose As String = StringResolver.GetString(2131695664)
+    Public StringToolTip2 As String = StringResolver.GetString(2131695653)
+    Public CloseUnderlineLeft As Short = 33
+    Public CloseUnderlineTop As Short = 20
+    Public Textshukakiribetsu As String = StringResolver.GetString(2131696535)
+    Public Textfilename As String = StringResolver.GetString(2131714527)
+    Public Textsavefilepass As String = StringResolver.GetString(2131714510)
+    Public TextHour As String = StringResolver.GetString(2131714079)
+    Public TextMinute As String = StringResolver.GetString(2131714056)
+    Public TextSecond As String = StringResolver.GetString(2131714053)
+    Public Texthyojikaishi As String = StringResolver.GetString(2131714393)
+    Public Texthyojishuryo As String = StringResolver.GetString(2131714390)
+    Public TextProgress As String = StringResolver.GetString(2131696440)
+    Public TextFinish As String = StringResolver.GetString(2131696440)
+    Public Textkiribetsuojikan As String = StringResolver.GetString(2131714476)
+    Public TextSplit As String = StringResolver.GetString(2131714461)
+    Public Textkiribetsutooltip As String = StringResolver.GetString(2131714454)
+    Public Textkiribetsuchu As String = StringResolver.GetString(2131714427)
+    Public Textexit_lineShapelocationx As Short = 33
+    Public Textexit_lineShapelocationy As Short = 19
+    Public Texttyuusi As String = StringResolver.GetString(2131696770)
+    Public Texttyuusitooltip As String = StringResolver.GetString(2131714408)
+    Public Textexit2_lineShapelocationx As Short = 33
+    Public Textexit2_lineShapelocationy As Short = 20
+    Public Texttojiru As String = StringResolver.GetString(2131695664)
+    Public TextCloseTooltip As String = StringResolver.GetString(2131695653)
+    Public FormStatetextxNow_lineShapeEndlocationx As Short = 33
+    Public FormStatetextxNow_lineShapeEndlocationy As Short = 20
 End Module
 
 ''' <summary>
@@ -453,43 +517,43 @@ Module NativeMethods
     ''' makes a copy, and changes to r do not reach CurrentRecord until r is assigned back. Setting
     ''' a member directly, as in CurrentRecord.FirstEnabled = True, changes the field itself.
     ''' </summary>
-    Public CurrentRecord As ProcessRecord
+    Public HotKeys As ProcessRecord
     Public RecordSettings As TimeStamp
-    Public CurrentColors As ColorValues
-    Public StatusFlag1 As Boolean
-    Public StatusFlag2 As Boolean
-    Public NumberValue1 As Integer
+    Public SplitSetting As ColorValues
+    Public pu As Boolean
+    Public DesignationArea As Boolean
+    Public MediaPlayerVersion As Integer
     Public WordValue1 As UShort
-    Public TextSetting1 As String
-    Public StatusFlag3 As Boolean
-    Public StatusFlag4 As Boolean
-    Public NumberValue2 As Integer
-    Public NumberValue3 As Integer
-    Public NumberValue4 As Integer
-    Public NumberValue5 As Integer
-    Public NumberValue6 As Integer
-    Public NumberValue7 As Integer
-    Public NumberValue8 As Integer
-    Public NumberValue9 As Integer
-    Public NumberValue10 As Integer
-    Public NumberValue11 As Integer
-    Public NumberValue12 As Integer
-    Public NumberValue13 As Integer
-    Public TextSetting2 As String
-    Public StatusFlag5 As Boolean
-    Public StatusFlag6 As Boolean
+    Public RecFileName As String
+    Public RecordAllowed As Boolean
+    Public qa As Boolean
+    Public RecScreenLeft1 As Integer
+    Public RecScreenTop1 As Integer
+    Public RecScreenWidth1 As Integer
+    Public RecScreenHeight1 As Integer
+    Public RefreshCount As Integer
+    Public RefreshSecs As Integer
+    Public MIDLE_responLeft As Integer
+    Public MIDLE_responXAxis As Integer
+    Public MIDLE_responRight As Integer
+    Public MIDLE_responUp As Integer
+    Public MIDLE_responYAxis As Integer
+    Public MIDLE_responDown As Integer
+    Public SelectedChannel As String
+    Public qo As Boolean
+    Public RefreshSuccess As Boolean
     Public WordValue2 As UShort
     Public WordValue3 As UShort
-    Public TextSetting3 As String
-    Public TextSetting4 As String
-    Public NumberValue14 As Integer
-    Public TextSetting5 As String
+    Public PlayFile As String
+    Public SelectedChannelURL As String
+    Public SelectedChannelIndex As Integer
+    Public RefreshUrl As String
     Public TextSetting6 As String
-    Public StatusFlag7 As Boolean
-    Public CurrentSession As SessionDetails
-    Public CurrentDisplay As DisplayInfo
-    Public CurrentOptions As OptionFlags
-    Public CurrentDimensions As Dimensions
+    Public StartActive As Boolean
+    Public AppInfo As SessionDetails
+    Public Display As DisplayInfo
+    Public Options As OptionFlags
+    Public Timing As Dimensions
 
     ''' <summary>
     ''' RegisterHotKey returns nonzero on success. It returns zero on failure, for example when the
@@ -517,42 +581,70 @@ Module NativeMethods
     Public Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Long, ByVal bInheritHandle As Long, ByVal dwProcessId As Long) As Long
     Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Long) As Long
     ''' <summary>
+    ''' True when path names an existing folder; False for a file, a missing path or Nothing.
+    ''' </summary>
+    Public Function IsFolder(ByVal path As String) As Boolean
+        Return System.IO.Directory.Exists(path)
+    End Function
+    ''' <summary>
     ''' SetCursorPos takes screen coordinates, not coordinates relative to a form's client area.
     ''' </summary>
-    Public Declare Function SetCursorPos Lib "user32" (ByVal x As Integer, ByVal y As Integer) As Long
+    Public Function SetCursorPos(ByVal x As Integer, ByVal y As Integer) As Long
+        Cursor.Position = New Point(x, y)
+        Return 1
+    End Function
     ''' <summary>
     ''' ReleaseCapture only releases mouse capture held by a window that belongs to the calling
     ''' thread.
     ''' </summary>
-    Public Declare Function ReleaseCapture Lib "user32" () As Long
+    Public Function ReleaseCapture() As Long
+        Dim f As Form = Form.ActiveForm
+        If f IsNot Nothing Then f.Capture = False
+        Return 1
+    End Function
     ''' <summary>
     ''' SendMessageA is synchronous. It returns only after the target window procedure has handled
     ''' the message, so sending to a window whose thread is not pumping messages blocks the caller.
     ''' </summary>
-    Public Declare Function SendMessageA Lib "user32" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Long
+    Public Function SendMessageA(ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Long
+        ' WM_SYSCOMMAND with SC_MOVE + HTCAPTION: the window follows the mouse until the button is released.
+        Dim target As Control = Control.FromHandle(hwnd)
+        If wMsg <> &H112 OrElse wParam <> &HF012 OrElse target Is Nothing Then Return 0
+        Dim start As Point = Cursor.Position, origin As Point = target.Location
+        Do While Control.MouseButtons = MouseButtons.Left
+            target.Location = New Point(origin.X + Cursor.Position.X - start.X, origin.Y + Cursor.Position.Y - start.Y)
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(10)
+        Loop
+        Return 0
+    End Function
     ''' <summary>
     ''' GetSystemMetrics returns 0 for an unknown index, so a 0 result cannot be told apart from a
     ''' metric whose real value is zero.
     ''' </summary>
-    Public Declare Function GetSystemMetrics Lib "user32" (ByVal nIndex As Integer) As Integer
+    Public Function GetSystemMetrics(ByVal nIndex As Integer) As Integer
+        ' 68 and 69 (SM_CXDRAG, SM_CYDRAG) are the only metrics the code asks for.
+        If nIndex = 68 Then Return SystemInformation.DragSize.Width
+        Return SystemInformation.DragSize.Height
+    End Function
 
-    Public UnsignedValue1 As UInteger = 135UI
+    Public RecScreenOverlayFormOfset As UInteger = 135UI
 
     ''' <summary>
     ''' ProcessRecord holds two groups of fields with the same shape. Each group has a flag, a name,
     ''' a UShort number (0 to 65535), a text and an Integer. Its Strings start as Nothing.
     ''' </summary>
     Public Structure ProcessRecord
-        Public FirstEnabled As Boolean
-        Public FirstName As String
-        Public FirstNumber As UShort
-        Public FirstText As String
-        Public FirstValue As Integer
-        Public SecondEnabled As Boolean
-        Public SecondName As String
-        Public SecondNumber As UShort
-        Public SecondText As String
-        Public SecondValue As Integer
+        Public VoiceHotKeyEnabled As Boolean
+        Public VoiceMainKey As String
+        Public VoiceModifiers As UShort
+        Public VoiceOtherKey As String
+        Public VoiceAtomId As Integer
+        Public ScreenHotKeyEnabled As Boolean
+        Public ScreenMainKey As String
+        Public ScreenModifiers As UShort
+        Public ScreenOtherKey As String
+        Public ScreenAtomId As Integer
     End Structure
 
     ''' <summary>
@@ -560,11 +652,11 @@ Module NativeMethods
     ''' is stored on its own and is not computed from the parts in this structure.
     ''' </summary>
     Public Structure TimeStamp
-        Public Part1 As UShort
-        Public Part2 As UShort
-        Public Part3 As UShort
-        Public Part4 As UShort
-        Public Total As UInteger
+        Public Day As UShort
+        Public Hour As UShort
+        Public Minute As UShort
+        Public Second As UShort
+        Public FileSize As UInteger
     End Structure
 
     ''' <summary>
@@ -572,9 +664,9 @@ Module NativeMethods
     ''' Color.FromArgb throws ArgumentException.
     ''' </summary>
     Public Structure ColorValues
-        Public Red As UShort
-        Public Green As UShort
-        Public Blue As UShort
+        Public ClipHour As UShort
+        Public ClipMinute As UShort
+        Public ClipSecond As UShort
     End Structure
 
     ''' <summary>
@@ -583,16 +675,16 @@ Module NativeMethods
     ''' 200UI fails.
     ''' </summary>
     Public Structure DisplayInfo
-        Public PositionX As Integer
-        Public PositionY As Integer
+        Public Left As Integer
+        Public Top As Integer
         Public Width As UInteger
         Public Height As UInteger
-        Public IsShown As Boolean
-        Public Index As UInteger
-        Public Text1 As String
-        Public Text2 As String
-        Public Text3 As String
-        Public IsActive As Boolean
+        Public Maximized As Boolean
+        Public ListBoxPercent As UInteger
+        Public RecordFolder As String
+        Public MusicFolder As String
+        Public MovieFolder As String
+        Public AutoRecord As Boolean
     End Structure
 
     ''' <summary>
@@ -600,33 +692,33 @@ Module NativeMethods
     ''' which starts at 0.
     ''' </summary>
     Public Structure SessionDetails
-        Public Detail1 As String
-        Public Detail2 As String
-        Public Detail3 As String
-        Public Detail4 As String
-        Public Detail5 As String
-        Public Detail6 As String
-        Public Number As UInteger
-        Public Detail7 As String
-        Public Detail8 As String
-        Public Detail9 As String
-        Public Detail10 As String
-        Public Detail11 As String
+        Public Description As String
+        Public ProductName As String
+        Public Edition As String
+        Public WebSite As String
+        Public ShortTitle As String
+        Public BuildText As String
+        Public BuildNumber As UInteger
+        Public AppPath As String
+        Public DataFilePath As String
+        Public RecordFolder As String
+        Public SnapFolder As String
+        Public Title As String
     End Structure
 
     ''' <summary>
     ''' OptionFlags starts with every option False and OptionText as Nothing.
     ''' </summary>
     Public Structure OptionFlags
-        Public Option1 As Boolean
-        Public Option2 As Boolean
-        Public Option3 As Boolean
-        Public Option4 As Boolean
-        Public Option5 As Boolean
-        Public Option6 As Boolean
-        Public Option7 As Boolean
-        Public OptionText As String
-        Public Option8 As Boolean
+        Public AutoArrange As Boolean
+        Public SaveLogin As Boolean
+        Public AutoPlay As Boolean
+        Public ReadyPlay As Boolean
+        Public CloseDialog As Boolean
+        Public DisplayInBlack As Boolean
+        Public OpenWindows As Boolean
+        Public AutoReg As String
+        Public ShowDvr As Boolean
     End Structure
 
     ''' <summary>
@@ -634,8 +726,8 @@ Module NativeMethods
     ''' when Width is above 2147483647.
     ''' </summary>
     Public Structure Dimensions
-        Public X As Integer
-        Public Y As Integer
+        Public Left As Integer
+        Public Top As Integer
         Public Width As UInteger
         Public Height As UInteger
     End Structure
@@ -661,22 +753,22 @@ Module EncoderState
     Public AudioSource As WMEncoderLib.IWMEncAudioSource
     Public Profiles As WMEncoderLib.IWMEncProfileCollection
     Public Profile As WMEncoderLib.IWMEncProfile
-    Public OutputFile As WMEncoderLib.IWMEncFile
-    Public Value1 As Integer
-    Public Value2 As Integer
-    Public Encoder2 As WMEncoderLib.WMEncoder
+    Public RecFile As WMEncoderLib.IWMEncFile
+    Public RegisteredFlag As Integer
+    Public RecordIndex As Integer
+    Public Encoder As WMEncoderLib.WMEncoder
     Public SourceGroups2 As WMEncoderLib.IWMEncSourceGroupCollection
     Public SourceGroup2 As WMEncoderLib.IWMEncSourceGroup2
-    Public VideoSource2 As WMEncoderLib.IWMEncVideoSource2
+    Public VideoSource As WMEncoderLib.IWMEncVideoSource2
     Public AudioSource2 As WMEncoderLib.IWMEncAudioSource
     Public Profiles2 As WMEncoderLib.IWMEncProfileCollection
     Public Profile2 As WMEncoderLib.IWMEncProfile
     Public CustomProfile2 As WMEncoderLib.WMEncProfile2
     Public Audience2 As WMEncoderLib.IWMEncAudienceObj
-    Public OutputFile2 As WMEncoderLib.IWMEncFile
-    Public Value3 As Integer
-    Public Value4 As Integer
-    Public Encoder3 As WMEncoderLib.WMEncoder
+    Public EncoderFile As WMEncoderLib.IWMEncFile
+    Public InputCount As Integer = SourceCount(False)
+    Public StreamIndex As Integer
+    Public Encoder3 As New WMEncoderLib.WMEncoder
     Public SourceGroups3 As WMEncoderLib.IWMEncSourceGroupCollection
     Public SourceGroup3 As WMEncoderLib.IWMEncSourceGroup2
     Public VideoSource3 As WMEncoderLib.IWMEncVideoSource2
@@ -685,54 +777,131 @@ Module EncoderState
     Public Profile3 As WMEncoderLib.IWMEncProfile
     Public CustomProfile3 As WMEncoderLib.WMEncProfile2
     Public Audience3 As WMEncoderLib.IWMEncAudienceObj
-    Public OutputFile3 As WMEncoderLib.IWMEncFile
-    Public Value5 As Integer
-    Public Value6 As Integer
-    Public Encoder4 As WMEncoderLib.WMEncoder
+    Public OutputFile As WMEncoderLib.IWMEncFile
+    Public PBarVideoSourceValue As Integer = SourceCount(False)
+    Public VideoSourceIndex As Integer
+    Public WmeCam As New WMEncoderLib.WMEncoder
     Public SourceGroups4 As WMEncoderLib.IWMEncSourceGroupCollection
     Public SourceGroup4 As WMEncoderLib.IWMEncSourceGroup2
-    Public VideoSource4 As WMEncoderLib.IWMEncVideoSource2
+    Public sz As WMEncoderLib.IWMEncVideoSource2 = New WMEncoderLib.WMEncVideoSource
     Public AudioSource4 As WMEncoderLib.IWMEncAudioSource
     Public Profiles4 As WMEncoderLib.IWMEncProfileCollection
     Public Profile4 As WMEncoderLib.IWMEncProfile
     Public OutputFile4 As WMEncoderLib.IWMEncFile
-    Public Value7 As Integer
-    Public Value8 As Integer
+    Public CamVideoSourceValue As Integer = SourceCount(True)
+    Public registryInt02 As Integer
     ''' <summary>
     ''' DataViewIndex starts at 0, and DataViews and DataView start as Nothing.
     ''' </summary>
     Public DataViews As WMEncoderLib.IWMEncDataViewCollection
-    Public DataView As WMPREVIEWLib.WMEncDataView
-    Public DataViewIndex As Integer
+    Public WmeDataViewMovingPicCam As WMPREVIEWLib.WMEncDataView
+    Public DataViewCamIndex As Integer
     ''' <summary>
     ''' These strings are resolved once, during this module's shared initialization, in the same way
     ''' as UiStrings. EncoderText2 and EncoderText3 share a key, and so do EncoderText6 and
     ''' EncoderText7.
     ''' </summary>
-    Public EncoderText1 As String = StringResolver.GetString(2131717438)
-    Public EncoderText2 As String = StringResolver.GetString(2131691131)
-    Public EncoderText3 As String = StringResolver.GetString(2131691131)
-    Public EncoderText4 As String = StringResolver.GetString(2131691071)
-    Public EncoderText5 As String = StringResolver.GetString(2131717420)
-    Public EncoderText6 As String = StringResolver.GetString(2131717376)
-    Public EncoderText7 As String = StringResolver.GetString(2131717376)
-    Public EncoderText8 As String = StringResolver.GetString(2131716835)
+    Public DefaultVideoFormat As String = StringResolver.GetString(2131717438)
+    Public DefaultAudioFormat As String = StringResolver.GetString(2131691131)
+    Public DefaultProfile As String = StringResolver.GetString(2131691131)
+    Public DefaultFile As String = StringResolver.GetString(2131691071)
+    Public CurrentVideoDevice As String = StringResolver.GetString(2131717420)
+    Public CurrentAudioDevice As String = StringResolver.GetString(2131717376)
+    Public CurrentAudioCodec As String = StringResolver.GetString(2131717376)
+    Public CurrentVideoCodec As String = StringResolver.GetString(2131716835)
 
     ''' <summary>
     ''' ProfileInfo and ProfileSettings are value types with String members that start as Nothing.
     ''' Copying one copies all four members.
     ''' </summary>
     Public Structure ProfileInfo
-        Public Entry1 As String
-        Public Entry2 As String
-        Public Entry3 As String
-        Public Entry4 As String
+        Public OutputVideoFormat As String
+        Public OutputAudioFormat As String
+        Public RecordingProfile As String
+        Public File As String
     End Structure
 
     Public Structure ProfileSettings
-        Public Setting1 As String
-        Public Setting2 As String
-        Public Setting3 As String
-        Public Setting4 As String
+        Public AudioInputDevice As String
+        Public CompressAudioDevice As String
+        Public CompressVideoDevice As String
+        Public VideoInputDevice As String
     End Structure
+
+    ''' <summary>
+    ''' Counts the capture devices the encoder's source plug-ins list, filtered as the device dialogs
+    ''' filter them: video devices (scheme "device") or audio devices (the audio scheme). The screen
+    ''' and player-area sets take their picture from the screen, so their count is the audio devices.
+    ''' </summary>
+    Private Function SourceCount(ByVal video As Boolean) As Integer
+        Dim count As Integer = 0
+        Try
+            Dim plugins As WMEncoderLib.IWMEncSourcePluginInfoManager = New WMEncoderLib.WMEncoder().SourcePluginInfoManager
+            For i As Integer = 0 To plugins.Count - 1
+                Dim plugin As WMEncoderLib.IWMEncPluginInfo = plugins.Item(i)
+                If video And plugin.SchemeType = "device" And plugin.Resources And (plugin.MediaType And WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) <> 0 Then
+                    count += plugin.Count
+                ElseIf Not video And plugin.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And plugin.Resources And plugin.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
+                    count += plugin.Count
+                End If
+            Next
+        Catch ex As Exception
+            ' A plug-in list that can't be read counts as the devices found so far.
+        End Try
+        Return count
+    End Function
+
+    ''' <summary>
+    ''' Builds set four (camera preview and recording) afresh: a new encoder whose file name is empty,
+    ''' so it runs without writing until a recording names a file, and a new preview data view. The
+    ''' index is the device index; 9998 rebuilds for the current device after a recording, and 9999
+    ''' tears the set down: the view is dropped and an idle encoder is left, because the device
+    ''' dialogs read WmeCam.RunState whether or not a preview runs. A previous encoder and view of the
+    ''' set are stopped first. The video source sz stays, because the preview is sized from it before
+    ''' this is called.
+    ''' </summary>
+    Public Sub UpdateCapturePreview(ByVal index As UShort)
+        If WmeDataViewMovingPicCam IsNot Nothing Then WmeDataViewMovingPicCam.StopView(DataViewCamIndex)
+        If WmeCam IsNot Nothing Then WmeCam.Stop()
+        WmeCam = New WMEncoderLib.WMEncoder
+        OutputFile4 = WmeCam.File
+        If index = 9999 Then
+            WmeDataViewMovingPicCam = Nothing
+            Exit Sub
+        End If
+        WmeDataViewMovingPicCam = New WMPREVIEWLib.WMEncDataView
+        DataViewCamIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Builds set one (voice) afresh for a device index: a new encoder and its file. A previous
+    ''' encoder of the set is stopped first. The caller releases the encoder after each recording.
+    ''' </summary>
+    Public Sub SetRecordFlag(ByVal index As UShort)
+        If _encoder IsNot Nothing Then _encoder.Stop()
+        _encoder = New WMEncoderLib.WMEncoder
+        RecFile = _encoder.File
+    End Sub
+
+    ''' <summary>
+    ''' Builds set two (screen recording) afresh for a device index and output size: a new encoder,
+    ''' its file and a video source for the crop margins. The stand-in encoder records no picture, so
+    ''' the size is not kept. A previous encoder of the set is stopped first.
+    ''' </summary>
+    Public Sub SetVideoSize(ByVal index As UShort, ByVal width As UShort, ByVal height As UShort)
+        If Encoder IsNot Nothing Then Encoder.Stop()
+        Encoder = New WMEncoderLib.WMEncoder
+        EncoderFile = Encoder.File
+        VideoSource = New WMEncoderLib.WMEncVideoSource
+    End Sub
+
+    ''' <summary>
+    ''' Builds set three (player-area recording) afresh in the same way as SetVideoSize.
+    ''' </summary>
+    Public Sub SetWmeVideoSize(ByVal index As UShort, ByVal width As UShort, ByVal height As UShort)
+        If Encoder3 IsNot Nothing Then Encoder3.Stop()
+        Encoder3 = New WMEncoderLib.WMEncoder
+        OutputFile = Encoder3.File
+        VideoSource3 = New WMEncoderLib.WMEncVideoSource
+    End Sub
 End Module

@@ -10,7 +10,7 @@ Public Class OpenURLForm
         Handles Me.FormClosing
         'close event
 
-        If NativeMethods.Form1_TopMost = True Then
+        If NativeMethods.qa = True Then
             ' Topmost is restored only when the saved flag is set. Otherwise the main window's
             ' setting is left unchanged.
             My.Forms.MainForm.TopMost = True
@@ -81,8 +81,8 @@ Public Class OpenURLForm
         End If
         ' The trimmed address is stored in URL_temp before playback starts, so it is set even if
         ' ToPlay fails.
-        URL_temp = Trim(UrlComboBox.Text)
-        My.Forms.MainForm.ToPlay(URL_temp)
+        PlayFile = Trim(UrlComboBox.Text)
+        My.Forms.MainForm.ToPlay(PlayFile)
         Me.Close()
     End Sub
 
@@ -92,7 +92,7 @@ Public Class OpenURLForm
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonOK.Paint
         ' Draws a 10-pixel line, from x to x + 9, only when button back colors are changed.
-        If Is_Change_Button_Back_Color = True Then
+        If qo = True Then
             Dim objPen As New Pen( _
             Color.Black, 1)
             e.Graphics.DrawLine( _
@@ -107,7 +107,7 @@ Public Class OpenURLForm
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonCancel.Paint
-        If Is_Change_Button_Back_Color = True Then
+        If qo = True Then
             Dim objPen As New Pen( _
                 Color.Black, 1)
             e.Graphics.DrawLine( _
@@ -118,7 +118,7 @@ Public Class OpenURLForm
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonBrowse.Paint
-        If Is_Change_Button_Back_Color = True Then
+        If qo = True Then
             Dim objPen As New Pen( _
                 Color.Black, 1)
             e.Graphics.DrawLine( _

@@ -13,10 +13,10 @@ Public Class RecScreenOverlayForm
 
     Private Sub RecScreenOverlayForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RecScreenOverlayForm_Init()
-        Me.Top = LPR_RecScreenRec.iTop
-        Me.Left = LPR_RecScreenRec.iLeft
-        Me.Height = LPR_RecScreenRec.iHeight
-        Me.Width = LPR_RecScreenRec.iWidth
+        Me.Top = Timing.Top
+        Me.Left = Timing.Left
+        Me.Height = Timing.Height
+        Me.Width = Timing.Width
         ' Moves these buttons above the client area, which hides them. They are not removed or
         ' disabled.
         ButtonUp.Top = -100
@@ -86,7 +86,7 @@ Public Class RecScreenOverlayForm
     End Sub
 
     Private Sub ButtonStart_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles ButtonStart.Paint
-        If ShowButtonMark = True Then
+        If qo = True Then
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
             e.Graphics.DrawLine(p, UiStrings.RecButtonX1, UiStrings.RecButtonY1, UiStrings.RecButtonX1 + 9, UiStrings.RecButtonY1)
@@ -94,7 +94,7 @@ Public Class RecScreenOverlayForm
     End Sub
 
     Private Sub ButtonCancel_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles ButtonCancel.Paint
-        If ShowButtonMark = True Then
+        If qo = True Then
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
             e.Graphics.DrawLine(p, UiStrings.CancelButtonX1, UiStrings.CancelButtonY1, UiStrings.CancelButtonX1 + 9, UiStrings.CancelButtonY1)
@@ -132,8 +132,8 @@ Public Class RecScreenOverlayForm
     Private Sub ButtonRecFullScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRecFullScreen.Click
         On Error GoTo err_
 
-        If LPR_DlgProperty.chkDesktop = False Then
-            MessageBox.Show(UiStrings.RecScreenMessage, LPR_GeneralRec.DialogMsg)
+        If Options.OpenWindows = False Then
+            MessageBox.Show(UiStrings.RecScreenMessage, AppInfo.Title)
         Else
             ' The full-screen path passes all zeros with DesignationArea True to StartRec_AS_Pre.
             RecScreenLeft1 = 0
@@ -141,7 +141,7 @@ Public Class RecScreenOverlayForm
             RecScreenWidth1 = 0
             RecScreenHeight1 = 0
             DesignationArea = True
-            LPR_MainWMEncode.StartRec_AS_Pre()
+            MainForm.StartRec_AS_Pre()
             Exit Sub
         End If
 err_:
@@ -155,8 +155,8 @@ err_:
         ' frame then closes, the same as after any error.
         On Error GoTo err_
 
-        If LPR_DlgProperty.chkDesktop = False Then
-            MessageBox.Show(UiStrings.RecScreenMessage, LPR_GeneralRec.DialogMsg)
+        If Options.OpenWindows = False Then
+            MessageBox.Show(UiStrings.RecScreenMessage, AppInfo.Title)
         Else
             RecScreenLeft1 = GetSystemMetrics(&H45)
             RecScreenTop1 = GetSystemMetrics(&H45)
@@ -166,7 +166,7 @@ err_:
             ' bottom, outside the frame.
             SetCursorPos(Me.Left + 10, Me.Bottom + 20)
             DesignationArea = False
-            LPR_MainWMEncode.StartRec_AS_Pre()
+            MainForm.StartRec_AS_Pre()
             ' Skips err_, so the frame stays open once recording has been started.
             Exit Sub
         End If

@@ -49,10 +49,10 @@ Public Class RecordTimeLengthForm
             i += 1
         Loop
         '赋初值
-        ComboBoxRecordTimeLengthDay.Text = NativeMethods.RecordSettings.RecordDays.ToString
-        ComboBoxRecordTimeLengthHour.Text = NativeMethods.RecordSettings.RecordHours.ToString
-        ComboBoxRecordTimeLengthMinute.Text = NativeMethods.RecordSettings.RecordMinutes.ToString
-        ComboBoxRecordTimeLengthSecond.Text = NativeMethods.RecordSettings.RecordSeconds.ToString
+        ComboBoxRecordTimeLengthDay.Text = NativeMethods.RecordSettings.Day.ToString
+        ComboBoxRecordTimeLengthHour.Text = NativeMethods.RecordSettings.Hour.ToString
+        ComboBoxRecordTimeLengthMinute.Text = NativeMethods.RecordSettings.Minute.ToString
+        ComboBoxRecordTimeLengthSecond.Text = NativeMethods.RecordSettings.Second.ToString
     End Sub
     Private Sub ShowCultureString()
         Me.Text = UiStrings.RecordTimeLengthFormText
@@ -70,7 +70,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
         '输出线条
-        If NativeMethods.LineShow = True Then
+        If NativeMethods.qo = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             ' The line position comes from the language strings, so it can follow each caption.
@@ -80,7 +80,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         '输出线条
-        If NativeMethods.LineShow = True Then
+        If NativeMethods.qo = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthCloseLineX, UiStrings.RecordTimeLengthCloseLineY, UiStrings.RecordTimeLengthCloseLineX + 9, UiStrings.RecordTimeLengthCloseLineY)
@@ -88,7 +88,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
         '输出线条
-        If NativeMethods.LineShow = True Then
+        If NativeMethods.qo = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthApplyLineX, UiStrings.RecordTimeLengthApplyLineY, UiStrings.RecordTimeLengthApplyLineX + 9, UiStrings.RecordTimeLengthApplyLineY)
@@ -112,15 +112,15 @@ Public Class RecordTimeLengthForm
         ' Any failure in converting or saving returns False. Fields set before the failing step
         ' keep their new values.
         On Error GoTo L0
-        NativeMethods.RecordSettings.RecordDays = CType(ComboBoxRecordTimeLengthDay.Text, UInt16)
-        NativeMethods.RecordSettings.RecordHours = CType(ComboBoxRecordTimeLengthHour.Text, UInt16)
-        NativeMethods.RecordSettings.RecordMinutes = CType(ComboBoxRecordTimeLengthMinute.Text, UInt16)
-        NativeMethods.RecordSettings.RecordSeconds = CType(ComboBoxRecordTimeLengthSecond.Text, UInt16)
+        NativeMethods.RecordSettings.Day = CType(ComboBoxRecordTimeLengthDay.Text, UInt16)
+        NativeMethods.RecordSettings.Hour = CType(ComboBoxRecordTimeLengthHour.Text, UInt16)
+        NativeMethods.RecordSettings.Minute = CType(ComboBoxRecordTimeLengthMinute.Text, UInt16)
+        NativeMethods.RecordSettings.Second = CType(ComboBoxRecordTimeLengthSecond.Text, UInt16)
         ' Days 1, hours 2, minutes 3 and seconds 4 give 86400 + 7200 + 180 + 4 = 93784 seconds.
         ' The largest choice, 365 days 23:59:59, gives 31622399.
-        NativeMethods.RecordSettings.RecordTotalSeconds = ComboBoxRecordTimeLengthDay.Text * 24 * 3600 + ComboBoxRecordTimeLengthHour.Text * 3600 + ComboBoxRecordTimeLengthMinute.Text * 60 + ComboBoxRecordTimeLengthSecond.Text
+        NativeMethods.RecordSettings.FileSize = ComboBoxRecordTimeLengthDay.Text * 24 * 3600 + ComboBoxRecordTimeLengthHour.Text * 3600 + ComboBoxRecordTimeLengthMinute.Text * 60 + ComboBoxRecordTimeLengthSecond.Text
         '保存配置
-        MyProviders.Instance().AppSetFile().SaveRecordTimeLengthSet()
+        MainForm.SaveRecordTimeLengthSet()
         Exit Function
 L0:
         SaveValue = False

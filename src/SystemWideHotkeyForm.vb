@@ -145,19 +145,19 @@ Public Class SystemWideHotkeyForm
         ' Saved modifiers and key override the defaults only when that hotkey is enabled. A
         ' disabled hotkey keeps the defaults, and its boxes stay disabled as set in the designer.
         ' Setting Checked to True raises CheckedChanged, which enables the boxes.
-        If NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = False Then
+        If NativeMethods.HotKeys.VoiceHotKeyEnabled = False Then
             Me.RecVoiceCheckBox.Checked = False
         Else
             Me.RecVoiceCheckBox.Checked = True
-            RecVoiceModifiersBox.Text = NativeMethods.varSysWideHotkeySettings.sRecVoiceModifiers
-            RecVoiceKeyBox.Text = NativeMethods.varSysWideHotkeySettings.sRecVoiceKey
+            RecVoiceModifiersBox.Text = NativeMethods.HotKeys.VoiceMainKey
+            RecVoiceKeyBox.Text = NativeMethods.HotKeys.VoiceOtherKey
         End If
-        If NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = False Then
+        If NativeMethods.HotKeys.ScreenHotKeyEnabled = False Then
             Me.RecScreenCheckBox.Checked = False
         Else
             Me.RecScreenCheckBox.Checked = True
-            RecScreenModifiersBox.Text = NativeMethods.varSysWideHotkeySettings.sRecScreenModifiers
-            RecScreenKeyBox.Text = NativeMethods.varSysWideHotkeySettings.sRecScreenKey
+            RecScreenModifiersBox.Text = NativeMethods.HotKeys.ScreenMainKey
+            RecScreenKeyBox.Text = NativeMethods.HotKeys.ScreenOtherKey
         End If
 
         ' Setting Checked and Text above raises the CheckedChanged and TextChanged handlers, which
@@ -243,7 +243,7 @@ Public Class SystemWideHotkeyForm
                             StringResolver.GetString(2131693546) & Me.RecScreenKeyBox.Text & _
                             StringResolver.GetString(2131704981) & UiStrings.sSysWideHotMessageText & _
                             StringResolver.GetString(2131693397) & UiStrings.sSysWideHotRecScreenMessageEnd, _
-                            NativeMethods.varProgramTitles.sProgramTitle)
+                            NativeMethods.AppInfo.Title)
 
         End If
 
@@ -257,7 +257,7 @@ Public Class SystemWideHotkeyForm
                             StringResolver.GetString(2131693546) & Me.RecVoiceKeyBox.Text & _
                             StringResolver.GetString(2131704981) & UiStrings.sSysWideHotMessageText & _
                             StringResolver.GetString(2131693397) & UiStrings.sSysWideHotRecVoiceMessageEnd, _
-                            NativeMethods.varProgramTitles.sProgramTitle)
+                            NativeMethods.AppInfo.Title)
 
         End If
 
@@ -268,8 +268,8 @@ Public Class SystemWideHotkeyForm
         ' because both boxes are checked.
         If Me.RecScreenCheckBox.Checked = True And Me.RecVoiceCheckBox.Checked = True Then
 
-            If NativeMethods.varSysWideHotkeySettings.sRecScreenModifiers = NativeMethods.varSysWideHotkeySettings.sRecVoiceModifiers _
-                And NativeMethods.varSysWideHotkeySettings.sRecScreenKey = NativeMethods.varSysWideHotkeySettings.sRecVoiceKey Then
+            If NativeMethods.HotKeys.ScreenMainKey = NativeMethods.HotKeys.VoiceMainKey _
+                And NativeMethods.HotKeys.ScreenOtherKey = NativeMethods.HotKeys.VoiceOtherKey Then
                 Exit Sub
             End If
         End If
@@ -290,7 +290,7 @@ Public Class SystemWideHotkeyForm
                             StringResolver.GetString(2131693546) & Me.RecVoiceKeyBox.Text & _
                             StringResolver.GetString(2131704981) & UiStrings.sSysWideHotMessageText & _
                             StringResolver.GetString(2131693397) & UiStrings.sSysWideHotRecVoiceMessageEnd, _
-                            NativeMethods.varProgramTitles.sProgramTitle _
+                            NativeMethods.AppInfo.Title _
                             )
 
         End If
@@ -300,23 +300,23 @@ Public Class SystemWideHotkeyForm
         ' is deleted before the unregister call, while the id is still stored.
         If Me.RecScreenCheckBox.Checked = False Then
 
-            NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = False
-            NativeMethods.varSysWideHotkeySettings.sRecScreenModifiers = String.Empty
-            NativeMethods.varSysWideHotkeySettings.sRecScreenKey = String.Empty
-            Call NativeMethods.GlobalDeleteAtom(NativeMethods.varSysWideHotkeySettings.lRecScreenHotkeyID)
-            Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                    NativeMethods.varSysWideHotkeySettings.lRecScreenHotkeyID)
+            NativeMethods.HotKeys.ScreenHotKeyEnabled = False
+            NativeMethods.HotKeys.ScreenMainKey = String.Empty
+            NativeMethods.HotKeys.ScreenOtherKey = String.Empty
+            Call NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.ScreenAtomId)
+            Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                    NativeMethods.HotKeys.ScreenAtomId)
 
         End If
 
         If Me.RecVoiceCheckBox.Checked = False Then
 
-            NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = False
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceModifiers = String.Empty
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceKey = String.Empty
-            Call NativeMethods.GlobalDeleteAtom(NativeMethods.varSysWideHotkeySettings.lRecVoiceHotkeyID)
-            Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                    NativeMethods.varSysWideHotkeySettings.lRecVoiceHotkeyID)
+            NativeMethods.HotKeys.VoiceHotKeyEnabled = False
+            NativeMethods.HotKeys.VoiceMainKey = String.Empty
+            NativeMethods.HotKeys.VoiceOtherKey = String.Empty
+            Call NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.VoiceAtomId)
+            Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                    NativeMethods.HotKeys.VoiceAtomId)
 
         End If
 
@@ -333,39 +333,39 @@ Public Class SystemWideHotkeyForm
 
             ' The old combination is released only if one was registered, so the id is free before
             ' it is registered again with the new values.
-            If NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = True _
+            If NativeMethods.HotKeys.VoiceHotKeyEnabled = True _
                 Then
 
-                Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                        NativeMethods.varSysWideHotkeySettings.lRecVoiceHotkeyID)
+                Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                        NativeMethods.HotKeys.VoiceAtomId)
 
             End If
 
-            NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = True
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceModifiers = Me.RecVoiceModifiersBox.Text
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceKey = Me.RecVoiceKeyBox.Text
+            NativeMethods.HotKeys.VoiceHotKeyEnabled = True
+            NativeMethods.HotKeys.VoiceMainKey = Me.RecVoiceModifiersBox.Text
+            NativeMethods.HotKeys.VoiceOtherKey = Me.RecVoiceKeyBox.Text
 
         Else
 
-            If NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = True _
+            If NativeMethods.HotKeys.VoiceHotKeyEnabled = True _
                 Then
 
-                Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                        NativeMethods.varSysWideHotkeySettings.lRecVoiceHotkeyID)
+                Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                        NativeMethods.HotKeys.VoiceAtomId)
 
             End If
 
-            NativeMethods.varSysWideHotkeySettings.bRecVoiceEnabled = False
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceModifiers = String.Empty
-            NativeMethods.varSysWideHotkeySettings.sRecVoiceKey = String.Empty
+            NativeMethods.HotKeys.VoiceHotKeyEnabled = False
+            NativeMethods.HotKeys.VoiceMainKey = String.Empty
+            NativeMethods.HotKeys.VoiceOtherKey = String.Empty
 
         End If
 
         ' Save and register run in both branches, including when the hotkey was just disabled.
-        Call frmStartPage.SaveSystemWideHotKeyRecVoice()
-        Call frmStartPage.RegSystemWideHotKeyRecVoice()
+        Call MainForm.SaveSystemWideHotKeyRecVoice()
+        Call MainForm.RegSystemWideHotKeyRecVoice()
         ' The voice routine passes "310" here, while the screen routine passes "306".
-        Call frmStartPage.ButtonTextAndTip("310", 0)
+        Call MainForm.ButtonTextAndTip("310", 0)
 
     End Sub
 
@@ -379,37 +379,37 @@ Public Class SystemWideHotkeyForm
 
             ' The previous screen combination is released before it is replaced, but only when it
             ' was enabled.
-            If NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = True _
+            If NativeMethods.HotKeys.ScreenHotKeyEnabled = True _
                 Then
 
-                Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                        NativeMethods.varSysWideHotkeySettings.lRecScreenHotkeyID)
+                Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                        NativeMethods.HotKeys.ScreenAtomId)
 
             End If
 
-            NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = True
-            NativeMethods.varSysWideHotkeySettings.sRecScreenModifiers = Me.RecScreenModifiersBox.Text
-            NativeMethods.varSysWideHotkeySettings.sRecScreenKey = Me.RecScreenKeyBox.Text
+            NativeMethods.HotKeys.ScreenHotKeyEnabled = True
+            NativeMethods.HotKeys.ScreenMainKey = Me.RecScreenModifiersBox.Text
+            NativeMethods.HotKeys.ScreenOtherKey = Me.RecScreenKeyBox.Text
 
         Else
 
-            If NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = True _
+            If NativeMethods.HotKeys.ScreenHotKeyEnabled = True _
                 Then
 
-                Call NativeMethods.UnregisterHotKey(frmStartPage.Handle.ToInt32(), _
-                                        NativeMethods.varSysWideHotkeySettings.lRecScreenHotkeyID)
+                Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
+                                        NativeMethods.HotKeys.ScreenAtomId)
 
             End If
 
-            NativeMethods.varSysWideHotkeySettings.bRecScreenEnabled = False
-            NativeMethods.varSysWideHotkeySettings.sRecScreenModifiers = String.Empty
-            NativeMethods.varSysWideHotkeySettings.sRecScreenKey = String.Empty
+            NativeMethods.HotKeys.ScreenHotKeyEnabled = False
+            NativeMethods.HotKeys.ScreenMainKey = String.Empty
+            NativeMethods.HotKeys.ScreenOtherKey = String.Empty
 
         End If
 
-        Call frmStartPage.SaveSystemWideHotKeyRecScreen()
-        Call frmStartPage.RegSystemWideHotKeyRecScreen()
-        Call frmStartPage.ButtonTextAndTip("306", 0)
+        Call MainForm.SaveSystemWideHotKeyRecScreen()
+        Call MainForm.RegSystemWideHotKeyRecScreen()
+        Call MainForm.ButtonTextAndTip("306", 0)
 
     End Sub
 
@@ -464,7 +464,7 @@ Public Class SystemWideHotkeyForm
     Private Sub CloseButton_Paint(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.PaintEventArgs) Handles CloseButton.Paint
 
-        If NativeMethods.blColorEnabled = True Then
+        If NativeMethods.qo = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonCloseStart, UiStrings.intButtonCloseBackgroundLineTop, _
@@ -480,7 +480,7 @@ Public Class SystemWideHotkeyForm
     Private Sub OkButton_Paint(ByVal sender As Object, _
                                ByVal e As System.Windows.Forms.PaintEventArgs) Handles OkButton.Paint
 
-        If NativeMethods.blColorEnabled = True Then
+        If NativeMethods.qo = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonOKStart, UiStrings.intButtonOKBackgroundLineTop, _
@@ -496,7 +496,7 @@ Public Class SystemWideHotkeyForm
     Private Sub ApplyButton_Paint(ByVal sender As Object, _
                                    ByVal e As System.Windows.Forms.PaintEventArgs) Handles ApplyButton.Paint
 
-        If NativeMethods.blColorEnabled = True Then
+        If NativeMethods.qo = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonApplyStart, UiStrings.intButtonApplyBackgroundLineTop, _

@@ -40,15 +40,19 @@ Namespace WMEncoderLib
         Property CroppingBottomMargin As Integer
         Property CroppingLeftMargin As Integer
         Property CroppingRightMargin As Integer
+        Property Height As Integer
+        Property Width As Integer
     End Interface
 
-    ''' <summary>A video source that only keeps its crop margins.</summary>
+    ''' <summary>A video source that only keeps its crop margins and its frame size (320x240 unless set).</summary>
     Public Class WMEncVideoSource
         Implements IWMEncVideoSource2
         Public Property CroppingTopMargin As Integer Implements IWMEncVideoSource2.CroppingTopMargin
         Public Property CroppingBottomMargin As Integer Implements IWMEncVideoSource2.CroppingBottomMargin
         Public Property CroppingLeftMargin As Integer Implements IWMEncVideoSource2.CroppingLeftMargin
         Public Property CroppingRightMargin As Integer Implements IWMEncVideoSource2.CroppingRightMargin
+        Public Property Height As Integer = 240 Implements IWMEncVideoSource2.Height
+        Public Property Width As Integer = 320 Implements IWMEncVideoSource2.Width
     End Class
 
     Public Interface IWMEncFile

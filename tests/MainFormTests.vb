@@ -8,8 +8,8 @@ Public Class MainFormTests
             Application.DoEvents()
             Assert.True(f.Visible)
             Assert.True(f.MainMenu.Items.Count >= 4)
-            Assert.Contains(f.ListBoxChannels, f.PreviewPanel.Controls.Cast(Of Control)())
-            Assert.Contains(f.FileListBoxLog, f.Panel4.Controls.Cast(Of Control)())
+            Assert.Contains(f.ListBoxChannels, f.TabControlRlated.Controls.Cast(Of Control)())
+            Assert.Contains(f.ListBoxFile, f.PanelPlayVideo.Controls.Cast(Of Control)())
             Assert.Same(f, f.MediaPlayer.FindForm())
             f.Close()
         End Using

@@ -1,0 +1,52 @@
+''' <summary>
+''' The record-format dialog that the four record-format menu items open. UiStrings.gl (set by the
+''' item's handler) names the kind of recording; the dialog offers the recording profiles and keeps
+''' the chosen one in that kind's entry of EncoderState._profileInfo, which SaveRecFormat saves.
+''' </summary>
+Public Class RecordFormatForm
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents ProfileList As New ListBox With {.Dock = DockStyle.Fill}
+    Private WithEvents ButtonOK As New Button With {.Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+
+    Public Sub New()
+        Me.Text = UiStrings.gl
+        Me.ClientSize = New Size(260, 160)
+        Me.FormBorderStyle = FormBorderStyle.FixedDialog
+        Me.StartPosition = FormStartPosition.CenterParent
+        Me.AcceptButton = ButtonOK
+        Me.Controls.Add(ProfileList)
+        Me.Controls.Add(ButtonOK)
+        ButtonOK.Text = UiStrings.OpenURLForm_OkButton
+        For Each profile As String In New String() {EncoderState.DefaultVideoFormat, EncoderState.DefaultAudioFormat, EncoderState.DefaultFile, Current}
+            If Not ProfileList.Items.Contains(profile) Then ProfileList.Items.Add(profile)
+        Next
+        ProfileList.SelectedItem = Current
+    End Sub
+
+    ''' <summary>
+    ''' The profile of the kind that gl names: voice (A), TV (AV), camera (AC) or screen (AS).
+    ''' </summary>
+    Private Property Current() As String
+        Get
+            Select Case UiStrings.gl
+                Case StringResolver.GetString(2131693086) : Return EncoderState._profileInfo.OutputAudioFormat
+                Case StringResolver.GetString(2131693069) : Return EncoderState._profileInfo.RecordingProfile
+                Case StringResolver.GetString(2131693563) : Return EncoderState._profileInfo.File
+                Case Else : Return EncoderState._profileInfo.OutputVideoFormat
+            End Select
+        End Get
+        Set(ByVal value As String)
+            Select Case UiStrings.gl
+                Case StringResolver.GetString(2131693086) : EncoderState._profileInfo.OutputAudioFormat = value
+                Case StringResolver.GetString(2131693069) : EncoderState._profileInfo.RecordingProfile = value
+                Case StringResolver.GetString(2131693563) : EncoderState._profileInfo.File = value
+                Case Else : EncoderState._profileInfo.OutputVideoFormat = value
+            End Select
+        End Set
+    End Property
+
+    Private Sub ButtonOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonOK.Click
+        If ProfileList.SelectedItem IsNot Nothing Then Current = CStr(ProfileList.SelectedItem)
+    End Sub
+End Class
