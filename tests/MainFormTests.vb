@@ -1,11 +1,12 @@
+Imports Microsoft.Win32
+
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class MainFormTests
     <Fact>
     Public Sub MainWindowOpensWithItsControls()
-        Using f As New MainForm()
-            f.Show()
-            Application.DoEvents()
+        ClearSettings()
+        Using f As MainForm = Started()
             Assert.True(f.Visible)
             Assert.True(f.MainMenu.Items.Count >= 4)
             Assert.Contains(f.ListBoxChannels, f.TabControlRlated.Controls.Cast(Of Control)())
@@ -13,5 +14,40 @@ Public Class MainFormTests
             Assert.Same(f, f.MediaPlayer.FindForm())
             f.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingSavesTheSettingsAndTheNextStartReadsThemBack()
+        ClearSettings()
+        Using f As MainForm = Started()
+            f.Left = 120
+            f.UpdateMenuItem.PerformClick()
+            f.Close()
+        End Using
+        NativeMethods.Display.Left = 0
+        NativeMethods.Options.ReadyPlay = False
+        Using f As MainForm = Started()
+            Assert.Equal(120, NativeMethods.Display.Left)
+            Assert.True(f.UpdateMenuItem.Checked)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EachDialogOpens()
+        ClearSettings()
+        Dim main As MainForm = LivePlayRecorder32.My.MyProject.Forms.MainForm
+        main.ListBoxFile.Path = Recording()
+        main.ListBoxFile.SelectedIndex = 0
+        For Each t As Type In New Type() {GetType(AboutForm), GetType(AudioDeviceForm), GetType(AverageSplitForm), GetType(CameraDeviceForm), GetType(EditChannelForm), GetType(GetPartOfForm), GetType(HowToWork), GetType(OpenURLForm), GetType(RecScreenOverlayForm), GetType(RecordTimeLengthForm), GetType(SystemWideHotkeyForm)}
+            NativeMethods.SelectedChannel = "R- x"
+            Using d As Form = CType(Activator.CreateInstance(t), Form)
+                d.Show()
+                Application.DoEvents()
+                Assert.True(d.Visible, t.Name)
+                d.Close()
+            End Using
+        Next
+        main.Close()
     End Sub
 End Class

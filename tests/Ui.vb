@@ -1,0 +1,55 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Test support: a clean settings store, clicking through non-public events, and answering the
+''' modal windows that a job opens.
+''' </summary>
+Friend Module Ui
+    ''' <summary>Removes the program's registry keys (their names are the placeholder numbers).</summary>
+    Sub ClearSettings()
+        For Each name As String In Registry.CurrentUser.GetSubKeyNames()
+            If name.Length > 0 AndAlso name.All(AddressOf Char.IsDigit) Then Registry.CurrentUser.DeleteSubKeyTree(name)
+        Next
+    End Sub
+
+    Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    End Sub
+
+    ''' <summary>Runs action, giving each modal window it opens the result given, or handing it to answer.</summary>
+    Sub Answering(ByVal result As DialogResult, ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing)
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.Modal Then
+                                       If answer IsNot Nothing Then answer(f)
+                                       f.DialogResult = result
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>A fresh recordings folder holding one recording, named as the list's pattern placeholder.</summary>
+    Function Recording(Optional ByVal seconds As Integer = 2) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        Dim encoder As New WMEncoderLib.WMEncoder()
+        encoder.File.LocalFileName = IO.Path.Combine(folder, StringResolver.GetString(2131702237))
+        encoder.Start()
+        Threading.Thread.Sleep(seconds * 1000)
+        encoder.Stop()
+        Return folder
+    End Function
+
+    Function Started() As MainForm
+        Dim f As New MainForm()
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+End Module
