@@ -155,7 +155,7 @@ Public Class AverageSplitForm
             End If
             LabelFileIndex.Text = ((ClipFileStartIndex) + 1) & "/" & ClipFileNumber
             '
-            OutputSourceFileName = "" & ((ClipFileStartIndex) + 1)
+            OutputSourceFileName = "000" & ((ClipFileStartIndex) + 1)
             OutputSourceFileName = OutputSourceFileName.Substring(OutputSourceFileName.Length - 3)
             AverageBasicEdit.OutputFile = LabelOutputFolderName.Text & OutputSourceFileNameOnly & "_" & OutputSourceFileName & OutputSourceFileExtendOnly
             AverageBasicEdit.Index = True '创建分割文件

@@ -147,6 +147,7 @@ Public Class EditChannelForm
             ' the new value is already stored.
             RKey.DeleteValue(SelectedChannel)
             RKey.Close()
+            SelectedChannel = Trim(_KeyToSave)
         End If
         MainForm.ListBoxChannels.SelectedIndex = SelectedChannelIndex
         Exit Function

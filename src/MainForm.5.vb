@@ -179,6 +179,23 @@ ERR_H:
 
     End Sub
 
+    ''' <summary>
+    ''' Add: EditChannelForm edits a placeholder "T-" (TV, empty name and URL) appended to the list
+    ''' and the key, and replaces it on save as it replaces an edited channel; cancel removes it.
+    ''' </summary>
+    Private Sub AddChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChannelRemoveItem.Click
+        NativeMethods.SelectedChannel = ChannelURLTypeTV & "-"
+        NativeMethods.SelectedChannelURL = String.Empty
+        NativeMethods.SelectedChannelIndex = ListBoxChannels.Items.Add(NativeMethods.SelectedChannel)
+        Registry.CurrentUser.CreateSubKey(RegKey).SetValue(NativeMethods.SelectedChannel, String.Empty)
+        ChangeMainFormTopMost()
+        My.Forms.EditChannelForm.ShowDialog()
+        If ListBoxChannels.Items.Contains(ChannelURLTypeTV & "-") Then
+            ListBoxChannels.Items.Remove(ChannelURLTypeTV & "-")
+            Registry.CurrentUser.CreateSubKey(RegKey).DeleteValue(ChannelURLTypeTV & "-", False)
+        End If
+    End Sub
+
     Private Sub ShowChannelSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OrdineAlfabeticoToolStripMenuItem.Click
         On Error GoTo ERR_H
         If NativeMethods.SelectedChannel.Length = 0 Then

@@ -219,13 +219,13 @@ Module UiStrings
     Public HotKeyLabel As String = String.Empty
     Public StopRecText As String = String.Empty
     Public StopRecTip As String = String.Empty
-    Public StopRecTextEng As String = String.Empty
+    Public StopRecTextEng As String = Space(1)
     Public StopRecTipEng As String = String.Empty
     Public RecordTypeLabel As String = String.Empty
     Public VoiceTypeName As String = String.Empty
     Public ScreenRecStartText As String = String.Empty
     Public ScreenRecStartTip As String = String.Empty
-    Public ScreenRecStartTextEng As String = String.Empty
+    Public ScreenRecStartTextEng As String = Space(1)
     Public ScreenRecStartTipEng As String = String.Empty
     Public ScreenTypeName As String = String.Empty
     Public NoscriptUrl As String = String.Empty

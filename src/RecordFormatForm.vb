@@ -6,11 +6,10 @@
 Public Class RecordFormatForm
     Inherits System.Windows.Forms.Form
 
-    Private WithEvents ProfileList As New ListBox With {.Dock = DockStyle.Fill}
-    Private WithEvents ButtonOK As New Button With {.Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+    Private ProfileList As New ListBox With {.Dock = DockStyle.Fill}
+    Private ButtonOK As New Button With {.Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
 
     Public Sub New()
-        Me.Text = UiStrings.gl
         Me.ClientSize = New Size(260, 160)
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.StartPosition = FormStartPosition.CenterParent
@@ -18,8 +17,17 @@ Public Class RecordFormatForm
         Me.Controls.Add(ProfileList)
         Me.Controls.Add(ButtonOK)
         ButtonOK.Text = UiStrings.OpenURLForm_OkButton
+    End Sub
+
+    ''' <summary>
+    ''' Each time the dialog shows, it lists the profiles and selects the current one of its kind.
+    ''' </summary>
+    Private Sub RecordFormatForm_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
+        If Not Visible Then Return
+        Me.Text = UiStrings.gl
+        ProfileList.Items.Clear()
         For Each profile As String In New String() {EncoderState.DefaultVideoFormat, EncoderState.DefaultAudioFormat, EncoderState.DefaultFile, Current}
-            If Not ProfileList.Items.Contains(profile) Then ProfileList.Items.Add(profile)
+            If profile IsNot Nothing AndAlso Not ProfileList.Items.Contains(profile) Then ProfileList.Items.Add(profile)
         Next
         ProfileList.SelectedItem = Current
     End Sub
@@ -46,7 +54,7 @@ Public Class RecordFormatForm
         End Set
     End Property
 
-    Private Sub ButtonOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonOK.Click
-        If ProfileList.SelectedItem IsNot Nothing Then Current = CStr(ProfileList.SelectedItem)
+    Private Sub RecordFormatForm_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If DialogResult = DialogResult.OK AndAlso ProfileList.SelectedItem IsNot Nothing Then Current = CStr(ProfileList.SelectedItem)
     End Sub
 End Class

@@ -12,7 +12,7 @@ Friend Module Ui
         Next
     End Sub
 
-    Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+    Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 

@@ -1,0 +1,135 @@
+Imports System.IO
+Imports Microsoft.Win32
+
+''' <summary>
+''' The recordings list (J13), split (J14) and cut (J15), on files laid out as the README says: the list
+''' shows folder/&lt;pattern placeholder&gt;; the list's actions use folder &amp; &lt;separator placeholder&gt; &amp; name;
+''' split and cut read folder &amp; "\" &amp; name and write their parts beside it.
+''' </summary>
+Public Class RecordingsListTests
+    Private Shared ReadOnly Name As String = StringResolver.GetString(2131702237)
+
+    ''' <summary>A recordings folder laid out as the README says, shown in the default main window.</summary>
+    Private Shared Function Shown(ByRef folder As String) As MainForm
+        ClearSettings()
+        folder = Recording()
+        File.Copy(Path.Combine(folder, Name), folder & StringResolver.GetString(2131697972) & Name, True)
+        File.Copy(Path.Combine(folder, Name), folder & "\" & Name, True)
+        Dim f As MainForm = LivePlayRecorder32.My.MyProject.Forms.MainForm
+        f.Show()
+        Application.DoEvents()
+        NativeMethods.Display.RecordFolder = folder
+        f.ListBoxFile.Path = folder
+        f.ListBoxFile.SelectedIndex = 0
+        Return f
+    End Function
+
+    ''' <summary>Runs action and, once, does work on the modal dialog it opens, then closes it.</summary>
+    Private Shared Sub InDialog(ByVal action As Action, ByVal work As Action(Of Form))
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
+                               If d Is Nothing Then Return
+                               t.Stop()
+                               work(d)
+                               d.Close()
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Sub SetTime(ByVal h As ComboBox, ByVal m As ComboBox, ByVal s As ComboBox, ByVal seconds As Integer)
+        h.SelectedItem = "0" : m.SelectedItem = "0" : s.SelectedItem = seconds.ToString()
+    End Sub
+
+    Private Shared Function Duration(ByVal file As String) As Decimal
+        Return New WMEncoderLib.WMEncBasicEdit With {.MediaFile = file}.Duration
+    End Function
+
+    <Fact>
+    Public Sub ListChoosesFolderShowsSizePlaysRefusesDeletingWhilePlayingDeletesAndRenames()
+        Dim folder As String = Nothing
+        Dim f As MainForm = Shown(folder)
+        Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
+        ' Choose folder: the list and the recording folder follow the dialog, and closing saves it.
+        f.ListBoxFile.Path = Path.GetTempPath()
+        Answering(DialogResult.OK, Sub() f.ContextMenuItem_Refresh.PerformClick())
+        Assert.Equal(folder, f.ListBoxFile.Path)
+        Assert.Equal(New String() {Name}, f.ListBoxFile.Items.Cast(Of String)().ToArray())
+        f.ListBoxFile.SelectedIndex = 0
+        Assert.Equal(Int(New FileInfo(acted).Length / 1024) + 1 & StringResolver.GetString(2131703978), f.LabelDescrizioneTV.Text)
+
+        Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal(acted, f.MediaPlayer.URL)
+        Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+        Assert.True(File.Exists(acted))
+
+        f.MediaPlayer.Ctlcontrols.stop()
+        Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+        Assert.False(File.Exists(acted))
+        Assert.Equal(0, f.ListBoxFile.SelectedIndex)
+
+        InDialog(Sub() f.FullscreenMenuItem.PerformClick(), Sub(d)
+                                                               CType(d, FileRename).TextBoxFileName.Text = "renamed.wav"
+                                                               CType(d, FileRename).ButtonOK.PerformClick()
+                                                           End Sub)
+        Assert.True(File.Exists(Path.Combine(folder, "renamed.wav")))
+        Assert.Empty(f.ListBoxFile.Items)
+        f.Close()
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704973))
+            Assert.Equal(folder, key.GetValue(StringResolver.GetString(2131705318)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SplitRefusesZeroThenCutsNumberedPartsOfTheClipLength()
+        Dim folder As String = Nothing
+        Dim f As MainForm = Shown(folder)
+        Dim refused As Boolean
+        Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
+        InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                     Dim s As AverageSplitForm = CType(d, AverageSplitForm)
+                                                                                     SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 0)
+                                                                                     s.ButtonSplit.PerformClick()
+                                                                                     refused = Not File.Exists(String.Format(part, "001"))
+                                                                                     SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 1)
+                                                                                     s.ButtonSplit.PerformClick()
+                                                                                 End Sub)
+        Assert.True(refused)
+        Dim total As Decimal = Duration(folder & "\" & Name)
+        Dim n As Integer = CInt(Math.Ceiling(total / 1000D))
+        Assert.Equal(1000D, Duration(String.Format(part, "001")))
+        Assert.InRange(Duration(String.Format(part, n.ToString("000"))), 1D, 1000D)
+        Assert.False(File.Exists(String.Format(part, (n + 1).ToString("000"))))
+        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(HandlePublicConst.StringRegisterKeyPath)
+            Assert.Equal(1, key.GetValue(HandlePublicConst.StringRegisterClipSecond))
+        End Using
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CutRefusesEndBeforeStartThenWritesTheFirstFreeNumberedFile()
+        Dim folder As String = Nothing
+        Dim f As MainForm = Shown(folder)
+        Dim refused As Boolean
+        Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
+        File.WriteAllText(String.Format(part, "001"), "")
+        InDialog(Sub() f.ContextOpenDefEventLogFolderToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                           Dim c As GetPartOfForm = CType(d, GetPartOfForm)
+                                                                                           SetTime(c.ComboBoxStartHour, c.ComboBoxStartMinute, c.ComboBoxStartSecond, 1)
+                                                                                           SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 1)
+                                                                                           c.ButtonSplit.PerformClick()
+                                                                                           refused = Not File.Exists(String.Format(part, "002"))
+                                                                                           SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 2)
+                                                                                           c.ButtonSplit.PerformClick()
+                                                                                       End Sub)
+        Assert.True(refused)
+        Assert.Equal(1000D, Duration(String.Format(part, "002")))
+        Assert.False(File.Exists(String.Format(part, "003")))
+        f.Close()
+    End Sub
+End Class
