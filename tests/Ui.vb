@@ -46,8 +46,9 @@ Friend Module Ui
         Return folder
     End Function
 
+    ''' <summary>The main window as the program starts it: My.Forms' MainForm, which the dialogs reach too.</summary>
     Function Started() As MainForm
-        Dim f As New MainForm()
+        Dim f As MainForm = Global.LivePlayRecorder32.My.MyProject.Forms.MainForm
         f.Show()
         Application.DoEvents()
         Return f
