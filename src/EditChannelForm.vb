@@ -12,7 +12,7 @@ Public Class EditChannelForm
         If SelectedChannel.Substring(0, 1) = ChannelURLTypeRadio Then Me.RadioButtonRadio.Checked = True
         If SelectedChannel.Substring(0, 1) = ChannelURLTypeTV Then Me.RadioButtonTV.Checked = True
 
-        Me.TextBoxChannelName.Text = SelectedChannel.Substring(2)
+        Me.TextBoxChannelName.Text = SelectedChannel.Substring(2).TrimStart()
         Me.TextBoxChannelURL.Text = CStr(SelectedChannelURL)
 
         ' Filling the fields above raises the change handlers, which enable Apply; this resets it
@@ -140,7 +140,10 @@ Public Class EditChannelForm
         ' deleted, so a failure in between leaves both entries rather than none. The list item is
         ' replaced at the same index to keep its position.
         If SelectedChannel <> Trim(_KeyToSave) Then
+            Dim editedIndex As Integer = SelectedChannelIndex
             MainForm.ListBoxChannels.Items.RemoveAt(SelectedChannelIndex)
+            ' Removing the selected item raises SelectedIndexChanged, which sets the index to -1.
+            SelectedChannelIndex = editedIndex
             MainForm.ListBoxChannels.Items.Insert(SelectedChannelIndex, Trim(_KeyToSave))
             RKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
             ' If the old value no longer exists this throws, and SaveForm returns False although

@@ -36,7 +36,7 @@ Partial Public Class MainForm
                 Exit Sub
             End If
             i = 1
-            Dim myKey As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), True)
+            Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
             ' Names sit at odd indexes and values at the following index. For example, a header
             ' plus two pairs gives i_EI = 5, so i takes 1 and 3. Existing names are overwritten,
             ' and names absent from the file stay in the key.

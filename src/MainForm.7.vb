@@ -109,6 +109,8 @@ Partial Public Class MainForm
       ListBoxFile.Refresh()
 
       '设置选中项
+      ' An empty list would take the UInt16 counter to -1, an overflow that NudgeWindowUntilReady would retry for ever.
+      If ListBoxFile.Items.Count > 0 Then
       For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
          ListBoxFile.SelectedIndex = m
 
@@ -118,6 +120,7 @@ Partial Public Class MainForm
          End If
 
       Next m
+      End If
 
       Return 0
 DoErr:

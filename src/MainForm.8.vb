@@ -167,10 +167,13 @@ Partial Public Class MainForm
         Dim IAS As UShort
         ' Items are selected one at a time until the new file's name matches. If none matches, the
         ' last item stays selected.
+        ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry for ever.
+        If ListBoxFile.Items.Count > 0 Then
         For IAS = 0 To ListBoxFile.Items.Count - 1
             CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS
             If ListBoxFile.FileName = RecFileNameAS Then Exit For
         Next IAS
+        End If
         ' The file-size timer starts only after the file exists.
         TimerRecFileSize.Enabled = True
 

@@ -1,7 +1,4 @@
 ' Stands in for the VB6 compatibility library's FileListBox (Microsoft.VisualBasic.Compatibility.VB6), which can't be had here.
-Imports System.Collections.Generic
-Imports System.Linq
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 

@@ -2,8 +2,6 @@
 ' WMPLib types it hands out, which can't be had here. This is a plain stand-in that keeps the state
 ' the program's code reads (URL, play state, status text, position, volume, rate, current media).
 ' It renders nothing: the control is only a black area, and positions advance on a clock.
-Imports System.Collections.Generic
-Imports System.Diagnostics
 
 Namespace WMPLib
 
@@ -22,7 +20,7 @@ Namespace WMPLib
         wmppsReconnecting = 11
     End Enum
 
-    ''' <summary>The loaded media. Nothing is decoded, so the picture size is always 0.</summary>
+    ''' <summary>The loaded media. Nothing is decoded; a stream's picture size is the player control's.</summary>
     Public Class IWMPMedia
         Private ReadOnly _info As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
 
@@ -34,8 +32,22 @@ Namespace WMPLib
         Public ReadOnly Property name As String
         ''' <summary>Seconds; 0 for a live stream or when the length is unknown.</summary>
         Public ReadOnly Property duration As Double
+        ''' <summary>
+        ''' A file is a WAV (no picture): 0. A stream is shown in the player control, so its picture
+        ''' is taken as the control's size, the area the program records from.
+        ''' </summary>
         Public ReadOnly Property imageSourceWidth As Integer
+            Get
+                Return If(Area Is Nothing, 0, Area.Width)
+            End Get
+        End Property
         Public ReadOnly Property imageSourceHeight As Integer
+            Get
+                Return If(Area Is Nothing, 0, Area.Height)
+            End Get
+        End Property
+        ''' <summary>The player control a stream plays in; Nothing for a file.</summary>
+        Friend Area As Control
 
         ''' <summary>The value kept for the attribute name, or an empty string.</summary>
         Public Function getItemInfo(attribute As String) As String
@@ -226,7 +238,7 @@ Namespace AxWMPLib
                 Dim path As String = _url
                 If _url.Contains("://") AndAlso Uri.TryCreate(_url, UriKind.Absolute, uri) Then
                     If Not uri.IsFile Then
-                        _media = New WMPLib.IWMPMedia(_url, 0)
+                        _media = New WMPLib.IWMPMedia(_url, 0) With {.Area = Me}
                         _media.SetInfo("SourceURL", _url)
                         Open("Connecting to " & _url)
                         Return

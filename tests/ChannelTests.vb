@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Public Class ChannelTests
     <Fact>
     Public Sub SavedChannelsAreListedAndDoubleClickPlaysOne()

@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Class MainFormTests
@@ -36,18 +34,19 @@ Public Class MainFormTests
     <Fact>
     Public Sub EachDialogOpens()
         ClearSettings()
-        Dim main As MainForm = LivePlayRecorder32.My.MyProject.Forms.MainForm
-        main.ListBoxFile.Path = Recording()
-        main.ListBoxFile.SelectedIndex = 0
-        For Each t As Type In New Type() {GetType(AboutForm), GetType(AudioDeviceForm), GetType(AverageSplitForm), GetType(CameraDeviceForm), GetType(EditChannelForm), GetType(GetPartOfForm), GetType(HowToWork), GetType(OpenURLForm), GetType(RecScreenOverlayForm), GetType(RecordTimeLengthForm), GetType(SystemWideHotkeyForm)}
-            NativeMethods.SelectedChannel = "R- x"
-            Using d As Form = CType(Activator.CreateInstance(t), Form)
-                d.Show()
-                Application.DoEvents()
-                Assert.True(d.Visible, t.Name)
-                d.Close()
-            End Using
-        Next
-        main.Close()
+        Using main As MainForm = Started()
+            main.ListBoxFile.Path = Recording()
+            main.ListBoxFile.SelectedIndex = 0
+            For Each t As Type In New Type() {GetType(AboutForm), GetType(AudioDeviceForm), GetType(AverageSplitForm), GetType(CameraDeviceForm), GetType(EditChannelForm), GetType(GetPartOfForm), GetType(HowToWork), GetType(OpenURLForm), GetType(RecScreenOverlayForm), GetType(RecordTimeLengthForm), GetType(SystemWideHotkeyForm)}
+                NativeMethods.SelectedChannel = "R- x"
+                Using d As Form = CType(Activator.CreateInstance(t), Form)
+                    d.Show()
+                    Application.DoEvents()
+                    Assert.True(d.Visible, t.Name)
+                    d.Close()
+                End Using
+            Next
+            main.Close()
+        End Using
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Public Class PlayerTests
     Private Shared Function Channels() As RegistryKey
         Return Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
@@ -18,13 +16,147 @@ Public Class PlayerTests
     <Fact>
     Public Sub AddStoresANewRadioChannel()
         ClearSettings()
-        ' EditChannelForm writes to the default instance, the form the program starts with.
-        Using f As MainForm = Global.LivePlayRecorder32.My.MyProject.Forms.MainForm
-            f.Show()
+        Using f As MainForm = Started()
             Answering(DialogResult.Cancel, Sub() f.ChannelRemoveItem.PerformClick(), Sub(d) FillChannel(d, "jazz", "http://localhost/jazz"))
             Assert.Equal(New Object() {"R- jazz"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
             Assert.Equal(New String() {"R- jazz"}, Channels().GetValueNames())
             Assert.Equal("http://localhost/jazz", Channels().GetValue("R- jazz"))
+            f.Close()
+        End Using
+    End Sub
+
+    ''' <summary>A main window listing the channel "R- a", selected and right-clicked as the user opens its menu.</summary>
+    Private Shared Function WithChannelA() As MainForm
+        ClearSettings()
+        Channels().SetValue("R- a", "http://localhost/a")
+        Dim f As MainForm = Started()
+        f.ListBoxChannels.SelectedIndex = 0
+        Raise(f.ListBoxChannels, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 2, 2, 0))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub EditChangesNameUrlAndType()
+        Using f As MainForm = WithChannelA()
+            Dim done As Boolean
+            Answering(DialogResult.Cancel, Sub() f.OrdineAlfabeticoToolStripMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim c As EditChannelForm = TryCast(d, EditChannelForm)
+                          If c Is Nothing OrElse done Then Return
+                          done = True
+                          c.TextBoxChannelName.Text = "b"
+                          c.TextBoxChannelURL.Text = "http://localhost/b"
+                          c.RadioButtonTV.Checked = True
+                          c.BeginInvoke(New MethodInvoker(Sub() c.ButtonSave.PerformClick()))
+                      End Sub)
+            Assert.Equal(New Object() {"T- b"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
+            Assert.Equal(New String() {"T- b"}, Channels().GetValueNames())
+            Assert.Equal("http://localhost/b", Channels().GetValue("T- b"))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheKeyIsTypeMarkerDashNameAndBlankNameOrUrlIsRefused()
+        Using f As MainForm = WithChannelA()
+            NativeMethods.SelectedChannelURL = "http://localhost/a"
+            Using d As New EditChannelForm()
+                d.Show()
+                ' "R- a": the first character picks the type, the name follows "- ".
+                Assert.True(d.RadioButtonRadio.Checked)
+                Assert.Equal("a", d.TextBoxChannelName.Text)
+                For Each blank As TextBox In New TextBox() {d.TextBoxChannelName, d.TextBoxChannelURL}
+                    Dim said As String = Nothing
+                    d.TextBoxChannelName.Text = "b"
+                    d.TextBoxChannelURL.Text = "http://localhost/b"
+                    blank.Text = " "
+                    Answering(DialogResult.OK, Sub() d.ButtonApply.PerformClick(), Sub(m) said = m.Text)
+                    Assert.Equal(NativeMethods.AppInfo.Title, said)
+                    Assert.True(d.ButtonApply.Enabled)
+                Next
+                Assert.Equal(New String() {"R- a"}, Channels().GetValueNames())
+            End Using
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteAsksAndRemovesTheChannelFromMenuOrDeleteKey()
+        Using f As MainForm = WithChannelA()
+            Channels().SetValue("R- b", "http://localhost/b")
+            f.ListBoxChannels.Items.Add("R- b")
+            Answering(DialogResult.No, Sub() f.ChannelAddItem.PerformClick())
+            Assert.Equal(2, f.ListBoxChannels.Items.Count)
+            Answering(DialogResult.Yes, Sub() f.ChannelAddItem.PerformClick())
+            Assert.Equal(New Object() {"R- b"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
+            Answering(DialogResult.Yes, Sub() Raise(f.ListBoxChannels, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
+            Assert.Empty(f.ListBoxChannels.Items)
+            Assert.Empty(Channels().GetValueNames())
+            f.Close()
+        End Using
+    End Sub
+
+    ''' <summary>Answers Mono's file dialog (a modal form holding its dialog in "owner") with a chosen file.</summary>
+    Private Shared Sub Choose(ByVal form As Form, ByVal file As String)
+        Dim owner As Reflection.FieldInfo = form.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If owner Is Nothing Then Return
+        ' As a user does: type the file name, press the dialog's Open button.
+        Dim d As Object = owner.GetValue(form), all As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        DirectCast(GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(d), ComboBox).Text = file
+        form.BeginInvoke(New MethodInvoker(Sub() DirectCast(GetType(FileDialog).GetField("openSaveButton", all).GetValue(d), Button).PerformClick()))
+    End Sub
+
+    <Fact>
+    Public Sub OpenPlaysTheChosenFile()
+        ClearSettings()
+        Dim file As String = IO.Path.Combine(Recording(), StringResolver.GetString(2131702237))
+        Using f As MainForm = Started()
+            Answering(DialogResult.None, Sub() f.OpenMenuItem.PerformClick(), Sub(d) Choose(d, file))
+            Assert.Equal(file, f.MediaPlayer.URL)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenUrlPlaysTheTypedUrlAndIgnoresABlankOne()
+        ClearSettings()
+        Using f As MainForm = Started()
+            Dim afterBlank As String = Nothing
+            Answering(DialogResult.Cancel, Sub() f.FolderMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim u As OpenURLForm = TryCast(d, OpenURLForm)
+                          If u Is Nothing OrElse afterBlank IsNot Nothing Then Return
+                          u.UrlComboBox.Text = "  "
+                          u.ButtonOK.PerformClick()
+                          afterBlank = f.MediaPlayer.URL & "|" & u.Visible
+                          u.UrlComboBox.Text = "http://localhost/radio"
+                          u.ButtonOK.PerformClick()
+                      End Sub)
+            Assert.Equal("|True", afterBlank)
+            Assert.Equal("http://localhost/radio", f.MediaPlayer.URL)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OpenUrlBrowseGoesToTheFileDialog()
+        ClearSettings()
+        Using f As MainForm = Started()
+            Dim browsed As Boolean, dialogs As Integer
+            Answering(DialogResult.None, Sub() f.FolderMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim u As OpenURLForm = TryCast(d, OpenURLForm)
+                          If u Is Nothing Then
+                              dialogs += 1
+                              d.BeginInvoke(New MethodInvoker(Sub() d.DialogResult = DialogResult.Cancel))
+                          ElseIf Not browsed Then
+                              browsed = True
+                              u.BeginInvoke(New MethodInvoker(Sub() u.ButtonBrowse.PerformClick()))
+                          End If
+                      End Sub)
+            Assert.True(dialogs > 0)
+            Assert.False(Global.LivePlayRecorder32.My.MyProject.Forms.OpenURLForm.Visible)
             f.Close()
         End Using
     End Sub

@@ -1,4 +1,4 @@
-''' <summary>Recording jobs J7, J8, J11 and J12 through the main window, with the encoder stand-in.</summary>
+''' <summary>Recording jobs J7-J12 through the main window, with the encoder stand-in, and the rules they rest on.</summary>
 Public Class RecordingTests
     Private Shared Function NewFolder() As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
@@ -15,8 +15,8 @@ Public Class RecordingTests
     End Sub
 
     ''' <summary>What a recording started now is called: yymmddhhmmss and the extension placeholder.</summary>
-    Private Shared Function DateTimeName(ByVal extension As Integer) As Text.RegularExpressions.Regex
-        Return New Text.RegularExpressions.Regex("^\d{12}" & StringResolver.GetString(extension) & "$")
+    Private Shared Function DateTimeName(ByVal extension As Integer) As System.Text.RegularExpressions.Regex
+        Return New System.Text.RegularExpressions.Regex("^\d{12}" & StringResolver.GetString(extension) & "$")
     End Function
 
     <Fact>
@@ -128,6 +128,157 @@ Public Class RecordingTests
             wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC002), IntPtr.Zero)})
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
             LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Close()
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScreenButtonFramesAnAreaRecordsItKeepsTheCursorOutAndStops()
+        ClearSettings()
+        Using f As MainForm = Started()
+            NativeMethods.Display.RecordFolder = NewFolder()
+            f.ThemeMenuItem.PerformClick()
+            f.ToolStripButtonPausePlay.PerformClick()
+            Dim o As RecScreenOverlayForm = LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm
+            Assert.True(o.Visible)
+            Dim top As Integer = o.Top, left As Integer = o.Left
+            o.ButtonDown.PerformClick()
+            o.ButtonRight.PerformClick()
+            o.ButtonRight.PerformClick()
+            Assert.Equal(New Point(left + 2, top + 1), o.Location)
+            Dim area As New Rectangle(o.Location, o.Size)
+            o.ButtonStart.PerformClick()
+            Assert.False(o.Visible)
+            Dim file As String = NativeMethods.RecFileName
+            Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
+            Assert.Equal(New Rectangle(area.X, area.Y, area.Width, area.Height), New Rectangle(NativeMethods.Timing.Left, NativeMethods.Timing.Top, NativeMethods.Timing.Width, NativeMethods.Timing.Height))
+            ' The cursor put in the middle of the area is moved past its bottom-right corner.
+            Cursor.Position = New Point(area.X + area.Width \ 2, area.Y + area.Height \ 2)
+            Pump(1500)
+            Assert.Equal(New Point(area.Right + 2, area.Bottom + 2), Cursor.Position)
+            f.ToolStripButtonPausePlay.PerformClick()
+            Dim size As Long = New IO.FileInfo(file).Length
+            Assert.True(size > 44, CStr(size))
+            Pump(1100)
+            Assert.Equal(size, New IO.FileInfo(file).Length)
+            Assert.True(f.ToolStripButtonPlay.Enabled)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeviceDialogsListTheStandInsDevicesAndTheChoiceIsSaved()
+        ClearSettings()
+        Dim version As Integer = NativeMethods.MediaPlayerVersion
+        Using f As MainForm = Started()
+            ' Nothing sets the version the audio list is gated on (2600); the test gives it.
+            NativeMethods.MediaPlayerVersion = 2600
+            Try
+                Answering(DialogResult.OK, Sub() f.SettingsMenuItem.PerformClick(),
+                          Sub(d)
+                              Dim a As AudioDeviceForm = TryCast(d, AudioDeviceForm)
+                              If a Is Nothing OrElse Not a.Visible Then Return
+                              Assert.Equal(New Object() {"Stand-in Audio Device"}, a.ComboBoxOK.Items.Cast(Of Object)().ToArray())
+                              a.ComboBoxOK.SelectedIndex = 0
+                              a.ButtonOK.PerformClick()
+                          End Sub)
+            Finally
+                NativeMethods.MediaPlayerVersion = version
+            End Try
+            Answering(DialogResult.OK, Sub() f.RecordMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim c As CameraDeviceForm = TryCast(d, CameraDeviceForm)
+                          If c Is Nothing OrElse Not c.Visible Then Return
+                          Assert.Equal(New Object() {"Stand-in Video Device"}, c.ComboBoxOk.Items.Cast(Of Object)().ToArray())
+                          c.ComboBoxOk.SelectedIndex = 0
+                          c.ButtonOk.PerformClick()
+                      End Sub)
+            f.Close()
+        End Using
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131705177))
+            Assert.Equal("AUDIODEV:Stand-in Audio Device", key.GetValue(StringResolver.GetString(2131705116)))
+            Assert.Equal("カメラ{name}Stand-in Video Device", key.GetValue(StringResolver.GetString(2131705141)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TvButtonRecordsThePlayingStreamsPlayerAreaAndStops()
+        ClearSettings()
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
+            key.SetValue("T- tv", "http://localhost/tv")
+        End Using
+        Using f As MainForm = Started()
+            NativeMethods.Display.RecordFolder = NewFolder()
+            f.ListBoxChannels.SelectedIndex = 0
+            Raise(f.ListBoxChannels, "OnDoubleClick", EventArgs.Empty)
+            f.btnRequestTorrent_esci.PerformClick()
+            Dim file As String = NativeMethods.RecFileName
+            Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
+            Assert.True(IO.File.Exists(file))
+            Assert.False(f.ToolStripButtonPlay.Enabled)
+            Pump(1200)
+            f.btnRequestTorrent_esci.PerformClick()
+            Assert.True(f.ToolStripButtonPlay.Enabled)
+            Dim size As Long = New IO.FileInfo(file).Length
+            Assert.True(size > 44, CStr(size))
+            Pump(1100)
+            Assert.Equal(size, New IO.FileInfo(file).Length)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FullScreenButtonRecordsTheWholeScreenWithNoCropping()
+        ClearSettings()
+        Using f As MainForm = Started()
+            NativeMethods.Display.RecordFolder = NewFolder()
+            f.ToolStripButtonPausePlay.PerformClick()
+            LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.ButtonRecFullScreen.PerformClick()
+            Assert.True(IO.File.Exists(NativeMethods.RecFileName))
+            Dim screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
+            Dim v As WMEncoderLib.WMEncVideoSource = EncoderState.VideoSource
+            Assert.Equal(New Integer() {0, 0, 0, 0}, New Integer() {v.CroppingTopMargin, v.CroppingBottomMargin, v.CroppingLeftMargin, v.CroppingRightMargin})
+            ' The cursor guard is the screen widened by 10 on the top and left.
+            Assert.Equal(New Integer() {-10, screen.Width, -10, screen.Height}, New Integer() {NativeMethods.MIDLE_responLeft, NativeMethods.MIDLE_responRight, NativeMethods.MIDLE_responUp, NativeMethods.MIDLE_responDown})
+            f.ToolStripButtonPausePlay.PerformClick()
+            Assert.True(f.ToolStripButtonPlay.Enabled)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecordingRules()
+        ClearSettings()
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131692487))
+            key.SetValue(StringResolver.GetString(2131692438), "1")
+            key.SetValue(StringResolver.GetString(2131701479), "2")
+            key.SetValue(StringResolver.GetString(2131701449), "3")
+            key.SetValue(StringResolver.GetString(2131701437), "4")
+        End Using
+        Using f As MainForm = Started()
+            ' Time length: 1 day 2 h 3 min 4 s.
+            Assert.Equal(93784UI, NativeMethods.RecordSettings.FileSize)
+            Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            ' 3725 s is 0 days 1 h 2 min 5 s, each part below 10 led by the zero string.
+            Dim z As String = StringResolver.GetString(2131697767), sep As String = StringResolver.GetString(2131701409)
+            Assert.Equal(z & "0" & sep & z & "1" & sep & z & "2" & sep & z & "5", GetType(MainForm).GetMethod("FormatTimecode", flags).Invoke(f, New Object() {3725.0}))
+            ' Date-time parts keep their last two characters: 2026 gives 26; 7 gets the pad in front.
+            Dim pad As Reflection.MethodInfo = GetType(MainForm).GetMethod("ZeroPad", flags)
+            Assert.Equal("26", pad.Invoke(f, New Object() {"2026", CUShort(2)}))
+            Assert.Equal("12", pad.Invoke(f, New Object() {"12", CUShort(2)}))
+            Assert.Equal(StringResolver.GetString(2131704984).Substring(9) & "7", pad.Invoke(f, New Object() {"7", CUShort(2)}))
+            ' Hot-key names: the zero key and Z; an unknown name is no key.
+            Assert.Equal(48, f.GetKeyCode(StringResolver.GetString(2131697767)))
+            Assert.Equal(90, f.GetKeyCode(StringResolver.GetString(2131691558)))
+            Assert.Equal(0, f.GetKeyCode("none"))
+            ' Modifier names give RegisterHotKey's flags, combined ones their sums.
+            NativeMethods.HotKeys.VoiceHotKeyEnabled = True
+            For Each pair As Integer() In {New Integer() {2131692113, 4}, New Integer() {2131692109, 2}, New Integer() {2131692102, 1}, New Integer() {2131692080, 6}, New Integer() {2131692069, 5}, New Integer() {2131692055, 3}}
+                NativeMethods.HotKeys.VoiceMainKey = StringResolver.GetString(pair(0))
+                f.RegSystemWideHotKeyRecVoice()
+                Assert.Equal(pair(1), CInt(NativeMethods.HotKeys.VoiceModifiers))
+            Next
+            NativeMethods.HotKeys.VoiceHotKeyEnabled = False
             f.Close()
         End Using
     End Sub

@@ -1,6 +1,3 @@
-Imports System.IO
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' The recordings list (J13), split (J14) and cut (J15), on files laid out as the README says: the list
 ''' shows folder/&lt;pattern placeholder&gt;; the list's actions use folder &amp; &lt;separator placeholder&gt; &amp; name;
@@ -10,14 +7,12 @@ Public Class RecordingsListTests
     Private Shared ReadOnly Name As String = StringResolver.GetString(2131702237)
 
     ''' <summary>A recordings folder laid out as the README says, shown in the default main window.</summary>
-    Private Shared Function Shown(ByRef folder As String) As MainForm
+    Private Shared Function Shown(ByRef folder As String, Optional ByVal seconds As Integer = 2) As MainForm
         ClearSettings()
-        folder = Recording()
+        folder = Recording(seconds)
         File.Copy(Path.Combine(folder, Name), folder & StringResolver.GetString(2131697972) & Name, True)
-        File.Copy(Path.Combine(folder, Name), folder & "\" & Name, True)
-        Dim f As MainForm = LivePlayRecorder32.My.MyProject.Forms.MainForm
-        f.Show()
-        Application.DoEvents()
+        If Not File.Exists(folder & "\" & Name) Then File.Copy(Path.Combine(folder, Name), folder & "\" & Name)
+        Dim f As MainForm = Started()
         NativeMethods.Display.RecordFolder = folder
         f.ListBoxFile.Path = folder
         f.ListBoxFile.SelectedIndex = 0
@@ -53,83 +48,153 @@ Public Class RecordingsListTests
     <Fact>
     Public Sub ListChoosesFolderShowsSizePlaysRefusesDeletingWhilePlayingDeletesAndRenames()
         Dim folder As String = Nothing
-        Dim f As MainForm = Shown(folder)
-        Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
-        ' Choose folder: the list and the recording folder follow the dialog, and closing saves it.
-        f.ListBoxFile.Path = Path.GetTempPath()
-        Answering(DialogResult.OK, Sub() f.ContextMenuItem_Refresh.PerformClick())
-        Assert.Equal(folder, f.ListBoxFile.Path)
-        Assert.Equal(New String() {Name}, f.ListBoxFile.Items.Cast(Of String)().ToArray())
-        f.ListBoxFile.SelectedIndex = 0
-        Assert.Equal(Int(New FileInfo(acted).Length / 1024) + 1 & StringResolver.GetString(2131703978), f.LabelDescrizioneTV.Text)
+        Using f As MainForm = Shown(folder)
+            Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
+            ' Choose folder: the list and the recording folder follow the dialog, and closing saves it.
+            f.ListBoxFile.Path = Path.GetTempPath()
+            Answering(DialogResult.OK, Sub() f.ContextMenuItem_Refresh.PerformClick())
+            Assert.Equal(folder, f.ListBoxFile.Path)
+            Assert.Equal(New String() {Name}, f.ListBoxFile.Items.Cast(Of String)().ToArray())
+            f.ListBoxFile.SelectedIndex = 0
+            Assert.Equal(Int(New FileInfo(acted).Length / 1024) + 1 & StringResolver.GetString(2131703978), f.LabelDescrizioneTV.Text)
 
-        Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
-        Assert.Equal(acted, f.MediaPlayer.URL)
-        Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
-        Assert.True(File.Exists(acted))
+            Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal(acted, f.MediaPlayer.URL)
+            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Assert.True(File.Exists(acted))
 
-        f.MediaPlayer.Ctlcontrols.stop()
-        Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
-        Assert.False(File.Exists(acted))
-        Assert.Equal(0, f.ListBoxFile.SelectedIndex)
+            f.MediaPlayer.Ctlcontrols.stop()
+            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Assert.False(File.Exists(acted))
+            Assert.Equal(0, f.ListBoxFile.SelectedIndex)
 
-        InDialog(Sub() f.FullscreenMenuItem.PerformClick(), Sub(d)
-                                                               CType(d, FileRename).TextBoxFileName.Text = "renamed.wav"
-                                                               CType(d, FileRename).ButtonOK.PerformClick()
-                                                           End Sub)
-        Assert.True(File.Exists(Path.Combine(folder, "renamed.wav")))
-        Assert.Empty(f.ListBoxFile.Items)
-        f.Close()
-        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704973))
-            Assert.Equal(folder, key.GetValue(StringResolver.GetString(2131705318)))
+            InDialog(Sub() f.FullscreenMenuItem.PerformClick(), Sub(d)
+                                                                   CType(d, FileRename).TextBoxFileName.Text = "renamed.wav"
+                                                                   CType(d, FileRename).ButtonOK.PerformClick()
+                                                               End Sub)
+            Assert.True(File.Exists(Path.Combine(folder, "renamed.wav")))
+            Assert.Empty(f.ListBoxFile.Items)
+            f.Close()
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704973))
+                Assert.Equal(folder, key.GetValue(StringResolver.GetString(2131705318)))
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub SplitRefusesZeroThenCutsNumberedPartsOfTheClipLength()
         Dim folder As String = Nothing
-        Dim f As MainForm = Shown(folder)
-        Dim refused As Boolean
-        Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
-        InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
-                                                                                     Dim s As AverageSplitForm = CType(d, AverageSplitForm)
-                                                                                     SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 0)
-                                                                                     s.ButtonSplit.PerformClick()
-                                                                                     refused = Not File.Exists(String.Format(part, "001"))
-                                                                                     SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 1)
-                                                                                     s.ButtonSplit.PerformClick()
-                                                                                 End Sub)
-        Assert.True(refused)
-        Dim total As Decimal = Duration(folder & "\" & Name)
-        Dim n As Integer = CInt(Math.Ceiling(total / 1000D))
-        Assert.Equal(1000D, Duration(String.Format(part, "001")))
-        Assert.InRange(Duration(String.Format(part, n.ToString("000"))), 1D, 1000D)
-        Assert.False(File.Exists(String.Format(part, (n + 1).ToString("000"))))
-        Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(HandlePublicConst.StringRegisterKeyPath)
-            Assert.Equal(1, key.GetValue(HandlePublicConst.StringRegisterClipSecond))
+        Using f As MainForm = Shown(folder)
+            Dim refused As Boolean
+            Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
+            InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                         Dim s As AverageSplitForm = CType(d, AverageSplitForm)
+                                                                                         SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 0)
+                                                                                         s.ButtonSplit.PerformClick()
+                                                                                         refused = Not File.Exists(String.Format(part, "001"))
+                                                                                         SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 1)
+                                                                                         s.ButtonSplit.PerformClick()
+                                                                                     End Sub)
+            Assert.True(refused)
+            Dim total As Decimal = Duration(folder & "\" & Name)
+            Dim n As Integer = CInt(Math.Ceiling(total / 1000D))
+            Assert.Equal(1000D, Duration(String.Format(part, "001")))
+            Assert.InRange(Duration(String.Format(part, n.ToString("000"))), 1D, 1000D)
+            Assert.False(File.Exists(String.Format(part, (n + 1).ToString("000"))))
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(HandlePublicConst.StringRegisterKeyPath)
+                Assert.Equal(1, key.GetValue(HandlePublicConst.StringRegisterClipSecond))
+            End Using
         End Using
-        f.Close()
     End Sub
 
     <Fact>
-    Public Sub CutRefusesEndBeforeStartThenWritesTheFirstFreeNumberedFile()
+    Public Sub CutRefusesEndBeforeStartThenWritesTheFirstFreeNumberedFileInAGap()
         Dim folder As String = Nothing
-        Dim f As MainForm = Shown(folder)
-        Dim refused As Boolean
-        Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
-        File.WriteAllText(String.Format(part, "001"), "")
-        InDialog(Sub() f.ContextOpenDefEventLogFolderToolStripMenuItem.PerformClick(), Sub(d)
-                                                                                           Dim c As GetPartOfForm = CType(d, GetPartOfForm)
-                                                                                           SetTime(c.ComboBoxStartHour, c.ComboBoxStartMinute, c.ComboBoxStartSecond, 1)
-                                                                                           SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 1)
-                                                                                           c.ButtonSplit.PerformClick()
-                                                                                           refused = Not File.Exists(String.Format(part, "002"))
-                                                                                           SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 2)
-                                                                                           c.ButtonSplit.PerformClick()
-                                                                                       End Sub)
-        Assert.True(refused)
-        Assert.Equal(1000D, Duration(String.Format(part, "002")))
-        Assert.False(File.Exists(String.Format(part, "003")))
-        f.Close()
+        Using f As MainForm = Shown(folder)
+            Dim refused As Boolean
+            Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
+            File.WriteAllText(String.Format(part, "001"), "")
+            File.WriteAllText(String.Format(part, "003"), "")
+            InDialog(Sub() f.ContextOpenDefEventLogFolderToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                               Dim c As GetPartOfForm = CType(d, GetPartOfForm)
+                                                                                               SetTime(c.ComboBoxStartHour, c.ComboBoxStartMinute, c.ComboBoxStartSecond, 1)
+                                                                                               SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 1)
+                                                                                               c.ButtonSplit.PerformClick()
+                                                                                               refused = Not File.Exists(String.Format(part, "002"))
+                                                                                               SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 2)
+                                                                                               c.ButtonSplit.PerformClick()
+                                                                                           End Sub)
+            Assert.True(refused)
+            Assert.Equal(1000D, Duration(String.Format(part, "002")))
+            Assert.False(File.Exists(String.Format(part, "004")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuFollowsTheSelectionAndOpenFolderFailsAsTheCodeLetsIt()
+        Dim folder As String = Nothing
+        Using f As MainForm = Shown(folder)
+            Dim right As New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)
+            Raise(f.ListBoxFile, "OnMouseDown", right)
+            Assert.True(f.FullscreenMenuItem.Enabled And f.ToolStripMenuItemFromMe.Enabled)
+            Assert.Equal(UiStrings.em & StringResolver.GetString(2131704981) & Name, f.ToolStripMenuItemFromMe.Text)
+            ' The name's last four characters are not one of the (placeholder) extensions: no split or cut.
+            Assert.False(f.ContextOpenDefEventLogToolStripMenuItem.Enabled Or f.ContextOpenDefEventLogFolderToolStripMenuItem.Enabled)
+            Assert.Equal(UiStrings.ep, f.ContextOpenDefEventLogToolStripMenuItem.Text)
+            ' The folder command is a hidden string: the run fails and the exception reaches the user.
+            Assert.Throws(Of IO.FileNotFoundException)(Sub() f.ScreenshotMenuItem.PerformClick())
+
+            f.ListBoxFile.SelectedIndex = -1
+            Raise(f.ListBoxFile, "OnMouseDown", right)
+            Assert.False(f.FullscreenMenuItem.Enabled Or f.ToolStripMenuItemFromMe.Enabled)
+            Assert.Equal(UiStrings.em, f.ToolStripMenuItemFromMe.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SplitStopsAfterThePartItRunsAndAClipLongerThanTheFileGivesOnePart()
+        Dim folder As String = Nothing
+        Using f As MainForm = Shown(folder, 3)
+            Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
+            InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
+                                                                                         Dim s As AverageSplitForm = CType(d, AverageSplitForm)
+                                                                                         Dim stopAtTwo As EventHandler = Sub()
+                                                                                                                             If s.LabelFileIndex.Text.StartsWith("2/") Then s.ButtonStop.PerformClick()
+                                                                                                                         End Sub
+                                                                                         AddHandler s.LabelFileIndex.TextChanged, stopAtTwo
+                                                                                         SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 1)
+                                                                                         s.ButtonSplit.PerformClick()
+                                                                                         RemoveHandler s.LabelFileIndex.TextChanged, stopAtTwo
+                                                                                         Assert.True(File.Exists(String.Format(part, "002")))
+                                                                                         Assert.False(File.Exists(String.Format(part, "003")))
+                                                                                         SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 59)
+                                                                                         s.ButtonSplit.PerformClick()
+                                                                                         Assert.Equal("1/1", s.LabelFileIndex.Text)
+                                                                                     End Sub)
+            Assert.Equal(Duration(folder & "\" & Name), Duration(String.Format(part, "001")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PausedFileIsRefusedAndDeletingTheLastFileLeavesNoSelection()
+        Dim folder As String = Nothing
+        Using f As MainForm = Shown(folder)
+            Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
+            Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
+            f.MediaPlayer.Ctlcontrols.pause()
+            Dim asked As Form = Nothing
+            Answering(DialogResult.OK, Sub() f.FullscreenMenuItem.PerformClick(), Sub(d) asked = d)
+            Assert.NotNull(asked)
+            Assert.IsNotType(Of FileRename)(asked)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, f.MediaPlayer.playState)
+            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Assert.True(File.Exists(acted))
+
+            f.MediaPlayer.Ctlcontrols.stop()
+            File.Delete(Path.Combine(folder, Name))
+            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Assert.False(File.Exists(acted))
+            Assert.Equal(-1, f.ListBoxFile.SelectedIndex)
+        End Using
     End Sub
 End Class

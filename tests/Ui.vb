@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Test support: a clean settings store, clicking through non-public events, and answering the
 ''' modal windows that a job opens.
@@ -48,6 +46,10 @@ Friend Module Ui
 
     ''' <summary>The main window as the program starts it: My.Forms' MainForm, which the dialogs reach too.</summary>
     Function Started() As MainForm
+        ' A window an earlier test left open (the first-start help, say) is closed first.
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            open.Close()
+        Next
         Dim f As MainForm = Global.LivePlayRecorder32.My.MyProject.Forms.MainForm
         f.Show()
         Application.DoEvents()
