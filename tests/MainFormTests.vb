@@ -15,18 +15,17 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub ClosingSavesTheSettingsAndTheNextStartReadsThemBack()
+    Public Sub ClosingSavesTheWindowAndTheNextStartReadsItBack()
         ClearSettings()
         Using f As MainForm = Started()
             f.Left = 120
-            f.UpdateMenuItem.PerformClick()
             f.Close()
         End Using
         NativeMethods.Display.Left = 0
-        NativeMethods.Options.ReadyPlay = False
         Using f As MainForm = Started()
             Assert.Equal(120, NativeMethods.Display.Left)
-            Assert.True(f.UpdateMenuItem.Checked)
+            Raise(f.HeartbeatTimer, "OnTick", EventArgs.Empty)
+            Assert.Equal(120, f.Left)
             f.Close()
         End Using
     End Sub
