@@ -19,24 +19,6 @@ Public Class RecordingsListTests
         Return f
     End Function
 
-    ''' <summary>Runs action and, once, does work on the modal dialog it opens, then closes it.</summary>
-    Private Shared Sub InDialog(ByVal action As Action, ByVal work As Action(Of Form))
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               Dim d As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal)
-                               If d Is Nothing Then Return
-                               t.Stop()
-                               work(d)
-                               d.Close()
-                           End Sub
-        t.Start()
-        Try
-            action()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
     Private Shared Sub SetTime(ByVal h As ComboBox, ByVal m As ComboBox, ByVal s As ComboBox, ByVal seconds As Integer)
         h.SelectedItem = "0" : m.SelectedItem = "0" : s.SelectedItem = seconds.ToString()
     End Sub

@@ -14,15 +14,12 @@ Friend Module Ui
         target.GetType().GetMethod(method, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 
-    ''' <summary>Runs action, giving each modal window it opens the result given, or handing it to answer.</summary>
-    Sub Answering(ByVal result As DialogResult, ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing)
+    ''' <summary>Runs action while a timer hands each modal window it opens to handle.</summary>
+    Private Sub WithModals(ByVal action As Action, ByVal handle As Action(Of Form, Timer))
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.Modal Then
-                                       If answer IsNot Nothing Then answer(f)
-                                       f.DialogResult = result
-                                   End If
+                                   If f.Modal Then handle(f, t)
                                Next
                            End Sub
         t.Start()
@@ -31,6 +28,24 @@ Friend Module Ui
         Finally
             t.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Runs action, giving each modal window it opens the result given, or handing it to answer.</summary>
+    Sub Answering(ByVal result As DialogResult, ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing)
+        WithModals(action, Sub(f, t)
+                               If answer IsNot Nothing Then answer(f)
+                               f.DialogResult = result
+                           End Sub)
+    End Sub
+
+    ''' <summary>Runs action and, once, does work on the modal dialog it opens, then closes it.</summary>
+    Sub InDialog(ByVal action As Action, ByVal work As Action(Of Form))
+        WithModals(action, Sub(d, t)
+                               If Not t.Enabled Then Return
+                               t.Stop()
+                               work(d)
+                               d.Close()
+                           End Sub)
     End Sub
 
     ''' <summary>A fresh recordings folder holding one recording, named as the list's pattern placeholder.</summary>
