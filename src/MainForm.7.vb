@@ -111,15 +111,15 @@ Partial Public Class MainForm
       '设置选中项
       ' An empty list would take the UInt16 counter to -1, an overflow that NudgeWindowUntilReady would retry for ever.
       If ListBoxFile.Items.Count > 0 Then
-      For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
-         ListBoxFile.SelectedIndex = m
+         For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
+            ListBoxFile.SelectedIndex = m
 
-         ' If no entry matches, the last entry stays selected.
-         If ListBoxFile.FileName = endfix Then
-            Exit For
-         End If
+            ' If no entry matches, the last entry stays selected.
+            If ListBoxFile.FileName = endfix Then
+               Exit For
+            End If
 
-      Next m
+         Next m
       End If
 
       Return 0

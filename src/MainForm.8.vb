@@ -169,10 +169,10 @@ Partial Public Class MainForm
         ' last item stays selected.
         ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry for ever.
         If ListBoxFile.Items.Count > 0 Then
-        For IAS = 0 To ListBoxFile.Items.Count - 1
-            CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS
-            If ListBoxFile.FileName = RecFileNameAS Then Exit For
-        Next IAS
+            For IAS = 0 To ListBoxFile.Items.Count - 1
+                CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS
+                If ListBoxFile.FileName = RecFileNameAS Then Exit For
+            Next IAS
         End If
         ' The file-size timer starts only after the file exists.
         TimerRecFileSize.Enabled = True
