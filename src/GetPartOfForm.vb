@@ -57,9 +57,9 @@ Public Class GetPartOfForm
             ComboBoxStartSecond.Items.Add(i.ToString())
         Next
 
-        ComboBoxStartHour.Text = "00"
-        ComboBoxStartMinute.Text = "00"
-        ComboBoxStartSecond.Text = "00"
+        ComboBoxStartHour.Text = "0"
+        ComboBoxStartMinute.Text = "0"
+        ComboBoxStartSecond.Text = "0"
 
         For i = 0 To 23
             ComboBoxEndHour.Items.Add(i.ToString())
@@ -71,9 +71,9 @@ Public Class GetPartOfForm
             ComboBoxEndSecond.Items.Add(i.ToString())
         Next
 
-        ComboBoxEndHour.Text = "00"
-        ComboBoxEndMinute.Text = "00"
-        ComboBoxEndSecond.Text = "00"
+        ComboBoxEndHour.Text = "0"
+        ComboBoxEndMinute.Text = "0"
+        ComboBoxEndSecond.Text = "0"
     End Sub
     Private Sub EventLabel()
 

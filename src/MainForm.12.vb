@@ -319,12 +319,13 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' WM_HOTKEY: the registered system-wide keys start or stop the matching recording.
+    ''' WM_HOTKEY: the registered system-wide keys start or stop the matching recording while its
+    ''' button is enabled.
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg = &H312 Then
-            If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId Then ToggleRecording(ToolStripButtonPlay, EventArgs.Empty)
-            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId Then OnStopClick(ToolStripButtonPausePlay, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId AndAlso ToolStripButtonPlay.Enabled Then ToggleRecording(ToolStripButtonPlay, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId AndAlso ToolStripButtonPausePlay.Enabled Then OnStopClick(ToolStripButtonPausePlay, EventArgs.Empty)
         End If
         MyBase.WndProc(m)
     End Sub

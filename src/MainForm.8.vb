@@ -313,7 +313,12 @@ MainErrHandle:
 #Region "SelectingWindowText"
     Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NotifyMenuItem.Click
         ChangeMainFormTopMost()
-        My.Forms.HowToWork.ShowDialog()
+        ' The first-start watchdog shows the same form modeless; then it is only brought forward.
+        If My.Forms.HowToWork.Visible Then
+            My.Forms.HowToWork.Activate()
+        Else
+            My.Forms.HowToWork.ShowDialog()
+        End If
     End Sub
 
 

@@ -544,7 +544,7 @@ Module NativeMethods
     Public RefreshSuccess As Boolean
     Public WordValue2 As UShort
     Public WordValue3 As UShort
-    Public PlayFile As String
+    Public PlayFile As String = String.Empty
     Public SelectedChannelURL As String
     Public SelectedChannelIndex As Integer
     Public RefreshUrl As String
@@ -610,6 +610,9 @@ Module NativeMethods
         ' WM_SYSCOMMAND with SC_MOVE + HTCAPTION: the window follows the mouse until the button is released.
         Dim target As Control = Control.FromHandle(hwnd)
         If wMsg <> &H112 OrElse wParam <> &HF012 OrElse target Is Nothing Then Return 0
+        ' A press on the size grip, the scroll-bar-sized square in the client area's bottom-right corner, is left to the form, which sizes it.
+        Dim grip As New Rectangle(target.ClientSize.Width - SystemInformation.VerticalScrollBarWidth, target.ClientSize.Height - SystemInformation.HorizontalScrollBarHeight, SystemInformation.VerticalScrollBarWidth, SystemInformation.HorizontalScrollBarHeight)
+        If grip.Contains(target.PointToClient(Cursor.Position)) Then Return 0
         Dim start As Point = Cursor.Position, origin As Point = target.Location
         Do While Control.MouseButtons = MouseButtons.Left
             target.Location = New Point(origin.X + Cursor.Position.X - start.X, origin.Y + Cursor.Position.Y - start.Y)

@@ -328,6 +328,7 @@ Public Class SystemWideHotkeyForm
     ''' globals are set.
     ''' </summary>
     Private Sub StartRegisterHotKeysRecVoice()
+        On Error Resume Next
 
         If Me.RecVoiceCheckBox.Checked = True Then
 
@@ -374,6 +375,7 @@ Public Class SystemWideHotkeyForm
     ''' the start page saves and registers them.
     ''' </summary>
     Private Sub StartRegisterHotKeysRecScreen()
+        On Error Resume Next
 
         If Me.RecScreenCheckBox.Checked = True Then
 

@@ -108,6 +108,9 @@ Public Class OptionsHelpTests
         Using f As MainForm = Started()
             Raise(f.WatchdogTimer, "OnTick", EventArgs.Empty)
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.HowToWork.Visible)
+            ' The menu item, while that window is open, brings it forward.
+            f.NotifyMenuItem.PerformClick()
+            Assert.True(LivePlayRecorder32.My.MyProject.Forms.HowToWork.Visible)
             LivePlayRecorder32.My.MyProject.Forms.HowToWork.Close()
             f.Close()
         End Using

@@ -117,6 +117,20 @@ Public Class RecordingTests
                 Assert.Equal(CStr(True), key.GetValue(StringResolver.GetString(2131692137)))
             End Using
             Assert.Equal(2UI, CUInt(NativeMethods.HotKeys.ScreenModifiers))
+            ' Changing an enabled key: the old one is given back (a Windows call that fails here) and the new one is still kept.
+            Dim changed As Boolean = False
+            Answering(DialogResult.OK, Sub() f.ShowMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim h As SystemWideHotkeyForm = TryCast(d, SystemWideHotkeyForm)
+                          If h Is Nothing OrElse Not h.Visible OrElse changed Then Return
+                          changed = True
+                          h.RecScreenKeyBox.SelectedIndex = 3
+                          h.RecVoiceKeyBox.SelectedIndex = 3
+                          h.OkButton.PerformClick()
+                      End Sub)
+            Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131692258))
+                Assert.Equal(StringResolver.GetString(2131692401), key.GetValue(StringResolver.GetString(2131692175)))
+            End Using
             ' RegisterHotKey is not here; the ids are what Windows would have handed out.
             NativeMethods.HotKeys.VoiceAtomId = &HC001
             NativeMethods.HotKeys.ScreenAtomId = &HC002
@@ -125,6 +139,13 @@ Public Class RecordingTests
             Answering(DialogResult.No, Sub() wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC001), IntPtr.Zero)}), Sub(m) asked = True)
             Assert.True(asked)
             Assert.False(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
+            ' While a camera recording has the screen button disabled, its key does nothing.
+            NativeMethods.Display.RecordFolder = NewFolder()
+            Answering(DialogResult.OK, Sub() f.LogMenuItem.PerformClick())
+            f.btnRequestTorrent_esci.PerformClick()
+            wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC002), IntPtr.Zero)})
+            Assert.False(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
+            f.btnRequestTorrent_esci.PerformClick()
             wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC002), IntPtr.Zero)})
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
             LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Close()

@@ -99,7 +99,8 @@ Public Class RecordingsListTests
             File.WriteAllText(String.Format(part, "003"), "")
             InDialog(Sub() f.ContextOpenDefEventLogFolderToolStripMenuItem.PerformClick(), Sub(d)
                                                                                                Dim c As GetPartOfForm = CType(d, GetPartOfForm)
-                                                                                               SetTime(c.ComboBoxStartHour, c.ComboBoxStartMinute, c.ComboBoxStartSecond, 1)
+                                                                                               ' The fields left untouched open at 0.
+                                                                                               c.ComboBoxStartSecond.SelectedItem = "1"
                                                                                                SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 1)
                                                                                                c.ButtonSplit.PerformClick()
                                                                                                refused = Not File.Exists(String.Format(part, "002"))
