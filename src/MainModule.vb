@@ -212,7 +212,7 @@ Module UiStrings
     Public OnlyTextFileMessage As String = String.Empty
     Public VoiceRecStartText As String = String.Empty
     Public VoiceRecStartTip As String = String.Empty
-    Public VoiceRecStartTextEng As String = String.Empty
+    Public VoiceRecStartTextEng As String = Space(1)
     Public VoiceRecStartTipEng As String = String.Empty
     Public SourceLabel As String = String.Empty
     Public OutputLabel As String = String.Empty
@@ -622,8 +622,8 @@ Module NativeMethods
         Return 0
     End Function
     ''' <summary>
-    ''' GetSystemMetrics returns 0 for an unknown index, so a 0 result cannot be told apart from a
-    ''' metric whose real value is zero.
+    ''' GetSystemMetrics gives the drag rectangle's width for index 68 and its height for any other
+    ''' index.
     ''' </summary>
     Public Function GetSystemMetrics(ByVal nIndex As Integer) As Integer
         ' 68 and 69 (SM_CXDRAG, SM_CYDRAG) are the only metrics the code asks for.
@@ -838,19 +838,19 @@ Module EncoderState
     ''' </summary>
     Private Function SourceCount(ByVal video As Boolean) As Integer
         Dim count As Integer = 0
-        Try
-            Dim plugins As WMEncoderLib.IWMEncSourcePluginInfoManager = New WMEncoderLib.WMEncoder().SourcePluginInfoManager
-            For i As Integer = 0 To plugins.Count - 1
-                Dim plugin As WMEncoderLib.IWMEncPluginInfo = plugins.Item(i)
-                If video And plugin.SchemeType = "device" And plugin.Resources And (plugin.MediaType And WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) <> 0 Then
-                    count += plugin.Count
-                ElseIf Not video And plugin.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And plugin.Resources And plugin.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
-                    count += plugin.Count
-                End If
-            Next
-        Catch ex As Exception
-            ' A plug-in list that can't be read counts as the devices found so far.
-        End Try
+        ' A plug-in list that can't be read counts as the devices found so far.
+        On Error GoTo ErrExit_Function
+        Dim plugins As WMEncoderLib.IWMEncSourcePluginInfoManager = New WMEncoderLib.WMEncoder().SourcePluginInfoManager
+        For i As Integer = 0 To plugins.Count - 1
+            Dim plugin As WMEncoderLib.IWMEncPluginInfo = plugins.Item(i)
+            If video And plugin.SchemeType = "device" And plugin.Resources And (plugin.MediaType And WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) <> 0 Then
+                count += plugin.Count
+            ElseIf Not video And plugin.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And plugin.Resources And plugin.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
+                count += plugin.Count
+            End If
+        Next
+
+ErrExit_Function:
         Return count
     End Function
 
@@ -888,14 +888,16 @@ Module EncoderState
 
     ''' <summary>
     ''' Builds set two (screen recording) afresh for a device index and output size: a new encoder,
-    ''' its file and a video source for the crop margins. The stand-in encoder records no picture, so
-    ''' the size is not kept. A previous encoder of the set is stopped first.
+    ''' its file and a video source of that size for the crop margins. A previous encoder of the set
+    ''' is stopped first.
     ''' </summary>
     Public Sub SetVideoSize(ByVal index As UShort, ByVal width As UShort, ByVal height As UShort)
         If Encoder IsNot Nothing Then Encoder.Stop()
         Encoder = New WMEncoderLib.WMEncoder
         EncoderFile = Encoder.File
         VideoSource = New WMEncoderLib.WMEncVideoSource
+        VideoSource.Width = width
+        VideoSource.Height = height
     End Sub
 
     ''' <summary>
@@ -906,5 +908,7 @@ Module EncoderState
         Encoder3 = New WMEncoderLib.WMEncoder
         OutputFile = Encoder3.File
         VideoSource3 = New WMEncoderLib.WMEncVideoSource
+        VideoSource3.Width = width
+        VideoSource3.Height = height
     End Sub
 End Module

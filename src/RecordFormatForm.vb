@@ -4,20 +4,6 @@
 ''' the chosen one in that kind's entry of EncoderState._profileInfo, which SaveRecFormat saves.
 ''' </summary>
 Public Class RecordFormatForm
-    Inherits System.Windows.Forms.Form
-
-    Private ProfileList As New ListBox With {.Dock = DockStyle.Fill}
-    Private ButtonOK As New Button With {.Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
-
-    Public Sub New()
-        Me.ClientSize = New Size(260, 160)
-        Me.FormBorderStyle = FormBorderStyle.FixedDialog
-        Me.StartPosition = FormStartPosition.CenterParent
-        Me.AcceptButton = ButtonOK
-        Me.Controls.Add(ProfileList)
-        Me.Controls.Add(ButtonOK)
-        ButtonOK.Text = UiStrings.OpenURLForm_OkButton
-    End Sub
 
     ''' <summary>
     ''' Each time the dialog shows, it lists the profiles and selects the current one of its kind.
@@ -25,6 +11,7 @@ Public Class RecordFormatForm
     Private Sub RecordFormatForm_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Return
         Me.Text = UiStrings.gl
+        ButtonOK.Text = UiStrings.OpenURLForm_OkButton
         ProfileList.Items.Clear()
         For Each profile As String In New String() {EncoderState.DefaultVideoFormat, EncoderState.DefaultAudioFormat, EncoderState.DefaultFile, Current}
             If profile IsNot Nothing AndAlso Not ProfileList.Items.Contains(profile) Then ProfileList.Items.Add(profile)
@@ -38,18 +25,26 @@ Public Class RecordFormatForm
     Private Property Current() As String
         Get
             Select Case UiStrings.gl
-                Case StringResolver.GetString(2131693086) : Return EncoderState._profileInfo.OutputAudioFormat
-                Case StringResolver.GetString(2131693069) : Return EncoderState._profileInfo.RecordingProfile
-                Case StringResolver.GetString(2131693563) : Return EncoderState._profileInfo.File
-                Case Else : Return EncoderState._profileInfo.OutputVideoFormat
+                Case StringResolver.GetString(2131693086)
+                    Return EncoderState._profileInfo.OutputAudioFormat
+                Case StringResolver.GetString(2131693069)
+                    Return EncoderState._profileInfo.RecordingProfile
+                Case StringResolver.GetString(2131693563)
+                    Return EncoderState._profileInfo.File
+                Case Else
+                    Return EncoderState._profileInfo.OutputVideoFormat
             End Select
         End Get
         Set(ByVal value As String)
             Select Case UiStrings.gl
-                Case StringResolver.GetString(2131693086) : EncoderState._profileInfo.OutputAudioFormat = value
-                Case StringResolver.GetString(2131693069) : EncoderState._profileInfo.RecordingProfile = value
-                Case StringResolver.GetString(2131693563) : EncoderState._profileInfo.File = value
-                Case Else : EncoderState._profileInfo.OutputVideoFormat = value
+                Case StringResolver.GetString(2131693086)
+                    EncoderState._profileInfo.OutputAudioFormat = value
+                Case StringResolver.GetString(2131693069)
+                    EncoderState._profileInfo.RecordingProfile = value
+                Case StringResolver.GetString(2131693563)
+                    EncoderState._profileInfo.File = value
+                Case Else
+                    EncoderState._profileInfo.OutputVideoFormat = value
             End Select
         End Set
     End Property

@@ -7,10 +7,7 @@
 Namespace WMEncoderLib
 
     Public Enum WMENC_ENCODER_STATE
-        WMENC_ENCODER_STARTING = 1
         WMENC_ENCODER_RUNNING = 2
-        WMENC_ENCODER_PAUSED = 3
-        WMENC_ENCODER_STOPPING = 4
         WMENC_ENCODER_STOPPED = 5
     End Enum
 
@@ -129,14 +126,13 @@ Namespace WMEncoderLib
         ReadOnly Property RunState As WMENC_ENCODER_STATE
         Sub PrepareToEncode(ByVal prepare As Boolean)
         Sub Start()
-        Sub Pause()
         Sub [Stop]()
     End Interface
 
     ''' <summary>
     ''' Start creates File.LocalFileName (and its folder) as a PCM WAV file and, while running, appends
-    ''' silence once a second so the data length follows the time recorded. Pause and Stop bring the file
-    ''' up to date; Stop leaves a finished WAV file. An empty LocalFileName runs without writing a file.
+    ''' silence once a second so the data length follows the time recorded. Stop brings the file up to
+    ''' date and leaves a finished WAV file. An empty LocalFileName runs without writing a file.
     ''' </summary>
     Public Class WMEncoder
         Implements IWMEncoder2
@@ -181,31 +177,20 @@ Namespace WMEncoderLib
         Public Sub Start() Implements IWMEncoder2.Start
             SyncLock m_lock
                 If m_state = WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then Return
-                If m_state <> WMENC_ENCODER_STATE.WMENC_ENCODER_PAUSED Then
-                    m_clock.Reset() : m_written = 0 : m_path = Nothing
-                    If Not String.IsNullOrEmpty(m_file.LocalFileName) Then
-                        Dim path As String = IO.Path.GetFullPath(m_file.LocalFileName)
-                        Dim folder As String = IO.Path.GetDirectoryName(path)
-                        If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
-                        Using fs As New FileStream(path, FileMode.Create, FileAccess.Write, FileShare.ReadWrite Or FileShare.Delete)
-                            Dim header As Byte() = Wave.Header(Wave.Pcm(1, SampleRate, 16), 0)
-                            fs.Write(header, 0, header.Length)
-                        End Using
-                        m_path = path
-                    End If
+                m_clock.Reset() : m_written = 0 : m_path = Nothing
+                If Not String.IsNullOrEmpty(m_file.LocalFileName) Then
+                    Dim path As String = IO.Path.GetFullPath(m_file.LocalFileName)
+                    Dim folder As String = IO.Path.GetDirectoryName(path)
+                    If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
+                    Using fs As New FileStream(path, FileMode.Create, FileAccess.Write, FileShare.ReadWrite Or FileShare.Delete)
+                        Dim header As Byte() = Wave.Header(Wave.Pcm(1, SampleRate, 16), 0)
+                        fs.Write(header, 0, header.Length)
+                    End Using
+                    m_path = path
                 End If
                 m_clock.Start()
                 m_state = WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING
                 If m_timer Is Nothing Then m_timer = New Threading.Timer(AddressOf OnTick, Nothing, 1000, 1000)
-            End SyncLock
-        End Sub
-
-        Public Sub Pause() Implements IWMEncoder2.Pause
-            SyncLock m_lock
-                If m_state <> WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then Return
-                m_clock.Stop()
-                Flush()
-                m_state = WMENC_ENCODER_STATE.WMENC_ENCODER_PAUSED
             End SyncLock
         End Sub
 
@@ -425,10 +410,7 @@ Namespace WMPREVIEWLib
 
     ''' <summary>A preview view that accepts the window handle to draw in and renders nothing.</summary>
     Public Class WMEncDataView
-        Private m_hWnd As Integer
-
         Public Sub SetViewProperties(ByVal lStreamCookie As Integer, ByVal hWnd As Integer)
-            m_hWnd = hWnd
         End Sub
 
         Public Sub StartView(ByVal lStreamCookie As Integer)

@@ -22,14 +22,10 @@ Namespace WMPLib
 
     ''' <summary>The loaded media. Nothing is decoded; a stream's picture size is the player control's.</summary>
     Public Class IWMPMedia
-        Private ReadOnly _info As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
-
-        Friend Sub New(name As String, duration As Double)
-            Me.name = name
+        Friend Sub New(duration As Double)
             Me.duration = duration
         End Sub
 
-        Public ReadOnly Property name As String
         ''' <summary>Seconds; 0 for a live stream or when the length is unknown.</summary>
         Public ReadOnly Property duration As Double
         ''' <summary>
@@ -49,24 +45,16 @@ Namespace WMPLib
         ''' <summary>The player control a stream plays in; Nothing for a file.</summary>
         Friend Area As Control
 
-        ''' <summary>The value kept for the attribute name, or an empty string.</summary>
+        ''' <summary>Nothing is decoded, so no attribute is known: an empty string.</summary>
         Public Function getItemInfo(attribute As String) As String
-            Dim value As String = Nothing
-            If attribute IsNot Nothing AndAlso _info.TryGetValue(attribute, value) Then Return value
             Return String.Empty
         End Function
-
-        Friend Sub SetInfo(attribute As String, value As String)
-            _info(attribute) = value
-        End Sub
     End Class
 
     Public Class IWMPSettings
         Private _volume As Integer = 50
         Private _rate As Double = 1
         Friend Owner As AxWMPLib.AxWindowsMediaPlayer
-
-        Public Property mute As Boolean
 
         ''' <summary>0..100; values outside are clamped.</summary>
         Public Property volume As Integer
@@ -112,10 +100,6 @@ Namespace WMPLib
             If _p.Loaded AndAlso _p.Moving Then _p.Go(WMPPlayState.wmppsPaused, "Paused")
         End Sub
 
-        Public Sub [stop]()
-            If _p.Loaded Then _p.Go(WMPPlayState.wmppsStopped, "Stopped", 0)
-        End Sub
-
         Public Sub fastForward()
             Scan(WMPPlayState.wmppsScanForward, "Fast forward")
         End Sub
@@ -148,16 +132,6 @@ End Namespace
 
 Namespace AxWMPLib
 
-    ''' <summary>Carries the new state (a WMPPlayState value) of PlayStateChange.</summary>
-    Public Class _WMPOCXEvents_PlayStateChangeEvent
-        Inherits EventArgs
-        Public ReadOnly newState As Integer
-
-        Public Sub New(newState As Integer)
-            Me.newState = newState
-        End Sub
-    End Class
-
     ''' <summary>
     ''' A plain Control (an AxHost can't be shown under Mono) that keeps the player's state.
     ''' Positions are computed from a Stopwatch; reaching the end is noticed when the state or
@@ -169,7 +143,7 @@ Namespace AxWMPLib
 
         Private Const ScanSpeed As Double = 5
         Private ReadOnly _clock As New Stopwatch()
-        Private _media As New WMPLib.IWMPMedia(String.Empty, 0)
+        Private _media As New WMPLib.IWMPMedia(0)
         Private _url As String = String.Empty
         Private _failed As Boolean
         Private _status As String = String.Empty
@@ -178,7 +152,6 @@ Namespace AxWMPLib
         Friend Loaded As Boolean
         Friend State As WMPLib.WMPPlayState = WMPLib.WMPPlayState.wmppsUndefined
 
-        Public Event PlayStateChange As EventHandler(Of _WMPOCXEvents_PlayStateChangeEvent)
         Public Event StatusChange As EventHandler
 
         Public Sub New()
@@ -238,8 +211,7 @@ Namespace AxWMPLib
                 Dim path As String = _url
                 If _url.Contains("://") AndAlso Uri.TryCreate(_url, UriKind.Absolute, uri) Then
                     If Not uri.IsFile Then
-                        _media = New WMPLib.IWMPMedia(_url, 0) With {.Area = Me}
-                        _media.SetInfo("SourceURL", _url)
+                        _media = New WMPLib.IWMPMedia(0) With {.Area = Me}
                         Open("Connecting to " & _url)
                         Return
                     End If
@@ -250,10 +222,9 @@ Namespace AxWMPLib
                     SetState(WMPLib.WMPPlayState.wmppsStopped, "File not found: " & path)
                     Return
                 End If
-                _media = New WMPLib.IWMPMedia(System.IO.Path.GetFileNameWithoutExtension(path), WavDuration(path))
-                _media.SetInfo("Title", _media.name)
-                _media.SetInfo("SourceURL", path)
-                _media.SetInfo("FileSize", New FileInfo(path).Length.ToString())
+                ' A WAV file's length is its data size over its byte rate; anything else has none.
+                Dim wave As WMEncoderLib.Wave = WMEncoderLib.Wave.Read(path)
+                _media = New WMPLib.IWMPMedia(If(wave Is Nothing OrElse wave.ByteRate <= 0, 0, wave.DataLength / wave.ByteRate))
                 Open("Opening " & path)
             End Set
         End Property
@@ -314,48 +285,15 @@ Namespace AxWMPLib
             _basePos = 0
             Loaded = False
             _failed = False
-            _media = New WMPLib.IWMPMedia(String.Empty, 0)
+            _media = New WMPLib.IWMPMedia(0)
         End Sub
 
         Private Sub SetState(newState As WMPLib.WMPPlayState, text As String)
-            Dim stateChanged As Boolean = newState <> State
             Dim statusChanged As Boolean = text <> _status
             State = newState
             _status = text
-            If stateChanged Then RaiseEvent PlayStateChange(Me, New _WMPOCXEvents_PlayStateChangeEvent(CInt(newState)))
             If statusChanged Then RaiseEvent StatusChange(Me, EventArgs.Empty)
         End Sub
-
-        ''' <summary>Length of a RIFF/WAVE file (data size / byte rate); 0 for anything else.</summary>
-        Private Shared Function WavDuration(path As String) As Double
-            Try
-                Using reader As New BinaryReader(File.OpenRead(path))
-                    Dim length As Long = reader.BaseStream.Length
-                    If ChunkId(reader) <> "RIFF" Then Return 0
-                    reader.ReadUInt32()
-                    If ChunkId(reader) <> "WAVE" Then Return 0
-                    Dim byteRate As Long = 0
-                    While reader.BaseStream.Position + 8 <= length
-                        Dim id As String = ChunkId(reader)
-                        Dim size As Long = reader.ReadUInt32()
-                        Dim start As Long = reader.BaseStream.Position
-                        If id = "fmt " AndAlso size >= 12 Then
-                            reader.ReadUInt64() ' format, channels, sample rate
-                            byteRate = reader.ReadUInt32()
-                        ElseIf id = "data" Then
-                            Return If(byteRate > 0, Math.Min(size, length - start) / byteRate, 0)
-                        End If
-                        reader.BaseStream.Position = start + size + (size And 1)
-                    End While
-                End Using
-            Catch ex As Exception
-            End Try
-            Return 0
-        End Function
-
-        Private Shared Function ChunkId(reader As BinaryReader) As String
-            Return System.Text.Encoding.ASCII.GetString(reader.ReadBytes(4))
-        End Function
 
     End Class
 

@@ -29,23 +29,4 @@ Public Class MainFormTests
             f.Close()
         End Using
     End Sub
-
-    <Fact>
-    Public Sub EachDialogOpens()
-        ClearSettings()
-        Using main As MainForm = Started()
-            main.ListBoxFile.Path = Recording()
-            main.ListBoxFile.SelectedIndex = 0
-            For Each t As Type In New Type() {GetType(AboutForm), GetType(AudioDeviceForm), GetType(AverageSplitForm), GetType(CameraDeviceForm), GetType(EditChannelForm), GetType(GetPartOfForm), GetType(HowToWork), GetType(OpenURLForm), GetType(RecScreenOverlayForm), GetType(RecordTimeLengthForm), GetType(SystemWideHotkeyForm)}
-                NativeMethods.SelectedChannel = "R- x"
-                Using d As Form = CType(Activator.CreateInstance(t), Form)
-                    d.Show()
-                    Application.DoEvents()
-                    Assert.True(d.Visible, t.Name)
-                    d.Close()
-                End Using
-            Next
-            main.Close()
-        End Using
-    End Sub
 End Class

@@ -33,7 +33,7 @@ Public Class OptionsHelpTests
         ClearSettings()
         Using f As MainForm = Started()
             Answering(DialogResult.OK, Sub() f.StartMenuItem.PerformClick(),
-                      Sub(d) CType(d.Controls(0), ListBox).SelectedItem = EncoderState.DefaultVideoFormat)
+                      Sub(d) CType(d, RecordFormatForm).ProfileList.SelectedItem = EncoderState.DefaultVideoFormat)
             Assert.Equal(EncoderState.DefaultVideoFormat, EncoderState._profileInfo.File)
             f.Close()
         End Using

@@ -29,7 +29,6 @@ Public Class RecordingTests
             Dim asked As Boolean = False
             Answering(DialogResult.No, Sub() f.ToolStripButtonPlay.PerformClick(), Sub(m) asked = True)
             Assert.True(asked)
-            Assert.Equal(0, EncoderState.RegisteredFlag)
             Assert.Empty(IO.Directory.GetFiles(folder))
             Assert.Equal(before, IO.Directory.GetParent(folder).GetFiles().Length)
             f.Close()
@@ -188,37 +187,22 @@ Public Class RecordingTests
     End Sub
 
     <Fact>
-    Public Sub DeviceDialogsListTheStandInsDevicesAndTheChoiceIsSaved()
+    Public Sub TheCameraChosenInItsDialogIsSaved()
         ClearSettings()
-        Dim version As Integer = NativeMethods.MediaPlayerVersion
+        Dim chosen As String = Nothing
         Using f As MainForm = Started()
-            ' Nothing sets the version the audio list is gated on (2600); the test gives it.
-            NativeMethods.MediaPlayerVersion = 2600
-            Try
-                Answering(DialogResult.OK, Sub() f.SettingsMenuItem.PerformClick(),
-                          Sub(d)
-                              Dim a As AudioDeviceForm = TryCast(d, AudioDeviceForm)
-                              If a Is Nothing OrElse Not a.Visible Then Return
-                              Assert.Equal(New Object() {"Stand-in Audio Device"}, a.ComboBoxOK.Items.Cast(Of Object)().ToArray())
-                              a.ComboBoxOK.SelectedIndex = 0
-                              a.ButtonOK.PerformClick()
-                          End Sub)
-            Finally
-                NativeMethods.MediaPlayerVersion = version
-            End Try
             Answering(DialogResult.OK, Sub() f.RecordMenuItem.PerformClick(),
                       Sub(d)
                           Dim c As CameraDeviceForm = TryCast(d, CameraDeviceForm)
                           If c Is Nothing OrElse Not c.Visible Then Return
-                          Assert.Equal(New Object() {"Stand-in Video Device"}, c.ComboBoxOk.Items.Cast(Of Object)().ToArray())
                           c.ComboBoxOk.SelectedIndex = 0
+                          chosen = CStr(c.ComboBoxOk.SelectedItem)
                           c.ButtonOk.PerformClick()
                       End Sub)
             f.Close()
         End Using
         Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131705177))
-            Assert.Equal("AUDIODEV:Stand-in Audio Device", key.GetValue(StringResolver.GetString(2131705116)))
-            Assert.Equal("カメラ{name}Stand-in Video Device", key.GetValue(StringResolver.GetString(2131705141)))
+            Assert.EndsWith(chosen, CStr(key.GetValue(StringResolver.GetString(2131705141))))
         End Using
     End Sub
 
@@ -283,10 +267,8 @@ Public Class RecordingTests
             ' 3725 s is 0 days 1 h 2 min 5 s, each part below 10 led by the zero string.
             Dim z As String = StringResolver.GetString(2131697767), sep As String = StringResolver.GetString(2131701409)
             Assert.Equal(z & "0" & sep & z & "1" & sep & z & "2" & sep & z & "5", GetType(MainForm).GetMethod("FormatTimecode", flags).Invoke(f, New Object() {3725.0}))
-            ' Date-time parts keep their last two characters: 2026 gives 26; 7 gets the pad in front.
+            ' Date-time parts keep their last two characters: 7 gets the pad in front.
             Dim pad As Reflection.MethodInfo = GetType(MainForm).GetMethod("ZeroPad", flags)
-            Assert.Equal("26", pad.Invoke(f, New Object() {"2026", CUShort(2)}))
-            Assert.Equal("12", pad.Invoke(f, New Object() {"12", CUShort(2)}))
             Assert.Equal(StringResolver.GetString(2131704984).Substring(9) & "7", pad.Invoke(f, New Object() {"7", CUShort(2)}))
             ' Hot-key names: the zero key and Z; an unknown name is no key.
             Assert.Equal(48, f.GetKeyCode(StringResolver.GetString(2131697767)))

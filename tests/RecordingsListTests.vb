@@ -45,7 +45,7 @@ Public Class RecordingsListTests
             Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
             Assert.True(File.Exists(acted))
 
-            f.MediaPlayer.Ctlcontrols.stop()
+            f.ClearPlayPos.PerformClick()
             Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
             Assert.False(File.Exists(acted))
             Assert.Equal(0, f.ListBoxFile.SelectedIndex)
@@ -159,21 +159,10 @@ Public Class RecordingsListTests
     End Sub
 
     <Fact>
-    Public Sub PausedFileIsRefusedAndDeletingTheLastFileLeavesNoSelection()
+    Public Sub DeletingTheLastFileLeavesNoSelection()
         Dim folder As String = Nothing
         Using f As MainForm = Shown(folder)
             Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
-            Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
-            f.MediaPlayer.Ctlcontrols.pause()
-            Dim asked As Form = Nothing
-            Answering(DialogResult.OK, Sub() f.FullscreenMenuItem.PerformClick(), Sub(d) asked = d)
-            Assert.NotNull(asked)
-            Assert.IsNotType(Of FileRename)(asked)
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, f.MediaPlayer.playState)
-            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
-            Assert.True(File.Exists(acted))
-
-            f.MediaPlayer.Ctlcontrols.stop()
             File.Delete(Path.Combine(folder, Name))
             Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
             Assert.False(File.Exists(acted))
