@@ -208,7 +208,9 @@ Module UiStrings
     Public FileNotFound As String = String.Empty
     Public UnmuteTip As String = Space(1)
     Public UpdateCheckUrl As String = String.Empty
-    Public TextFilesFilter As String = String.Empty
+    ' The front of the channel-list file dialogs' filter: an empty description and the bar; the
+    ' pattern follows it.
+    Public TextFilesFilter As String = "|"
     Public OnlyTextFileMessage As String = String.Empty
     Public VoiceRecStartText As String = String.Empty
     Public VoiceRecStartTip As String = String.Empty

@@ -14,4 +14,39 @@ Public Class ChannelTests
             f.Close()
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheListAndImportAddsOnlyAFileWithTheHeader()
+        ClearSettings()
+        Dim header As String = StringResolver.GetString(2131693440), folder As String = IO.Path.GetTempPath()
+        Dim exported As String = Path.Combine(folder, Path.GetRandomFileName())
+        Dim bare As String = Path.Combine(folder, Path.GetRandomFileName()), headed As String = Path.Combine(folder, Path.GetRandomFileName())
+        File.WriteAllLines(bare, New String() {"R- pop", "http://localhost/pop", "R- folk", "http://localhost/folk"})
+        File.WriteAllLines(headed, New String() {header, "R- rock", "http://localhost/rock"})
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
+            key.SetValue("T- news", "http://localhost/news")
+            key.SetValue("T- jazz", "http://localhost/jazz")
+        End Using
+        Using f As MainForm = Started()
+            Answering(DialogResult.None, Sub() f.MoveDownMenuItem.PerformClick(), Sub(d) Choose(d, exported))
+            Assert.Equal(New String() {header, "T- news", "http://localhost/news", "T- jazz", "http://localhost/jazz"}, File.ReadAllLines(exported))
+            Dim refused As Integer
+            Answering(DialogResult.None, Sub() f.MoveUpMenuItem.PerformClick(),
+                      Sub(d)
+                          Choose(d, bare)
+                          If d.GetType().Name <> "MessageBoxForm" Then Return
+                          refused += 1
+                          d.BeginInvoke(New MethodInvoker(Sub() d.DialogResult = DialogResult.OK))
+                      End Sub)
+            Assert.True(refused > 0)
+            Assert.Equal(2, f.ListBoxChannels.Items.Count)
+            Answering(DialogResult.None, Sub() f.MoveUpMenuItem.PerformClick(), Sub(d) Choose(d, headed))
+            Assert.Equal(New Object() {"T- news", "T- jazz", "R- rock"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416))
+                Assert.Equal("http://localhost/rock", key.GetValue("R- rock"))
+                Assert.Equal(3, key.ValueCount)
+            End Using
+            f.Close()
+        End Using
+    End Sub
 End Class

@@ -96,16 +96,6 @@ Public Class PlayerTests
         End Using
     End Sub
 
-    ''' <summary>Answers Mono's file dialog (a modal form holding its dialog in "owner") with a chosen file.</summary>
-    Private Shared Sub Choose(ByVal form As Form, ByVal file As String)
-        Dim owner As Reflection.FieldInfo = form.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-        If owner Is Nothing Then Return
-        ' As a user does: type the file name, press the dialog's Open button.
-        Dim d As Object = owner.GetValue(form), all As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        DirectCast(GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(d), ComboBox).Text = file
-        form.BeginInvoke(New MethodInvoker(Sub() DirectCast(GetType(FileDialog).GetField("openSaveButton", all).GetValue(d), Button).PerformClick()))
-    End Sub
-
     <Fact>
     Public Sub OpenPlaysTheChosenFile()
         ClearSettings()

@@ -48,6 +48,16 @@ Friend Module Ui
                            End Sub)
     End Sub
 
+    ''' <summary>Answers Mono's file dialog (a modal form holding its dialog in "owner") with a chosen file.</summary>
+    Sub Choose(ByVal form As Form, ByVal file As String)
+        Dim owner As Reflection.FieldInfo = form.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If owner Is Nothing Then Return
+        ' As a user does: type the file name, press the dialog's Open or Save button.
+        Dim d As Object = owner.GetValue(form), all As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        DirectCast(GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(d), ComboBox).Text = file
+        form.BeginInvoke(New MethodInvoker(Sub() DirectCast(GetType(FileDialog).GetField("openSaveButton", all).GetValue(d), Button).PerformClick()))
+    End Sub
+
     ''' <summary>A fresh recordings folder holding one recording, named as the list's pattern placeholder.</summary>
     Function Recording(Optional ByVal seconds As Integer = 2) As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
