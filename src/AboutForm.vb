@@ -83,6 +83,7 @@ MARKER1:
         If NativeMethods.qo = True Then
             Dim myPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.jl, UiStrings.jm, UiStrings.jl + 9, UiStrings.jm)
+            myPen.Dispose()
         End If
     End Sub
 

@@ -155,6 +155,7 @@ Err:
         If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bok_x, UiStrings.Bok_y, UiStrings.Bok_x + 9, UiStrings.Bok_y)
+            MyPen.Dispose()
 
         End If
     End Sub
@@ -162,6 +163,7 @@ Err:
         If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bcl_x, UiStrings.Bcl_y, UiStrings.Bcl_x + 9, UiStrings.Bcl_y)
+            MyPen.Dispose()
 
         End If
     End Sub
@@ -169,6 +171,7 @@ Err:
         If NativeMethods.qo Then
             Dim MyPen As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(MyPen, UiStrings.Bap_x, UiStrings.Bap_y, UiStrings.Bap_x + 9, UiStrings.Bap_y)
+            MyPen.Dispose()
 
 
         End If

@@ -259,6 +259,7 @@ Save_failure:
             UiStrings.SplitUnderlineTop, _
             UiStrings.SplitUnderlineLeft + 9, _
             UiStrings.SplitUnderlineTop)
+            Mypen.Dispose()
         End If
     End Sub
 
@@ -271,6 +272,7 @@ Save_failure:
             UiStrings.StopUnderlineTop, _
             UiStrings.StopUnderlineLeft + 9, _
             UiStrings.StopUnderlineTop)
+            Mypen.Dispose()
         End If
     End Sub
 
@@ -283,6 +285,7 @@ Save_failure:
             UiStrings.CloseUnderlineTop, _
             UiStrings.CloseUnderlineLeft + 9, _
             UiStrings.CloseUnderlineTop)
+            Mypen.Dispose()
         End If
     End Sub
 

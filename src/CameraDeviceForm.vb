@@ -161,6 +161,7 @@ error_button:
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             ' Draws a 1-pixel black horizontal line from X to X+9, only in full-screen mode.
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX00, UiStrings.cameraDeviceLineY00, UiStrings.cameraDeviceLineX00 + 9, UiStrings.cameraDeviceLineY00)
+            myPen.Dispose()
         End If
     End Sub
 
@@ -168,6 +169,7 @@ error_button:
         If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX01, UiStrings.cameraDeviceLineY01, UiStrings.cameraDeviceLineX01 + 9, UiStrings.cameraDeviceLineY01)
+            myPen.Dispose()
         End If
     End Sub
 
@@ -175,6 +177,7 @@ error_button:
         If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX02, UiStrings.cameraDeviceLineY02, UiStrings.cameraDeviceLineX02 + 9, UiStrings.cameraDeviceLineY02)
+            myPen.Dispose()
         End If
     End Sub
 

@@ -45,6 +45,7 @@ Public Class EditChannelForm
         If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonCloseHotkeyX, ButtonCloseHotkeyY, ButtonCloseHotkeyX + 8, ButtonCloseHotkeyY)
+            p.Dispose()
         End If
     End Sub
 
@@ -52,6 +53,7 @@ Public Class EditChannelForm
         If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonSaveHotkeyX, ButtonSaveHotkeyY, ButtonSaveHotkeyX + 8, ButtonSaveHotkeyY)
+            p.Dispose()
         End If
     End Sub
 
@@ -59,6 +61,7 @@ Public Class EditChannelForm
         If qo Then
             Dim p As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(p, ButtonApplyHotkeyX, ButtonApplyHotkeyY, ButtonApplyHotkeyX + 8, ButtonApplyHotkeyY)
+            p.Dispose()
         End If
     End Sub
 

@@ -292,6 +292,7 @@ Public Class GetPartOfForm
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
             e.Graphics.DrawLine(p, UiStrings.Textexit_lineShapelocationx, UiStrings.Textexit_lineShapelocationy, UiStrings.Textexit_lineShapelocationx + 9, UiStrings.Textexit_lineShapelocationy)
+            p.Dispose()
         End If
     End Sub
     Private Sub LineShape2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
@@ -300,6 +301,7 @@ Public Class GetPartOfForm
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
             e.Graphics.DrawLine(p, UiStrings.Textexit2_lineShapelocationx, UiStrings.Textexit2_lineShapelocationy, UiStrings.Textexit2_lineShapelocationx + 9, UiStrings.Textexit2_lineShapelocationy)
+            p.Dispose()
         End If
     End Sub
     Private Sub LineShape_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
@@ -308,6 +310,7 @@ Public Class GetPartOfForm
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
             e.Graphics.DrawLine(p, UiStrings.FormStatetextxNow_lineShapeEndlocationx, UiStrings.FormStatetextxNow_lineShapeEndlocationy, UiStrings.FormStatetextxNow_lineShapeEndlocationx + 9, UiStrings.FormStatetextxNow_lineShapeEndlocationy)
+            p.Dispose()
         End If
     End Sub
 #End Region

@@ -35,6 +35,7 @@ Partial Public Class MainForm
 
                 e.Graphics.DrawLine(sgPen, UiStrings.TimeNowStartX, UiStrings.TimeNowStartY, UiStrings.TimeNowStartX + 9, UiStrings.TimeNowStartY)
             End If
+            sgPen.Dispose()
 
         End If
     End Sub

@@ -535,6 +535,7 @@ L0:
                 i.Graphics.DrawLine(p, UiStrings.db, UiStrings.dc, UiStrings.db + 9, UiStrings.dc)
 
             End If
+            p.Dispose()
 
         End If
     End Sub
@@ -554,6 +555,7 @@ L0:
                 i.Graphics.DrawLine(p, UiStrings.dj, UiStrings.dk, UiStrings.dj + 9, UiStrings.dk)
 
             End If
+            p.Dispose()
 
         End If
     End Sub

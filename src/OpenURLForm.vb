@@ -101,6 +101,7 @@ Public Class OpenURLForm
                 UiStrings.ButtonOK_y, _
                 UiStrings.ButtonOK_x + 9, _
                 UiStrings.ButtonOK_y)
+            objPen.Dispose()
         End If
     End Sub
     Private Sub ButtonCancel_Paint( _
@@ -112,6 +113,7 @@ Public Class OpenURLForm
                 Color.Black, 1)
             e.Graphics.DrawLine( _
                 objPen, UiStrings.ButtonCancel_x, UiStrings.ButtonCancel_y, UiStrings.ButtonCancel_x + 9, UiStrings.ButtonCancel_y)
+            objPen.Dispose()
         End If
     End Sub
     Private Sub ButtonBrowse_Paint( _
@@ -127,6 +129,7 @@ Public Class OpenURLForm
                 UiStrings.ButtonBrowse_y, _
                 UiStrings.ButtonBrowse_x + 9, _
                 UiStrings.ButtonBrowse_y)
+            objPen.Dispose()
         End If
     End Sub
 #End Region

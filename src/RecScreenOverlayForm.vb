@@ -90,6 +90,7 @@ Public Class RecScreenOverlayForm
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
             e.Graphics.DrawLine(p, UiStrings.RecButtonX1, UiStrings.RecButtonY1, UiStrings.RecButtonX1 + 9, UiStrings.RecButtonY1)
+            p.Dispose()
         End If
     End Sub
 
@@ -98,6 +99,7 @@ Public Class RecScreenOverlayForm
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
             e.Graphics.DrawLine(p, UiStrings.CancelButtonX1, UiStrings.CancelButtonY1, UiStrings.CancelButtonX1 + 9, UiStrings.CancelButtonY1)
+            p.Dispose()
 
         End If
     End Sub

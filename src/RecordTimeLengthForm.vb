@@ -76,6 +76,7 @@ Public Class RecordTimeLengthForm
             ' The line position comes from the language strings, so it can follow each caption.
             ' The line is 9 pixels long.
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthOkLineX, UiStrings.RecordTimeLengthOkLineY, UiStrings.RecordTimeLengthOkLineX + 9, UiStrings.RecordTimeLengthOkLineY)
+            PenBlack.Dispose()
         End If
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
@@ -84,6 +85,7 @@ Public Class RecordTimeLengthForm
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthCloseLineX, UiStrings.RecordTimeLengthCloseLineY, UiStrings.RecordTimeLengthCloseLineX + 9, UiStrings.RecordTimeLengthCloseLineY)
+            PenBlack.Dispose()
         End If
     End Sub
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
@@ -92,6 +94,7 @@ Public Class RecordTimeLengthForm
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthApplyLineX, UiStrings.RecordTimeLengthApplyLineY, UiStrings.RecordTimeLengthApplyLineX + 9, UiStrings.RecordTimeLengthApplyLineY)
+            PenBlack.Dispose()
         End If
     End Sub
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click

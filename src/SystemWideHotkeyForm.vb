@@ -471,6 +471,7 @@ Public Class SystemWideHotkeyForm
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonCloseStart, UiStrings.intButtonCloseBackgroundLineTop, _
                                 UiStrings.intButtonCloseStart + 9, UiStrings.intButtonCloseBackgroundLineTop)
+            Pen2.Dispose()
 
         End If
 
@@ -487,6 +488,7 @@ Public Class SystemWideHotkeyForm
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonOKStart, UiStrings.intButtonOKBackgroundLineTop, _
                                 UiStrings.intButtonOKStart + 9, UiStrings.intButtonOKBackgroundLineTop)
+            Pen2.Dispose()
 
         End If
 
@@ -503,6 +505,7 @@ Public Class SystemWideHotkeyForm
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonApplyStart, UiStrings.intButtonApplyBackgroundLineTop, _
                                 UiStrings.intButtonApplyStart + 9, UiStrings.intButtonApplyBackgroundLineTop)
+            Pen2.Dispose()
 
         End If
 
