@@ -9,12 +9,12 @@ Public Class AudioDeviceForm
 
     Private Sub AudioDeviceForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        ' Only the value 2600 fills the device list; any other value leaves it empty.
+        ' Every value fills the device list.
         Select Case NativeMethods.MediaPlayerVersion
             Case 2600
                 AudioDeviceForm_Resize()
             Case Else
-                AudioDeviceForm_Paint()
+                AudioDeviceForm_Resize()
         End Select
         AudioDeviceForm_Resize2()
         ' Setting ComboBoxOK.Text during loading raises TextChanged, which enables Reload, so
@@ -143,6 +143,7 @@ Public Class AudioDeviceForm
 Err:
 
         Reload = False
+        MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, NativeMethods.AppInfo.Title)
 
     End Function
 

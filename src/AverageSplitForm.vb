@@ -56,6 +56,7 @@ Public Class AverageSplitForm
         ClipFileStartIndex = 0
         IsCancel = False
         ButtonStop.Enabled = True
+        ButtonSplit.Enabled = False
         ButtonClose.Enabled = False
         GetSplitPara()
         ' This is the start time for the elapsed-time display.
@@ -206,8 +207,10 @@ File_not_exist:
         NativeMethods.SplitSetting.ClipHour = CUShort(key.GetValue(HandlePublicConst.StringRegisterClipHour)) '取值
         NativeMethods.SplitSetting.ClipMinute = CUShort(key.GetValue(HandlePublicConst.StringRegisterClipMinute))
         NativeMethods.SplitSetting.ClipSecond = CUShort(key.GetValue(HandlePublicConst.StringRegisterClipSecond))
+        key.Close()
         Exit Sub
 Register_Not_Exists:
+        If key IsNot Nothing Then key.Close()
     End Sub
     Public Sub SaveSplitMediaFile()
         On Error GoTo Save_failure

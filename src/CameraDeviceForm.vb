@@ -126,8 +126,9 @@ Public Class CameraDeviceForm
     Private Function CameraDevice_Apply() As Boolean
 
         CameraDevice_Apply = True
-        ' Any error in stopping or restarting jumps to error_button and returns False. OK then
-        ' keeps the dialog open and Apply stays enabled. The new name is already stored by then.
+        ' Any error in stopping or restarting jumps to error_button, which shows it and returns
+        ' False. OK then keeps the dialog open and Apply stays enabled. The new name is already
+        ' stored by then.
         On Error GoTo error_button
 
         EncoderState._profileSettings.VideoInputDevice = "カメラ{name}" & Me.ComboBoxOk.Text
@@ -152,6 +153,7 @@ Public Class CameraDeviceForm
 
 error_button:
 
+        MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, NativeMethods.AppInfo.Title)
         Return False
 
     End Function

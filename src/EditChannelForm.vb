@@ -136,6 +136,9 @@ Public Class EditChannelForm
         RKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
         ' Creates the settings key on first use.
         If RKey Is Nothing Then RKey = Registry.CurrentUser.CreateSubKey(RegKey)
+        ' A new name and type that another channel has already is refused (error 58, already
+        ' exists), so that channel keeps its URL.
+        If SelectedChannel <> Trim(_KeyToSave) AndAlso RKey.GetValue(Trim(_KeyToSave)) IsNot Nothing Then RKey.Close() : Err.Raise(58)
         RKey.SetValue(Trim(_KeyToSave), Trim(Me.TextBoxChannelURL.Text), RegistryValueKind.String)
         RKey.Close()
 

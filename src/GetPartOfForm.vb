@@ -162,6 +162,7 @@ Public Class GetPartOfForm
         Stopping = False
 
         ButtonStop.Enabled = True
+        ButtonSplit.Enabled = False
         ButtonClose.Enabled = False
 
         BegunTime = Now
@@ -220,6 +221,7 @@ Public Class GetPartOfForm
         Do Until Finished = True
             Application.DoEvents()
         Loop
+        Stopping = False
         ProgressBar.Value = 100
 
         LabelSplitState.Text = UiStrings.TextFinish
@@ -235,8 +237,8 @@ Public Class GetPartOfForm
 
         ' If editting is stopped.
         If NewState = WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED Then
-            ' Setting Stopping as well makes the next timer tick switch the timer off, and blocks
-            ' further ButtonSplit runs.
+            ' Setting Stopping as well makes a timer tick still pending switch the timer off; the
+            ' wait loop in ExecuteEntropyCoding clears it again once it ends.
             Finished = True
             Stopping = True
 

@@ -259,7 +259,7 @@ ErrorExit:
 
         ' _captions must hold at least 8 entries (0 to 7). Each tick shows the first non-empty
         ' item from the current index and saves the next index. If all remaining items are empty,
-        ' the index stays and the search repeats on the next tick.
+        ' the index goes back to 0 for the next tick.
         If _mediaInfoIndex > 7 Then _mediaInfoIndex = 0
 
         For index As UShort = _mediaInfoIndex To 7
@@ -273,6 +273,7 @@ ErrorExit:
             End If
 
         Next
+        _mediaInfoIndex = 0
 
     End Sub
 

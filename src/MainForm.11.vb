@@ -14,11 +14,12 @@ Partial Public Class MainForm
         If (myOpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Using myStream As System.IO.StreamReader = New System.IO.StreamReader(myOpenFileDialog.FileName)
                 ' Reads at most 1000 lines, stopping early at end of file. In VB, <> Nothing is
-                ' false for both a null line and an empty one, so neither is stored or counted.
+                ' false for both a null line and an empty one, so neither is stored or counted:
+                ' the non-empty lines are stored one after another.
                 Do While (i <= 999)
                     myString_r = myStream.ReadLine()
                     If myString_r <> Nothing AndAlso myString_r.Length > 0 Then
-                        myString(i) = myString_r
+                        myString(i_EI) = myString_r
                         i_EI = i_EI + 1
                     End If
                     i = i + 1
@@ -38,9 +39,10 @@ Partial Public Class MainForm
             i = 1
             Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
             ' Names sit at odd indexes and values at the following index. For example, a header
-            ' plus two pairs gives i_EI = 5, so i takes 1 and 3. Existing names are overwritten,
-            ' and names absent from the file stay in the key.
-            For i = 1 To i_EI - 1 Step 2
+            ' plus two pairs gives i_EI = 5, so i takes 1 and 3. A last name with no value line
+            ' after it is left out. Existing names are overwritten, and names absent from the file
+            ' stay in the key.
+            For i = 1 To i_EI - 2 Step 2
                 myKey.SetValue(myString(i), myString(i + 1), RegistryValueKind.String)
             Next
             ' The list is rebuilt from every value name in the key, so it shows the merged set,
@@ -263,11 +265,10 @@ ErrExit_Sub:
         ' This check is case-sensitive, unlike the lowercased prefix match below.
         If (e.Url.ToString() = StringResolver.GetString(2131693326)) Then Exit Sub
         If (e.Url.ToString() = NativeMethods.RefreshUrl) Then Exit Sub
-        ' Substring throws for a URL shorter than the requested length (11 to 30 characters here).
-        ' The error exits the handler without setting Cancel, so such a navigation goes ahead.
-        If (e.Url.ToString().Substring(0, 24) = StringResolver.GetString(2131692970)) Then Exit Sub
-        If (e.Url.ToString().Substring(0, 25) = StringResolver.GetString(2131692939)) Then Exit Sub
-        If (e.Url.ToString().Substring(0, 31) = StringResolver.GetString(2131699681)) Then Exit Sub
+        ' A URL shorter than the requested length is compared whole.
+        If (Strings.Left(e.Url.ToString(), 24) = StringResolver.GetString(2131692970)) Then Exit Sub
+        If (Strings.Left(e.Url.ToString(), 25) = StringResolver.GetString(2131692939)) Then Exit Sub
+        If (Strings.Left(e.Url.ToString(), 31) = StringResolver.GetString(2131699681)) Then Exit Sub
 
 
         Dim strUrlHead As String = LCase(e.Url.ToString().Substring(0, 8))
@@ -480,10 +481,12 @@ ErrExit_Sub:
         ' The UShort fields widen to Integer in this sum, so it overflows beyond about 24855 days.
         ' For example, 1 day 2 h 3 min 4 s = 86400 + 7200 + 180 + 4 = 93784 seconds.
         NativeMethods.RecordSettings.FileSize = CUInt(NativeMethods.RecordSettings.Day * 24 * 3600 + NativeMethods.RecordSettings.Hour * 3600 + NativeMethods.RecordSettings.Minute * 60 + NativeMethods.RecordSettings.Second)
+        key.Close()
 
         Exit Sub
 
 ErrExit_Sub:
+        If key IsNot Nothing Then key.Close()
     End Sub
 
     Public Sub SaveRecordTimeLengthSet()

@@ -491,9 +491,11 @@ ERR_H:
         NativeMethods.Timing.Height = key.GetValue(StringResolver.GetString(2131704019))
         NativeMethods.Timing.Left = key.GetValue(StringResolver.GetString(2131704921))
         NativeMethods.Timing.Width = key.GetValue(StringResolver.GetString(2131704006))
+        key.Close()
         Exit Sub
 
 ERR_H:
+        If key IsNot Nothing Then key.Close()
     End Sub
 
     Private Sub SaveTimingSettings()

@@ -144,12 +144,14 @@ Partial Public Class MainForm
         Dim secondText As String
         Dim index As Integer
         Dim fileName As String
-        Dim yearText As String = ZeroPad(CStr(Year(Now)), 2)
-        monthText = ZeroPad(CStr(Month(Now)), 2)
-        dayText = ZeroPad(CStr(DateAndTime.Day(Now)), 2)
-        hourText = ZeroPad(CStr(Hour(Now)), 2)
-        minuteText = ZeroPad(CStr(Minute(Now)), 2)
-        secondText = ZeroPad(CStr(Second(Now)), 2)
+        ' Every part comes from the same instant.
+        Dim startTime As Date = Now
+        Dim yearText As String = ZeroPad(CStr(Year(startTime)), 2)
+        monthText = ZeroPad(CStr(Month(startTime)), 2)
+        dayText = ZeroPad(CStr(DateAndTime.Day(startTime)), 2)
+        hourText = ZeroPad(CStr(Hour(startTime)), 2)
+        minuteText = ZeroPad(CStr(Minute(startTime)), 2)
+        secondText = ZeroPad(CStr(Second(startTime)), 2)
         ' Names only go down to the second, so two starts within the same second produce the same
         ' path.
         fileName = yearText & monthText & dayText & hourText & minuteText & secondText & StringResolver.GetString(2131689747)
@@ -181,10 +183,10 @@ Partial Public Class MainForm
         Dim sizeResult As Long
         Dim waitCount As UInteger
         _currentUrl = StringResolver.GetString(2131689740)
-        ' Retries setting the capture size until StartCroppedRecording returns 0; that is the only
-        ' way out of the loop. Each failed try moves the window one pixel through
+        ' Retries setting the capture size until StartCroppedRecording returns 0, or gives up
+        ' after a full 42-try cycle. Each failed try moves the window one pixel through
         ' ApplyTimerAction, and every 21st try flips the direction and lifts Top by one more. Over
-        ' a full 42-try cycle Left ends where it started and Top ends 2 px higher.
+        ' the cycle Left ends where it started and Top ends 2 px higher.
         Do
             ' CUShort throws OverflowException for sizes outside 0 to 65535. If the profile
             ' matched no case above, the capture size is still whatever the previous call left, or
@@ -203,6 +205,7 @@ Partial Public Class MainForm
                         _currentUrl = StringResolver.GetString(2131689735)
                     Else
                         _currentUrl = StringResolver.GetString(2131689740)
+                        Exit Do
                     End If
                 End If
                 ApplyTimerAction(StringResolver.GetString(2131693310), _currentUrl)

@@ -57,12 +57,14 @@ Partial Public Class MainForm
       EncoderState.OutputFile = EncoderState.Encoder3.File
 
       Dim yy, MM, dd, HH, mi, ss As String
-      yy = ZeroPad(Year(Now), 2)
-      MM = ZeroPad(Month(Now), 2)
-      dd = ZeroPad(DateAndTime.Day(Now), 2)
-      HH = ZeroPad(Hour(Now), 2)
-      mi = ZeroPad(Minute(Now), 2)
-      ss = ZeroPad(Second(Now), 2)
+      ' Every part comes from the same instant.
+      Dim startTime As Date = Now
+      yy = ZeroPad(Year(startTime), 2)
+      MM = ZeroPad(Month(startTime), 2)
+      dd = ZeroPad(DateAndTime.Day(startTime), 2)
+      HH = ZeroPad(Hour(startTime), 2)
+      mi = ZeroPad(Minute(startTime), 2)
+      ss = ZeroPad(Second(startTime), 2)
 
       Dim endfix As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
       NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & endfix
@@ -109,7 +111,7 @@ Partial Public Class MainForm
       ListBoxFile.Refresh()
 
       '设置选中项
-      ' An empty list would take the UInt16 counter to -1, an overflow that NudgeWindowUntilReady would retry for ever.
+      ' An empty list would take the UInt16 counter to -1, an overflow that NudgeWindowUntilReady would retry.
       If ListBoxFile.Items.Count > 0 Then
          For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
             ListBoxFile.SelectedIndex = m
@@ -162,7 +164,7 @@ Starting:
          Return
       End If
 
-' A nonzero result or any error lands here and restarts the attempt, with no limit on retries.
+' A nonzero result or any error lands here and restarts the attempt, 20 times at most.
 GOER:
       TimerRecFileSize.Enabled = False
 
@@ -171,6 +173,7 @@ GOER:
       ' Shows the retry count before this retry, so the first failure shows 0.
       lblFTPstato.Text = StartingTime
       StartingTime += 1
+      If StartingTime > 20 Then Return
 
       GoTo Starting
 

@@ -106,12 +106,14 @@ Partial Public Class MainForm
         ' The file name is built from year, month, day, hour, minute and second, so two recordings
         ' started in the same second get the same name.
         Dim YearNow_AS As String, MonNow_AS As String, DayNow_AS As String, HourNow_As As String, MinuteNow_AS As String, SecondNow_AS As String
-        YearNow_AS = ZeroPad(CStr(Year(Now)), 2)
-        MonNow_AS = ZeroPad(CStr(Month(Now)), 2)
-        DayNow_AS = ZeroPad(CStr(DateAndTime.Day(Now)), 2)
-        HourNow_As = ZeroPad(CStr(Hour(Now)), 2)
-        MinuteNow_AS = ZeroPad(CStr(Minute(Now)), 2)
-        SecondNow_AS = ZeroPad(CStr(Second(Now)), 2)
+        ' Every part comes from the same instant.
+        Dim StartTime_AS As Date = Now
+        YearNow_AS = ZeroPad(CStr(Year(StartTime_AS)), 2)
+        MonNow_AS = ZeroPad(CStr(Month(StartTime_AS)), 2)
+        DayNow_AS = ZeroPad(CStr(DateAndTime.Day(StartTime_AS)), 2)
+        HourNow_As = ZeroPad(CStr(Hour(StartTime_AS)), 2)
+        MinuteNow_AS = ZeroPad(CStr(Minute(StartTime_AS)), 2)
+        SecondNow_AS = ZeroPad(CStr(Second(StartTime_AS)), 2)
         Dim RecFileNameAS As String = YearNow_AS & MonNow_AS & DayNow_AS & HourNow_As & MinuteNow_AS & SecondNow_AS & StringResolver.GetString(2131689747) 'For the file rec.name.
         ' The full path is kept in gFullDefaultRecPath because playback below reads it after
         ' recording starts.
@@ -125,13 +127,13 @@ Partial Public Class MainForm
         ApplyRecordingState(3)
 
         NativeMethods.MIDLE_responLeft = RecScreenOverlayFormLeft - 10
-        NativeMethods.MIDLE_responRight = NativeMethods.MIDLE_responLeft + RecScreenOverlayFormWidth + 10
+        NativeMethods.MIDLE_responRight = RecScreenOverlayFormLeft + RecScreenOverlayFormWidth + 10
         ' The centre lines are the middle of the region. A left edge of 100 with width 800 gives a
         ' vertical line at x = 500.
         NativeMethods.MIDLE_responXAxis = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
 
         NativeMethods.MIDLE_responUp = RecScreenOverlayFormTop - 10
-        NativeMethods.MIDLE_responDown = NativeMethods.MIDLE_responUp + RecScreenOverlayFormHeight + 10
+        NativeMethods.MIDLE_responDown = RecScreenOverlayFormTop + RecScreenOverlayFormHeight + 10
         NativeMethods.MIDLE_responYAxis = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
 
         If NativeMethods.Options.DisplayInBlack Then
@@ -167,7 +169,7 @@ Partial Public Class MainForm
         Dim IAS As UShort
         ' Items are selected one at a time until the new file's name matches. If none matches, the
         ' last item stays selected.
-        ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry for ever.
+        ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry.
         If ListBoxFile.Items.Count > 0 Then
             For IAS = 0 To ListBoxFile.Items.Count - 1
                 CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS

@@ -580,8 +580,8 @@ Module NativeMethods
     ''' OpenProcess returns zero on failure. A nonzero handle stays open, and holds the process
     ''' object, until it is passed to CloseHandle once.
     ''' </summary>
-    Public Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Long, ByVal bInheritHandle As Long, ByVal dwProcessId As Long) As Long
-    Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Long) As Long
+    Public Declare Function OpenProcess Lib "kernel32" (ByVal dwDesiredAccess As Integer, ByVal bInheritHandle As Integer, ByVal dwProcessId As Integer) As IntPtr
+    Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As IntPtr) As Integer
     ''' <summary>
     ''' True when path names an existing folder; False for a file, a missing path or Nothing.
     ''' </summary>

@@ -22,7 +22,8 @@ Public Class ChannelTests
         Dim exported As String = Path.Combine(folder, Path.GetRandomFileName())
         Dim bare As String = Path.Combine(folder, Path.GetRandomFileName()), headed As String = Path.Combine(folder, Path.GetRandomFileName())
         File.WriteAllLines(bare, New String() {"R- pop", "http://localhost/pop", "R- folk", "http://localhost/folk"})
-        File.WriteAllLines(headed, New String() {header, "R- rock", "http://localhost/rock"})
+        ' Blank lines are skipped, and a last name with no value after it is left out.
+        File.WriteAllLines(headed, New String() {header, "", "R- rock", "http://localhost/rock", "R- lone"})
         Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
             key.SetValue("T- news", "http://localhost/news")
             key.SetValue("T- jazz", "http://localhost/jazz")

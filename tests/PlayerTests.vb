@@ -74,6 +74,17 @@ Public Class PlayerTests
                     Assert.Equal(NativeMethods.AppInfo.Title, said)
                     Assert.True(d.ButtonApply.Enabled)
                 Next
+                ' The name and type of another channel are refused too, and that channel keeps its URL.
+                Channels().SetValue("T- c", "http://localhost/c")
+                d.TextBoxChannelName.Text = "c"
+                d.TextBoxChannelURL.Text = "http://localhost/b"
+                d.RadioButtonTV.Checked = True
+                Dim refused As String = Nothing
+                Answering(DialogResult.OK, Sub() d.ButtonApply.PerformClick(), Sub(m) refused = m.Text)
+                Assert.Equal(NativeMethods.AppInfo.Title, refused)
+                Assert.Equal("http://localhost/c", Channels().GetValue("T- c"))
+                Assert.Equal(New Object() {"R- a"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
+                Channels().DeleteValue("T- c")
                 Assert.Equal(New String() {"R- a"}, Channels().GetValueNames())
             End Using
             f.Close()

@@ -172,10 +172,10 @@ Public Class RecordingTests
             Dim file As String = NativeMethods.RecFileName
             Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
             Assert.Equal(New Rectangle(area.X, area.Y, area.Width, area.Height), New Rectangle(NativeMethods.Timing.Left, NativeMethods.Timing.Top, NativeMethods.Timing.Width, NativeMethods.Timing.Height))
-            ' The cursor put in the middle of the area is moved past its bottom-right corner.
+            ' The cursor put in the middle of the area is moved past the guard, 10 beyond its bottom-right corner.
             Cursor.Position = New Point(area.X + area.Width \ 2, area.Y + area.Height \ 2)
             Pump(1500)
-            Assert.Equal(New Point(area.Right + 2, area.Bottom + 2), Cursor.Position)
+            Assert.Equal(New Point(area.Right + 12, area.Bottom + 12), Cursor.Position)
             f.ToolStripButtonPausePlay.PerformClick()
             Dim size As Long = New IO.FileInfo(file).Length
             Assert.True(size > 44, CStr(size))
@@ -187,10 +187,19 @@ Public Class RecordingTests
     End Sub
 
     <Fact>
-    Public Sub TheCameraChosenInItsDialogIsSaved()
+    Public Sub TheCameraAndTheAudioDeviceChosenInTheirDialogsAreSaved()
         ClearSettings()
-        Dim chosen As String = Nothing
+        Dim chosen As String = Nothing, audio As String = Nothing
         Using f As MainForm = Started()
+            Answering(DialogResult.OK, Sub() f.SettingsMenuItem.PerformClick(),
+                      Sub(d)
+                          Dim a As AudioDeviceForm = TryCast(d, AudioDeviceForm)
+                          If a Is Nothing OrElse Not a.Visible OrElse a.ComboBoxOK.Items.Count = 0 Then Return
+                          a.ComboBoxOK.SelectedIndex = 0
+                          audio = CStr(a.ComboBoxOK.SelectedItem)
+                          a.ButtonOK.PerformClick()
+                      End Sub)
+            Assert.NotNull(audio)
             Answering(DialogResult.OK, Sub() f.RecordMenuItem.PerformClick(),
                       Sub(d)
                           Dim c As CameraDeviceForm = TryCast(d, CameraDeviceForm)
@@ -203,6 +212,7 @@ Public Class RecordingTests
         End Using
         Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131705177))
             Assert.EndsWith(chosen, CStr(key.GetValue(StringResolver.GetString(2131705141))))
+            Assert.Equal("AUDIODEV:" & audio, key.GetValue(StringResolver.GetString(2131705116)))
         End Using
     End Sub
 
@@ -228,6 +238,11 @@ Public Class RecordingTests
             Assert.True(size > 44, CStr(size))
             Pump(1100)
             Assert.Equal(size, New IO.FileInfo(file).Length)
+            ' A folder that can't be made: the tries give up, nothing is recorded and the buttons stay free.
+            NativeMethods.Display.RecordFolder = IO.Path.Combine(IO.Path.GetTempFileName(), "x")
+            f.btnRequestTorrent_esci.PerformClick()
+            Assert.False(IO.File.Exists(NativeMethods.RecFileName))
+            Assert.True(f.ToolStripButtonPlay.Enabled)
             f.Close()
         End Using
     End Sub
@@ -243,9 +258,15 @@ Public Class RecordingTests
             Dim screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
             Dim v As WMEncoderLib.WMEncVideoSource = EncoderState.VideoSource
             Assert.Equal(New Integer() {0, 0, 0, 0}, New Integer() {v.CroppingTopMargin, v.CroppingBottomMargin, v.CroppingLeftMargin, v.CroppingRightMargin})
-            ' The cursor guard is the screen widened by 10 on the top and left.
-            Assert.Equal(New Integer() {-10, screen.Width, -10, screen.Height}, New Integer() {NativeMethods.MIDLE_responLeft, NativeMethods.MIDLE_responRight, NativeMethods.MIDLE_responUp, NativeMethods.MIDLE_responDown})
+            ' The cursor guard is the screen widened by 10 on each side.
+            Assert.Equal(New Integer() {-10, screen.Width + 10, -10, screen.Height + 10}, New Integer() {NativeMethods.MIDLE_responLeft, NativeMethods.MIDLE_responRight, NativeMethods.MIDLE_responUp, NativeMethods.MIDLE_responDown})
             f.ToolStripButtonPausePlay.PerformClick()
+            Assert.True(f.ToolStripButtonPlay.Enabled)
+            ' A folder that can't be made: the tries give up, nothing is recorded and the buttons stay free.
+            NativeMethods.Display.RecordFolder = IO.Path.Combine(IO.Path.GetTempFileName(), "x")
+            f.ToolStripButtonPausePlay.PerformClick()
+            LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.ButtonRecFullScreen.PerformClick()
+            Assert.False(IO.File.Exists(NativeMethods.RecFileName))
             Assert.True(f.ToolStripButtonPlay.Enabled)
             f.Close()
         End Using

@@ -67,17 +67,23 @@ Public Class RecordingsListTests
     Public Sub SplitRefusesZeroThenCutsNumberedPartsOfTheClipLength()
         Dim folder As String = Nothing
         Using f As MainForm = Shown(folder)
-            Dim refused As Boolean
+            Dim refused As Boolean, starts As Integer
             Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
             InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
                                                                                          Dim s As AverageSplitForm = CType(d, AverageSplitForm)
                                                                                          SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 0)
                                                                                          s.ButtonSplit.PerformClick()
                                                                                          refused = Not File.Exists(String.Format(part, "001"))
+                                                                                         ' A click on split while it runs starts nothing more.
+                                                                                         AddHandler s.LabelFileIndex.TextChanged, Sub()
+                                                                                                                                      If s.LabelFileIndex.Text.StartsWith("1/") Then starts += 1
+                                                                                                                                      If s.LabelFileIndex.Text.StartsWith("2/") AndAlso starts = 1 Then s.ButtonSplit.PerformClick()
+                                                                                                                                  End Sub
                                                                                          SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 1)
                                                                                          s.ButtonSplit.PerformClick()
                                                                                      End Sub)
             Assert.True(refused)
+            Assert.Equal(1, starts)
             Dim total As Decimal = Duration(folder & "\" & Name)
             Dim n As Integer = CInt(Math.Ceiling(total / 1000D))
             Assert.Equal(1000D, Duration(String.Format(part, "001")))
@@ -93,7 +99,7 @@ Public Class RecordingsListTests
     Public Sub CutRefusesEndBeforeStartThenWritesTheFirstFreeNumberedFileInAGap()
         Dim folder As String = Nothing
         Using f As MainForm = Shown(folder)
-            Dim refused As Boolean
+            Dim refused, cutOnce As Boolean
             Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
             File.WriteAllText(String.Format(part, "001"), "")
             File.WriteAllText(String.Format(part, "003"), "")
@@ -106,10 +112,15 @@ Public Class RecordingsListTests
                                                                                                refused = Not File.Exists(String.Format(part, "002"))
                                                                                                SetTime(c.ComboBoxEndHour, c.ComboBoxEndMinute, c.ComboBoxEndSecond, 2)
                                                                                                c.ButtonSplit.PerformClick()
+                                                                                               cutOnce = Not File.Exists(String.Format(part, "004"))
+                                                                                               ' Once that cut is done, cutting again writes the next free file.
+                                                                                               c.ButtonSplit.PerformClick()
                                                                                            End Sub)
             Assert.True(refused)
+            Assert.True(cutOnce)
             Assert.Equal(1000D, Duration(String.Format(part, "002")))
-            Assert.False(File.Exists(String.Format(part, "004")))
+            Assert.Equal(1000D, Duration(String.Format(part, "004")))
+            Assert.False(File.Exists(String.Format(part, "005")))
         End Using
     End Sub
 
