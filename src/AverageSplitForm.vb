@@ -22,16 +22,16 @@ Public Class AverageSplitForm
         Dim L As Integer '
         IsCancel = False '初始化
         '
-        L = MainForm.ListBoxFile.FileName.Length - 4
+        L = MainForm.FileListBoxRecFileList.FileName.Length - 4
         '
-        LabelSourceFileName.Text = MainForm.ListBoxFile.FileName.Substring(0, L) '录制文件名
+        LabelSourceFileName.Text = MainForm.FileListBoxRecFileList.FileName.Substring(0, L) '录制文件名
         '设置控件文本
-        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName & MainForm.ListBoxFile.FileName
+        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName & MainForm.FileListBoxRecFileList.FileName
         LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName
-        OutputSourceFileNameOnly = MainForm.ListBoxFile.FileName.Substring(0, L)
+        OutputSourceFileNameOnly = MainForm.FileListBoxRecFileList.FileName.Substring(0, L)
         ' This takes the last four characters as the extension with its dot, such as ".wmv". The
         ' rest of the name is the output prefix.
-        OutputSourceFileExtendOnly = MainForm.ListBoxFile.FileName.Substring(L, 4)
+        OutputSourceFileExtendOnly = MainForm.FileListBoxRecFileList.FileName.Substring(L, 4)
 
         ' Saved values must be read before LoadComboDate, which selects them in the combo boxes.
         GetSplitMediaFileParams()
@@ -102,7 +102,7 @@ Public Class AverageSplitForm
                 Timer1.Enabled = False
                 ' This branch runs both when the last clip is done and after a stop.
                 LabelSplitState.Text = UiStrings.StringSplitState
-                MainForm.ListBoxFile.Refresh()
+                MainForm.FileListBoxRecFileList.Refresh()
                 ButtonSplit.Enabled = True
                 ButtonClose.Enabled = True
 

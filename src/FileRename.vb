@@ -7,10 +7,10 @@ Public Class FileRename
 
     Private Sub FileRename_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The title is the rename menu item's text, which holds the selected file's name.
-        Me.Text = MainForm.FullscreenMenuItem.Text
+        Me.Text = MainForm.m_RecFileList_Rename.Text
         ButtonOK.Text = StringResolver.GetString(2131715147)
         ButtonClose.Text = StringResolver.GetString(2131695664)
-        TextBoxFileName.Text = MainForm.ListBoxFile.FileName
+        TextBoxFileName.Text = MainForm.FileListBoxRecFileList.FileName
     End Sub
 
     Private Sub ButtonOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
@@ -21,11 +21,11 @@ Public Class FileRename
         If newName.Length = 0 Then
             Exit Sub
         End If
-        If newName <> MainForm.ListBoxFile.FileName Then
+        If newName <> MainForm.FileListBoxRecFileList.FileName Then
             ' The list's Path is the recording folder it shows.
-            System.IO.File.Move(System.IO.Path.Combine(MainForm.ListBoxFile.Path, MainForm.ListBoxFile.FileName), System.IO.Path.Combine(MainForm.ListBoxFile.Path, newName))
-            MainForm.ListBoxFile.Refresh()
-            MainForm.ListBoxFile.SelectedIndex = MainForm.ListBoxFile.Items.IndexOf(newName)
+            System.IO.File.Move(System.IO.Path.Combine(MainForm.FileListBoxRecFileList.Path, MainForm.FileListBoxRecFileList.FileName), System.IO.Path.Combine(MainForm.FileListBoxRecFileList.Path, newName))
+            MainForm.FileListBoxRecFileList.Refresh()
+            MainForm.FileListBoxRecFileList.SelectedIndex = MainForm.FileListBoxRecFileList.Items.IndexOf(newName)
         End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

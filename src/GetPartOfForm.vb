@@ -25,14 +25,14 @@ Public Class GetPartOfForm
         Stopping = False
         ' The file name must end in a four-character extension including the dot: "rec.wmv"
         ' (length 7) gives 3, so the stem is "rec" and the extension ".wmv".
-        Dim sLastPosition As Integer = My.Forms.MainForm.ListBoxFile.FileName.Length - 4
+        Dim sLastPosition As Integer = My.Forms.MainForm.FileListBoxRecFileList.FileName.Length - 4
 
-        LabelSourceFileName.Text = My.Forms.MainForm.ListBoxFile.FileName.Substring(0, sLastPosition)
-        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & "\" & My.Forms.MainForm.ListBoxFile.FileName
+        LabelSourceFileName.Text = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, sLastPosition)
+        LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & "\" & My.Forms.MainForm.FileListBoxRecFileList.FileName
         LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & "\"
 
-        OutputFile = My.Forms.MainForm.ListBoxFile.FileName.Substring(0, sLastPosition)
-        OutputExtension = My.Forms.MainForm.ListBoxFile.FileName.Substring(sLastPosition, 4)
+        OutputFile = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, sLastPosition)
+        OutputExtension = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(sLastPosition, 4)
 
         ' set default data.
         SetComboBox()
@@ -249,7 +249,7 @@ Public Class GetPartOfForm
             LabelSplitState.Text = UiStrings.TextFinish
 
             '3 * Reflesh the player control
-            Call My.Forms.MainForm.ListBoxFile.Refresh()
+            Call My.Forms.MainForm.FileListBoxRecFileList.Refresh()
             ButtonSplit.Enabled = True
             ButtonClose.Enabled = True
         End If

@@ -21,13 +21,13 @@ Partial Public Class MainForm
 
 
 
-    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ToolStripButtonPlay.Paint
+    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecVoice.Paint
         If NativeMethods.qo Then
 
             Dim sgPen As New Pen(Color.Black, 1)
             ' The marker is a horizontal line from X to X + 9, placed by which text the play
             ' button shows.
-            If Me.ToolStripButtonPlay.Text = UiStrings.TimeNowEnd Then
+            If Me.ButtonRecVoice.Text = UiStrings.TimeNowEnd Then
 
                 e.Graphics.DrawLine(sgPen, UiStrings.TimeNowEndX, UiStrings.TimeNowEndY, UiStrings.TimeNowEndX + 9, UiStrings.TimeNowEndY)
 
@@ -43,198 +43,198 @@ Partial Public Class MainForm
     Private Sub OnToolStripItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolStrip1.ItemClicked
     End Sub
     '音量调节
-    Private Sub VolumeSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseDown
+    Private Sub VolumeSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseDown
         Me._isRestricted = True
         Me._savedCursorPosition = e.Location
     End Sub
 
-    Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseUp
+    Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseUp
         Me._isRestricted = False
         ' The thumb X is kept between 90 and 140, which gives a volume of 0 to 100. For example, X
         ' = 115 gives 50.
-        MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
+        AxWindowsMediaPlayer1.settings.volume = (Me.PictureBoxVolumeTop.Location.X - 90) * 2
     End Sub
 
-    Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPause.MouseMove
+    Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseMove
         If Me._isRestricted Then
             ' deltaY is never assigned, so it stays 0 and the thumb moves only horizontally.
             Dim deltaX As Integer = Me._savedCursorPosition.X - e.X
             Dim deltaY As Integer
 
-            If Me.PictureBoxPause.Location.X > 89 And Me.PictureBoxPause.Location.X < 141 Then
-                Me.PictureBoxPause.Location = New Point(Me.PictureBoxPause.Location.X - deltaX, Me.PictureBoxPause.Location.Y - deltaY)
+            If Me.PictureBoxVolumeTop.Location.X > 89 And Me.PictureBoxVolumeTop.Location.X < 141 Then
+                Me.PictureBoxVolumeTop.Location = New Point(Me.PictureBoxVolumeTop.Location.X - deltaX, Me.PictureBoxVolumeTop.Location.Y - deltaY)
             End If
             ' After the move, the thumb is pulled back into 90 to 140 so the volume formula stays
             ' within 0 to 100.
-            If Me.PictureBoxPause.Location.X <= 89 Then
-                Me.PictureBoxPause.Location = New Point(90, Me.PictureBoxPause.Location.Y - deltaY)
+            If Me.PictureBoxVolumeTop.Location.X <= 89 Then
+                Me.PictureBoxVolumeTop.Location = New Point(90, Me.PictureBoxVolumeTop.Location.Y - deltaY)
             End If
-            If Me.PictureBoxPause.Location.X >= 141 Then
-                Me.PictureBoxPause.Location = New Point(140, Me.PictureBoxPause.Location.Y - deltaY)
+            If Me.PictureBoxVolumeTop.Location.X >= 141 Then
+                Me.PictureBoxVolumeTop.Location = New Point(140, Me.PictureBoxVolumeTop.Location.Y - deltaY)
             End If
         End If
     End Sub
     '关闭
-    Private Sub StopPlaybackClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPlayPos.Click
+    Private Sub StopPlaybackClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonStop.Click
 
         ' Tag 2 allows the stop. Setting Tag to 1 makes later clicks do nothing until the tag is
         ' set back to 2.
-        If Me.ClearPlayPos.Tag = 2 Then
-            Me.MediaPlayer.close()
+        If Me.ButtonStop.Tag = 2 Then
+            Me.AxWindowsMediaPlayer1.close()
             NativeMethods.Options.ReadyPlay = False
-            Me.ClearPlayPos.Tag = 1
+            Me.ButtonStop.Tag = 1
         End If
 
     End Sub
     '静音
-    Private Sub MuteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles voice.Click
+    Private Sub MuteButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMute.Click
         ' The tooltip text is the only mute state, so UiStrings.MuteTip must keep matching the
         ' text set here and in ApplyIdleState.
-        If voice.ToolTipText = UiStrings.MuteTip Then
-            voice.ToolTipText = UiStrings.UnmuteTip
-            voice.Image = ButtonImages.VolumeUpImage()
-            Me.MediaPlayer.settings.volume = 0
+        If ButtonMute.ToolTipText = UiStrings.MuteTip Then
+            ButtonMute.ToolTipText = UiStrings.UnmuteTip
+            ButtonMute.Image = ButtonImages.VolumeUpImage()
+            Me.AxWindowsMediaPlayer1.settings.volume = 0
         Else
-            voice.ToolTipText = UiStrings.MuteTip
-            voice.Image = ButtonImages.NoVoiceImage()
-            Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
+            ButtonMute.ToolTipText = UiStrings.MuteTip
+            ButtonMute.Image = ButtonImages.NoVoiceImage()
+            Me.AxWindowsMediaPlayer1.settings.volume = (Me.PictureBoxVolumeTop.Location.X - 90) * 2
         End If
     End Sub
 
 
-    Private Sub PlayPauseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearReStart.Click
+    Private Sub PlayPauseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPlay.Click
         ' Tag 2 pauses and Tag 3 resumes. Resuming also turns auto-reconnect and its timer on or
-        ' off to match UpdateMenuItem.
-        Select Case Me.ClearReStart.Tag
+        ' off to match m_M_AutoReconnect.
+        Select Case Me.ButtonPlay.Tag
             Case 2
-                Me.MediaPlayer.Ctlcontrols.pause()
+                Me.AxWindowsMediaPlayer1.Ctlcontrols.pause()
             Case 3
-                NativeMethods.Options.ReadyPlay = Me.UpdateMenuItem.Checked
-                Me.TimerReconnect.Enabled = Me.UpdateMenuItem.Checked
-                Me.MediaPlayer.Ctlcontrols.play()
+                NativeMethods.Options.ReadyPlay = Me.m_M_AutoReconnect.Checked
+                Me.TimerReconnect.Enabled = Me.m_M_AutoReconnect.Checked
+                Me.AxWindowsMediaPlayer1.Ctlcontrols.play()
         End Select
     End Sub
 
-    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChangeNomeUtente.MouseDown
-        Me.voice.Image = ButtonImages.NoVoiceImage()
-        Me.voice.ToolTipText = UiStrings.MuteTip
-        ' e.X is relative to panelSound, so the panel's X is added to place the thumb in form
+    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVolumeBack.MouseDown
+        Me.ButtonMute.Image = ButtonImages.NoVoiceImage()
+        Me.ButtonMute.ToolTipText = UiStrings.MuteTip
+        ' e.X is relative to LabelVolumeBack, so the panel's X is added to place the thumb in form
         ' coordinates. The volume itself changes on click or mouse up.
-        Me.PictureBoxPause.Location = New Point(e.X + Me.btnChangeNomeUtente.Location.X, Me.PictureBoxPause.Location.Y)
+        Me.PictureBoxVolumeTop.Location = New Point(e.X + Me.LabelVolumeBack.Location.X, Me.PictureBoxVolumeTop.Location.Y)
     End Sub
 
-    Private Sub VolumeSliderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnChangeNomeUtente.MouseClick
-        Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
+    Private Sub VolumeSliderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVolumeBack.MouseClick
+        Me.AxWindowsMediaPlayer1.settings.volume = (Me.PictureBoxVolumeTop.Location.X - 90) * 2
     End Sub
 
-    Private Sub PlaybackRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles UsersUpDown.ValueChanged
+    Private Sub PlaybackRateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericUpDownPlaySpeed.ValueChanged
         On Error GoTo ResetRate
-        If Me.UsersUpDown.Value = 0 Then
-            Me.MediaPlayer.settings.rate = 1
+        If Me.NumericUpDownPlaySpeed.Value = 0 Then
+            Me.AxWindowsMediaPlayer1.settings.rate = 1
         Else
             ' Each step is 0.1 of speed. For example, a value of 5 gives a rate of 1.5. Any error
             ' sets the rate back to 1.
-            Me.MediaPlayer.settings.rate = 1 + Me.UsersUpDown.Value / 10
+            Me.AxWindowsMediaPlayer1.settings.rate = 1 + Me.NumericUpDownPlaySpeed.Value / 10
         End If
-        Me.lblUsersOnline.Text = CStr(Me.UsersUpDown.Value)
+        Me.LabelPlaySpeed.Text = CStr(Me.NumericUpDownPlaySpeed.Value)
         Return
 
 ResetRate:
-        Me.MediaPlayer.settings.rate = 1
+        Me.AxWindowsMediaPlayer1.settings.rate = 1
     End Sub
 
-    Private Sub UpdateProgressTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerIntervalOperazioni.Tick
+    Private Sub UpdateProgressTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerPlaying.Tick
         ' This reverses the speed formula. A rate of 1.5 gives 15 - 10 = 5. Only rates from 0.1 to
         ' 1.9 are mapped, which gives -9 to 9.
-        If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying AndAlso (Me.MediaPlayer.settings.rate >= 0.1 And Me.MediaPlayer.settings.rate <= 1.9) Then
-            Me.UsersUpDown.Value = CInt(Me.MediaPlayer.settings.rate * 10) - 10
+        If Me.AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying AndAlso (Me.AxWindowsMediaPlayer1.settings.rate >= 0.1 And Me.AxWindowsMediaPlayer1.settings.rate <= 1.9) Then
+            Me.NumericUpDownPlaySpeed.Value = CInt(Me.AxWindowsMediaPlayer1.settings.rate * 10) - 10
         End If
-        If Me.MediaPlayer.playState = WMPPlayState.wmppsPlaying Or Me.MediaPlayer.playState = WMPPlayState.wmppsPaused Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanReverse Or Me.MediaPlayer.playState = WMPPlayState.wmppsScanForward Then
-            Me.ChannelLabel.Text = FormatTimecode(CLng(Me.MediaPlayer.Ctlcontrols.currentPosition))
+        If Me.AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying Or Me.AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPaused Or Me.AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanReverse Or Me.AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanForward Then
+            Me.LabelPlayingTime.Text = FormatTimecode(CLng(Me.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition))
             ' Media with no positive duration leave the seek thumb where it is, which avoids
             ' dividing by zero.
-            If Me.MediaPlayer.currentMedia.duration > 0 Then
-                Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left + CInt(btnInfoMostraPanel1.Width * Me.MediaPlayer.Ctlcontrols.currentPosition / Me.MediaPlayer.currentMedia.duration)
+            If Me.AxWindowsMediaPlayer1.currentMedia.duration > 0 Then
+                Me.LabelProgressTop.Left = LabelProgressBack.Left + CInt(LabelProgressBack.Width * Me.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition / Me.AxWindowsMediaPlayer1.currentMedia.duration)
             End If
         End If
     End Sub
 
-    Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.MouseEnter
-        If Me.ClearPause.Tag = 2 Then
-            ClearPause.Image = ButtonImages.StopHoverImage()
+    Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastReverse.MouseEnter
+        If Me.LabelFastReverse.Tag = 2 Then
+            LabelFastReverse.Image = ButtonImages.StopHoverImage()
         End If
     End Sub
 
-    Private Sub RewindMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.MouseLeave
+    Private Sub RewindMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastReverse.MouseLeave
         ' The hover image stays while reverse scanning so the button still shows that it is
         ' active.
-        If Me.ClearPause.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanReverse Then
-            ClearPause.Image = ButtonImages.StopImage()
+        If Me.LabelFastReverse.Tag = 2 AndAlso Me.AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsScanReverse Then
+            LabelFastReverse.Image = ButtonImages.StopImage()
         End If
     End Sub
 
-    Private Sub ForwardMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.MouseLeave
+    Private Sub ForwardMouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastForward.MouseLeave
         ' The hover image stays while forward scanning so the button still shows that it is
         ' active.
-        If Me.ClearStop.Tag = 2 AndAlso Me.MediaPlayer.playState <> WMPPlayState.wmppsScanForward Then
-            ClearStop.Image = ButtonImages.PauseImage()
+        If Me.LabelFastForward.Tag = 2 AndAlso Me.AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsScanForward Then
+            LabelFastForward.Image = ButtonImages.PauseImage()
         End If
     End Sub
 
-    Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.MouseEnter
-        If Me.ClearStop.Tag = 2 Then
-            ClearStop.Image = ButtonImages.PauseHoverImage()
+    Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastForward.MouseEnter
+        If Me.LabelFastForward.Tag = 2 Then
+            LabelFastForward.Image = ButtonImages.PauseHoverImage()
         End If
     End Sub
 
     '快退
 
-    Private Sub RewindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearPause.Click
-        If Me.ClearPause.Tag = 2 Then
-            Me.MediaPlayer.Ctlcontrols.fastReverse()
+    Private Sub RewindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastReverse.Click
+        If Me.LabelFastReverse.Tag = 2 Then
+            Me.AxWindowsMediaPlayer1.Ctlcontrols.fastReverse()
         End If
     End Sub
     '快进
-    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ClearStop.Click
-        If Me.ClearStop.Tag = 2 Then
-            Me.MediaPlayer.Ctlcontrols.fastForward()
+    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastForward.Click
+        If Me.LabelFastForward.Tag = 2 Then
+            Me.AxWindowsMediaPlayer1.Ctlcontrols.fastForward()
         End If
     End Sub
 
 
-    Private Sub SeekThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseDown
+    Private Sub SeekThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseDown
         Me._isLimitedUser = True
         Me._formLocation = e.Location
     End Sub
 
-    Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseUp
+    Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseUp
         On Error Resume Next
         Me._isLimitedUser = False
         ' The thumb offset becomes a position. For example, width 200, offset 50 and duration 400
         ' give 100 seconds. Any error, such as no current media, is ignored.
-        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.LabelVersioneAggiornamentoRecente.Left - btnInfoMostraPanel1.Left)) / btnInfoMostraPanel1.Width
+        Me.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = (Me.AxWindowsMediaPlayer1.currentMedia.duration * (Me.LabelProgressTop.Left - LabelProgressBack.Left)) / LabelProgressBack.Width
     End Sub
 
-    Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVersioneAggiornamentoRecente.MouseMove
+    Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseMove
 
         If Me._isLimitedUser Then
             Dim deltaX As Integer = Me._formLocation.X - e.X
-            ' The thumb follows the drag and is then limited to panelSeek.Left through
-            ' panelSeek.Left + panelSeek.Width.
-            If Me.LabelVersioneAggiornamentoRecente.Left >= btnInfoMostraPanel1.Left And Me.LabelVersioneAggiornamentoRecente.Left <= btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width Then
-                Me.LabelVersioneAggiornamentoRecente.Location = New Point(Me.LabelVersioneAggiornamentoRecente.Location.X - deltaX, Me.LabelVersioneAggiornamentoRecente.Location.Y)
+            ' The thumb follows the drag and is then limited to LabelProgressBack.Left through
+            ' LabelProgressBack.Left + LabelProgressBack.Width.
+            If Me.LabelProgressTop.Left >= LabelProgressBack.Left And Me.LabelProgressTop.Left <= LabelProgressBack.Left + LabelProgressBack.Width Then
+                Me.LabelProgressTop.Location = New Point(Me.LabelProgressTop.Location.X - deltaX, Me.LabelProgressTop.Location.Y)
             End If
-            If Me.LabelVersioneAggiornamentoRecente.Left < btnInfoMostraPanel1.Left Then Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
-            If Me.LabelVersioneAggiornamentoRecente.Left > btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width Then Me.LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left + btnInfoMostraPanel1.Width
+            If Me.LabelProgressTop.Left < LabelProgressBack.Left Then Me.LabelProgressTop.Left = LabelProgressBack.Left
+            If Me.LabelProgressTop.Left > LabelProgressBack.Left + LabelProgressBack.Width Then Me.LabelProgressTop.Left = LabelProgressBack.Left + LabelProgressBack.Width
         End If
     End Sub
 
-    Private Sub SeekSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnInfoMostraPanel1.MouseDown
+    Private Sub SeekSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressBack.MouseDown
         On Error GoTo ErrorExit
         ' A click only moves the thumb when the media has a known length. The seek happens on
         ' mouse up or click.
-        If MediaPlayer.currentMedia.duration > 0 Then
-            Me.LabelVersioneAggiornamentoRecente.Left = e.X + btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.currentMedia.duration > 0 Then
+            Me.LabelProgressTop.Left = e.X + LabelProgressBack.Left
         End If
         Return
 
@@ -242,9 +242,9 @@ ErrorExit:
 
     End Sub
 
-    Private Sub SeekBarClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnInfoMostraPanel1.MouseClick
+    Private Sub SeekBarClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressBack.MouseClick
         On Error Resume Next
-        Me.MediaPlayer.Ctlcontrols.currentPosition = (Me.MediaPlayer.currentMedia.duration * (Me.LabelVersioneAggiornamentoRecente.Left - btnInfoMostraPanel1.Left)) / btnInfoMostraPanel1.Width
+        Me.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = (Me.AxWindowsMediaPlayer1.currentMedia.duration * (Me.LabelProgressTop.Left - LabelProgressBack.Left)) / LabelProgressBack.Width
     End Sub
 
 #End Region
@@ -252,9 +252,9 @@ ErrorExit:
 #Region "引用事件"
 
     '状态事件显示
-    Private Sub CycleMediaInfoTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshTimer.Tick
+    Private Sub CycleMediaInfoTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerMediaInfo.Tick
         On Error Resume Next
-        If MediaPlayer.playState <> WMPPlayState.wmppsPlaying Then Exit Sub
+        If AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsPlaying Then Exit Sub
 
 
         ' _captions must hold at least 8 entries (0 to 7). Each tick shows the first non-empty
@@ -265,9 +265,9 @@ ErrorExit:
         For index As UShort = _mediaInfoIndex To 7
 
             _currentMediaInfo = String.Empty
-            _currentMediaInfo = Me.MediaPlayer.currentMedia.getItemInfo(CStr(_captions(index)))
+            _currentMediaInfo = Me.AxWindowsMediaPlayer1.currentMedia.getItemInfo(CStr(_captions(index)))
             If _currentMediaInfo.Length > 0 Then
-                Me.StatusLabel.Text = Space(4) + _currentMediaInfo
+                Me.LabelMediaInfo.Text = Space(4) + _currentMediaInfo
                 _mediaInfoIndex = index + 1
                 Exit Sub
             End If
@@ -359,7 +359,7 @@ ErrorExit:
             If CLng(NativeMethods.RecordSettings.FileSize) > 0 Then
                 _elapsedWatch = New Stopwatch
                 _elapsedWatch.Start()
-                Me.ReconnectRetryTimer.Enabled = True
+                Me.TimerLimitedUserDefinition.Enabled = True
             End If
         End If
 
@@ -367,25 +367,25 @@ ErrorExit:
         ' value reverses it, so both must be called with matching numbers.
         Select Case PlayState
             Case 1
-                Me.ToolStripButtonPlay.BackColor = Color.Red
+                Me.ButtonRecVoice.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698664), 1)
-                Me.ToolStripButtonPausePlay.BackColor = Color.White
-                Me.ToolStripButtonPausePlay.Enabled = False
-                Me.btnRequestTorrent_esci.BackColor = Color.White
-                Me.btnRequestTorrent_esci.Enabled = False
-                Me.SettingsMenuItem.Enabled = False
-                Me.HelpMenuItem.Enabled = False
+                Me.ButtonRecScreen.BackColor = Color.White
+                Me.ButtonRecScreen.Enabled = False
+                Me.ButtonRecTVCam.BackColor = Color.White
+                Me.ButtonRecTVCam.Enabled = False
+                Me.m_M_RecordingDevices.Enabled = False
+                Me.m_M_Rec_A_Format.Enabled = False
             Case 2
-                Me.MainMenu.Enabled = False
+                Me.m_M.Enabled = False
                 Me.TopMost = True
-                Me.btnRequestTorrent_esci.BackColor = Color.Red
+                Me.ButtonRecTVCam.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698673), 1)
-                Me.ToolStripButtonPausePlay.BackColor = Color.White
-                Me.ToolStripButtonPausePlay.Enabled = False
-                Me.ToolStripButtonPlay.BackColor = Color.White
-                Me.ToolStripButtonPlay.Enabled = False
+                Me.ButtonRecScreen.BackColor = Color.White
+                Me.ButtonRecScreen.Enabled = False
+                Me.ButtonRecVoice.BackColor = Color.White
+                Me.ButtonRecVoice.Enabled = False
                 Me.ListBoxChannels.Enabled = False
-                Me.ListBoxFile.Enabled = False
+                Me.FileListBoxRecFileList.Enabled = False
                 Me.MinimizeBox = False
                 Me.MaximizeBox = False
                 Me.ControlBox = False
@@ -400,37 +400,37 @@ ErrorExit:
                 Me.MaximumSize = _formSize
                 NativeMethods.RecordAllowed = False
             Case 3
-                Me.ToolStripButtonPausePlay.BackColor = Color.Red
+                Me.ButtonRecScreen.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698660), 1)
-                Me.voice.Image = ButtonImages.VolumeUpImage()
-                Me.voice.ToolTipText = UiStrings.UnmuteTip
+                Me.ButtonMute.Image = ButtonImages.VolumeUpImage()
+                Me.ButtonMute.ToolTipText = UiStrings.UnmuteTip
                 ' Muting is done through volume 0. ApplyIdleState case 3 restores it from the
                 ' slider position.
-                Me.MediaPlayer.settings.volume = 0
-                Me.ToolStripButtonPlay.BackColor = Color.White
-                Me.ToolStripButtonPlay.Enabled = False
-                Me.btnRequestTorrent_esci.BackColor = Color.White
-                Me.btnRequestTorrent_esci.Enabled = False
-                Me.SettingsMenuItem.Enabled = False
-                Me.StartMenuItem.Enabled = False
-                Me.voice.Enabled = False
-                Me.PictureBoxPause.Enabled = False
-                Me.btnChangeNomeUtente.Enabled = False
+                Me.AxWindowsMediaPlayer1.settings.volume = 0
+                Me.ButtonRecVoice.BackColor = Color.White
+                Me.ButtonRecVoice.Enabled = False
+                Me.ButtonRecTVCam.BackColor = Color.White
+                Me.ButtonRecTVCam.Enabled = False
+                Me.m_M_RecordingDevices.Enabled = False
+                Me.m_M_Rec_AS_Format.Enabled = False
+                Me.ButtonMute.Enabled = False
+                Me.PictureBoxVolumeTop.Enabled = False
+                Me.LabelVolumeBack.Enabled = False
                 Me.Text = NativeMethods.AppInfo.Title & StringResolver.GetString(2131693546) & NativeMethods.AppInfo.Edition
             Case 4
-                Me.btnRequestTorrent_esci.BackColor = Color.Red
+                Me.ButtonRecTVCam.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698183), 1)
-                Me.ToolStripButtonPausePlay.BackColor = Color.White
-                Me.ToolStripButtonPausePlay.Enabled = False
-                Me.ToolStripButtonPlay.BackColor = Color.White
-                Me.ToolStripButtonPlay.Enabled = False
+                Me.ButtonRecScreen.BackColor = Color.White
+                Me.ButtonRecScreen.Enabled = False
+                Me.ButtonRecVoice.BackColor = Color.White
+                Me.ButtonRecVoice.Enabled = False
                 Me.ListBoxChannels.Enabled = False
-                Me.ListBoxFile.Enabled = False
-                Me.OpenMenuItem.Enabled = False
-                Me.FolderMenuItem.Enabled = False
-                Me.LogMenuItem.Enabled = False
-                Me.PauseMenuItem.Enabled = False
-                Me.StopMenuItem.Enabled = False
+                Me.FileListBoxRecFileList.Enabled = False
+                Me.m_M_Open.Enabled = False
+                Me.m_M_OpenURL.Enabled = False
+                Me.m_M_PreviewCamera.Enabled = False
+                Me.m_M_InputDevices.Enabled = False
+                Me.m_M_Rec_AC_Format.Enabled = False
         End Select
 
         ' The file-size timer runs only between ApplyRecordingState and ApplyIdleState.
@@ -444,34 +444,34 @@ ErrorExit:
             _elapsedWatch.Stop()
             _elapsedWatch = Nothing
             Me.BufferTimer.Enabled = False
-            Me.ReconnectRetryTimer.Enabled = False
+            Me.TimerLimitedUserDefinition.Enabled = False
 
         End If
         Select Case PlayState
             Case 1
-                Me.ToolStripButtonPlay.BackColor = Color.LightGray
+                Me.ButtonRecVoice.BackColor = Color.LightGray
 
                 ButtonTextAndTip(StringResolver.GetString(2131698664), 0)
 
-                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
-                Me.ToolStripButtonPausePlay.Enabled = True
-                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
-                Me.btnRequestTorrent_esci.Enabled = True
-                Me.SettingsMenuItem.Enabled = True
-                Me.HelpMenuItem.Enabled = True
+                Me.ButtonRecScreen.BackColor = Color.SeaGreen
+                Me.ButtonRecScreen.Enabled = True
+                Me.ButtonRecTVCam.BackColor = Color.CornflowerBlue
+                Me.ButtonRecTVCam.Enabled = True
+                Me.m_M_RecordingDevices.Enabled = True
+                Me.m_M_Rec_A_Format.Enabled = True
             Case 2
 
-                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
+                Me.ButtonRecTVCam.BackColor = Color.CornflowerBlue
                 ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
-                Me.MainMenu.Enabled = True
-                If Not Me.ClearMenuItem.Checked Then Me.TopMost = False
+                Me.m_M.Enabled = True
+                If Not Me.m_M_TopMost.Checked Then Me.TopMost = False
 
-                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
-                Me.ToolStripButtonPausePlay.Enabled = True
-                Me.ToolStripButtonPlay.BackColor = Color.LightGray
-                Me.ToolStripButtonPlay.Enabled = True
+                Me.ButtonRecScreen.BackColor = Color.SeaGreen
+                Me.ButtonRecScreen.Enabled = True
+                Me.ButtonRecVoice.BackColor = Color.LightGray
+                Me.ButtonRecVoice.Enabled = True
                 Me.ListBoxChannels.Enabled = True
-                Me.ListBoxFile.Enabled = True
+                Me.FileListBoxRecFileList.Enabled = True
                 Me.MinimizeBox = True
                 Me.MaximizeBox = True
                 Me.ControlBox = True
@@ -484,20 +484,20 @@ ErrorExit:
                 Me.MaximumSize = _formSize
                 NativeMethods.RecordAllowed = True
             Case 3
-                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
+                Me.ButtonRecScreen.BackColor = Color.SeaGreen
                 ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
-                Me.voice.Image = ButtonImages.NoVoiceImage()
-                Me.voice.ToolTipText = UiStrings.MuteTip
-                Me.MediaPlayer.settings.volume = (Me.PictureBoxPause.Location.X - 90) * 2
-                Me.ToolStripButtonPlay.BackColor = Color.LightGray
-                Me.ToolStripButtonPlay.Enabled = True
-                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
-                Me.btnRequestTorrent_esci.Enabled = True
-                Me.SettingsMenuItem.Enabled = True
-                Me.StartMenuItem.Enabled = True
-                Me.voice.Enabled = True
-                Me.PictureBoxPause.Enabled = True
-                Me.btnChangeNomeUtente.Enabled = True
+                Me.ButtonMute.Image = ButtonImages.NoVoiceImage()
+                Me.ButtonMute.ToolTipText = UiStrings.MuteTip
+                Me.AxWindowsMediaPlayer1.settings.volume = (Me.PictureBoxVolumeTop.Location.X - 90) * 2
+                Me.ButtonRecVoice.BackColor = Color.LightGray
+                Me.ButtonRecVoice.Enabled = True
+                Me.ButtonRecTVCam.BackColor = Color.CornflowerBlue
+                Me.ButtonRecTVCam.Enabled = True
+                Me.m_M_RecordingDevices.Enabled = True
+                Me.m_M_Rec_AS_Format.Enabled = True
+                Me.ButtonMute.Enabled = True
+                Me.PictureBoxVolumeTop.Enabled = True
+                Me.LabelVolumeBack.Enabled = True
                 Me.WindowState = FormWindowState.Normal
 
                 ' If any edge is off screen, the window moves to the nearer horizontal and
@@ -520,23 +520,23 @@ ErrorExit:
                 End If
 
                 Me.TopMost = True
-                ' The final TopMost value always follows ClearMenuItem.
-                Me.TopMost = Me.ClearMenuItem.Checked
+                ' The final TopMost value always follows m_M_TopMost.
+                Me.TopMost = Me.m_M_TopMost.Checked
                 Me.Text = NativeMethods.AppInfo.Title
             Case 4
-                Me.btnRequestTorrent_esci.BackColor = Color.CornflowerBlue
+                Me.ButtonRecTVCam.BackColor = Color.CornflowerBlue
                 ButtonTextAndTip(StringResolver.GetString(2131698183), 0)
-                Me.ToolStripButtonPausePlay.BackColor = Color.SeaGreen
-                Me.ToolStripButtonPausePlay.Enabled = True
-                Me.ToolStripButtonPlay.BackColor = Color.LightGray
-                Me.ToolStripButtonPlay.Enabled = True
+                Me.ButtonRecScreen.BackColor = Color.SeaGreen
+                Me.ButtonRecScreen.Enabled = True
+                Me.ButtonRecVoice.BackColor = Color.LightGray
+                Me.ButtonRecVoice.Enabled = True
                 Me.ListBoxChannels.Enabled = True
-                Me.ListBoxFile.Enabled = True
-                Me.OpenMenuItem.Enabled = True
-                Me.FolderMenuItem.Enabled = True
-                Me.LogMenuItem.Enabled = True
-                Me.PauseMenuItem.Enabled = True
-                Me.StopMenuItem.Enabled = True
+                Me.FileListBoxRecFileList.Enabled = True
+                Me.m_M_Open.Enabled = True
+                Me.m_M_OpenURL.Enabled = True
+                Me.m_M_PreviewCamera.Enabled = True
+                Me.m_M_InputDevices.Enabled = True
+                Me.m_M_Rec_AC_Format.Enabled = True
 
 
         End Select
@@ -704,15 +704,15 @@ ErrorExit:
     ''' Each delete ignores its own failure, so a missing file does not stop the update check. The
     ''' page result is handled in OnBrowserDocumentCompleted.
     ''' </summary>
-    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChannelTimer.Tick
+    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerCheckUpdate.Tick
         On Error Resume Next
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700590))
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693538))
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693517))
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700612))
 
-        Me.ChannelTimer.Enabled = False
-        Me.WebBrowserSitoTV.Navigate(UiStrings.UpdateCheckUrl)
+        Me.TimerCheckUpdate.Enabled = False
+        Me.WebBrowserUpdate.Navigate(UiStrings.UpdateCheckUrl)
 
     End Sub
     ''' <summary>
@@ -720,9 +720,9 @@ ErrorExit:
     ''' A missing marker leaves the labels unchanged. A short page, non-numeric text or a value that
     ''' does not fit ends at ErrorExit without changes.
     ''' </summary>
-    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserSitoTV.DocumentCompleted
+    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserUpdate.DocumentCompleted
         On Error GoTo ErrorExit
-        Dim htmlResult As String = Me.WebBrowserSitoTV.DocumentText
+        Dim htmlResult As String = Me.WebBrowserUpdate.DocumentText
         Dim originPoint As Integer = htmlResult.IndexOf(StringResolver.GetString(2131693495))
 
         If originPoint >= 0 Then
@@ -731,9 +731,9 @@ ErrorExit:
             ' The update link appears only for a strictly greater number. An equal version keeps
             ' the current labels.
             If httpresult2 > NativeMethods.AppInfo.BuildNumber Then
-                Me.VisualLinkLabelBottomRight.Visible = True
-                Me.PictureBoxLogo.Visible = False
-                Me.WebBrowserAggiorna_TV.Visible = False
+                Me.LinkLabelNewVersion.Visible = True
+                Me.PictureBoxOS.Visible = False
+                Me.WebBrowserAds.Visible = False
             End If
         End If
         Return
@@ -742,7 +742,7 @@ ErrorExit:
 
     End Sub
 
-    Private Sub OpenLinkLabelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles VisualLinkLabelBottomRight.LinkClicked
+    Private Sub OpenLinkLabelClick(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelNewVersion.LinkClicked
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Then
             Diagnostics.Process.Start(UiStrings.BuyPageUrl)
         Else

@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub LoadChannelsFromFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveUpMenuItem.Click
+    Private Sub LoadChannelsFromFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ListBoxChannels_ImportChannels.Click
         Dim myOpenFileDialog As System.Windows.Forms.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         Dim myString(1000) As String
         Dim myString_r As String = String.Empty
@@ -56,7 +56,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub SaveChannelsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MoveDownMenuItem.Click
+    Private Sub SaveChannelsToFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ListBoxChannels_ExportChannels.Click
         ' Export needs at least two channels.
         If Me.ListBoxChannels.Items.Count < 2 Then Exit Sub
         Dim mySaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
@@ -83,7 +83,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OpenHomePage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameMenuItem.Click
+    Private Sub OpenHomePage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ListBoxChannels_SearchMoreChannel.Click
         System.Diagnostics.Process.Start(UiStrings.HomeSite + StringResolver.GetString(2131693431))
     End Sub
 
@@ -102,45 +102,45 @@ Partial Public Class MainForm
                 ' unchanged.
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.ToolStripButtonPlay.Text = UiStrings.VoiceRecStartText
+                        Me.ButtonRecVoice.Text = UiStrings.VoiceRecStartText
                         ' PlayerSource must be at least 9 characters long, or Substring(9) throws.
                         ' Only the text after the first 9 characters is shown.
-                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPlay, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.ToolStripButtonPlay.Text = UiStrings.VoiceRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPlay, UiStrings.VoiceRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ButtonRecVoice.Text = UiStrings.VoiceRecStartTextEng
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698673)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecText
-                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.StopRecText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
                     Case e0Language.English
-                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.StopRecTextEng
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698660)
                 If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenMainKey.Length > 0 Then strOften = NativeMethods.HotKeys.ScreenMainKey + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenOtherKey Else strOften = String.Empty
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.ToolStripButtonPausePlay.Text = UiStrings.ScreenRecStartText
-                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPausePlay, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ButtonRecScreen.Text = UiStrings.ScreenRecStartText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.ToolStripButtonPausePlay.Text = UiStrings.ScreenRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.ToolStripButtonPausePlay, UiStrings.ScreenRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ButtonRecScreen.Text = UiStrings.ScreenRecStartTextEng
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698183)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecText
+                        Me.ButtonRecTVCam.Text = UiStrings.StopRecText
                         ' LiveSource carries the same 9-character minimum as PlayerSource.
-                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
                     Case e0Language.English
-                        Me.btnRequestTorrent_esci.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.btnRequestTorrent_esci, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.StopRecTextEng
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
                 End Select
                 Exit Sub
             Case Else
@@ -149,13 +149,13 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub OnBrowserDocumentCompleted2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles InfoBrowser.DocumentCompleted
+    Private Sub OnBrowserDocumentCompleted2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAdsCheck.DocumentCompleted
 
         On Error GoTo ErrExit_Sub
 
         If UiStrings.UseAutoConnectLive = False Then Exit Sub
 
-        Dim strHtml As String = Me.InfoBrowser.DocumentText
+        Dim strHtml As String = Me.WebBrowserAdsCheck.DocumentText
         Dim strCommand As String = String.Empty
         Dim ipostion As Integer
         Dim tseconds As String
@@ -177,19 +177,19 @@ Partial Public Class MainForm
         End If
 
         If NativeMethods.RefreshSuccess And (NativeMethods.RefreshSecs > 0) Then
-            Me.PlaybackTimer.Enabled = True
+            Me.TimerAdsShow.Enabled = True
         Else
-            Me.PlaybackTimer.Enabled = False
+            Me.TimerAdsShow.Enabled = False
         End If
 
 ErrExit_Sub:
 
     End Sub
 
-    Private Sub RefreshBrowserTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PlaybackTimer.Tick
+    Private Sub RefreshBrowserTimerTick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAdsShow.Tick
         On Error GoTo ErrExit_Sub
         If UiStrings.UseAutoConnectLive = False Then
-            Me.PlaybackTimer.Enabled = False
+            Me.TimerAdsShow.Enabled = False
             Exit Sub
         End If
         ' The refresh is skipped while StartActive is set, while the form is hidden or minimized,
@@ -205,15 +205,15 @@ ErrExit_Sub:
         If NativeMethods.RefreshSecs > 0 Then
             ' Interval is in milliseconds, so 30 seconds becomes 30000. The largest six-digit
             ' value, 999999 s, gives 999,999,000 ms, which still fits in Int32.
-            Me.PlaybackTimer.Interval = NativeMethods.RefreshSecs * 1000
+            Me.TimerAdsShow.Interval = NativeMethods.RefreshSecs * 1000
         End If
 
         ' Str puts a leading space before positive numbers, and Trim$ removes it, so count 3
         ' yields "3". The checks before and after this line keep the count within 0 to 5.
         NativeMethods.RefreshUrl = UiStrings.NoscriptUrl + StringResolver.GetString(2131693351) + Trim$(Str(NativeMethods.RefreshCount)) + StringResolver.GetString(2131693330)
-        Me.WebBrowserAggiorna_TV.Visible = False
-        Me.PictureBoxLogo.Visible = True
-        Me.WebBrowserAggiorna_TV.Navigate(NativeMethods.RefreshUrl)
+        Me.WebBrowserAds.Visible = False
+        Me.PictureBoxOS.Visible = True
+        Me.WebBrowserAds.Navigate(NativeMethods.RefreshUrl)
 
         NativeMethods.RefreshCount = NativeMethods.RefreshCount + 1
         If NativeMethods.RefreshCount > 5 Then NativeMethods.RefreshCount = 0
@@ -221,7 +221,7 @@ ErrExit_Sub:
 ErrExit_Sub:
     End Sub
 
-    Private Sub UpdateBrowserVisibility(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAggiorna_TV.DocumentCompleted
+    Private Sub UpdateBrowserVisibility(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAds.DocumentCompleted
         If (LCase(e.Url.ToString()) = StringResolver.GetString(2131693326)) Then Exit Sub
         ' URLs of 10 characters or fewer are ignored, which also keeps the 8-character Substring
         ' below in range.
@@ -253,13 +253,13 @@ ErrExit_Sub:
             Case Else
                 ' A completed page outside the prefix list shows the Flash control again, undoing
                 ' the swap made when the timer started a refresh.
-                Me.WebBrowserAggiorna_TV.Visible = True
-                Me.PictureBoxLogo.Visible = False
+                Me.WebBrowserAds.Visible = True
+                Me.PictureBoxOS.Visible = False
         End Select
 
     End Sub
 
-    Private Sub HandleBrowserNavigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowserAggiorna_TV.Navigating
+    Private Sub HandleBrowserNavigating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowserAds.Navigating
         On Error GoTo ErrExit_Sub
         If e.Url.ToString().Length <= 10 Then Exit Sub
         ' This check is case-sensitive, unlike the lowercased prefix match below.
@@ -301,7 +301,7 @@ ErrExit_Sub:
                 ' Before the page has finished loading, navigation is allowed. After that it is
                 ' cancelled, and only absolute http or https links are handed to the default
                 ' browser. Other schemes are dropped.
-                If (Me.WebBrowserAggiorna_TV.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete) Then
+                If (Me.WebBrowserAds.ReadyState = System.Windows.Forms.WebBrowserReadyState.Complete) Then
                     e.Cancel = True
                     If e.Url.IsAbsoluteUri AndAlso (e.Url.Scheme = System.Uri.UriSchemeHttp OrElse e.Url.Scheme = System.Uri.UriSchemeHttps) Then
                         System.Diagnostics.Process.Start(e.Url.ToString())
@@ -313,16 +313,16 @@ ErrExit_Sub:
         Exit Sub
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchMenuItem.Click
+    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_HelpOnline.Click
         System.Diagnostics.Process.Start(UiStrings.HomeSite + StringResolver.GetString(2131700565))
     End Sub
 
-    Private Sub OpenOptionsDialog2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowMenuItem.Click
+    Private Sub OpenOptionsDialog2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_SystemWideHotkey.Click
         ChangeMainFormTopMost()
         My.Forms.SystemWideHotkeyForm.ShowDialog()
     End Sub
 
-    Private Sub OpenRecordTimeLengthDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinimizeMenuItem.Click
+    Private Sub OpenRecordTimeLengthDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_RecordTimeLength.Click
         ChangeMainFormTopMost()
         My.Forms.RecordTimeLengthForm.ShowDialog()
     End Sub

@@ -142,29 +142,29 @@ Partial Public Class MainForm
     End Function
 #End Region
 
-    Private Sub OnShowFormClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles WatchdogTimer.Tick
+    Private Sub OnShowFormClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerShowHelp.Tick
         ' Every error in this handler is skipped silently, including a failure to show the
         ' settings form.
         On Error Resume Next
         ' This handler only turns the watchdog off; nothing here turns it back on after the
         ' settings form closes.
-        WatchdogTimer.Enabled = False
+        TimerShowHelp.Enabled = False
         My.Forms.HowToWork.Show()
     End Sub
 
-    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HideMenuItem.Click
+    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_LivePlaybackRecScreen.Click
         ' The menu check mark and the stored option are always flipped together, so they stay in
         ' step.
-        If HideMenuItem.Checked Then
-            HideMenuItem.Checked = False
+        If m_M_LivePlaybackRecScreen.Checked Then
+            m_M_LivePlaybackRecScreen.Checked = False
             NativeMethods.Options.OpenWindows = False
         Else
-            HideMenuItem.Checked = True
+            m_M_LivePlaybackRecScreen.Checked = True
             NativeMethods.Options.OpenWindows = True
         End If
     End Sub
 
-    Private Sub OnShowDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteMenuItem.Click
+    Private Sub OnShowDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_About.Click
         ChangeMainFormTopMost()
         My.Forms.AboutForm.ShowDialog()
     End Sub
@@ -181,71 +181,71 @@ Partial Public Class MainForm
             BufferTimer.Enabled = False
             ' Only the first enabled button in this order is acted on. If none is enabled, the
             ' timer still ends up disabled.
-            If ToolStripButtonPlay.Enabled Then
-                ToggleRecording(ToolStripButtonPlay, New System.EventArgs)
+            If ButtonRecVoice.Enabled Then
+                ToggleRecording(ButtonRecVoice, New System.EventArgs)
                 ' Topmost is dropped so the message box is not hidden behind this window. It is
-                ' restored only when ClearMenuItem is checked.
+                ' restored only when m_M_TopMost is checked.
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
                 End If
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
-            ElseIf btnRequestTorrent_esci.Enabled Then
-                ToggleRecording2(btnRequestTorrent_esci, New System.EventArgs)
+            ElseIf ButtonRecTVCam.Enabled Then
+                ToggleRecording2(ButtonRecTVCam, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
                 End If
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
-            ElseIf ToolStripButtonPausePlay.Enabled Then
-                OnStopClick(ToolStripButtonPausePlay, New System.EventArgs)
+            ElseIf ButtonRecScreen.Enabled Then
+                OnStopClick(ButtonRecScreen, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
                 End If
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
             End If
         End If
     End Sub
 
-    Private Sub OnQuickTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReconnectRetryTimer.Tick
+    Private Sub OnQuickTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLimitedUserDefinition.Tick
         ' StopAfterSeconds is in seconds. For example, 90 becomes 90000 ms against the stopwatch.
         If _elapsedWatch.ElapsedMilliseconds > NativeMethods.RecordSettings.FileSize * 1000 Then
-            ReconnectRetryTimer.Enabled = False
+            TimerLimitedUserDefinition.Enabled = False
             ' Uses the same button order as the trial check, but shows no message box.
-            If ToolStripButtonPlay.Enabled Then
-                ToggleRecording(ToolStripButtonPlay, New System.EventArgs)
+            If ButtonRecVoice.Enabled Then
+                ToggleRecording(ButtonRecVoice, New System.EventArgs)
                 TopMost = False
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
-            ElseIf btnRequestTorrent_esci.Enabled Then
-                ToggleRecording2(btnRequestTorrent_esci, New System.EventArgs)
+            ElseIf ButtonRecTVCam.Enabled Then
+                ToggleRecording2(ButtonRecTVCam, New System.EventArgs)
                 TopMost = False
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
-            ElseIf ToolStripButtonPausePlay.Enabled Then
-                OnStopClick(ToolStripButtonPausePlay, New System.EventArgs)
+            ElseIf ButtonRecScreen.Enabled Then
+                OnStopClick(ButtonRecScreen, New System.EventArgs)
                 TopMost = False
-                If ClearMenuItem.Checked Then
+                If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
             End If
         End If
     End Sub
 
-    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListBoxFile.KeyDown
+    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FileListBoxRecFileList.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' The Delete key goes through the delete-file menu action, so it behaves the same as
             ' the menu item.
-            DeleteSelectedFile(ToolStripMenuItemFromMe, New System.EventArgs)
+            DeleteSelectedFile(m_RecFileList_Delete, New System.EventArgs)
         End If
     End Sub
 
@@ -254,7 +254,7 @@ Partial Public Class MainForm
         If e.KeyCode = Keys.Delete Then
             ' The Delete key removes the channel through the same handler as the channel menu
             ' item.
-            RemoveChannel(ChannelAddItem, New System.EventArgs)
+            RemoveChannel(m_ListBoxChannels_Delete, New System.EventArgs)
         End If
     End Sub
 
@@ -289,9 +289,9 @@ Partial Public Class MainForm
             key.Close()
         End If
         RestoreUiState()
-        RefreshTimer.Enabled = True
-        TimerIntervalOperazioni.Enabled = True
-        HeartbeatTimer.Enabled = True
+        TimerMediaInfo.Enabled = True
+        TimerPlaying.Enabled = True
+        TimerLoadMainFormState.Enabled = True
     End Sub
 
     ''' <summary>
@@ -324,8 +324,8 @@ Partial Public Class MainForm
     ''' </summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg = &H312 Then
-            If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId AndAlso ToolStripButtonPlay.Enabled Then ToggleRecording(ToolStripButtonPlay, EventArgs.Empty)
-            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId AndAlso ToolStripButtonPausePlay.Enabled Then OnStopClick(ToolStripButtonPausePlay, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId AndAlso ButtonRecVoice.Enabled Then ToggleRecording(ButtonRecVoice, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId AndAlso ButtonRecScreen.Enabled Then OnStopClick(ButtonRecScreen, EventArgs.Empty)
         End If
         MyBase.WndProc(m)
     End Sub

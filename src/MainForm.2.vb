@@ -5,374 +5,374 @@ Partial Public Class MainForm
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.RecordMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StatusLabel = New System.Windows.Forms.Label()
-        Me.SettingsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ViewMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HelpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.TopSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.ExitMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.StopMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.BottomSeparator = New System.Windows.Forms.ToolStripSeparator()
-        Me.StartMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PauseMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.LogMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FolderMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RefreshTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.MainMenu = New System.Windows.Forms.MenuStrip()
-        Me.ToolsMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OpenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.VarieApriCartellaRegistrazioni = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ClearMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ImportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ExportMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.UpdateMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.AdvancedMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ThemeMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.FilterMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HideMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ShowMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MinimizeMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SoundMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.NotifyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SearchMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CopyMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PasteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DeleteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_CameraDevices = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LabelMediaInfo = New System.Windows.Forms.Label()
+        Me.m_M_RecordingDevices = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Rec_Format = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Rec_A_Format = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.m_M_Rec_AV_Format = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Rec_AC_Format = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.m_M_Rec_AS_Format = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_InputDevices = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Exit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_PreviewCamera = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_OpenURL = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TimerMediaInfo = New System.Windows.Forms.Timer(Me._components)
+        Me.m_M = New System.Windows.Forms.MenuStrip()
+        Me.m_M_File = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Open = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Options = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_TopMost = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_HideRecFiles = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_HideChannels = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_AutoReconnect = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_AutoPlayLastChannel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_RestrictMouseAreaOnScreen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_RecordingMute = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_LivePlaybackRecScreen = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_SystemWideHotkey = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_RecordTimeLength = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Help = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_HowToWork = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_HelpOnline = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_Forum = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_AppSite = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_M_About = New System.Windows.Forms.ToolStripMenuItem()
         Me.TimerRecFileSize = New System.Windows.Forms.Timer(Me._components)
-        Me.StatusTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.ChannelTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.ChannelLabel = New System.Windows.Forms.Label()
-        Me.TabControlRlated = New System.Windows.Forms.Panel()
+        Me.TimerRestricMouse = New System.Windows.Forms.Timer(Me._components)
+        Me.TimerCheckUpdate = New System.Windows.Forms.Timer(Me._components)
+        Me.LabelPlayingTime = New System.Windows.Forms.Label()
+        Me.PanelChannel = New System.Windows.Forms.Panel()
         Me.ListBoxChannels = New System.Windows.Forms.ListBox()
-        Me.ChannelContextMenu = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.ChannelRemoveItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ChannelAddItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OrdineAlfabeticoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MoveUpMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MoveDownMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RenameMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.RecordingLabel = New System.Windows.Forms.Label()
-        Me.InfoBrowser = New System.Windows.Forms.WebBrowser()
-        Me.PlaybackTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.ReconnectRetryTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.WatchdogTimer = New System.Windows.Forms.Timer(Me._components)
+        Me.m_ListBoxChannels = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.m_ListBoxChannels_Add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_ListBoxChannels_Delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_ListBoxChannels_Edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_ListBoxChannels_ImportChannels = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_ListBoxChannels_ExportChannels = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_ListBoxChannels_SearchMoreChannel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LabelChannels = New System.Windows.Forms.Label()
+        Me.WebBrowserAdsCheck = New System.Windows.Forms.WebBrowser()
+        Me.TimerAdsShow = New System.Windows.Forms.Timer(Me._components)
+        Me.TimerLimitedUserDefinition = New System.Windows.Forms.Timer(Me._components)
+        Me.TimerShowHelp = New System.Windows.Forms.Timer(Me._components)
         Me.BufferTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.HeartbeatTimer = New System.Windows.Forms.Timer(Me._components)
-        Me.FullscreenMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.TimerLoadMainFormState = New System.Windows.Forms.Timer(Me._components)
+        Me.m_RecFileList_Rename = New System.Windows.Forms.ToolStripMenuItem()
         Me.TimerReconnect = New System.Windows.Forms.Timer(Me._components)
-        Me.ScreenshotMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItemFromMe = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me._components)
-        Me.ContextOpenDefEventLogToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ContextOpenDefEventLogFolderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ContextMenuItem_Refresh = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PanelBroadcast = New System.Windows.Forms.Panel()
-        Me.VisualLinkLabelBottomRight = New System.Windows.Forms.LinkLabel()
-        Me.PictureBoxLogo = New System.Windows.Forms.PictureBox()
-        Me.WebBrowserAggiorna_TV = New System.Windows.Forms.WebBrowser()
-        Me.LabelDescrizioneTV = New System.Windows.Forms.Label()
-        Me.PanelPlayVideo = New System.Windows.Forms.Panel()
-        Me.ListBoxFile = New Microsoft.VisualBasic.Compatibility.VB6.FileListBox()
-        Me.FilesTitleLabel = New System.Windows.Forms.Label()
-        Me.LabelVersioneAggiornamentoPresente = New System.Windows.Forms.Label()
-        Me.lblFTPstato = New System.Windows.Forms.Label()
-        Me.voice = New System.Windows.Forms.ToolStripButton()
-        Me.ClearPlayPos = New System.Windows.Forms.ToolStripButton()
-        Me.LabelVersioneAggiornamentoRecente = New System.Windows.Forms.Label()
-        Me.btnInfoMostraPanel1 = New System.Windows.Forms.Label()
+        Me.m_RecFileList_OpenFolder = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_RecFileList_Delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_RecFileList = New System.Windows.Forms.ContextMenuStrip(Me._components)
+        Me.m_RecFileList_AverageSplit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_RecFileList_GetPartOf = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_RecFileList_SelectOutFolder = New System.Windows.Forms.ToolStripMenuItem()
+        Me.PanelAds = New System.Windows.Forms.Panel()
+        Me.LinkLabelNewVersion = New System.Windows.Forms.LinkLabel()
+        Me.PictureBoxOS = New System.Windows.Forms.PictureBox()
+        Me.WebBrowserAds = New System.Windows.Forms.WebBrowser()
+        Me.LabelRecFileSize = New System.Windows.Forms.Label()
+        Me.PanelRecFile = New System.Windows.Forms.Panel()
+        Me.FileListBoxRecFileList = New Microsoft.VisualBasic.Compatibility.VB6.FileListBox()
+        Me.LabelOutputFiles = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.ButtonMute = New System.Windows.Forms.ToolStripButton()
+        Me.ButtonStop = New System.Windows.Forms.ToolStripButton()
+        Me.LabelProgressTop = New System.Windows.Forms.Label()
+        Me.LabelProgressBack = New System.Windows.Forms.Label()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._components)
-        Me.ClearStop = New System.Windows.Forms.Label()
-        Me.ClearPause = New System.Windows.Forms.Label()
-        Me.lblUsersOnline = New System.Windows.Forms.Label()
-        Me.UsersUpDown = New System.Windows.Forms.NumericUpDown()
-        Me.TimerIntervalOperazioni = New System.Windows.Forms.Timer(Me._components)
-        Me.ClearReStart = New System.Windows.Forms.ToolStripButton()
-        Me.PictureBoxPause = New System.Windows.Forms.PictureBox()
-        Me.WebBrowserSitoTV = New System.Windows.Forms.WebBrowser()
-        Me.PanelSliderRewind = New System.Windows.Forms.Panel()
-        Me.btnChangeNomeUtente = New System.Windows.Forms.Label()
-        Me.ToolStripButtonPausePlay = New System.Windows.Forms.Button()
-        Me.btnRequestTorrent_esci = New System.Windows.Forms.Button()
-        Me.ToolStripButtonPlay = New System.Windows.Forms.Button()
+        Me.LabelFastForward = New System.Windows.Forms.Label()
+        Me.LabelFastReverse = New System.Windows.Forms.Label()
+        Me.LabelPlaySpeed = New System.Windows.Forms.Label()
+        Me.NumericUpDownPlaySpeed = New System.Windows.Forms.NumericUpDown()
+        Me.TimerPlaying = New System.Windows.Forms.Timer(Me._components)
+        Me.ButtonPlay = New System.Windows.Forms.ToolStripButton()
+        Me.PictureBoxVolumeTop = New System.Windows.Forms.PictureBox()
+        Me.WebBrowserUpdate = New System.Windows.Forms.WebBrowser()
+        Me.PanelButton = New System.Windows.Forms.Panel()
+        Me.LabelVolumeBack = New System.Windows.Forms.Label()
+        Me.ButtonRecScreen = New System.Windows.Forms.Button()
+        Me.ButtonRecTVCam = New System.Windows.Forms.Button()
+        Me.ButtonRecVoice = New System.Windows.Forms.Button()
         Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
         Me.PictureBoxCam = New System.Windows.Forms.PictureBox()
-        Me.MediaPlayer = New AxWMPLib.AxWindowsMediaPlayer()
-        Me.MainMenu.SuspendLayout()
-        Me.TabControlRlated.SuspendLayout()
-        Me.ChannelContextMenu.SuspendLayout()
-        Me.ContextMenuStrip2.SuspendLayout()
-        Me.PanelBroadcast.SuspendLayout()
-        CType(Me.PictureBoxLogo, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.PanelPlayVideo.SuspendLayout()
-        CType(Me.UsersUpDown, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PictureBoxPause, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.PanelSliderRewind.SuspendLayout()
+        Me.AxWindowsMediaPlayer1 = New AxWMPLib.AxWindowsMediaPlayer()
+        Me.m_M.SuspendLayout()
+        Me.PanelChannel.SuspendLayout()
+        Me.m_ListBoxChannels.SuspendLayout()
+        Me.m_RecFileList.SuspendLayout()
+        Me.PanelAds.SuspendLayout()
+        CType(Me.PictureBoxOS, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelRecFile.SuspendLayout()
+        CType(Me.NumericUpDownPlaySpeed, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBoxVolumeTop, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelButton.SuspendLayout()
         Me.ToolStrip1.SuspendLayout()
         CType(Me.PictureBoxCam, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.MediaPlayer, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.AxWindowsMediaPlayer1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'RecordMenuItem
+        'm_M_CameraDevices
         '
-        Me.RecordMenuItem.Name = StringResolver.GetString(2131699923)
-        Me.RecordMenuItem.Size = New System.Drawing.Size(171, 22)
-        Me.RecordMenuItem.Text = StringResolver.GetString(2131699899)
+        Me.m_M_CameraDevices.Name = StringResolver.GetString(2131699923)
+        Me.m_M_CameraDevices.Size = New System.Drawing.Size(171, 22)
+        Me.m_M_CameraDevices.Text = StringResolver.GetString(2131699899)
         '
-        'StatusLabel
+        'LabelMediaInfo
         '
-        Me.StatusLabel.BackColor = System.Drawing.Color.Black
-        Me.StatusLabel.ForeColor = System.Drawing.Color.CornflowerBlue
-        Me.StatusLabel.Location = New System.Drawing.Point(13, 287)
-        Me.StatusLabel.Name = StringResolver.GetString(2131699886)
-        Me.StatusLabel.Size = New System.Drawing.Size(196, 20)
-        Me.StatusLabel.TabIndex = 100
-        Me.StatusLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.LabelMediaInfo.BackColor = System.Drawing.Color.Black
+        Me.LabelMediaInfo.ForeColor = System.Drawing.Color.CornflowerBlue
+        Me.LabelMediaInfo.Location = New System.Drawing.Point(13, 287)
+        Me.LabelMediaInfo.Name = StringResolver.GetString(2131699886)
+        Me.LabelMediaInfo.Size = New System.Drawing.Size(196, 20)
+        Me.LabelMediaInfo.TabIndex = 100
+        Me.LabelMediaInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'SettingsMenuItem
+        'm_M_RecordingDevices
         '
-        Me.SettingsMenuItem.Name = StringResolver.GetString(2131699861)
-        Me.SettingsMenuItem.Size = New System.Drawing.Size(171, 22)
-        Me.SettingsMenuItem.Text = StringResolver.GetString(2131699838)
+        Me.m_M_RecordingDevices.Name = StringResolver.GetString(2131699861)
+        Me.m_M_RecordingDevices.Size = New System.Drawing.Size(171, 22)
+        Me.m_M_RecordingDevices.Text = StringResolver.GetString(2131699838)
         '
-        'ViewMenuItem
+        'm_M_Rec_Format
         '
-        Me.ViewMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpMenuItem, Me.TopSeparator, Me.ExitMenuItem, Me.StopMenuItem, Me.BottomSeparator, Me.StartMenuItem})
-        Me.ViewMenuItem.Name = StringResolver.GetString(2131699814)
-        Me.ViewMenuItem.Size = New System.Drawing.Size(98, 20)
-        Me.ViewMenuItem.Text = StringResolver.GetString(2131699789)
+        Me.m_M_Rec_Format.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_Rec_A_Format, Me.ToolStripSeparator1, Me.m_M_Rec_AV_Format, Me.m_M_Rec_AC_Format, Me.ToolStripSeparator2, Me.m_M_Rec_AS_Format})
+        Me.m_M_Rec_Format.Name = StringResolver.GetString(2131699814)
+        Me.m_M_Rec_Format.Size = New System.Drawing.Size(98, 20)
+        Me.m_M_Rec_Format.Text = StringResolver.GetString(2131699789)
         '
-        'HelpMenuItem
+        'm_M_Rec_A_Format
         '
-        Me.HelpMenuItem.Name = StringResolver.GetString(2131699761)
-        Me.HelpMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.HelpMenuItem.Text = StringResolver.GetString(2131699750)
+        Me.m_M_Rec_A_Format.Name = StringResolver.GetString(2131699761)
+        Me.m_M_Rec_A_Format.Size = New System.Drawing.Size(172, 22)
+        Me.m_M_Rec_A_Format.Text = StringResolver.GetString(2131699750)
         '
-        'TopSeparator
+        'ToolStripSeparator1
         '
-        Me.TopSeparator.Name = StringResolver.GetString(2131699727)
-        Me.TopSeparator.Size = New System.Drawing.Size(169, 6)
+        Me.ToolStripSeparator1.Name = StringResolver.GetString(2131699727)
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(169, 6)
         '
-        'ExitMenuItem
+        'm_M_Rec_AV_Format
         '
-        Me.ExitMenuItem.Name = StringResolver.GetString(2131700201)
-        Me.ExitMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.ExitMenuItem.Text = StringResolver.GetString(2131700177)
+        Me.m_M_Rec_AV_Format.Name = StringResolver.GetString(2131700201)
+        Me.m_M_Rec_AV_Format.Size = New System.Drawing.Size(172, 22)
+        Me.m_M_Rec_AV_Format.Text = StringResolver.GetString(2131700177)
         '
-        'StopMenuItem
+        'm_M_Rec_AC_Format
         '
-        Me.StopMenuItem.Name = StringResolver.GetString(2131700165)
-        Me.StopMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.StopMenuItem.Text = StringResolver.GetString(2131700141)
+        Me.m_M_Rec_AC_Format.Name = StringResolver.GetString(2131700165)
+        Me.m_M_Rec_AC_Format.Size = New System.Drawing.Size(172, 22)
+        Me.m_M_Rec_AC_Format.Text = StringResolver.GetString(2131700141)
         '
-        'BottomSeparator
+        'ToolStripSeparator2
         '
-        Me.BottomSeparator.Name = StringResolver.GetString(2131700112)
-        Me.BottomSeparator.Size = New System.Drawing.Size(169, 6)
+        Me.ToolStripSeparator2.Name = StringResolver.GetString(2131700112)
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(169, 6)
         '
-        'StartMenuItem
+        'm_M_Rec_AS_Format
         '
-        Me.StartMenuItem.Name = StringResolver.GetString(2131700090)
-        Me.StartMenuItem.Size = New System.Drawing.Size(172, 22)
-        Me.StartMenuItem.Text = StringResolver.GetString(2131700066)
+        Me.m_M_Rec_AS_Format.Name = StringResolver.GetString(2131700090)
+        Me.m_M_Rec_AS_Format.Size = New System.Drawing.Size(172, 22)
+        Me.m_M_Rec_AS_Format.Text = StringResolver.GetString(2131700066)
         '
-        'PauseMenuItem
+        'm_M_InputDevices
         '
-        Me.PauseMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SettingsMenuItem, Me.RecordMenuItem})
-        Me.PauseMenuItem.Name = StringResolver.GetString(2131700042)
-        Me.PauseMenuItem.Size = New System.Drawing.Size(90, 20)
-        Me.PauseMenuItem.Text = StringResolver.GetString(2131700019)
+        Me.m_M_InputDevices.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_RecordingDevices, Me.m_M_CameraDevices})
+        Me.m_M_InputDevices.Name = StringResolver.GetString(2131700042)
+        Me.m_M_InputDevices.Size = New System.Drawing.Size(90, 20)
+        Me.m_M_InputDevices.Text = StringResolver.GetString(2131700019)
         '
-        'AboutMenuItem
+        'm_M_Exit
         '
-        Me.AboutMenuItem.Name = StringResolver.GetString(2131700007)
-        Me.AboutMenuItem.Size = New System.Drawing.Size(143, 22)
-        Me.AboutMenuItem.Text = StringResolver.GetString(2131699988)
+        Me.m_M_Exit.Name = StringResolver.GetString(2131700007)
+        Me.m_M_Exit.Size = New System.Drawing.Size(143, 22)
+        Me.m_M_Exit.Text = StringResolver.GetString(2131699988)
         '
-        'LogMenuItem
+        'm_M_PreviewCamera
         '
-        Me.LogMenuItem.Name = StringResolver.GetString(2131699969)
-        Me.LogMenuItem.Size = New System.Drawing.Size(143, 22)
-        Me.LogMenuItem.Text = StringResolver.GetString(2131703529)
+        Me.m_M_PreviewCamera.Name = StringResolver.GetString(2131699969)
+        Me.m_M_PreviewCamera.Size = New System.Drawing.Size(143, 22)
+        Me.m_M_PreviewCamera.Text = StringResolver.GetString(2131703529)
         '
-        'FolderMenuItem
+        'm_M_OpenURL
         '
-        Me.FolderMenuItem.Name = StringResolver.GetString(2131703515)
-        Me.FolderMenuItem.Size = New System.Drawing.Size(143, 22)
-        Me.FolderMenuItem.Text = StringResolver.GetString(2131703501)
+        Me.m_M_OpenURL.Name = StringResolver.GetString(2131703515)
+        Me.m_M_OpenURL.Size = New System.Drawing.Size(143, 22)
+        Me.m_M_OpenURL.Text = StringResolver.GetString(2131703501)
         '
-        'RefreshTimer
+        'TimerMediaInfo
         '
-        Me.RefreshTimer.Interval = 4000
+        Me.TimerMediaInfo.Interval = 4000
         '
-        'MainMenu
+        'm_M
         '
-        Me.MainMenu.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.MainMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolsMenuItem, Me.PauseMenuItem, Me.ViewMenuItem, Me.VarieApriCartellaRegistrazioni, Me.SoundMenuItem})
-        Me.MainMenu.Location = New System.Drawing.Point(0, 0)
-        Me.MainMenu.Name = StringResolver.GetString(2131703482)
-        Me.MainMenu.Size = New System.Drawing.Size(843, 24)
-        Me.MainMenu.TabIndex = 101
-        Me.MainMenu.Text = StringResolver.GetString(2131703476)
+        Me.m_M.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.m_M.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_File, Me.m_M_InputDevices, Me.m_M_Rec_Format, Me.m_M_Options, Me.m_M_Help})
+        Me.m_M.Location = New System.Drawing.Point(0, 0)
+        Me.m_M.Name = StringResolver.GetString(2131703482)
+        Me.m_M.Size = New System.Drawing.Size(843, 24)
+        Me.m_M.TabIndex = 101
+        Me.m_M.Text = StringResolver.GetString(2131703476)
         '
-        'ToolsMenuItem
+        'm_M_File
         '
-        Me.ToolsMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenMenuItem, Me.FolderMenuItem, Me.LogMenuItem, Me.AboutMenuItem})
-        Me.ToolsMenuItem.Name = StringResolver.GetString(2131703463)
-        Me.ToolsMenuItem.Size = New System.Drawing.Size(37, 20)
-        Me.ToolsMenuItem.Text = StringResolver.GetString(2131703444)
+        Me.m_M_File.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_Open, Me.m_M_OpenURL, Me.m_M_PreviewCamera, Me.m_M_Exit})
+        Me.m_M_File.Name = StringResolver.GetString(2131703463)
+        Me.m_M_File.Size = New System.Drawing.Size(37, 20)
+        Me.m_M_File.Text = StringResolver.GetString(2131703444)
         '
-        'OpenMenuItem
+        'm_M_Open
         '
-        Me.OpenMenuItem.Name = StringResolver.GetString(2131703425)
-        Me.OpenMenuItem.Size = New System.Drawing.Size(143, 22)
-        Me.OpenMenuItem.Text = StringResolver.GetString(2131703422)
+        Me.m_M_Open.Name = StringResolver.GetString(2131703425)
+        Me.m_M_Open.Size = New System.Drawing.Size(143, 22)
+        Me.m_M_Open.Text = StringResolver.GetString(2131703422)
         '
-        'VarieApriCartellaRegistrazioni
+        'm_M_Options
         '
-        Me.VarieApriCartellaRegistrazioni.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ClearMenuItem, Me.ImportMenuItem, Me.ExportMenuItem, Me.UpdateMenuItem, Me.AdvancedMenuItem, Me.ThemeMenuItem, Me.FilterMenuItem, Me.HideMenuItem, Me.ShowMenuItem, Me.MinimizeMenuItem})
-        Me.VarieApriCartellaRegistrazioni.Name = StringResolver.GetString(2131703403)
-        Me.VarieApriCartellaRegistrazioni.Size = New System.Drawing.Size(61, 20)
-        Me.VarieApriCartellaRegistrazioni.Text = StringResolver.GetString(2131703389)
+        Me.m_M_Options.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_TopMost, Me.m_M_HideRecFiles, Me.m_M_HideChannels, Me.m_M_AutoReconnect, Me.m_M_AutoPlayLastChannel, Me.m_M_RestrictMouseAreaOnScreen, Me.m_M_RecordingMute, Me.m_M_LivePlaybackRecScreen, Me.m_M_SystemWideHotkey, Me.m_M_RecordTimeLength})
+        Me.m_M_Options.Name = StringResolver.GetString(2131703403)
+        Me.m_M_Options.Size = New System.Drawing.Size(61, 20)
+        Me.m_M_Options.Text = StringResolver.GetString(2131703389)
         '
-        'ClearMenuItem
+        'm_M_TopMost
         '
-        Me.ClearMenuItem.Name = StringResolver.GetString(2131703371)
-        Me.ClearMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.ClearMenuItem.Text = StringResolver.GetString(2131703357)
+        Me.m_M_TopMost.Name = StringResolver.GetString(2131703371)
+        Me.m_M_TopMost.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_TopMost.Text = StringResolver.GetString(2131703357)
         '
-        'ImportMenuItem
+        'm_M_HideRecFiles
         '
-        Me.ImportMenuItem.Name = StringResolver.GetString(2131703329)
-        Me.ImportMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.ImportMenuItem.Text = StringResolver.GetString(2131703318)
+        Me.m_M_HideRecFiles.Name = StringResolver.GetString(2131703329)
+        Me.m_M_HideRecFiles.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_HideRecFiles.Text = StringResolver.GetString(2131703318)
         '
-        'ExportMenuItem
+        'm_M_HideChannels
         '
-        Me.ExportMenuItem.Name = StringResolver.GetString(2131703805)
-        Me.ExportMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.ExportMenuItem.Text = StringResolver.GetString(2131703778)
+        Me.m_M_HideChannels.Name = StringResolver.GetString(2131703805)
+        Me.m_M_HideChannels.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_HideChannels.Text = StringResolver.GetString(2131703778)
         '
-        'UpdateMenuItem
+        'm_M_AutoReconnect
         '
-        Me.UpdateMenuItem.Name = StringResolver.GetString(2131703766)
-        Me.UpdateMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.UpdateMenuItem.Text = StringResolver.GetString(2131703742)
+        Me.m_M_AutoReconnect.Name = StringResolver.GetString(2131703766)
+        Me.m_M_AutoReconnect.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_AutoReconnect.Text = StringResolver.GetString(2131703742)
         '
-        'AdvancedMenuItem
+        'm_M_AutoPlayLastChannel
         '
-        Me.AdvancedMenuItem.Name = StringResolver.GetString(2131703717)
-        Me.AdvancedMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.AdvancedMenuItem.Text = StringResolver.GetString(2131703683)
+        Me.m_M_AutoPlayLastChannel.Name = StringResolver.GetString(2131703717)
+        Me.m_M_AutoPlayLastChannel.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_AutoPlayLastChannel.Text = StringResolver.GetString(2131703683)
         '
-        'ThemeMenuItem
+        'm_M_RestrictMouseAreaOnScreen
         '
-        Me.ThemeMenuItem.Name = StringResolver.GetString(2131703662)
-        Me.ThemeMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.ThemeMenuItem.Text = StringResolver.GetString(2131703618)
+        Me.m_M_RestrictMouseAreaOnScreen.Name = StringResolver.GetString(2131703662)
+        Me.m_M_RestrictMouseAreaOnScreen.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_RestrictMouseAreaOnScreen.Text = StringResolver.GetString(2131703618)
         '
-        'FilterMenuItem
+        'm_M_RecordingMute
         '
-        Me.FilterMenuItem.Name = StringResolver.GetString(2131703560)
-        Me.FilterMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.FilterMenuItem.Text = StringResolver.GetString(2131703024)
-        Me.FilterMenuItem.Visible = False
+        Me.m_M_RecordingMute.Name = StringResolver.GetString(2131703560)
+        Me.m_M_RecordingMute.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_RecordingMute.Text = StringResolver.GetString(2131703024)
+        Me.m_M_RecordingMute.Visible = False
         '
-        'HideMenuItem
+        'm_M_LivePlaybackRecScreen
         '
-        Me.HideMenuItem.Name = StringResolver.GetString(2131703012)
-        Me.HideMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.HideMenuItem.Text = StringResolver.GetString(2131702980)
+        Me.m_M_LivePlaybackRecScreen.Name = StringResolver.GetString(2131703012)
+        Me.m_M_LivePlaybackRecScreen.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_LivePlaybackRecScreen.Text = StringResolver.GetString(2131702980)
         '
-        'ShowMenuItem
+        'm_M_SystemWideHotkey
         '
-        Me.ShowMenuItem.Name = StringResolver.GetString(2131702949)
-        Me.ShowMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.ShowMenuItem.Text = StringResolver.GetString(2131702926)
+        Me.m_M_SystemWideHotkey.Name = StringResolver.GetString(2131702949)
+        Me.m_M_SystemWideHotkey.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_SystemWideHotkey.Text = StringResolver.GetString(2131702926)
         '
-        'MinimizeMenuItem
+        'm_M_RecordTimeLength
         '
-        Me.MinimizeMenuItem.Name = StringResolver.GetString(2131702894)
-        Me.MinimizeMenuItem.Size = New System.Drawing.Size(344, 22)
-        Me.MinimizeMenuItem.Text = StringResolver.GetString(2131702859)
+        Me.m_M_RecordTimeLength.Name = StringResolver.GetString(2131702894)
+        Me.m_M_RecordTimeLength.Size = New System.Drawing.Size(344, 22)
+        Me.m_M_RecordTimeLength.Text = StringResolver.GetString(2131702859)
         '
-        'SoundMenuItem
+        'm_M_Help
         '
-        Me.SoundMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NotifyMenuItem, Me.SearchMenuItem, Me.CopyMenuItem, Me.PasteMenuItem, Me.DeleteMenuItem})
-        Me.SoundMenuItem.Name = StringResolver.GetString(2131702834)
-        Me.SoundMenuItem.Size = New System.Drawing.Size(44, 20)
-        Me.SoundMenuItem.Text = StringResolver.GetString(2131700619)
+        Me.m_M_Help.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_M_HowToWork, Me.m_M_HelpOnline, Me.m_M_Forum, Me.m_M_AppSite, Me.m_M_About})
+        Me.m_M_Help.Name = StringResolver.GetString(2131702834)
+        Me.m_M_Help.Size = New System.Drawing.Size(44, 20)
+        Me.m_M_Help.Text = StringResolver.GetString(2131700619)
         '
-        'NotifyMenuItem
+        'm_M_HowToWork
         '
-        Me.NotifyMenuItem.Name = StringResolver.GetString(2131702819)
-        Me.NotifyMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.NotifyMenuItem.Text = StringResolver.GetString(2131700619)
+        Me.m_M_HowToWork.Name = StringResolver.GetString(2131702819)
+        Me.m_M_HowToWork.Size = New System.Drawing.Size(137, 22)
+        Me.m_M_HowToWork.Text = StringResolver.GetString(2131700619)
         '
-        'SearchMenuItem
+        'm_M_HelpOnline
         '
-        Me.SearchMenuItem.Name = StringResolver.GetString(2131702807)
-        Me.SearchMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.SearchMenuItem.Text = StringResolver.GetString(2131703290)
+        Me.m_M_HelpOnline.Name = StringResolver.GetString(2131702807)
+        Me.m_M_HelpOnline.Size = New System.Drawing.Size(137, 22)
+        Me.m_M_HelpOnline.Text = StringResolver.GetString(2131703290)
         '
-        'CopyMenuItem
+        'm_M_Forum
         '
-        Me.CopyMenuItem.Name = StringResolver.GetString(2131703276)
-        Me.CopyMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.CopyMenuItem.Text = StringResolver.GetString(2131703260)
+        Me.m_M_Forum.Name = StringResolver.GetString(2131703276)
+        Me.m_M_Forum.Size = New System.Drawing.Size(137, 22)
+        Me.m_M_Forum.Text = StringResolver.GetString(2131703260)
         '
-        'PasteMenuItem
+        'm_M_AppSite
         '
-        Me.PasteMenuItem.Name = StringResolver.GetString(2131703240)
-        Me.PasteMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.PasteMenuItem.Text = StringResolver.GetString(2131703226)
+        Me.m_M_AppSite.Name = StringResolver.GetString(2131703240)
+        Me.m_M_AppSite.Size = New System.Drawing.Size(137, 22)
+        Me.m_M_AppSite.Text = StringResolver.GetString(2131703226)
         '
-        'DeleteMenuItem
+        'm_M_About
         '
-        Me.DeleteMenuItem.Name = StringResolver.GetString(2131703208)
-        Me.DeleteMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.DeleteMenuItem.Text = StringResolver.GetString(2131698805)
+        Me.m_M_About.Name = StringResolver.GetString(2131703208)
+        Me.m_M_About.Size = New System.Drawing.Size(137, 22)
+        Me.m_M_About.Text = StringResolver.GetString(2131698805)
         '
         'TimerRecFileSize
         '
         Me.TimerRecFileSize.Interval = 500
         '
-        'StatusTimer
+        'TimerRestricMouse
         '
-        Me.StatusTimer.Interval = 1000
+        Me.TimerRestricMouse.Interval = 1000
         '
-        'ChannelTimer
+        'TimerCheckUpdate
         '
-        Me.ChannelTimer.Enabled = True
-        Me.ChannelTimer.Interval = 10000
+        Me.TimerCheckUpdate.Enabled = True
+        Me.TimerCheckUpdate.Interval = 10000
         '
-        'ChannelLabel
+        'LabelPlayingTime
         '
-        Me.ChannelLabel.BackColor = System.Drawing.Color.Black
-        Me.ChannelLabel.ForeColor = System.Drawing.Color.CornflowerBlue
-        Me.ChannelLabel.Location = New System.Drawing.Point(215, 287)
-        Me.ChannelLabel.Name = StringResolver.GetString(2131703192)
-        Me.ChannelLabel.Size = New System.Drawing.Size(70, 20)
-        Me.ChannelLabel.TabIndex = 99
-        Me.ChannelLabel.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LabelPlayingTime.BackColor = System.Drawing.Color.Black
+        Me.LabelPlayingTime.ForeColor = System.Drawing.Color.CornflowerBlue
+        Me.LabelPlayingTime.Location = New System.Drawing.Point(215, 287)
+        Me.LabelPlayingTime.Name = StringResolver.GetString(2131703192)
+        Me.LabelPlayingTime.Size = New System.Drawing.Size(70, 20)
+        Me.LabelPlayingTime.TabIndex = 99
+        Me.LabelPlayingTime.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'PreviewPanel
+        'PanelChannel
         '
-        Me.TabControlRlated.BackColor = System.Drawing.Color.CornflowerBlue
-        Me.TabControlRlated.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TabControlRlated.Controls.Add(Me.ListBoxChannels)
-        Me.TabControlRlated.Controls.Add(Me.RecordingLabel)
-        Me.TabControlRlated.Location = New System.Drawing.Point(493, 89)
-        Me.TabControlRlated.Margin = New System.Windows.Forms.Padding(0)
-        Me.TabControlRlated.Name = StringResolver.GetString(2131703169)
-        Me.TabControlRlated.Size = New System.Drawing.Size(140, 244)
-        Me.TabControlRlated.TabIndex = 95
+        Me.PanelChannel.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.PanelChannel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelChannel.Controls.Add(Me.ListBoxChannels)
+        Me.PanelChannel.Controls.Add(Me.LabelChannels)
+        Me.PanelChannel.Location = New System.Drawing.Point(493, 89)
+        Me.PanelChannel.Margin = New System.Windows.Forms.Padding(0)
+        Me.PanelChannel.Name = StringResolver.GetString(2131703169)
+        Me.PanelChannel.Size = New System.Drawing.Size(140, 244)
+        Me.PanelChannel.TabIndex = 95
         '
         'ListBoxChannels
         '
         Me.ListBoxChannels.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.ListBoxChannels.ContextMenuStrip = Me.ChannelContextMenu
+        Me.ListBoxChannels.ContextMenuStrip = Me.m_ListBoxChannels
         Me.ListBoxChannels.FormattingEnabled = True
         Me.ListBoxChannels.Location = New System.Drawing.Point(0, 20)
         Me.ListBoxChannels.Name = StringResolver.GetString(2131703154)
@@ -380,455 +380,455 @@ Partial Public Class MainForm
         Me.ListBoxChannels.TabIndex = 1
         Me.ListBoxChannels.TabStop = False
         '
-        'ChannelContextMenu
+        'm_ListBoxChannels
         '
-        Me.ChannelContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChannelRemoveItem, Me.ChannelAddItem, Me.OrdineAlfabeticoToolStripMenuItem, Me.MoveUpMenuItem, Me.MoveDownMenuItem, Me.RenameMenuItem})
-        Me.ChannelContextMenu.Name = StringResolver.GetString(2131703128)
-        Me.ChannelContextMenu.Size = New System.Drawing.Size(182, 136)
+        Me.m_ListBoxChannels.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_ListBoxChannels_Add, Me.m_ListBoxChannels_Delete, Me.m_ListBoxChannels_Edit, Me.m_ListBoxChannels_ImportChannels, Me.m_ListBoxChannels_ExportChannels, Me.m_ListBoxChannels_SearchMoreChannel})
+        Me.m_ListBoxChannels.Name = StringResolver.GetString(2131703128)
+        Me.m_ListBoxChannels.Size = New System.Drawing.Size(182, 136)
         '
-        'ChannelRemoveItem
+        'm_ListBoxChannels_Add
         '
-        Me.ChannelRemoveItem.Name = StringResolver.GetString(2131703104)
-        Me.ChannelRemoveItem.Size = New System.Drawing.Size(181, 22)
-        Me.ChannelRemoveItem.Text = StringResolver.GetString(2131698982)
+        Me.m_ListBoxChannels_Add.Name = StringResolver.GetString(2131703104)
+        Me.m_ListBoxChannels_Add.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_Add.Text = StringResolver.GetString(2131698982)
         '
-        'ChannelAddItem
+        'm_ListBoxChannels_Delete
         '
-        Me.ChannelAddItem.Name = StringResolver.GetString(2131703084)
-        Me.ChannelAddItem.Size = New System.Drawing.Size(181, 22)
-        Me.ChannelAddItem.Text = StringResolver.GetString(2131703053)
+        Me.m_ListBoxChannels_Delete.Name = StringResolver.GetString(2131703084)
+        Me.m_ListBoxChannels_Delete.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_Delete.Text = StringResolver.GetString(2131703053)
         '
-        'OrdineAlfabeticoToolStripMenuItem
+        'm_ListBoxChannels_Edit
         '
-        Me.OrdineAlfabeticoToolStripMenuItem.Name = StringResolver.GetString(2131702519)
-        Me.OrdineAlfabeticoToolStripMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.OrdineAlfabeticoToolStripMenuItem.Text = StringResolver.GetString(2131702482)
+        Me.m_ListBoxChannels_Edit.Name = StringResolver.GetString(2131702519)
+        Me.m_ListBoxChannels_Edit.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_Edit.Text = StringResolver.GetString(2131702482)
         '
-        'MoveUpMenuItem
+        'm_ListBoxChannels_ImportChannels
         '
-        Me.MoveUpMenuItem.Name = StringResolver.GetString(2131702458)
-        Me.MoveUpMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.MoveUpMenuItem.Text = StringResolver.GetString(2131702419)
+        Me.m_ListBoxChannels_ImportChannels.Name = StringResolver.GetString(2131702458)
+        Me.m_ListBoxChannels_ImportChannels.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_ImportChannels.Text = StringResolver.GetString(2131702419)
         '
-        'MoveDownMenuItem
+        'm_ListBoxChannels_ExportChannels
         '
-        Me.MoveDownMenuItem.Name = StringResolver.GetString(2131702414)
-        Me.MoveDownMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.MoveDownMenuItem.Text = StringResolver.GetString(2131702375)
+        Me.m_ListBoxChannels_ExportChannels.Name = StringResolver.GetString(2131702414)
+        Me.m_ListBoxChannels_ExportChannels.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_ExportChannels.Text = StringResolver.GetString(2131702375)
         '
-        'RenameMenuItem
+        'm_ListBoxChannels_SearchMoreChannel
         '
-        Me.RenameMenuItem.Name = StringResolver.GetString(2131702354)
-        Me.RenameMenuItem.Size = New System.Drawing.Size(181, 22)
-        Me.RenameMenuItem.Text = StringResolver.GetString(2131702316)
+        Me.m_ListBoxChannels_SearchMoreChannel.Name = StringResolver.GetString(2131702354)
+        Me.m_ListBoxChannels_SearchMoreChannel.Size = New System.Drawing.Size(181, 22)
+        Me.m_ListBoxChannels_SearchMoreChannel.Text = StringResolver.GetString(2131702316)
         '
-        'RecordingLabel
+        'LabelChannels
         '
-        Me.RecordingLabel.Font = New System.Drawing.Font(StringResolver.GetString(2131698643), 8.25!)
-        Me.RecordingLabel.ForeColor = System.Drawing.Color.White
-        Me.RecordingLabel.Location = New System.Drawing.Point(0, 3)
-        Me.RecordingLabel.Name = StringResolver.GetString(2131702292)
-        Me.RecordingLabel.Size = New System.Drawing.Size(140, 13)
-        Me.RecordingLabel.TabIndex = 0
-        Me.RecordingLabel.Text = StringResolver.GetString(2131702776)
-        Me.RecordingLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelChannels.Font = New System.Drawing.Font(StringResolver.GetString(2131698643), 8.25!)
+        Me.LabelChannels.ForeColor = System.Drawing.Color.White
+        Me.LabelChannels.Location = New System.Drawing.Point(0, 3)
+        Me.LabelChannels.Name = StringResolver.GetString(2131702292)
+        Me.LabelChannels.Size = New System.Drawing.Size(140, 13)
+        Me.LabelChannels.TabIndex = 0
+        Me.LabelChannels.Text = StringResolver.GetString(2131702776)
+        Me.LabelChannels.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'InfoBrowser
+        'WebBrowserAdsCheck
         '
-        Me.InfoBrowser.Location = New System.Drawing.Point(538, 417)
-        Me.InfoBrowser.MinimumSize = New System.Drawing.Size(20, 22)
-        Me.InfoBrowser.Name = StringResolver.GetString(2131702761)
-        Me.InfoBrowser.ScrollBarsEnabled = False
-        Me.InfoBrowser.Size = New System.Drawing.Size(38, 41)
-        Me.InfoBrowser.TabIndex = 102
-        Me.InfoBrowser.TabStop = False
-        Me.InfoBrowser.Url = New System.Uri("", System.UriKind.Relative)
-        Me.InfoBrowser.Visible = False
+        Me.WebBrowserAdsCheck.Location = New System.Drawing.Point(538, 417)
+        Me.WebBrowserAdsCheck.MinimumSize = New System.Drawing.Size(20, 22)
+        Me.WebBrowserAdsCheck.Name = StringResolver.GetString(2131702761)
+        Me.WebBrowserAdsCheck.ScrollBarsEnabled = False
+        Me.WebBrowserAdsCheck.Size = New System.Drawing.Size(38, 41)
+        Me.WebBrowserAdsCheck.TabIndex = 102
+        Me.WebBrowserAdsCheck.TabStop = False
+        Me.WebBrowserAdsCheck.Url = New System.Uri("", System.UriKind.Relative)
+        Me.WebBrowserAdsCheck.Visible = False
         '
-        'PlaybackTimer
+        'TimerAdsShow
         '
-        Me.PlaybackTimer.Interval = 5000
+        Me.TimerAdsShow.Interval = 5000
         '
-        'ReconnectRetryTimer
+        'TimerLimitedUserDefinition
         '
-        Me.ReconnectRetryTimer.Interval = 1000
+        Me.TimerLimitedUserDefinition.Interval = 1000
         '
-        'WatchdogTimer
+        'TimerShowHelp
         '
-        Me.WatchdogTimer.Interval = 3500
+        Me.TimerShowHelp.Interval = 3500
         '
         'BufferTimer
         '
         Me.BufferTimer.Interval = 1000
         '
-        'HeartbeatTimer
+        'TimerLoadMainFormState
         '
-        Me.HeartbeatTimer.Interval = 500
+        Me.TimerLoadMainFormState.Interval = 500
         '
-        'FullscreenMenuItem
+        'm_RecFileList_Rename
         '
-        Me.FullscreenMenuItem.Name = StringResolver.GetString(2131702736)
-        Me.FullscreenMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.FullscreenMenuItem.Text = StringResolver.GetString(2131702717)
+        Me.m_RecFileList_Rename.Name = StringResolver.GetString(2131702736)
+        Me.m_RecFileList_Rename.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_Rename.Text = StringResolver.GetString(2131702717)
         '
         'TimerReconnect
         '
         Me.TimerReconnect.Interval = 15000
         '
-        'ScreenshotMenuItem
-        '
-        Me.ScreenshotMenuItem.Name = StringResolver.GetString(2131702696)
-        Me.ScreenshotMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.ScreenshotMenuItem.Text = StringResolver.GetString(2131702665)
-        '
-        'ToolStripMenuItemFromMe
-        '
-        Me.ToolStripMenuItemFromMe.Name = StringResolver.GetString(2131702651)
-        Me.ToolStripMenuItemFromMe.Size = New System.Drawing.Size(178, 22)
-        Me.ToolStripMenuItemFromMe.Text = StringResolver.GetString(2131702628)
-        '
-        'ContextMenuStrip2
-        '
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ScreenshotMenuItem, Me.FullscreenMenuItem, Me.ToolStripMenuItemFromMe, Me.ContextOpenDefEventLogToolStripMenuItem, Me.ContextOpenDefEventLogFolderToolStripMenuItem, Me.ContextMenuItem_Refresh})
-        Me.ContextMenuStrip2.Name = StringResolver.GetString(2131702611)
-        Me.ContextMenuStrip2.Size = New System.Drawing.Size(179, 136)
-        '
-        'ContextMenuItem_OpenURL
-        '
-        Me.ContextOpenDefEventLogToolStripMenuItem.Name = StringResolver.GetString(2131702587)
-        Me.ContextOpenDefEventLogToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.ContextOpenDefEventLogToolStripMenuItem.Text = StringResolver.GetString(2131702554)
-        '
-        'ContextMenuItem_Copy
-        '
-        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Name = StringResolver.GetString(2131702542)
-        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Size = New System.Drawing.Size(178, 22)
-        Me.ContextOpenDefEventLogFolderToolStripMenuItem.Text = StringResolver.GetString(2131701996)
-        '
-        'ContextMenuItem_Refresh
-        '
-        Me.ContextMenuItem_Refresh.Name = StringResolver.GetString(2131701982)
-        Me.ContextMenuItem_Refresh.Size = New System.Drawing.Size(178, 22)
-        Me.ContextMenuItem_Refresh.Text = StringResolver.GetString(2131701938)
-        '
-        'Panel3
-        '
-        Me.PanelBroadcast.BackColor = System.Drawing.Color.Maroon
-        Me.PanelBroadcast.Controls.Add(Me.VisualLinkLabelBottomRight)
-        Me.PanelBroadcast.Controls.Add(Me.PictureBoxLogo)
-        Me.PanelBroadcast.Controls.Add(Me.WebBrowserAggiorna_TV)
-        Me.PanelBroadcast.Location = New System.Drawing.Point(437, 348)
-        Me.PanelBroadcast.Name = StringResolver.GetString(2131701919)
-        Me.PanelBroadcast.Size = New System.Drawing.Size(179, 72)
-        Me.PanelBroadcast.TabIndex = 96
-        '
-        'VisualLinkLabelBottomRight
-        '
-        Me.VisualLinkLabelBottomRight.ActiveLinkColor = System.Drawing.Color.Transparent
-        Me.VisualLinkLabelBottomRight.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.VisualLinkLabelBottomRight.Font = New System.Drawing.Font(StringResolver.GetString(2131701900), 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.VisualLinkLabelBottomRight.ForeColor = System.Drawing.Color.Blue
-        Me.VisualLinkLabelBottomRight.LinkColor = System.Drawing.Color.Blue
-        Me.VisualLinkLabelBottomRight.Location = New System.Drawing.Point(9, 8)
-        Me.VisualLinkLabelBottomRight.Margin = New System.Windows.Forms.Padding(0)
-        Me.VisualLinkLabelBottomRight.Name = StringResolver.GetString(2131701880)
-        Me.VisualLinkLabelBottomRight.Size = New System.Drawing.Size(130, 46)
-        Me.VisualLinkLabelBottomRight.TabIndex = 735
-        Me.VisualLinkLabelBottomRight.TabStop = True
-        Me.VisualLinkLabelBottomRight.Text = StringResolver.GetString(2131701858)
-        Me.VisualLinkLabelBottomRight.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.VisualLinkLabelBottomRight.Visible = False
-        Me.VisualLinkLabelBottomRight.VisitedLinkColor = System.Drawing.Color.Blue
-        '
-        'PictureBoxLogo
-        '
-        Me.PictureBoxLogo.Location = New System.Drawing.Point(37, 3)
-        Me.PictureBoxLogo.Margin = New System.Windows.Forms.Padding(0)
-        Me.PictureBoxLogo.Name = StringResolver.GetString(2131701839)
-        Me.PictureBoxLogo.Size = New System.Drawing.Size(130, 39)
-        Me.PictureBoxLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.PictureBoxLogo.TabIndex = 736
-        Me.PictureBoxLogo.TabStop = False
-        '
-        'WebBrowserAggiorna_TV
-        '
-        Me.WebBrowserAggiorna_TV.Location = New System.Drawing.Point(0, -8)
-        Me.WebBrowserAggiorna_TV.Margin = New System.Windows.Forms.Padding(0)
-        Me.WebBrowserAggiorna_TV.MinimumSize = New System.Drawing.Size(20, 22)
-        Me.WebBrowserAggiorna_TV.Name = StringResolver.GetString(2131701808)
-        Me.WebBrowserAggiorna_TV.ScrollBarsEnabled = False
-        Me.WebBrowserAggiorna_TV.Size = New System.Drawing.Size(179, 70)
-        Me.WebBrowserAggiorna_TV.TabIndex = 737
-        Me.WebBrowserAggiorna_TV.TabStop = False
-        Me.WebBrowserAggiorna_TV.Url = New System.Uri("", System.UriKind.Relative)
-        Me.WebBrowserAggiorna_TV.Visible = False
-        '
-        'LabelDescrizioneTV
-        '
-        Me.LabelDescrizioneTV.BackColor = System.Drawing.Color.AntiqueWhite
-        Me.LabelDescrizioneTV.Font = New System.Drawing.Font(StringResolver.GetString(2131701900), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelDescrizioneTV.ForeColor = System.Drawing.Color.Red
-        Me.LabelDescrizioneTV.Location = New System.Drawing.Point(13, 215)
-        Me.LabelDescrizioneTV.Name = StringResolver.GetString(2131701796)
-        Me.LabelDescrizioneTV.Size = New System.Drawing.Size(112, 13)
-        Me.LabelDescrizioneTV.TabIndex = 17
-        Me.LabelDescrizioneTV.TextAlign = System.Drawing.ContentAlignment.BottomLeft
-        '
-        'Panel4
-        '
-        Me.PanelPlayVideo.BackColor = System.Drawing.Color.AntiqueWhite
-        Me.PanelPlayVideo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.PanelPlayVideo.Controls.Add(Me.ListBoxFile)
-        Me.PanelPlayVideo.Controls.Add(Me.LabelDescrizioneTV)
-        Me.PanelPlayVideo.Controls.Add(Me.FilesTitleLabel)
-        Me.PanelPlayVideo.Location = New System.Drawing.Point(353, 89)
-        Me.PanelPlayVideo.Margin = New System.Windows.Forms.Padding(0)
-        Me.PanelPlayVideo.Name = StringResolver.GetString(2131701773)
-        Me.PanelPlayVideo.Size = New System.Drawing.Size(140, 244)
-        Me.PanelPlayVideo.TabIndex = 94
-        '
-        'FileListBoxLog
-        '
-        Me.ListBoxFile.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.ListBoxFile.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.ListBoxFile.FormattingEnabled = True
-        Me.ListBoxFile.Location = New System.Drawing.Point(2, 37)
-        Me.ListBoxFile.Margin = New System.Windows.Forms.Padding(0)
-        Me.ListBoxFile.Name = StringResolver.GetString(2131702270)
-        Me.ListBoxFile.Pattern = StringResolver.GetString(2131702237)
-        Me.ListBoxFile.Size = New System.Drawing.Size(135, 169)
-        Me.ListBoxFile.System = True
-        Me.ListBoxFile.TabIndex = 18
-        '
-        'FilesTitleLabel
-        '
-        Me.FilesTitleLabel.Location = New System.Drawing.Point(4, 3)
-        Me.FilesTitleLabel.Name = StringResolver.GetString(2131702213)
-        Me.FilesTitleLabel.Size = New System.Drawing.Size(132, 13)
-        Me.FilesTitleLabel.TabIndex = 0
-        Me.FilesTitleLabel.Text = StringResolver.GetString(2131702186)
-        Me.FilesTitleLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        '
-        'LabelVersioneAggiornamentoPresente
-        '
-        Me.LabelVersioneAggiornamentoPresente.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.LabelVersioneAggiornamentoPresente.Location = New System.Drawing.Point(1, 0)
-        Me.LabelVersioneAggiornamentoPresente.Name = StringResolver.GetString(2131702175)
-        Me.LabelVersioneAggiornamentoPresente.Size = New System.Drawing.Size(4, 36)
-        Me.LabelVersioneAggiornamentoPresente.TabIndex = 48
-        '
-        'lblFTPstato
-        '
-        Me.lblFTPstato.AutoSize = True
-        Me.lblFTPstato.Location = New System.Drawing.Point(102, 49)
-        Me.lblFTPstato.Name = StringResolver.GetString(2131702154)
-        Me.lblFTPstato.Size = New System.Drawing.Size(19, 13)
-        Me.lblFTPstato.TabIndex = 47
-        Me.lblFTPstato.Text = StringResolver.GetString(2131702137)
-        Me.lblFTPstato.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.lblFTPstato.Visible = False
-        '
-        'btnInfoMostraPanel2
-        '
-        Me.voice.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.voice.Image = CType(ButtonImages.tt(), System.Drawing.Image)
-        Me.voice.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.voice.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.voice.Name = StringResolver.GetString(2131702128)
-        Me.voice.Size = New System.Drawing.Size(25, 33)
-        Me.voice.Text = StringResolver.GetString(2131702115)
-        '
-        'btnImportFTPbackup
-        '
-        Me.ClearPlayPos.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ClearPlayPos.Image = CType(ButtonImages.ub(), System.Drawing.Image)
-        Me.ClearPlayPos.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ClearPlayPos.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ClearPlayPos.Name = StringResolver.GetString(2131698123)
-        Me.ClearPlayPos.Size = New System.Drawing.Size(23, 33)
-        Me.ClearPlayPos.Text = StringResolver.GetString(2131702115)
-        '
-        'LabelVersioneAggiornamentoRecente
-        '
-        Me.LabelVersioneAggiornamentoRecente.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.LabelVersioneAggiornamentoRecente.Image = CType(ButtonImages.ua(), System.Drawing.Image)
-        Me.LabelVersioneAggiornamentoRecente.Location = New System.Drawing.Point(230, 11)
-        Me.LabelVersioneAggiornamentoRecente.Margin = New System.Windows.Forms.Padding(0)
-        Me.LabelVersioneAggiornamentoRecente.Name = StringResolver.GetString(2131702088)
-        Me.LabelVersioneAggiornamentoRecente.Size = New System.Drawing.Size(15, 10)
-        Me.LabelVersioneAggiornamentoRecente.TabIndex = 46
-        Me.LabelVersioneAggiornamentoRecente.Tag = StringResolver.GetString(2131702065)
-        '
-        'btnInfoMostraPanel1
-        '
-        Me.btnInfoMostraPanel1.BackColor = System.Drawing.Color.Gainsboro
-        Me.btnInfoMostraPanel1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.btnInfoMostraPanel1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnInfoMostraPanel1.Location = New System.Drawing.Point(230, 14)
-        Me.btnInfoMostraPanel1.Name = StringResolver.GetString(2131702057)
-        Me.btnInfoMostraPanel1.Size = New System.Drawing.Size(70, 5)
-        Me.btnInfoMostraPanel1.TabIndex = 45
-        '
-        'btnChangeAreaTV
-        '
-        Me.ClearStop.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ClearStop.Location = New System.Drawing.Point(300, 10)
-        Me.ClearStop.Margin = New System.Windows.Forms.Padding(0)
-        Me.ClearStop.Name = StringResolver.GetString(2131702033)
-        Me.ClearStop.Size = New System.Drawing.Size(21, 12)
-        Me.ClearStop.TabIndex = 44
-        Me.ClearStop.Tag = StringResolver.GetString(2131702065)
-        Me.ToolTip1.SetToolTip(Me.ClearStop, StringResolver.GetString(2131702022))
-        '
-        'LabelVersio
-        '
-        Me.ClearPause.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ClearPause.Location = New System.Drawing.Point(206, 10)
-        Me.ClearPause.Margin = New System.Windows.Forms.Padding(0)
-        Me.ClearPause.Name = StringResolver.GetString(2131705579)
-        Me.ClearPause.Size = New System.Drawing.Size(21, 12)
-        Me.ClearPause.TabIndex = 43
-        Me.ClearPause.Tag = StringResolver.GetString(2131702065)
-        Me.ToolTip1.SetToolTip(Me.ClearPause, StringResolver.GetString(2131705552))
-        '
-        'lblUsersOnline
-        '
-        Me.lblUsersOnline.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.lblUsersOnline.ForeColor = System.Drawing.Color.Blue
-        Me.lblUsersOnline.Location = New System.Drawing.Point(158, 5)
-        Me.lblUsersOnline.Name = StringResolver.GetString(2131705551)
-        Me.lblUsersOnline.Size = New System.Drawing.Size(20, 20)
-        Me.lblUsersOnline.TabIndex = 42
-        Me.lblUsersOnline.Text = StringResolver.GetString(2131697767)
-        Me.lblUsersOnline.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.ToolTip1.SetToolTip(Me.lblUsersOnline, StringResolver.GetString(2131705522))
-        '
-        'UsersUpDown
-        '
-        Me.UsersUpDown.BackColor = System.Drawing.Color.Blue
-        Me.UsersUpDown.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.UsersUpDown.Location = New System.Drawing.Point(178, 5)
-        Me.UsersUpDown.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
-        Me.UsersUpDown.Minimum = New Decimal(New Integer() {9, 0, 0, Integer.MinValue})
-        Me.UsersUpDown.Name = StringResolver.GetString(2131705509)
-        Me.UsersUpDown.ReadOnly = True
-        Me.UsersUpDown.Size = New System.Drawing.Size(18, 20)
-        Me.UsersUpDown.TabIndex = 41
-        Me.UsersUpDown.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ToolTip1.SetToolTip(Me.UsersUpDown, StringResolver.GetString(2131705522))
-        '
-        'TimerIntervalOperazioni
-        '
-        Me.TimerIntervalOperazioni.Interval = 1000
-        '
-        'btnPlayStreaming
-        '
-        Me.ClearReStart.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ClearReStart.Image = CType(ButtonImages.tx(), System.Drawing.Image)
-        Me.ClearReStart.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
-        Me.ClearReStart.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ClearReStart.Name = StringResolver.GetString(2131705472)
-        Me.ClearReStart.Size = New System.Drawing.Size(34, 33)
-        Me.ClearReStart.Text = StringResolver.GetString(2131702115)
-        '
-        'PictureBoxPause
-        '
-        Me.PictureBoxPause.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBoxPause.ErrorImage = CType(ButtonImages.ua(), System.Drawing.Image)
-        Me.PictureBoxPause.Image = CType(ButtonImages.ud(), System.Drawing.Image)
-        Me.PictureBoxPause.Location = New System.Drawing.Point(130, 10)
-        Me.PictureBoxPause.Name = StringResolver.GetString(2131705459)
-        Me.PictureBoxPause.Size = New System.Drawing.Size(10, 11)
-        Me.PictureBoxPause.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.PictureBoxPause.TabIndex = 39
-        Me.PictureBoxPause.TabStop = False
-        '
-        'WebBrowserSitoTV
-        '
-        Me.WebBrowserSitoTV.Location = New System.Drawing.Point(452, 417)
-        Me.WebBrowserSitoTV.MinimumSize = New System.Drawing.Size(20, 22)
-        Me.WebBrowserSitoTV.Name = StringResolver.GetString(2131705437)
-        Me.WebBrowserSitoTV.ScrollBarsEnabled = False
-        Me.WebBrowserSitoTV.Size = New System.Drawing.Size(38, 41)
-        Me.WebBrowserSitoTV.TabIndex = 98
-        Me.WebBrowserSitoTV.TabStop = False
-        Me.WebBrowserSitoTV.Url = New System.Uri("", System.UriKind.Relative)
-        Me.WebBrowserSitoTV.Visible = False
-        '
-        'PanelInputNomeUtente
-        '
-        Me.PanelSliderRewind.BackColor = System.Drawing.Color.LightGray
-        Me.PanelSliderRewind.Controls.Add(Me.LabelVersioneAggiornamentoPresente)
-        Me.PanelSliderRewind.Controls.Add(Me.lblFTPstato)
-        Me.PanelSliderRewind.Controls.Add(Me.LabelVersioneAggiornamentoRecente)
-        Me.PanelSliderRewind.Controls.Add(Me.btnInfoMostraPanel1)
-        Me.PanelSliderRewind.Controls.Add(Me.ClearStop)
-        Me.PanelSliderRewind.Controls.Add(Me.ClearPause)
-        Me.PanelSliderRewind.Controls.Add(Me.lblUsersOnline)
-        Me.PanelSliderRewind.Controls.Add(Me.UsersUpDown)
-        Me.PanelSliderRewind.Controls.Add(Me.PictureBoxPause)
-        Me.PanelSliderRewind.Controls.Add(Me.btnChangeNomeUtente)
-        Me.PanelSliderRewind.Controls.Add(Me.ToolStripButtonPausePlay)
-        Me.PanelSliderRewind.Controls.Add(Me.btnRequestTorrent_esci)
-        Me.PanelSliderRewind.Controls.Add(Me.ToolStripButtonPlay)
-        Me.PanelSliderRewind.Controls.Add(Me.ToolStrip1)
-        Me.PanelSliderRewind.Location = New System.Drawing.Point(0, 324)
-        Me.PanelSliderRewind.Margin = New System.Windows.Forms.Padding(0)
-        Me.PanelSliderRewind.Name = StringResolver.GetString(2131705410)
-        Me.PanelSliderRewind.Size = New System.Drawing.Size(432, 72)
-        Me.PanelSliderRewind.TabIndex = 97
-        '
-        'btnChangeNomeUtente
-        '
-        Me.btnChangeNomeUtente.BackColor = System.Drawing.Color.Gainsboro
-        Me.btnChangeNomeUtente.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.btnChangeNomeUtente.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.btnChangeNomeUtente.Location = New System.Drawing.Point(90, 14)
-        Me.btnChangeNomeUtente.Name = StringResolver.GetString(2131705396)
-        Me.btnChangeNomeUtente.Size = New System.Drawing.Size(50, 5)
-        Me.btnChangeNomeUtente.TabIndex = 40
-        '
-        'btnRequestTorrent_ok
-        '
-        Me.ToolStripButtonPausePlay.BackColor = System.Drawing.Color.LimeGreen
-        Me.ToolStripButtonPausePlay.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ToolStripButtonPausePlay.ForeColor = System.Drawing.Color.Black
-        Me.ToolStripButtonPausePlay.Location = New System.Drawing.Point(0, 38)
-        Me.ToolStripButtonPausePlay.Name = StringResolver.GetString(2131705370)
-        Me.ToolStripButtonPausePlay.Size = New System.Drawing.Size(100, 30)
-        Me.ToolStripButtonPausePlay.TabIndex = 20
-        Me.ToolStripButtonPausePlay.Text = StringResolver.GetString(2131705344)
-        Me.ToolStripButtonPausePlay.UseVisualStyleBackColor = False
-        '
-        'btnRequestTorrent_esci
-        '
-        Me.btnRequestTorrent_esci.BackColor = System.Drawing.Color.CornflowerBlue
-        Me.btnRequestTorrent_esci.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnRequestTorrent_esci.ForeColor = System.Drawing.Color.Black
-        Me.btnRequestTorrent_esci.Location = New System.Drawing.Point(123, 38)
-        Me.btnRequestTorrent_esci.Name = StringResolver.GetString(2131705844)
-        Me.btnRequestTorrent_esci.Size = New System.Drawing.Size(120, 30)
-        Me.btnRequestTorrent_esci.TabIndex = 19
-        Me.btnRequestTorrent_esci.Text = StringResolver.GetString(2131700768)
-        Me.btnRequestTorrent_esci.UseVisualStyleBackColor = False
-        '
-        'btnForceNewTV
-        '
-        Me.ToolStripButtonPlay.BackColor = System.Drawing.Color.LightGray
-        Me.ToolStripButtonPlay.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ToolStripButtonPlay.ForeColor = System.Drawing.Color.Black
-        Me.ToolStripButtonPlay.Location = New System.Drawing.Point(244, 38)
-        Me.ToolStripButtonPlay.Name = StringResolver.GetString(2131705819)
-        Me.ToolStripButtonPlay.Size = New System.Drawing.Size(100, 30)
-        Me.ToolStripButtonPlay.TabIndex = 18
-        Me.ToolStripButtonPlay.Text = StringResolver.GetString(2131700447)
-        Me.ToolStripButtonPlay.UseVisualStyleBackColor = False
+        'm_RecFileList_OpenFolder
+        '
+        Me.m_RecFileList_OpenFolder.Name = StringResolver.GetString(2131702696)
+        Me.m_RecFileList_OpenFolder.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_OpenFolder.Text = StringResolver.GetString(2131702665)
+        '
+        'm_RecFileList_Delete
+        '
+        Me.m_RecFileList_Delete.Name = StringResolver.GetString(2131702651)
+        Me.m_RecFileList_Delete.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_Delete.Text = StringResolver.GetString(2131702628)
+        '
+        'm_RecFileList
+        '
+        Me.m_RecFileList.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_RecFileList_OpenFolder, Me.m_RecFileList_Rename, Me.m_RecFileList_Delete, Me.m_RecFileList_AverageSplit, Me.m_RecFileList_GetPartOf, Me.m_RecFileList_SelectOutFolder})
+        Me.m_RecFileList.Name = StringResolver.GetString(2131702611)
+        Me.m_RecFileList.Size = New System.Drawing.Size(179, 136)
+        '
+        'm_RecFileList_AverageSplit
+        '
+        Me.m_RecFileList_AverageSplit.Name = StringResolver.GetString(2131702587)
+        Me.m_RecFileList_AverageSplit.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_AverageSplit.Text = StringResolver.GetString(2131702554)
+        '
+        'm_RecFileList_GetPartOf
+        '
+        Me.m_RecFileList_GetPartOf.Name = StringResolver.GetString(2131702542)
+        Me.m_RecFileList_GetPartOf.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_GetPartOf.Text = StringResolver.GetString(2131701996)
+        '
+        'm_RecFileList_SelectOutFolder
+        '
+        Me.m_RecFileList_SelectOutFolder.Name = StringResolver.GetString(2131701982)
+        Me.m_RecFileList_SelectOutFolder.Size = New System.Drawing.Size(178, 22)
+        Me.m_RecFileList_SelectOutFolder.Text = StringResolver.GetString(2131701938)
+        '
+        'PanelAds
+        '
+        Me.PanelAds.BackColor = System.Drawing.Color.Maroon
+        Me.PanelAds.Controls.Add(Me.LinkLabelNewVersion)
+        Me.PanelAds.Controls.Add(Me.PictureBoxOS)
+        Me.PanelAds.Controls.Add(Me.WebBrowserAds)
+        Me.PanelAds.Location = New System.Drawing.Point(437, 348)
+        Me.PanelAds.Name = StringResolver.GetString(2131701919)
+        Me.PanelAds.Size = New System.Drawing.Size(179, 72)
+        Me.PanelAds.TabIndex = 96
+        '
+        'LinkLabelNewVersion
+        '
+        Me.LinkLabelNewVersion.ActiveLinkColor = System.Drawing.Color.Transparent
+        Me.LinkLabelNewVersion.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.LinkLabelNewVersion.Font = New System.Drawing.Font(StringResolver.GetString(2131701900), 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LinkLabelNewVersion.ForeColor = System.Drawing.Color.Blue
+        Me.LinkLabelNewVersion.LinkColor = System.Drawing.Color.Blue
+        Me.LinkLabelNewVersion.Location = New System.Drawing.Point(9, 8)
+        Me.LinkLabelNewVersion.Margin = New System.Windows.Forms.Padding(0)
+        Me.LinkLabelNewVersion.Name = StringResolver.GetString(2131701880)
+        Me.LinkLabelNewVersion.Size = New System.Drawing.Size(130, 46)
+        Me.LinkLabelNewVersion.TabIndex = 735
+        Me.LinkLabelNewVersion.TabStop = True
+        Me.LinkLabelNewVersion.Text = StringResolver.GetString(2131701858)
+        Me.LinkLabelNewVersion.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LinkLabelNewVersion.Visible = False
+        Me.LinkLabelNewVersion.VisitedLinkColor = System.Drawing.Color.Blue
+        '
+        'PictureBoxOS
+        '
+        Me.PictureBoxOS.Location = New System.Drawing.Point(37, 3)
+        Me.PictureBoxOS.Margin = New System.Windows.Forms.Padding(0)
+        Me.PictureBoxOS.Name = StringResolver.GetString(2131701839)
+        Me.PictureBoxOS.Size = New System.Drawing.Size(130, 39)
+        Me.PictureBoxOS.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBoxOS.TabIndex = 736
+        Me.PictureBoxOS.TabStop = False
+        '
+        'WebBrowserAds
+        '
+        Me.WebBrowserAds.Location = New System.Drawing.Point(0, -8)
+        Me.WebBrowserAds.Margin = New System.Windows.Forms.Padding(0)
+        Me.WebBrowserAds.MinimumSize = New System.Drawing.Size(20, 22)
+        Me.WebBrowserAds.Name = StringResolver.GetString(2131701808)
+        Me.WebBrowserAds.ScrollBarsEnabled = False
+        Me.WebBrowserAds.Size = New System.Drawing.Size(179, 70)
+        Me.WebBrowserAds.TabIndex = 737
+        Me.WebBrowserAds.TabStop = False
+        Me.WebBrowserAds.Url = New System.Uri("", System.UriKind.Relative)
+        Me.WebBrowserAds.Visible = False
+        '
+        'LabelRecFileSize
+        '
+        Me.LabelRecFileSize.BackColor = System.Drawing.Color.AntiqueWhite
+        Me.LabelRecFileSize.Font = New System.Drawing.Font(StringResolver.GetString(2131701900), 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelRecFileSize.ForeColor = System.Drawing.Color.Red
+        Me.LabelRecFileSize.Location = New System.Drawing.Point(13, 215)
+        Me.LabelRecFileSize.Name = StringResolver.GetString(2131701796)
+        Me.LabelRecFileSize.Size = New System.Drawing.Size(112, 13)
+        Me.LabelRecFileSize.TabIndex = 17
+        Me.LabelRecFileSize.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'PanelRecFile
+        '
+        Me.PanelRecFile.BackColor = System.Drawing.Color.AntiqueWhite
+        Me.PanelRecFile.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelRecFile.Controls.Add(Me.FileListBoxRecFileList)
+        Me.PanelRecFile.Controls.Add(Me.LabelRecFileSize)
+        Me.PanelRecFile.Controls.Add(Me.LabelOutputFiles)
+        Me.PanelRecFile.Location = New System.Drawing.Point(353, 89)
+        Me.PanelRecFile.Margin = New System.Windows.Forms.Padding(0)
+        Me.PanelRecFile.Name = StringResolver.GetString(2131701773)
+        Me.PanelRecFile.Size = New System.Drawing.Size(140, 244)
+        Me.PanelRecFile.TabIndex = 94
+        '
+        'FileListBoxRecFileList
+        '
+        Me.FileListBoxRecFileList.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.FileListBoxRecFileList.ContextMenuStrip = Me.m_RecFileList
+        Me.FileListBoxRecFileList.FormattingEnabled = True
+        Me.FileListBoxRecFileList.Location = New System.Drawing.Point(2, 37)
+        Me.FileListBoxRecFileList.Margin = New System.Windows.Forms.Padding(0)
+        Me.FileListBoxRecFileList.Name = StringResolver.GetString(2131702270)
+        Me.FileListBoxRecFileList.Pattern = StringResolver.GetString(2131702237)
+        Me.FileListBoxRecFileList.Size = New System.Drawing.Size(135, 169)
+        Me.FileListBoxRecFileList.System = True
+        Me.FileListBoxRecFileList.TabIndex = 18
+        '
+        'LabelOutputFiles
+        '
+        Me.LabelOutputFiles.Location = New System.Drawing.Point(4, 3)
+        Me.LabelOutputFiles.Name = StringResolver.GetString(2131702213)
+        Me.LabelOutputFiles.Size = New System.Drawing.Size(132, 13)
+        Me.LabelOutputFiles.TabIndex = 0
+        Me.LabelOutputFiles.Text = StringResolver.GetString(2131702186)
+        Me.LabelOutputFiles.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.Label2.Location = New System.Drawing.Point(1, 0)
+        Me.Label2.Name = StringResolver.GetString(2131702175)
+        Me.Label2.Size = New System.Drawing.Size(4, 36)
+        Me.Label2.TabIndex = 48
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(102, 49)
+        Me.Label1.Name = StringResolver.GetString(2131702154)
+        Me.Label1.Size = New System.Drawing.Size(19, 13)
+        Me.Label1.TabIndex = 47
+        Me.Label1.Text = StringResolver.GetString(2131702137)
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label1.Visible = False
+        '
+        'ButtonMute
+        '
+        Me.ButtonMute.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ButtonMute.Image = CType(ButtonImages.tt(), System.Drawing.Image)
+        Me.ButtonMute.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ButtonMute.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ButtonMute.Name = StringResolver.GetString(2131702128)
+        Me.ButtonMute.Size = New System.Drawing.Size(25, 33)
+        Me.ButtonMute.Text = StringResolver.GetString(2131702115)
+        '
+        'ButtonStop
+        '
+        Me.ButtonStop.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ButtonStop.Image = CType(ButtonImages.ub(), System.Drawing.Image)
+        Me.ButtonStop.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ButtonStop.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ButtonStop.Name = StringResolver.GetString(2131698123)
+        Me.ButtonStop.Size = New System.Drawing.Size(23, 33)
+        Me.ButtonStop.Text = StringResolver.GetString(2131702115)
+        '
+        'LabelProgressTop
+        '
+        Me.LabelProgressTop.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.LabelProgressTop.Image = CType(ButtonImages.ua(), System.Drawing.Image)
+        Me.LabelProgressTop.Location = New System.Drawing.Point(230, 11)
+        Me.LabelProgressTop.Margin = New System.Windows.Forms.Padding(0)
+        Me.LabelProgressTop.Name = StringResolver.GetString(2131702088)
+        Me.LabelProgressTop.Size = New System.Drawing.Size(15, 10)
+        Me.LabelProgressTop.TabIndex = 46
+        Me.LabelProgressTop.Tag = StringResolver.GetString(2131702065)
+        '
+        'LabelProgressBack
+        '
+        Me.LabelProgressBack.BackColor = System.Drawing.Color.Gainsboro
+        Me.LabelProgressBack.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelProgressBack.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LabelProgressBack.Location = New System.Drawing.Point(230, 14)
+        Me.LabelProgressBack.Name = StringResolver.GetString(2131702057)
+        Me.LabelProgressBack.Size = New System.Drawing.Size(70, 5)
+        Me.LabelProgressBack.TabIndex = 45
+        '
+        'LabelFastForward
+        '
+        Me.LabelFastForward.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.LabelFastForward.Location = New System.Drawing.Point(300, 10)
+        Me.LabelFastForward.Margin = New System.Windows.Forms.Padding(0)
+        Me.LabelFastForward.Name = StringResolver.GetString(2131702033)
+        Me.LabelFastForward.Size = New System.Drawing.Size(21, 12)
+        Me.LabelFastForward.TabIndex = 44
+        Me.LabelFastForward.Tag = StringResolver.GetString(2131702065)
+        Me.ToolTip1.SetToolTip(Me.LabelFastForward, StringResolver.GetString(2131702022))
+        '
+        'LabelFastReverse
+        '
+        Me.LabelFastReverse.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.LabelFastReverse.Location = New System.Drawing.Point(206, 10)
+        Me.LabelFastReverse.Margin = New System.Windows.Forms.Padding(0)
+        Me.LabelFastReverse.Name = StringResolver.GetString(2131705579)
+        Me.LabelFastReverse.Size = New System.Drawing.Size(21, 12)
+        Me.LabelFastReverse.TabIndex = 43
+        Me.LabelFastReverse.Tag = StringResolver.GetString(2131702065)
+        Me.ToolTip1.SetToolTip(Me.LabelFastReverse, StringResolver.GetString(2131705552))
+        '
+        'LabelPlaySpeed
+        '
+        Me.LabelPlaySpeed.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.LabelPlaySpeed.ForeColor = System.Drawing.Color.Blue
+        Me.LabelPlaySpeed.Location = New System.Drawing.Point(158, 5)
+        Me.LabelPlaySpeed.Name = StringResolver.GetString(2131705551)
+        Me.LabelPlaySpeed.Size = New System.Drawing.Size(20, 20)
+        Me.LabelPlaySpeed.TabIndex = 42
+        Me.LabelPlaySpeed.Text = StringResolver.GetString(2131697767)
+        Me.LabelPlaySpeed.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ToolTip1.SetToolTip(Me.LabelPlaySpeed, StringResolver.GetString(2131705522))
+        '
+        'NumericUpDownPlaySpeed
+        '
+        Me.NumericUpDownPlaySpeed.BackColor = System.Drawing.Color.Blue
+        Me.NumericUpDownPlaySpeed.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.NumericUpDownPlaySpeed.Location = New System.Drawing.Point(178, 5)
+        Me.NumericUpDownPlaySpeed.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
+        Me.NumericUpDownPlaySpeed.Minimum = New Decimal(New Integer() {9, 0, 0, Integer.MinValue})
+        Me.NumericUpDownPlaySpeed.Name = StringResolver.GetString(2131705509)
+        Me.NumericUpDownPlaySpeed.ReadOnly = True
+        Me.NumericUpDownPlaySpeed.Size = New System.Drawing.Size(18, 20)
+        Me.NumericUpDownPlaySpeed.TabIndex = 41
+        Me.NumericUpDownPlaySpeed.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.ToolTip1.SetToolTip(Me.NumericUpDownPlaySpeed, StringResolver.GetString(2131705522))
+        '
+        'TimerPlaying
+        '
+        Me.TimerPlaying.Interval = 1000
+        '
+        'ButtonPlay
+        '
+        Me.ButtonPlay.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ButtonPlay.Image = CType(ButtonImages.tx(), System.Drawing.Image)
+        Me.ButtonPlay.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
+        Me.ButtonPlay.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ButtonPlay.Name = StringResolver.GetString(2131705472)
+        Me.ButtonPlay.Size = New System.Drawing.Size(34, 33)
+        Me.ButtonPlay.Text = StringResolver.GetString(2131702115)
+        '
+        'PictureBoxVolumeTop
+        '
+        Me.PictureBoxVolumeTop.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.PictureBoxVolumeTop.ErrorImage = CType(ButtonImages.ua(), System.Drawing.Image)
+        Me.PictureBoxVolumeTop.Image = CType(ButtonImages.ud(), System.Drawing.Image)
+        Me.PictureBoxVolumeTop.Location = New System.Drawing.Point(130, 10)
+        Me.PictureBoxVolumeTop.Name = StringResolver.GetString(2131705459)
+        Me.PictureBoxVolumeTop.Size = New System.Drawing.Size(10, 11)
+        Me.PictureBoxVolumeTop.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBoxVolumeTop.TabIndex = 39
+        Me.PictureBoxVolumeTop.TabStop = False
+        '
+        'WebBrowserUpdate
+        '
+        Me.WebBrowserUpdate.Location = New System.Drawing.Point(452, 417)
+        Me.WebBrowserUpdate.MinimumSize = New System.Drawing.Size(20, 22)
+        Me.WebBrowserUpdate.Name = StringResolver.GetString(2131705437)
+        Me.WebBrowserUpdate.ScrollBarsEnabled = False
+        Me.WebBrowserUpdate.Size = New System.Drawing.Size(38, 41)
+        Me.WebBrowserUpdate.TabIndex = 98
+        Me.WebBrowserUpdate.TabStop = False
+        Me.WebBrowserUpdate.Url = New System.Uri("", System.UriKind.Relative)
+        Me.WebBrowserUpdate.Visible = False
+        '
+        'PanelButton
+        '
+        Me.PanelButton.BackColor = System.Drawing.Color.LightGray
+        Me.PanelButton.Controls.Add(Me.Label2)
+        Me.PanelButton.Controls.Add(Me.Label1)
+        Me.PanelButton.Controls.Add(Me.LabelProgressTop)
+        Me.PanelButton.Controls.Add(Me.LabelProgressBack)
+        Me.PanelButton.Controls.Add(Me.LabelFastForward)
+        Me.PanelButton.Controls.Add(Me.LabelFastReverse)
+        Me.PanelButton.Controls.Add(Me.LabelPlaySpeed)
+        Me.PanelButton.Controls.Add(Me.NumericUpDownPlaySpeed)
+        Me.PanelButton.Controls.Add(Me.PictureBoxVolumeTop)
+        Me.PanelButton.Controls.Add(Me.LabelVolumeBack)
+        Me.PanelButton.Controls.Add(Me.ButtonRecScreen)
+        Me.PanelButton.Controls.Add(Me.ButtonRecTVCam)
+        Me.PanelButton.Controls.Add(Me.ButtonRecVoice)
+        Me.PanelButton.Controls.Add(Me.ToolStrip1)
+        Me.PanelButton.Location = New System.Drawing.Point(0, 324)
+        Me.PanelButton.Margin = New System.Windows.Forms.Padding(0)
+        Me.PanelButton.Name = StringResolver.GetString(2131705410)
+        Me.PanelButton.Size = New System.Drawing.Size(432, 72)
+        Me.PanelButton.TabIndex = 97
+        '
+        'LabelVolumeBack
+        '
+        Me.LabelVolumeBack.BackColor = System.Drawing.Color.Gainsboro
+        Me.LabelVolumeBack.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelVolumeBack.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LabelVolumeBack.Location = New System.Drawing.Point(90, 14)
+        Me.LabelVolumeBack.Name = StringResolver.GetString(2131705396)
+        Me.LabelVolumeBack.Size = New System.Drawing.Size(50, 5)
+        Me.LabelVolumeBack.TabIndex = 40
+        '
+        'ButtonRecScreen
+        '
+        Me.ButtonRecScreen.BackColor = System.Drawing.Color.LimeGreen
+        Me.ButtonRecScreen.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonRecScreen.ForeColor = System.Drawing.Color.Black
+        Me.ButtonRecScreen.Location = New System.Drawing.Point(0, 38)
+        Me.ButtonRecScreen.Name = StringResolver.GetString(2131705370)
+        Me.ButtonRecScreen.Size = New System.Drawing.Size(100, 30)
+        Me.ButtonRecScreen.TabIndex = 20
+        Me.ButtonRecScreen.Text = StringResolver.GetString(2131705344)
+        Me.ButtonRecScreen.UseVisualStyleBackColor = False
+        '
+        'ButtonRecTVCam
+        '
+        Me.ButtonRecTVCam.BackColor = System.Drawing.Color.CornflowerBlue
+        Me.ButtonRecTVCam.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonRecTVCam.ForeColor = System.Drawing.Color.Black
+        Me.ButtonRecTVCam.Location = New System.Drawing.Point(123, 38)
+        Me.ButtonRecTVCam.Name = StringResolver.GetString(2131705844)
+        Me.ButtonRecTVCam.Size = New System.Drawing.Size(120, 30)
+        Me.ButtonRecTVCam.TabIndex = 19
+        Me.ButtonRecTVCam.Text = StringResolver.GetString(2131700768)
+        Me.ButtonRecTVCam.UseVisualStyleBackColor = False
+        '
+        'ButtonRecVoice
+        '
+        Me.ButtonRecVoice.BackColor = System.Drawing.Color.LightGray
+        Me.ButtonRecVoice.Font = New System.Drawing.Font(StringResolver.GetString(2131699339), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonRecVoice.ForeColor = System.Drawing.Color.Black
+        Me.ButtonRecVoice.Location = New System.Drawing.Point(244, 38)
+        Me.ButtonRecVoice.Name = StringResolver.GetString(2131705819)
+        Me.ButtonRecVoice.Size = New System.Drawing.Size(100, 30)
+        Me.ButtonRecVoice.TabIndex = 18
+        Me.ButtonRecVoice.Text = StringResolver.GetString(2131700447)
+        Me.ButtonRecVoice.UseVisualStyleBackColor = False
         '
         'ToolStrip1
         '
         Me.ToolStrip1.BackColor = System.Drawing.Color.WhiteSmoke
         Me.ToolStrip1.GripMargin = New System.Windows.Forms.Padding(0)
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ClearReStart, Me.ClearPlayPos, Me.voice})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ButtonPlay, Me.ButtonStop, Me.ButtonMute})
         Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip1.Name = StringResolver.GetString(2131705806)
         Me.ToolStrip1.Size = New System.Drawing.Size(432, 36)
@@ -849,15 +849,15 @@ Partial Public Class MainForm
         Me.PictureBoxCam.TabStop = False
         Me.PictureBoxCam.Visible = False
         '
-        'MediaPlayer
+        'AxWindowsMediaPlayer1
         '
-        Me.MediaPlayer.Enabled = True
-        Me.MediaPlayer.Location = New System.Drawing.Point(0, 77)
-        Me.MediaPlayer.Margin = New System.Windows.Forms.Padding(0)
-        Me.MediaPlayer.Name = StringResolver.GetString(2131705765)
-        Me.MediaPlayer.OcxState = CType(resources.GetObject(StringResolver.GetString(2131705729)), System.Windows.Forms.AxHost.State)
-        Me.MediaPlayer.Size = New System.Drawing.Size(314, 110)
-        Me.MediaPlayer.TabIndex = 92
+        Me.AxWindowsMediaPlayer1.Enabled = True
+        Me.AxWindowsMediaPlayer1.Location = New System.Drawing.Point(0, 77)
+        Me.AxWindowsMediaPlayer1.Margin = New System.Windows.Forms.Padding(0)
+        Me.AxWindowsMediaPlayer1.Name = StringResolver.GetString(2131705765)
+        Me.AxWindowsMediaPlayer1.OcxState = CType(resources.GetObject(StringResolver.GetString(2131705729)), System.Windows.Forms.AxHost.State)
+        Me.AxWindowsMediaPlayer1.Size = New System.Drawing.Size(314, 110)
+        Me.AxWindowsMediaPlayer1.TabIndex = 92
         '
         'MainForm
         '
@@ -865,36 +865,36 @@ Partial Public Class MainForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(843, 523)
-        Me.Controls.Add(Me.StatusLabel)
-        Me.Controls.Add(Me.MainMenu)
-        Me.Controls.Add(Me.ChannelLabel)
-        Me.Controls.Add(Me.TabControlRlated)
-        Me.Controls.Add(Me.InfoBrowser)
-        Me.Controls.Add(Me.MediaPlayer)
-        Me.Controls.Add(Me.PanelBroadcast)
-        Me.Controls.Add(Me.PanelPlayVideo)
-        Me.Controls.Add(Me.WebBrowserSitoTV)
-        Me.Controls.Add(Me.PanelSliderRewind)
+        Me.Controls.Add(Me.LabelMediaInfo)
+        Me.Controls.Add(Me.m_M)
+        Me.Controls.Add(Me.LabelPlayingTime)
+        Me.Controls.Add(Me.PanelChannel)
+        Me.Controls.Add(Me.WebBrowserAdsCheck)
+        Me.Controls.Add(Me.AxWindowsMediaPlayer1)
+        Me.Controls.Add(Me.PanelAds)
+        Me.Controls.Add(Me.PanelRecFile)
+        Me.Controls.Add(Me.WebBrowserUpdate)
+        Me.Controls.Add(Me.PanelButton)
         Me.Controls.Add(Me.PictureBoxCam)
         Me.Icon = CType(resources.GetObject(StringResolver.GetString(2131698834)), System.Drawing.Icon)
         Me.Name = StringResolver.GetString(2131705700)
-        Me.MainMenu.ResumeLayout(False)
-        Me.MainMenu.PerformLayout()
-        Me.TabControlRlated.ResumeLayout(False)
-        Me.ChannelContextMenu.ResumeLayout(False)
-        Me.ContextMenuStrip2.ResumeLayout(False)
-        Me.PanelBroadcast.ResumeLayout(False)
-        Me.PanelBroadcast.PerformLayout()
-        CType(Me.PictureBoxLogo, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.PanelPlayVideo.ResumeLayout(False)
-        CType(Me.UsersUpDown, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PictureBoxPause, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.PanelSliderRewind.ResumeLayout(False)
-        Me.PanelSliderRewind.PerformLayout()
+        Me.m_M.ResumeLayout(False)
+        Me.m_M.PerformLayout()
+        Me.PanelChannel.ResumeLayout(False)
+        Me.m_ListBoxChannels.ResumeLayout(False)
+        Me.m_RecFileList.ResumeLayout(False)
+        Me.PanelAds.ResumeLayout(False)
+        Me.PanelAds.PerformLayout()
+        CType(Me.PictureBoxOS, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelRecFile.ResumeLayout(False)
+        CType(Me.NumericUpDownPlaySpeed, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBoxVolumeTop, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelButton.ResumeLayout(False)
+        Me.PanelButton.PerformLayout()
         Me.ToolStrip1.ResumeLayout(False)
         Me.ToolStrip1.PerformLayout()
         CType(Me.PictureBoxCam, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.MediaPlayer, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.AxWindowsMediaPlayer1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

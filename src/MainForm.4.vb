@@ -11,51 +11,51 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Runs on every resize but does nothing while _isRecording is set, so the layout stays fixed
-    ''' during a recording. When LayoutMode is 2600 the player is 8 px narrower and Video_Div is
+    ''' during a recording. When MediaPlayerVersion is 2600 the player is 8 px narrower and WebBrowserAds is
     ''' left alone; otherwise the two branches set the same positions.
     ''' </summary>
     Private Sub LayoutControls() Handles Me.Resize
         If _isRecording Then Exit Sub
         If NativeMethods.MediaPlayerVersion = 2600 Then
-            MediaPlayer.Top = MainMenu.Height
+            AxWindowsMediaPlayer1.Top = m_M.Height
             ' The player fills the height left after the channel label, the slider panel, twice
             ' system metric 69 and twice the menu height. The labels and panels below are then
             ' stacked from its Bottom, so this line must run first.
-            MediaPlayer.Height = Me.Height - ChannelLabel.Height - PanelSliderRewind.Height - NativeMethods.GetSystemMetrics(69) * 2 - MainMenu.Height * 2
-            ChannelLabel.Top = MediaPlayer.Bottom
-            StatusLabel.Top = ChannelLabel.Top
-            PanelSliderRewind.Top = ChannelLabel.Bottom
-            PanelBroadcast.Top = PanelSliderRewind.Top
-            PanelBroadcast.Height = PanelSliderRewind.Height
-            TabControlRlated.Top = MainMenu.Height
-            TabControlRlated.Height = MediaPlayer.Height + ChannelLabel.Height
-            ListBoxChannels.Height = TabControlRlated.Height - ListBoxChannels.Location.Y
-            Me.PanelPlayVideo.Top = MainMenu.Height
-            Me.PanelPlayVideo.Height = TabControlRlated.Height
-            ListBoxFile.Height = Me.PanelPlayVideo.Height - ListBoxFile.Location.Y - LabelDescrizioneTV.Height
-            LabelDescrizioneTV.Top = ListBoxFile.Bottom
+            AxWindowsMediaPlayer1.Height = Me.Height - LabelPlayingTime.Height - PanelButton.Height - NativeMethods.GetSystemMetrics(69) * 2 - m_M.Height * 2
+            LabelPlayingTime.Top = AxWindowsMediaPlayer1.Bottom
+            LabelMediaInfo.Top = LabelPlayingTime.Top
+            PanelButton.Top = LabelPlayingTime.Bottom
+            PanelAds.Top = PanelButton.Top
+            PanelAds.Height = PanelButton.Height
+            PanelChannel.Top = m_M.Height
+            PanelChannel.Height = AxWindowsMediaPlayer1.Height + LabelPlayingTime.Height
+            ListBoxChannels.Height = PanelChannel.Height - ListBoxChannels.Location.Y
+            Me.PanelRecFile.Top = m_M.Height
+            Me.PanelRecFile.Height = PanelChannel.Height
+            FileListBoxRecFileList.Height = Me.PanelRecFile.Height - FileListBoxRecFileList.Location.Y - LabelRecFileSize.Height
+            LabelRecFileSize.Top = FileListBoxRecFileList.Bottom
             If PictureBoxCam.Visible = False Then
-                PictureBoxCam.Height = MediaPlayer.Height
+                PictureBoxCam.Height = AxWindowsMediaPlayer1.Height
             Else
                 ' A visible webcam picture keeps its own size and is centred vertically in the
                 ' player area, offset by the menu height. A hidden one only tracks the player
                 ' height.
-                PictureBoxCam.Top = CInt(((MediaPlayer.Height - PictureBoxCam.Height) / 2)) + MainMenu.Height
+                PictureBoxCam.Top = CInt(((AxWindowsMediaPlayer1.Height - PictureBoxCam.Height) / 2)) + m_M.Height
             End If
-            PictureBoxLogo.Top = CInt(((PanelBroadcast.Height - PictureBoxLogo.Height) / 2))
-            VisualLinkLabelBottomRight.Top = CInt(((PanelBroadcast.Height - VisualLinkLabelBottomRight.Height) / 2))
-            Me.MediaPlayer.Width = Me.Width - TabControlRlated.Width - Me.PanelPlayVideo.Width - NativeMethods.GetSystemMetrics(68) * 2 - 8
-            Me.PanelSliderRewind.Width = MediaPlayer.Width
+            PictureBoxOS.Top = CInt(((PanelAds.Height - PictureBoxOS.Height) / 2))
+            LinkLabelNewVersion.Top = CInt(((PanelAds.Height - LinkLabelNewVersion.Height) / 2))
+            Me.AxWindowsMediaPlayer1.Width = Me.Width - PanelChannel.Width - Me.PanelRecFile.Width - NativeMethods.GetSystemMetrics(68) * 2 - 8
+            Me.PanelButton.Width = AxWindowsMediaPlayer1.Width
             ' At 10 px or less the slider grows by one pixel per resize rather than being
             ' recomputed.
-            If btnInfoMostraPanel1.Width > 10 Then
+            If LabelProgressBack.Width > 10 Then
                 ' Abs keeps the width positive. With a 600 px panel and an 80 px volume slider the
                 ' width is 600-230-160 = 210. With a 300 px panel it is |-90| = 90.
-                btnInfoMostraPanel1.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - ClearStop.Width * 2)
-                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
+                LabelProgressBack.Width = System.Math.Abs(Me.PanelButton.Width - 230 - LabelFastForward.Width * 2)
+                Me.LabelFastForward.Left = Me.LabelProgressBack.Right + 3
             Else
-                btnInfoMostraPanel1.Width = btnInfoMostraPanel1.Width + 1
-                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
+                LabelProgressBack.Width = LabelProgressBack.Width + 1
+                Me.LabelFastForward.Left = Me.LabelProgressBack.Right + 3
             End If
 
             ' Side panels go on whichever side is nearer the primary screen's centre. With a 1920
@@ -63,131 +63,131 @@ Partial Public Class MainForm
             ' channel tabs and video panel sit on the left and the player on the right. Otherwise
             ' the layout is mirrored.
             If Me.Left + CInt((Me.Width / 2)) < (Screen.PrimaryScreen.Bounds.Width / 2) Then
-                Me.TabControlRlated.Left = 0
-                Me.PanelPlayVideo.Left = Me.TabControlRlated.Width
-                Me.MediaPlayer.Left = Me.TabControlRlated.Width + Me.PanelPlayVideo.Width
-                Me.PanelSliderRewind.Left = Me.TabControlRlated.Width + Me.PanelPlayVideo.Width
-                Me.PanelBroadcast.Left = 0
+                Me.PanelChannel.Left = 0
+                Me.PanelRecFile.Left = Me.PanelChannel.Width
+                Me.AxWindowsMediaPlayer1.Left = Me.PanelChannel.Width + Me.PanelRecFile.Width
+                Me.PanelButton.Left = Me.PanelChannel.Width + Me.PanelRecFile.Width
+                Me.PanelAds.Left = 0
                 If PictureBoxCam.Visible = False Then
-                    PictureBoxCam.Width = MediaPlayer.Width
+                    PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
                 Else
-                    PictureBoxCam.Left = Me.PanelSliderRewind.Left + CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
+                    PictureBoxCam.Left = Me.PanelButton.Left + CInt(((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.ToolStripButtonPausePlay.Left = Me.PanelSliderRewind.Width - ToolStripButtonPausePlay.Width
-                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
-                Me.ToolStripButtonPlay.Left = 0
+                Me.ButtonRecScreen.Left = Me.PanelButton.Width - ButtonRecScreen.Width
+                Me.ButtonRecTVCam.Left = CInt(((Me.PanelButton.Width - ButtonRecTVCam.Width) / 2))
+                Me.ButtonRecVoice.Left = 0
             Else
-                Me.MediaPlayer.Left = 0
-                Me.PanelSliderRewind.Left = 0
-                Me.PanelBroadcast.Left = Me.PanelSliderRewind.Right
-                Me.PanelPlayVideo.Left = Me.MediaPlayer.Width
-                Me.TabControlRlated.Left = Me.MediaPlayer.Width + Me.PanelPlayVideo.Width
+                Me.AxWindowsMediaPlayer1.Left = 0
+                Me.PanelButton.Left = 0
+                Me.PanelAds.Left = Me.PanelButton.Right
+                Me.PanelRecFile.Left = Me.AxWindowsMediaPlayer1.Width
+                Me.PanelChannel.Left = Me.AxWindowsMediaPlayer1.Width + Me.PanelRecFile.Width
                 If PictureBoxCam.Visible = False Then
-                    PictureBoxCam.Width = MediaPlayer.Width
+                    PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
                 Else
-                    PictureBoxCam.Left = CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
+                    PictureBoxCam.Left = CInt(((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.ToolStripButtonPausePlay.Left = 0
-                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
-                Me.ToolStripButtonPlay.Left = Me.PanelSliderRewind.Width - Me.ToolStripButtonPlay.Width
+                Me.ButtonRecScreen.Left = 0
+                Me.ButtonRecTVCam.Left = CInt(((Me.PanelButton.Width - ButtonRecTVCam.Width) / 2))
+                Me.ButtonRecVoice.Left = Me.PanelButton.Width - Me.ButtonRecVoice.Width
             End If
 
-            Me.ChannelLabel.Left = Me.PanelSliderRewind.Left + Me.PanelSliderRewind.Width - Me.ChannelLabel.Width
-            Me.StatusLabel.Left = Me.PanelSliderRewind.Left
-            Me.StatusLabel.Width = Me.ChannelLabel.Left - Me.PanelSliderRewind.Left
-            ' PanelBroadcast spans both side panels, under them.
-            Me.PanelBroadcast.Width = Me.PanelPlayVideo.Width + Me.TabControlRlated.Width
+            Me.LabelPlayingTime.Left = Me.PanelButton.Left + Me.PanelButton.Width - Me.LabelPlayingTime.Width
+            Me.LabelMediaInfo.Left = Me.PanelButton.Left
+            Me.LabelMediaInfo.Width = Me.LabelPlayingTime.Left - Me.PanelButton.Left
+            ' PanelAds spans both side panels, under them.
+            Me.PanelAds.Width = Me.PanelRecFile.Width + Me.PanelChannel.Width
             ' The fixed 130 is used in place of the bar's width. For a 330 px panel the bar's Left
             ' is (330-130)/2 = 100. At 130 px or less, the bar and label keep their previous
             ' positions.
-            If Me.PanelBroadcast.Width > 130 Then
-                Me.PictureBoxLogo.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
-                Me.VisualLinkLabelBottomRight.Left = CInt(((Me.PanelBroadcast.Width - VisualLinkLabelBottomRight.Width) / 2))
+            If Me.PanelAds.Width > 130 Then
+                Me.PictureBoxOS.Left = CInt(((Me.PanelAds.Width - 130) / 2))
+                Me.LinkLabelNewVersion.Left = CInt(((Me.PanelAds.Width - LinkLabelNewVersion.Width) / 2))
             End If
         Else
 
-            Me.MediaPlayer.Top = MainMenu.Height
-            Me.MediaPlayer.Height = Me.Height - ChannelLabel.Height - PanelSliderRewind.Height - NativeMethods.GetSystemMetrics(69) * 2 - MainMenu.Height * 2
+            Me.AxWindowsMediaPlayer1.Top = m_M.Height
+            Me.AxWindowsMediaPlayer1.Height = Me.Height - LabelPlayingTime.Height - PanelButton.Height - NativeMethods.GetSystemMetrics(69) * 2 - m_M.Height * 2
 
-            Me.ChannelLabel.Top = Me.MediaPlayer.Bottom
+            Me.LabelPlayingTime.Top = Me.AxWindowsMediaPlayer1.Bottom
 
-            Me.StatusLabel.Top = ChannelLabel.Top
-            Me.PanelSliderRewind.Top = ChannelLabel.Bottom
-            Me.PanelBroadcast.Top = PanelSliderRewind.Top
-            Me.PanelBroadcast.Height = PanelSliderRewind.Height
+            Me.LabelMediaInfo.Top = LabelPlayingTime.Top
+            Me.PanelButton.Top = LabelPlayingTime.Bottom
+            Me.PanelAds.Top = PanelButton.Top
+            Me.PanelAds.Height = PanelButton.Height
 
-            Me.TabControlRlated.Top = MainMenu.Height
-            Me.TabControlRlated.Height = Me.MediaPlayer.Height + ChannelLabel.Height
-            Me.ListBoxChannels.Height = TabControlRlated.Height - ListBoxChannels.Location.Y
-            Me.PanelPlayVideo.Top = MainMenu.Height
-            Me.PanelPlayVideo.Height = TabControlRlated.Height
-            Me.ListBoxFile.Height = Me.PanelPlayVideo.Height - Me.ListBoxFile.Location.Y - Me.LabelDescrizioneTV.Height
+            Me.PanelChannel.Top = m_M.Height
+            Me.PanelChannel.Height = Me.AxWindowsMediaPlayer1.Height + LabelPlayingTime.Height
+            Me.ListBoxChannels.Height = PanelChannel.Height - ListBoxChannels.Location.Y
+            Me.PanelRecFile.Top = m_M.Height
+            Me.PanelRecFile.Height = PanelChannel.Height
+            Me.FileListBoxRecFileList.Height = Me.PanelRecFile.Height - Me.FileListBoxRecFileList.Location.Y - Me.LabelRecFileSize.Height
 
 
-            Me.LabelDescrizioneTV.Top = Me.ListBoxFile.Bottom
+            Me.LabelRecFileSize.Top = Me.FileListBoxRecFileList.Bottom
             If PictureBoxCam.Visible = False Then
-                PictureBoxCam.Height = MediaPlayer.Height
+                PictureBoxCam.Height = AxWindowsMediaPlayer1.Height
             Else
-                PictureBoxCam.Top = CInt(((MediaPlayer.Height - PictureBoxCam.Height) / 2)) + MainMenu.Height
+                PictureBoxCam.Top = CInt(((AxWindowsMediaPlayer1.Height - PictureBoxCam.Height) / 2)) + m_M.Height
             End If
-            Me.PictureBoxLogo.Top = CInt(((Me.PanelBroadcast.Height - PictureBoxLogo.Height) / 2))
-            Me.VisualLinkLabelBottomRight.Top = CInt(((Me.PanelBroadcast.Height - VisualLinkLabelBottomRight.Height) / 2))
+            Me.PictureBoxOS.Top = CInt(((Me.PanelAds.Height - PictureBoxOS.Height) / 2))
+            Me.LinkLabelNewVersion.Top = CInt(((Me.PanelAds.Height - LinkLabelNewVersion.Height) / 2))
 
 
-            Me.MediaPlayer.Width = Me.Width - Me.TabControlRlated.Width - Me.PanelPlayVideo.Width - NativeMethods.GetSystemMetrics(68) * 2
-            Me.PanelSliderRewind.Width = MediaPlayer.Width
-            If btnInfoMostraPanel1.Width > 10 Then
-                btnInfoMostraPanel1.Width = System.Math.Abs(Me.PanelSliderRewind.Width - 230 - ClearStop.Width * 2)
-                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
+            Me.AxWindowsMediaPlayer1.Width = Me.Width - Me.PanelChannel.Width - Me.PanelRecFile.Width - NativeMethods.GetSystemMetrics(68) * 2
+            Me.PanelButton.Width = AxWindowsMediaPlayer1.Width
+            If LabelProgressBack.Width > 10 Then
+                LabelProgressBack.Width = System.Math.Abs(Me.PanelButton.Width - 230 - LabelFastForward.Width * 2)
+                Me.LabelFastForward.Left = Me.LabelProgressBack.Right + 3
             Else
-                btnInfoMostraPanel1.Width = btnInfoMostraPanel1.Width + 1
-                Me.ClearStop.Left = Me.btnInfoMostraPanel1.Right + 3
+                LabelProgressBack.Width = LabelProgressBack.Width + 1
+                Me.LabelFastForward.Left = Me.LabelProgressBack.Right + 3
             End If
 
             If Me.Left + CInt((Me.Width / 2)) < (Screen.PrimaryScreen.Bounds.Width / 2) Then
-                Me.TabControlRlated.Left = 0
-                Me.PanelPlayVideo.Left = Me.TabControlRlated.Width
-                Me.MediaPlayer.Left = Me.TabControlRlated.Width + Me.PanelPlayVideo.Width
-                Me.PanelSliderRewind.Left = Me.TabControlRlated.Width + Me.PanelPlayVideo.Width
-                Me.PanelBroadcast.Left = 0
+                Me.PanelChannel.Left = 0
+                Me.PanelRecFile.Left = Me.PanelChannel.Width
+                Me.AxWindowsMediaPlayer1.Left = Me.PanelChannel.Width + Me.PanelRecFile.Width
+                Me.PanelButton.Left = Me.PanelChannel.Width + Me.PanelRecFile.Width
+                Me.PanelAds.Left = 0
                 If PictureBoxCam.Visible = False Then
-                    PictureBoxCam.Width = MediaPlayer.Width
+                    PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
                 Else
-                    PictureBoxCam.Left = Me.PanelSliderRewind.Left + CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
+                    PictureBoxCam.Left = Me.PanelButton.Left + CInt(((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2))
                 End If
-                Me.ToolStripButtonPausePlay.Left = Me.PanelSliderRewind.Width - ToolStripButtonPausePlay.Width
-                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
-                Me.ToolStripButtonPlay.Left = 0
+                Me.ButtonRecScreen.Left = Me.PanelButton.Width - ButtonRecScreen.Width
+                Me.ButtonRecTVCam.Left = CInt(((Me.PanelButton.Width - ButtonRecTVCam.Width) / 2))
+                Me.ButtonRecVoice.Left = 0
             Else
-                Me.MediaPlayer.Left = 0
-                Me.PanelSliderRewind.Left = 0
-                Me.PanelBroadcast.Left = Me.PanelSliderRewind.Right
-                Me.PanelPlayVideo.Left = Me.MediaPlayer.Width
-                Me.TabControlRlated.Left = Me.MediaPlayer.Width + Me.PanelPlayVideo.Width
+                Me.AxWindowsMediaPlayer1.Left = 0
+                Me.PanelButton.Left = 0
+                Me.PanelAds.Left = Me.PanelButton.Right
+                Me.PanelRecFile.Left = Me.AxWindowsMediaPlayer1.Width
+                Me.PanelChannel.Left = Me.AxWindowsMediaPlayer1.Width + Me.PanelRecFile.Width
                 If PictureBoxCam.Visible = False Then
-                    PictureBoxCam.Width = MediaPlayer.Width
+                    PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
                 Else
-                    PictureBoxCam.Left = CInt(((MediaPlayer.Width - PictureBoxCam.Width) / 2))
+                    PictureBoxCam.Left = CInt(((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2))
                 End If
 
-                Me.ToolStripButtonPausePlay.Left = 0
-                Me.btnRequestTorrent_esci.Left = CInt(((Me.PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2))
-                Me.ToolStripButtonPlay.Left = Me.PanelSliderRewind.Width - Me.ToolStripButtonPlay.Width
+                Me.ButtonRecScreen.Left = 0
+                Me.ButtonRecTVCam.Left = CInt(((Me.PanelButton.Width - ButtonRecTVCam.Width) / 2))
+                Me.ButtonRecVoice.Left = Me.PanelButton.Width - Me.ButtonRecVoice.Width
             End If
-            Me.ChannelLabel.Left = Me.PanelSliderRewind.Left + Me.PanelSliderRewind.Width - Me.ChannelLabel.Width
-            Me.StatusLabel.Left = Me.PanelSliderRewind.Left
-            Me.StatusLabel.Width = Me.ChannelLabel.Left - Me.PanelSliderRewind.Left
+            Me.LabelPlayingTime.Left = Me.PanelButton.Left + Me.PanelButton.Width - Me.LabelPlayingTime.Width
+            Me.LabelMediaInfo.Left = Me.PanelButton.Left
+            Me.LabelMediaInfo.Width = Me.LabelPlayingTime.Left - Me.PanelButton.Left
 
-            Me.PanelBroadcast.Width = Me.PanelPlayVideo.Width + Me.TabControlRlated.Width
+            Me.PanelAds.Width = Me.PanelRecFile.Width + Me.PanelChannel.Width
 
-            If Me.PanelBroadcast.Width > 130 Then
-                Me.PictureBoxLogo.Left = CInt(((Me.PanelBroadcast.Width - 130) / 2))
-                Me.VisualLinkLabelBottomRight.Left = CInt(((Me.PanelBroadcast.Width - VisualLinkLabelBottomRight.Width) / 2))
+            If Me.PanelAds.Width > 130 Then
+                Me.PictureBoxOS.Left = CInt(((Me.PanelAds.Width - 130) / 2))
+                Me.LinkLabelNewVersion.Left = CInt(((Me.PanelAds.Width - LinkLabelNewVersion.Width) / 2))
 
             End If
 
-            Me.WebBrowserAggiorna_TV.Width = Me.PanelBroadcast.Width + 10
-            WebBrowserAggiorna_TV.Height = PanelBroadcast.Height + 100
+            Me.WebBrowserAds.Width = Me.PanelAds.Width + 10
+            WebBrowserAds.Height = PanelAds.Height + 100
         End If
     End Sub
 
@@ -205,53 +205,53 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ApplyLocalizedTexts()
         Me.Text = NativeMethods.AppInfo.Title
-        ToolsMenuItem.Text = UiStrings.ToolsMenuText
-        OpenMenuItem.Text = UiStrings.OpenMenuText
-        FolderMenuItem.Text = UiStrings.FolderMenuText
-        LogMenuItem.Text = UiStrings.LogMenuText
-        AboutMenuItem.Text = UiStrings.AboutMenuText
-        PauseMenuItem.Text = UiStrings.PauseMenuText
-        SettingsMenuItem.Text = UiStrings.SettingsMenuText
-        RecordMenuItem.Text = UiStrings.RecordMenuText
-        ViewMenuItem.Text = UiStrings.ViewMenuText
-        HelpMenuItem.Text = UiStrings.HelpMenuText
-        ExitMenuItem.Text = UiStrings.ExitMenuText
-        StopMenuItem.Text = UiStrings.StopMenuText
-        StartMenuItem.Text = UiStrings.StartMenuText
-        VarieApriCartellaRegistrazioni.Text = UiStrings.PlaylistMenuText
-        ClearMenuItem.Text = UiStrings.ClearMenuText
-        ExportMenuItem.Text = UiStrings.ExportMenuText
-        ImportMenuItem.Text = UiStrings.ImportMenuText
-        UpdateMenuItem.Text = UiStrings.UpdateMenuText
-        AdvancedMenuItem.Text = UiStrings.AutoPlayMenuText
-        ThemeMenuItem.Text = UiStrings.ThemeMenuText
-        FilterMenuItem.Text = UiStrings.FilterMenuText
-        HideMenuItem.Text = UiStrings.HideMenuText
-        ShowMenuItem.Text = UiStrings.ShowMenuText
-        MinimizeMenuItem.Text = UiStrings.MinimizeMenuText
-        SoundMenuItem.Text = UiStrings.SoundMenuText
-        NotifyMenuItem.Text = UiStrings.NotifyMenuText
-        SearchMenuItem.Text = UiStrings.SearchMenuText
-        CopyMenuItem.Text = UiStrings.CopyMenuText
-        PasteMenuItem.Text = UiStrings.PasteMenuText
-        DeleteMenuItem.Text = UiStrings.DeleteMenuText
-        FilesTitleLabel.Text = UiStrings.CaptureMenuText
-        RecordingLabel.Text = UiStrings.RecordingLabelText
+        m_M_File.Text = UiStrings.ToolsMenuText
+        m_M_Open.Text = UiStrings.OpenMenuText
+        m_M_OpenURL.Text = UiStrings.FolderMenuText
+        m_M_PreviewCamera.Text = UiStrings.LogMenuText
+        m_M_Exit.Text = UiStrings.AboutMenuText
+        m_M_InputDevices.Text = UiStrings.PauseMenuText
+        m_M_RecordingDevices.Text = UiStrings.SettingsMenuText
+        m_M_CameraDevices.Text = UiStrings.RecordMenuText
+        m_M_Rec_Format.Text = UiStrings.ViewMenuText
+        m_M_Rec_A_Format.Text = UiStrings.HelpMenuText
+        m_M_Rec_AV_Format.Text = UiStrings.ExitMenuText
+        m_M_Rec_AC_Format.Text = UiStrings.StopMenuText
+        m_M_Rec_AS_Format.Text = UiStrings.StartMenuText
+        m_M_Options.Text = UiStrings.PlaylistMenuText
+        m_M_TopMost.Text = UiStrings.ClearMenuText
+        m_M_HideChannels.Text = UiStrings.ExportMenuText
+        m_M_HideRecFiles.Text = UiStrings.ImportMenuText
+        m_M_AutoReconnect.Text = UiStrings.UpdateMenuText
+        m_M_AutoPlayLastChannel.Text = UiStrings.AutoPlayMenuText
+        m_M_RestrictMouseAreaOnScreen.Text = UiStrings.ThemeMenuText
+        m_M_RecordingMute.Text = UiStrings.FilterMenuText
+        m_M_LivePlaybackRecScreen.Text = UiStrings.HideMenuText
+        m_M_SystemWideHotkey.Text = UiStrings.ShowMenuText
+        m_M_RecordTimeLength.Text = UiStrings.MinimizeMenuText
+        m_M_Help.Text = UiStrings.SoundMenuText
+        m_M_HowToWork.Text = UiStrings.NotifyMenuText
+        m_M_HelpOnline.Text = UiStrings.SearchMenuText
+        m_M_Forum.Text = UiStrings.CopyMenuText
+        m_M_AppSite.Text = UiStrings.PasteMenuText
+        m_M_About.Text = UiStrings.DeleteMenuText
+        LabelOutputFiles.Text = UiStrings.CaptureMenuText
+        LabelChannels.Text = UiStrings.RecordingLabelText
         ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698664), 0)
-        ClearReStart.ToolTipText = UiStrings.ChannelDownTip
-        ClearPlayPos.ToolTipText = UiStrings.ChannelUpTip
-        voice.ToolTipText = UiStrings.MuteTip
+        ButtonPlay.ToolTipText = UiStrings.ChannelDownTip
+        ButtonStop.ToolTipText = UiStrings.ChannelUpTip
+        ButtonMute.ToolTipText = UiStrings.MuteTip
 
-        ToolTip1.SetToolTip(Me.UsersUpDown, UiStrings.VolumeUpTip)
-        ToolTip1.SetToolTip(Me.ClearPause, UiStrings.VolumeDownTip)
-        ToolTip1.SetToolTip(Me.lblUsersOnline, UiStrings.VolumeIconTip)
-        ToolTip1.SetToolTip(Me.ClearStop, UiStrings.VolumeSliderTip)
+        ToolTip1.SetToolTip(Me.NumericUpDownPlaySpeed, UiStrings.VolumeUpTip)
+        ToolTip1.SetToolTip(Me.LabelFastReverse, UiStrings.VolumeDownTip)
+        ToolTip1.SetToolTip(Me.LabelPlaySpeed, UiStrings.VolumeIconTip)
+        ToolTip1.SetToolTip(Me.LabelFastForward, UiStrings.VolumeSliderTip)
         ToolTip1.SetToolTip(Me.ListBoxChannels, UiStrings.ChannelListTip)
-        ToolTip1.SetToolTip(Me.ListBoxFile, UiStrings.FileListTip)
-        Me.VisualLinkLabelBottomRight.Text = UiStrings.NowPlayingText
-        ToolTip1.SetToolTip(Me.VisualLinkLabelBottomRight, UiStrings.NowPlayingTip)
+        ToolTip1.SetToolTip(Me.FileListBoxRecFileList, UiStrings.FileListTip)
+        Me.LinkLabelNewVersion.Text = UiStrings.NowPlayingText
+        ToolTip1.SetToolTip(Me.LinkLabelNewVersion, UiStrings.NowPlayingTip)
     End Sub
 
     Private Sub InitializeAppInfo()
@@ -297,17 +297,17 @@ Partial Public Class MainForm
     Public Sub ToPlay(ByRef tmpFileURL As String)
         On Error Resume Next
         ' Saves the auto-reconnect menu state each time playback starts.
-        NativeMethods.Options.ReadyPlay = UpdateMenuItem.Checked
+        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
-        LogMenuItem.Checked = False
+        m_M_PreviewCamera.Checked = False
         PictureBoxCam.Visible = False
         ' Webcam capture is hidden and stopped before the new URL is assigned.
         EncoderState.WmeCam.Stop()
-        StatusLabel.Visible = True
-        ChannelLabel.Visible = True
-        MediaPlayer.Visible = True
-        MediaPlayer.URL = tmpFileURL
-        MediaPlayer.Ctlcontrols.play()
+        LabelMediaInfo.Visible = True
+        LabelPlayingTime.Visible = True
+        AxWindowsMediaPlayer1.Visible = True
+        AxWindowsMediaPlayer1.URL = tmpFileURL
+        AxWindowsMediaPlayer1.Ctlcontrols.play()
     End Sub
 
     ''' <summary>
@@ -330,39 +330,39 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub RestoreUiState()
         On Error Resume Next
-        UpdateMenuItem.Checked = NativeMethods.Options.ReadyPlay
-        AdvancedMenuItem.Checked = NativeMethods.Options.CloseDialog
-        ThemeMenuItem.Checked = NativeMethods.Options.DisplayInBlack
-        HideMenuItem.Checked = NativeMethods.Options.OpenWindows
-        FilterMenuItem.Checked = NativeMethods.Options.ShowDvr
+        m_M_AutoReconnect.Checked = NativeMethods.Options.ReadyPlay
+        m_M_AutoPlayLastChannel.Checked = NativeMethods.Options.CloseDialog
+        m_M_RestrictMouseAreaOnScreen.Checked = NativeMethods.Options.DisplayInBlack
+        m_M_LivePlaybackRecScreen.Checked = NativeMethods.Options.OpenWindows
+        m_M_RecordingMute.Checked = NativeMethods.Options.ShowDvr
         Dim cuServKey As RegistryKey
         Dim i As Integer
         ' The thumb moves half a pixel per volume unit. Volume 100 puts it 50 px right of the
         ' track's X.
-        PictureBoxPause.Left = btnChangeNomeUtente.Location.X + CInt(NativeMethods.Display.ListBoxPercent / 2)
-        MediaPlayer.settings.volume = CInt(NativeMethods.Display.ListBoxPercent)
-        ListBoxFile.Path = NativeMethods.Display.RecordFolder
-        LogMenuItem.Checked = False
-        ClearMenuItem.Checked = NativeMethods.Options.AutoArrange
-        TopMost = ClearMenuItem.Checked
-        ExportMenuItem.Checked = NativeMethods.Options.SaveLogin
-        ImportMenuItem.Checked = NativeMethods.Options.AutoPlay
+        PictureBoxVolumeTop.Left = LabelVolumeBack.Location.X + CInt(NativeMethods.Display.ListBoxPercent / 2)
+        AxWindowsMediaPlayer1.settings.volume = CInt(NativeMethods.Display.ListBoxPercent)
+        FileListBoxRecFileList.Path = NativeMethods.Display.RecordFolder
+        m_M_PreviewCamera.Checked = False
+        m_M_TopMost.Checked = NativeMethods.Options.AutoArrange
+        TopMost = m_M_TopMost.Checked
+        m_M_HideChannels.Checked = NativeMethods.Options.SaveLogin
+        m_M_HideRecFiles.Checked = NativeMethods.Options.AutoPlay
         ' A hidden panel gets 1 px, not 0. The layout subtracts these widths from the player
         ' width.
-        If ExportMenuItem.Checked = False Then
-            TabControlRlated.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+        If m_M_HideChannels.Checked = False Then
+            PanelChannel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
-            TabControlRlated.Width = 1
+            PanelChannel.Width = 1
         End If
-        If ImportMenuItem.Checked = False Then
-            PanelPlayVideo.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+        If m_M_HideRecFiles.Checked = False Then
+            PanelRecFile.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
-            PanelPlayVideo.Width = 1
+            PanelRecFile.Width = 1
         End If
         ' At startup the reconnect timer follows the auto-play option. After a channel is
         ' double-clicked it follows the auto-reconnect option instead.
-        TimerReconnect.Enabled = AdvancedMenuItem.Checked
-        If AdvancedMenuItem.Checked Then
+        TimerReconnect.Enabled = m_M_AutoPlayLastChannel.Checked
+        If m_M_AutoPlayLastChannel.Checked Then
             ' The loop does not stop at a match, so with duplicate names the last match stays
             ' selected. With no match, the selection is left unchanged.
             For i = 0 To ListBoxChannels.Items.Count - 1
@@ -399,8 +399,8 @@ Partial Public Class MainForm
         If ListBoxChannels.SelectedIndex < 0 Then Exit Sub
 
         ' Picking a channel clears the recording selection and its path label.
-        Me.ListBoxFile.SelectedIndex = -1
-        Me.LabelDescrizioneTV.Text = String.Empty
+        Me.FileListBoxRecFileList.SelectedIndex = -1
+        Me.LabelRecFileSize.Text = String.Empty
 
         Dim tmpSelectedChannel As String
         ' The name is captured before the item is moved, because RemoveAt changes the selection
@@ -424,22 +424,22 @@ Partial Public Class MainForm
         ' Stops webcam capture and shows the player again before the channel plays.
         If PictureBoxCam.Visible Then
             EncoderState.WmeCam.Stop()
-            LogMenuItem.Checked = False
+            m_M_PreviewCamera.Checked = False
             PictureBoxCam.Visible = False
-            MediaPlayer.Visible = True
+            AxWindowsMediaPlayer1.Visible = True
         End If
 
         ' Closes the current media before ToPlay sets the new URL.
-        MediaPlayer.close()
+        AxWindowsMediaPlayer1.close()
         ' Saved so that RestoreUiState can reselect and replay this channel.
         NativeMethods.Options.AutoReg = tmpSelectedChannel
-        TimerReconnect.Enabled = UpdateMenuItem.Checked
+        TimerReconnect.Enabled = m_M_AutoReconnect.Checked
 
         ToPlay(NativeMethods.PlayFile)
 
     End Sub
 
-    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FolderMenuItem.Click
+    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_OpenURL.Click
         ChangeMainFormTopMost()
         My.Forms.OpenURLForm.ShowDialog()
     End Sub

@@ -11,7 +11,7 @@ Partial Public Class MainForm
     '>>>>>Local Variable
 
     '''''''''Record begin and end
-    Private Sub ToggleRecording(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonPlay.Click
+    Private Sub ToggleRecording(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRecVoice.Click
         On Error GoTo ERR_H
 
         ' Without registration, recording never starts. The user is only offered the page, and
@@ -28,7 +28,7 @@ Partial Public Class MainForm
 
         ' The button text alone decides the direction: RECVALUE means start recording, and any
         ' other text means stop.
-        If ToolStripButtonPlay.Text = UiStrings.RECVALUE Then
+        If ButtonRecVoice.Text = UiStrings.RECVALUE Then
             EncoderState.SetRecordFlag(CUShort(EncoderState.RecordIndex))
             EncoderState.RecFile = EncoderState._encoder.File
             'record code begin
@@ -60,14 +60,14 @@ Partial Public Class MainForm
             Do While Dir(EncoderState.RecFile.LocalFileName) = String.Empty
                 System.Windows.Forms.Application.DoEvents()
             Loop
-            ListBoxFile.Refresh()
+            FileListBoxRecFileList.Refresh()
             Dim i As UShort
             ' Selects each item in turn until the new file's name matches, which leaves the
             ' new recording selected. If nothing matches, the last item stays selected.
-            For i = 0 To ListBoxFile.Items.Count - 1
-                ListBoxFile.SelectedIndex = i
+            For i = 0 To FileListBoxRecFileList.Items.Count - 1
+                FileListBoxRecFileList.SelectedIndex = i
                 Dim tmp As String
-                tmp = ListBoxFile.FileName
+                tmp = FileListBoxRecFileList.FileName
                 If tmp = tm_filename Then
                     Exit For
                 End If
@@ -112,32 +112,32 @@ ERR_H:
             _selectedChannel = ListBoxChannels.Text
             NativeMethods.SelectedChannelIndex = ListBoxChannels.SelectedIndex
             NativeMethods.SelectedChannel = _selectedChannel
-            ChannelRemoveItem.Text = UiStrings.SETALL
-            ChannelRemoveItem.ToolTipText = UiStrings.SETALLTOOLTIP
+            m_ListBoxChannels_Add.Text = UiStrings.SETALL
+            m_ListBoxChannels_Add.ToolTipText = UiStrings.SETALLTOOLTIP
             ' With no channel selected, the channel-specific items are disabled and show their
             ' plain labels.
             If _selectedChannel.Length > 0 Then
-                ChannelAddItem.Enabled = True
-                OrdineAlfabeticoToolStripMenuItem.Enabled = True
-                ChannelAddItem.Text = UiStrings.DELLIST & StringResolver.GetString(2131704981) & _selectedChannel
-                ChannelAddItem.ToolTipText = UiStrings.DELLISTTOOLTIP
-                OrdineAlfabeticoToolStripMenuItem.Text = UiStrings.DELLISTALL & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
-                OrdineAlfabeticoToolStripMenuItem.ToolTipText = UiStrings.DELLISTALLTOOLTIP
+                m_ListBoxChannels_Delete.Enabled = True
+                m_ListBoxChannels_Edit.Enabled = True
+                m_ListBoxChannels_Delete.Text = UiStrings.DELLIST & StringResolver.GetString(2131704981) & _selectedChannel
+                m_ListBoxChannels_Delete.ToolTipText = UiStrings.DELLISTTOOLTIP
+                m_ListBoxChannels_Edit.Text = UiStrings.DELLISTALL & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
+                m_ListBoxChannels_Edit.ToolTipText = UiStrings.DELLISTALLTOOLTIP
             Else
-                ChannelAddItem.Text = UiStrings.DELLIST
-                OrdineAlfabeticoToolStripMenuItem.Text = UiStrings.DELLISTALL
-                ChannelAddItem.Enabled = False
-                OrdineAlfabeticoToolStripMenuItem.Enabled = False
+                m_ListBoxChannels_Delete.Text = UiStrings.DELLIST
+                m_ListBoxChannels_Edit.Text = UiStrings.DELLISTALL
+                m_ListBoxChannels_Delete.Enabled = False
+                m_ListBoxChannels_Edit.Enabled = False
             End If
 
-            MoveUpMenuItem.Text = UiStrings.OPENFOLDER
-            MoveDownMenuItem.Text = UiStrings.FULLSCREENMENU
-            RenameMenuItem.Text = UiStrings.HELPMENU
+            m_ListBoxChannels_ImportChannels.Text = UiStrings.OPENFOLDER
+            m_ListBoxChannels_ExportChannels.Text = UiStrings.FULLSCREENMENU
+            m_ListBoxChannels_SearchMoreChannel.Text = UiStrings.HELPMENU
 
         End If
     End Sub
 
-    Private Sub RemoveChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChannelAddItem.Click
+    Private Sub RemoveChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_ListBoxChannels_Delete.Click
         On Error GoTo ERR_H
         _selectedChannel = ListBoxChannels.Text
         If _selectedChannel.Length = 0 Then
@@ -183,7 +183,7 @@ ERR_H:
     ''' Add: EditChannelForm edits a placeholder "T-" (TV, empty name and URL) appended to the list
     ''' and the key, and replaces it on save as it replaces an edited channel; cancel removes it.
     ''' </summary>
-    Private Sub AddChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ChannelRemoveItem.Click
+    Private Sub AddChannel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_ListBoxChannels_Add.Click
         NativeMethods.SelectedChannel = ChannelURLTypeTV & "-"
         NativeMethods.SelectedChannelURL = String.Empty
         NativeMethods.SelectedChannelIndex = ListBoxChannels.Items.Add(NativeMethods.SelectedChannel)
@@ -196,7 +196,7 @@ ERR_H:
         End If
     End Sub
 
-    Private Sub ShowChannelSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OrdineAlfabeticoToolStripMenuItem.Click
+    Private Sub ShowChannelSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_ListBoxChannels_Edit.Click
         On Error GoTo ERR_H
         If NativeMethods.SelectedChannel.Length = 0 Then
             Exit Sub
@@ -247,7 +247,7 @@ ERR_H:
         With NativeMethods.Display
             ' The distance of the splitter from 90 is doubled. X = 110 and X = 70 both give
             ' 40, because of Abs.
-            .ListBoxPercent = CUInt(Math.Abs(PictureBoxPause.Location.X - 90) * 2)
+            .ListBoxPercent = CUInt(Math.Abs(PictureBoxVolumeTop.Location.X - 90) * 2)
         End With
 
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704973))
@@ -404,7 +404,7 @@ ERR_H:
         On Error Resume Next
         ' ReadyPlay is taken from the menu check state so that the saved value matches what
         ' the user sees.
-        NativeMethods.Options.ReadyPlay = UpdateMenuItem.Checked
+        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
 
         Dim key As RegistryKey
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704372))
@@ -454,9 +454,9 @@ ERR_H:
         NativeMethods.Options.OpenWindows = True
         NativeMethods.Options.ShowDvr = False
         NativeMethods.Options.AutoReg = String.Empty
-        ' Only this defaults path turns on WatchdogTimer. ReadOptions with a stored key leaves
+        ' Only this defaults path turns on TimerShowHelp. ReadOptions with a stored key leaves
         ' it unchanged.
-        WatchdogTimer.Enabled = True
+        TimerShowHelp.Enabled = True
 
     End Sub
 
@@ -535,25 +535,25 @@ ERR_H:
         If System.IO.File.Exists(NativeMethods.PlayFile) = False Then
 
             ' With the menu item unchecked, the timer turns itself off and closes the player.
-            If UpdateMenuItem.Checked = False Then
+            If m_M_AutoReconnect.Checked = False Then
                 TimerReconnect.Enabled = False
-                MediaPlayer.close()
+                AxWindowsMediaPlayer1.close()
             Else
                 ' A hidden player means playback was abandoned, so ReadyPlay is cleared to
                 ' stop further retries.
-                If MediaPlayer.Visible = False Then
+                If AxWindowsMediaPlayer1.Visible = False Then
                     NativeMethods.Options.ReadyPlay = False
-                    MediaPlayer.close()
+                    AxWindowsMediaPlayer1.close()
                     Exit Sub
                 End If
 
                 ' Playback is restarted only from an idle state. A stream that is playing,
                 ' buffering or reconnecting is left alone.
-                If (MediaPlayer.Visible = True AndAlso _
-                (MediaPlayer.playState = WMPPlayState.wmppsMediaEnded Or _
-                MediaPlayer.playState = WMPPlayState.wmppsStopped Or _
-                MediaPlayer.playState = WMPPlayState.wmppsReady Or _
-                MediaPlayer.playState = WMPPlayState.wmppsUndefined _
+                If (AxWindowsMediaPlayer1.Visible = True AndAlso _
+                (AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Or _
+                AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Or _
+                AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Or _
+                AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined _
                 )) Then
                     ToPlay(NativeMethods.PlayFile)
                 End If
@@ -562,8 +562,8 @@ ERR_H:
 
     End Sub
 
-    Private Sub ApplyWindowLayout(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HeartbeatTimer.Tick
-        HeartbeatTimer.Enabled = False
+    Private Sub ApplyWindowLayout(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerLoadMainFormState.Tick
+        TimerLoadMainFormState.Enabled = False
 
         ' The form is hidden while its bounds change and shown again afterwards.
         Visible = False
@@ -577,7 +577,7 @@ ERR_H:
     Private Sub OnRecFileSizeTick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerRecFileSize.Tick
         ' The size is shown only once the recording file exists.
         If Dir(NativeMethods.RecFileName, FileAttribute.Normal) <> String.Empty Then
-            LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.RecFileName)
+            LabelRecFileSize.Text = FormatFileSize(NativeMethods.RecFileName)
         End If
 
     End Sub
@@ -590,18 +590,18 @@ ERR_H:
         Return Int(FileLen(filename) / 1024) + 1 & StringResolver.GetString(2131703978)
     End Function
 
-    Private Sub UpdateFileSizeLabel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBoxFile.SelectedIndexChanged
-        LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
+    Private Sub UpdateFileSizeLabel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FileListBoxRecFileList.SelectedIndexChanged
+        LabelRecFileSize.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName)
     End Sub
 
-    Private Sub PlaySelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListBoxFile.DoubleClick
+    Private Sub PlaySelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FileListBoxRecFileList.DoubleClick
         On Error Resume Next
-        If ListBoxFile.Items.Count = 0 Then
+        If FileListBoxRecFileList.Items.Count = 0 Then
             Exit Sub
         End If
 
         Dim tmp_listfile_index As Integer
-        tmp_listfile_index = ListBoxFile.SelectedIndex
+        tmp_listfile_index = FileListBoxRecFileList.SelectedIndex
 
         If tmp_listfile_index < 0 Then
             Exit Sub
@@ -618,24 +618,24 @@ ERR_H:
         If PictureBoxCam.Visible = True Then
             EncoderState.WmeCam.Stop()
 
-            LogMenuItem.Checked = False
+            m_M_PreviewCamera.Checked = False
             PictureBoxCam.Visible = False
-            MediaPlayer.Visible = True
+            AxWindowsMediaPlayer1.Visible = True
         End If
 
-        MediaPlayer.close()
+        AxWindowsMediaPlayer1.close()
         ' PlayFile must hold the full path. IsFileInUse compares against it, and the reconnect
         ' timer skips paths that exist on disk.
-        NativeMethods.PlayFile = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName
+        NativeMethods.PlayFile = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName
         ToPlay(NativeMethods.PlayFile)           '将正要播放的通道参数设为File名
-        LabelDescrizioneTV.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
+        LabelRecFileSize.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName)
     End Sub
 
-    Private Sub ShowFileInfo(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles FullscreenMenuItem.Click
-        If ListBoxFile.FileName.Length = 0 Then
+    Private Sub ShowFileInfo(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_Rename.Click
+        If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If
-        If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName) Then
+        If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName) Then
             MessageBox.Show(UiStrings.REMIND3, NativeMethods.AppInfo.Title)     '正播放，直接退出
             Exit Sub
         Else
@@ -651,9 +651,9 @@ ERR_H:
     Private Function IsFileInUse(ByRef selectedfile As Object) As Boolean
         On Error GoTo ERR_H
         If (selectedfile = NativeMethods.PlayFile) And _
-        (MediaPlayer.playState = WMPPlayState.wmppsPaused Or _
-        MediaPlayer.playState = WMPPlayState.wmppsPlaying Or MediaPlayer.playState = WMPPlayState.wmppsBuffering Or _
-         MediaPlayer.playState = WMPPlayState.wmppsTransitioning Or MediaPlayer.playState = WMPPlayState.wmppsReconnecting) Then
+        (AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPaused Or _
+        AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsBuffering Or _
+         AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsTransitioning Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReconnecting) Then
             Return True
         End If
         Return False
@@ -662,40 +662,40 @@ ERR_H:
         Return True
     End Function
 
-    Private Sub DeleteSelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripMenuItemFromMe.Click
+    Private Sub DeleteSelectedFile(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_Delete.Click
         Dim tmp_index As Integer
-        If ListBoxFile.FileName.Length = 0 Then     '未选定文件，即->文件个数为0，或未选中可删除的文件，直接退出
+        If FileListBoxRecFileList.FileName.Length = 0 Then     '未选定文件，即->文件个数为0，或未选中可删除的文件，直接退出
             Exit Sub
         End If
 
         ' A file that is currently playing is never renamed or deleted.
-        If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName) Then
+        If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName) Then
             MessageBox.Show(UiStrings.REMIND1, NativeMethods.AppInfo.Title)   '正播放，直接退出
             Exit Sub
         End If
-        tmp_index = ListBoxFile.SelectedIndex
+        tmp_index = FileListBoxRecFileList.SelectedIndex
         Dim ans As Integer
         Dim Temp(5) As String
         Temp(0) = UiStrings.REALYDELETESTR1
         Temp(1) = StringResolver.GetString(2131704981)
-        Temp(2) = ListBoxFile.FileName
+        Temp(2) = FileListBoxRecFileList.FileName
         Temp(3) = StringResolver.GetString(2131704981)
         Temp(4) = UiStrings.REALYDELETESTR2
         Temp(5) = Space(100)
         ans = MessageBox.Show(String.Concat(Temp), NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If ans = Windows.Forms.DialogResult.Yes Then
-            File.Delete(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName)
-            ListBoxFile.Refresh()
+            File.Delete(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName)
+            FileListBoxRecFileList.Refresh()
 
             ' After the deletion, the same index is selected again, which is now the next
             ' file. If the last file was removed, the new last one is selected. Nothing is
             ' selected when the list is empty.
-            If ListBoxFile.Items.Count > 0 Then
+            If FileListBoxRecFileList.Items.Count > 0 Then
 
-                If tmp_index < ListBoxFile.Items.Count Then
-                    ListBoxFile.SelectedIndex = tmp_index
+                If tmp_index < FileListBoxRecFileList.Items.Count Then
+                    FileListBoxRecFileList.SelectedIndex = tmp_index
                 Else
-                    ListBoxFile.SelectedIndex = ListBoxFile.Items.Count - 1
+                    FileListBoxRecFileList.SelectedIndex = FileListBoxRecFileList.Items.Count - 1
                     ' VB的listbox数字下标范围是0-（总数-1）
                 End If
             End If
@@ -703,42 +703,42 @@ ERR_H:
 
     End Sub
 
-    Private Sub ShowEncoderSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextOpenDefEventLogToolStripMenuItem.Click
-        If ListBoxFile.FileName.Length = 0 Then
+    Private Sub ShowEncoderSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_AverageSplit.Click
+        If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If
         ChangeMainFormTopMost()
         My.Forms.AverageSplitForm.ShowDialog()
     End Sub
 
-    Private Sub ShowProfileSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextOpenDefEventLogFolderToolStripMenuItem.Click
-        If ListBoxFile.FileName.Length = 0 Then
+    Private Sub ShowProfileSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_GetPartOf.Click
+        If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If
         ChangeMainFormTopMost()
         My.Forms.GetPartOfForm.ShowDialog()
     End Sub
 
-    Private Sub OpenFileInExplorer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ScreenshotMenuItem.Click
+    Private Sub OpenFileInExplorer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_OpenFolder.Click
         ' With no file selected, the recording folder is opened. Otherwise a different command
         ' is run with the file's full path.
-        If ListBoxFile.FileName.Length = 0 Then '未选则默认路径
+        If FileListBoxRecFileList.FileName.Length = 0 Then '未选则默认路径
             Shell(StringResolver.GetString(2131703973) & NativeMethods.Display.RecordFolder, AppWinStyle.NormalFocus)
         Else '选中文件路径
-            Shell(StringResolver.GetString(2131703945) & NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & ListBoxFile.FileName, AppWinStyle.NormalFocus)
+            Shell(StringResolver.GetString(2131703945) & NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName, AppWinStyle.NormalFocus)
         End If
     End Sub
 
-    Private Sub ChooseSaveFolder(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ContextMenuItem_Refresh.Click
+    Private Sub ChooseSaveFolder(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_SelectOutFolder.Click
         Dim fbd As New System.Windows.Forms.FolderBrowserDialog()
         fbd.SelectedPath = NativeMethods.Display.RecordFolder
         If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ListBoxFile.Path = fbd.SelectedPath      '将listbox的路径设为新的路径
-            ' RecordFolder is taken back from ListBoxFile.Path, so it holds whatever path the
+            FileListBoxRecFileList.Path = fbd.SelectedPath      '将listbox的路径设为新的路径
+            ' RecordFolder is taken back from FileListBoxRecFileList.Path, so it holds whatever path the
             ' list accepted.
-            NativeMethods.Display.RecordFolder = ListBoxFile.Path   '将当前所选路径赋值为录制路径
+            NativeMethods.Display.RecordFolder = FileListBoxRecFileList.Path   '将当前所选路径赋值为录制路径
 
-            ListBoxFile.Refresh()                   '更改目录后，刷新显示
+            FileListBoxRecFileList.Refresh()                   '更改目录后，刷新显示
         End If
     End Sub
 

@@ -8,19 +8,19 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
     ' MINE GLOBALS
 
-    Private Sub ToggleRecording2(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRequestTorrent_esci.Click
+    Private Sub ToggleRecording2(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonRecTVCam.Click
         Dim heightSav As Integer
         Dim widthSav As Integer
         ' The camera path runs only when the player is hidden and the camera preview is shown;
         ' every other case takes the player path.
-        If MediaPlayer.Visible = False And PictureBoxCam.Visible Then
+        If AxWindowsMediaPlayer1.Visible = False And PictureBoxCam.Visible Then
             ' A source value of 0 counts as no device selected. The user may then open the help
             ' link.
             If EncoderState.CamVideoSourceValue = 0 Then
                 If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
             Else
                 ' This button text means no recording is running, so a click starts one.
-                If btnRequestTorrent_esci.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If ButtonRecTVCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
                     StartNewRecording()
                 Else
                     ' Otherwise the camera encoder is stopped, prepared again and restarted. As in
@@ -41,12 +41,12 @@ Partial Public Class MainForm
                 ' With no file, or nothing playing, or no known source size, there is nothing to
                 ' size from and the click does nothing.
                 If NativeMethods.PlayFile.Length = 0 Then Exit Sub
-                If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsUndefined Then Exit Sub
-                If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsStopped Then Exit Sub
-                If MediaPlayer.playState = WMPLib.WMPPlayState.wmppsReady Then Exit Sub
-                If MediaPlayer.currentMedia.imageSourceHeight <= 0 Or MediaPlayer.currentMedia.imageSourceWidth <= 0 Then Exit Sub
+                If AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsUndefined Then Exit Sub
+                If AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsStopped Then Exit Sub
+                If AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsReady Then Exit Sub
+                If AxWindowsMediaPlayer1.currentMedia.imageSourceHeight <= 0 Or AxWindowsMediaPlayer1.currentMedia.imageSourceWidth <= 0 Then Exit Sub
                 ' -------------- GET AND SET WIDTH ETC -----------------------
-                If btnRequestTorrent_esci.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If ButtonRecTVCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
                     ' Returns a maximized form to normal state at the same size and pins it at 0,0
                     ' before NudgeWindowUntilReady shifts Top and Left.
                     If Me.WindowState = FormWindowState.Maximized Then
@@ -60,30 +60,30 @@ Partial Public Class MainForm
                     End If
                     ' Despite their names, these two fields hold the source height and width here;
                     ' the full-size case below starts from them.
-                    _fileSizeMb = MediaPlayer.currentMedia.imageSourceHeight
-                    _elapsedSeconds = MediaPlayer.currentMedia.imageSourceWidth
+                    _fileSizeMb = AxWindowsMediaPlayer1.currentMedia.imageSourceHeight
+                    _elapsedSeconds = AxWindowsMediaPlayer1.currentMedia.imageSourceWidth
                     Select Case EncoderState._profileInfo.OutputAudioFormat
                         Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                             ' Half size: 1280x720 gives 640x360. CInt rounds half to even, so a
                             ' 641-pixel width gives 320.
-                            _elapsedSeconds = CInt(MediaPlayer.currentMedia.imageSourceWidth / 2)
-                            _fileSizeMb = CInt(MediaPlayer.currentMedia.imageSourceHeight / 2)
+                            _elapsedSeconds = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth / 2)
+                            _fileSizeMb = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight / 2)
                             _captureWidth = _elapsedSeconds
                             _captureHeight = _fileSizeMb
                         Case StringResolver.GetString(2131704206), StringResolver.GetString(2131704160), StringResolver.GetString(2131704131), StringResolver.GetString(2131704098), StringResolver.GetString(2131704069), StringResolver.GetString(2131691236), StringResolver.GetString(2131691207)
                             ' Three-quarter size: 1280x720 gives 960x540.
-                            _elapsedSeconds = CInt(MediaPlayer.currentMedia.imageSourceWidth * 3 / 4)
-                            _fileSizeMb = CInt(MediaPlayer.currentMedia.imageSourceHeight * 3 / 4)
+                            _elapsedSeconds = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth * 3 / 4)
+                            _fileSizeMb = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight * 3 / 4)
                             _captureWidth = _elapsedSeconds
                             _captureHeight = _fileSizeMb
                         Case StringResolver.GetString(2131691174), StringResolver.GetString(2131691131), StringResolver.GetString(2131691101), StringResolver.GetString(2131691071), StringResolver.GetString(2131691025), StringResolver.GetString(2131691507), StringResolver.GetString(2131691477)
                             ' Full size, unless the player control is smaller in either dimension;
                             ' then the control size is used. A 1920x1080 source in a 1280x700
                             ' control gives 1280x700.
-                            If MediaPlayer.Width < MediaPlayer.currentMedia.imageSourceWidth Or MediaPlayer.Height < MediaPlayer.currentMedia.imageSourceHeight Then
+                            If AxWindowsMediaPlayer1.Width < AxWindowsMediaPlayer1.currentMedia.imageSourceWidth Or AxWindowsMediaPlayer1.Height < AxWindowsMediaPlayer1.currentMedia.imageSourceHeight Then
                                 ' picBox is smaller in one dimension, which means form has been maximized to a screen that is bigger than original 
-                                _elapsedSeconds = MediaPlayer.Width
-                                _fileSizeMb = MediaPlayer.Height
+                                _elapsedSeconds = AxWindowsMediaPlayer1.Width
+                                _fileSizeMb = AxWindowsMediaPlayer1.Height
                             End If
                             _captureWidth = _elapsedSeconds
                             _captureHeight = _fileSizeMb
@@ -129,7 +129,7 @@ Partial Public Class MainForm
                     ApplyIdleState(2)
                     TimerRecFileSize.Enabled = False
                     EncoderState.Encoder3.Stop()
-                    StatusTimer.Enabled = False
+                    TimerRestricMouse.Enabled = False
                     StopProcess()
                 End If
             End If
@@ -170,12 +170,12 @@ Partial Public Class MainForm
         While Not File.Exists(EncoderState.OutputFile4.LocalFileName)
             Application.DoEvents()
         End While
-        ListBoxFile.Refresh()
+        FileListBoxRecFileList.Refresh()
         ' Selects each entry in turn and stops at the new file. If none matches, the last entry
         ' stays selected; with an empty list nothing is selected.
-        For index = 0 To ListBoxFile.Items.Count - 1
-            ListBoxFile.SelectedIndex = index
-            If ListBoxFile.FileName = fileName Then Exit For
+        For index = 0 To FileListBoxRecFileList.Items.Count - 1
+            FileListBoxRecFileList.SelectedIndex = index
+            If FileListBoxRecFileList.FileName = fileName Then Exit For
         Next
     End Sub
 
@@ -210,7 +210,7 @@ Partial Public Class MainForm
                 End If
                 ApplyTimerAction(StringResolver.GetString(2131693310), _currentUrl)
                 ' Shows 0 to 20, because the count goes back to 0 at each direction flip.
-                lblFTPstato.Text = CStr(waitCount)
+                Label1.Text = CStr(waitCount)
             Else
                 Exit Do
             End If

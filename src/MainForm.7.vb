@@ -14,16 +14,16 @@ Partial Public Class MainForm
    Private Function StartCroppedRecording() As Long
       On Error GoTo DoErr
 
-      Dim clientRect As New Rectangle(PointToScreen(Me.MediaPlayer.Location), Me.MediaPlayer.Size)
+      Dim clientRect As New Rectangle(PointToScreen(Me.AxWindowsMediaPlayer1.Location), Me.AxWindowsMediaPlayer1.Size)
       ' Centres the recorded area inside the player, using _fileSizeMb as the height to keep. For
       ' example, a player height of 480 and _fileSizeMb of 360 add 60 to the top edge.
-      Dim H_i As Integer = clientRect.Top + CInt((MediaPlayer.Height - _fileSizeMb) / 2) '防止视频拉伸变形
+      Dim H_i As Integer = clientRect.Top + CInt((AxWindowsMediaPlayer1.Height - _fileSizeMb) / 2) '防止视频拉伸变形
 
-      Dim H_y As Integer = Screen.PrimaryScreen.Bounds.Height - clientRect.Bottom + CInt((MediaPlayer.Height - _fileSizeMb) / 2)
+      Dim H_y As Integer = Screen.PrimaryScreen.Bounds.Height - clientRect.Bottom + CInt((AxWindowsMediaPlayer1.Height - _fileSizeMb) / 2)
 
-      Dim V_i As Integer = clientRect.Left + CInt((MediaPlayer.Width - _elapsedSeconds) / 2)
+      Dim V_i As Integer = clientRect.Left + CInt((AxWindowsMediaPlayer1.Width - _elapsedSeconds) / 2)
 
-      Dim V_y As Integer = Screen.PrimaryScreen.Bounds.Width - clientRect.Right + CInt((MediaPlayer.Width - _elapsedSeconds) / 2)
+      Dim V_y As Integer = Screen.PrimaryScreen.Bounds.Width - clientRect.Right + CInt((AxWindowsMediaPlayer1.Width - _elapsedSeconds) / 2)
 
       ' These bounds are taken from the offsets before they are made even below, so they can
       ' differ from the crop margins by one pixel.
@@ -85,7 +85,7 @@ Partial Public Class MainForm
             (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Length - 5, 5) & _
             (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Length - 5, 5)
 
-         StatusTimer.Enabled = True
+         TimerRestricMouse.Enabled = True
 
          If System.IO.File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
             _encoderProcess = New Process()
@@ -108,16 +108,16 @@ Partial Public Class MainForm
          System.Windows.Forms.Application.DoEvents()
       End While
 
-      ListBoxFile.Refresh()
+      FileListBoxRecFileList.Refresh()
 
       '设置选中项
       ' An empty list would take the UInt16 counter to -1, an overflow that NudgeWindowUntilReady would retry.
-      If ListBoxFile.Items.Count > 0 Then
-         For m As UInt16 = 0 To ListBoxFile.Items.Count - 1
-            ListBoxFile.SelectedIndex = m
+      If FileListBoxRecFileList.Items.Count > 0 Then
+         For m As UInt16 = 0 To FileListBoxRecFileList.Items.Count - 1
+            FileListBoxRecFileList.SelectedIndex = m
 
             ' If no entry matches, the last entry stays selected.
-            If ListBoxFile.FileName = endfix Then
+            If FileListBoxRecFileList.FileName = endfix Then
                Exit For
             End If
 
@@ -171,7 +171,7 @@ GOER:
       ApplyTimerAction(StringResolver.GetString(2131693289), String.Empty)
 
       ' Shows the retry count before this retry, so the first failure shows 0.
-      lblFTPstato.Text = StartingTime
+      Label1.Text = StartingTime
       StartingTime += 1
       If StartingTime > 20 Then Return
 

@@ -146,7 +146,7 @@ Partial Public Class MainForm
                 (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Length - 5, 5) &
                 (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Length - 5, 5) &
                 (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Length - 5, 5)
-            StatusTimer.Enabled = True
+            TimerRestricMouse.Enabled = True
             ' The helper program is started only when it exists in the installation directory. It
             ' receives the coordinate string as its arguments.
             If File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
@@ -157,23 +157,23 @@ Partial Public Class MainForm
             End If
         End If
 
-        MediaPlayer.close()
+        AxWindowsMediaPlayer1.close()
 
-        If HideMenuItem.Checked Then ToPlay(NativeMethods.RecFileName)
+        If m_M_LivePlaybackRecScreen.Checked Then ToPlay(NativeMethods.RecFileName)
         ' Start does not guarantee the file exists yet. This loop keeps the UI responsive and
         ' returns only once the file appears.
         Do Until (File.Exists(EncoderState.EncoderFile.LocalFileName))
             Application.DoEvents()
         Loop
-        ListBoxFile.Refresh()
+        FileListBoxRecFileList.Refresh()
         Dim IAS As UShort
         ' Items are selected one at a time until the new file's name matches. If none matches, the
         ' last item stays selected.
         ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry.
-        If ListBoxFile.Items.Count > 0 Then
-            For IAS = 0 To ListBoxFile.Items.Count - 1
-                CType(ListBoxFile, System.Windows.Forms.ListBox).SelectedIndex = IAS
-                If ListBoxFile.FileName = RecFileNameAS Then Exit For
+        If FileListBoxRecFileList.Items.Count > 0 Then
+            For IAS = 0 To FileListBoxRecFileList.Items.Count - 1
+                CType(FileListBoxRecFileList, System.Windows.Forms.ListBox).SelectedIndex = IAS
+                If FileListBoxRecFileList.FileName = RecFileNameAS Then Exit For
             Next IAS
         End If
         ' The file-size timer starts only after the file exists.
@@ -186,15 +186,15 @@ MainErrHandle:
         Exit Function
     End Function
 
-    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ToolStripButtonPausePlay.Click
+    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButtonRecScreen.Click
         ' Errors are ignored so that the remaining stop steps still run after one of them fails.
         On Error Resume Next
         ' The button text decides which branch runs: the preview branch or the recording branch.
-        If ToolStripButtonPausePlay.Text = UiStrings.StartPreviewText Then
+        If ButtonRecScreen.Text = UiStrings.StartPreviewText Then
             PictureBoxCam.Visible = False
-            LogMenuItem.Checked = False
+            m_M_PreviewCamera.Checked = False
             NativeMethods.Display.AutoRecord = False
-            Me.MediaPlayer.Visible = True
+            Me.AxWindowsMediaPlayer1.Visible = True
             ' Stop is called only when the preview encoder is not already stopped.
             If EncoderState.WmeCam.RunState <> WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then
                 EncoderState.WmeCam.Stop()
@@ -203,7 +203,7 @@ MainErrHandle:
         Else
             ' The encoder is stopped before the status timer and the helper process.
             EncoderState.Encoder.Stop()
-            StatusTimer.Enabled = False
+            TimerRestricMouse.Enabled = False
             StopProcess()
             ApplyIdleState(3)
         End If
@@ -214,17 +214,17 @@ MainErrHandle:
     ''' by Ofset - 1. When unchecked, both are restored. With an Ofset of 200, the form changes by
     ''' 199 and the panel switches between 1 and 200.
     ''' </summary>
-    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExportMenuItem.Click
-        If ExportMenuItem.Checked Then
-            ExportMenuItem.Checked = False
+    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideChannels.Click
+        If m_M_HideChannels.Checked Then
+            m_M_HideChannels.Checked = False
             NativeMethods.Options.SaveLogin = False
             Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            TabControlRlated.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            PanelChannel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
-            ExportMenuItem.Checked = True
+            m_M_HideChannels.Checked = True
             NativeMethods.Options.SaveLogin = True
             Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
-            TabControlRlated.Width = 1
+            PanelChannel.Width = 1
         End If
         UpdateLayoutFlags()
         LayoutControls()
@@ -233,24 +233,24 @@ MainErrHandle:
     ''' <summary>
     ''' Same toggle as the export column, applied to the import column.
     ''' </summary>
-    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ImportMenuItem.Click
-        If ImportMenuItem.Checked Then
-            Me.ImportMenuItem.Checked = False
+    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideRecFiles.Click
+        If m_M_HideRecFiles.Checked Then
+            Me.m_M_HideRecFiles.Checked = False
             NativeMethods.Options.AutoPlay = False
             Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            PanelPlayVideo.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            PanelRecFile.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
         Else
-            Me.ImportMenuItem.Checked = True
+            Me.m_M_HideRecFiles.Checked = True
             NativeMethods.Options.AutoPlay = True
             Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
-            PanelPlayVideo.Width = 1
+            PanelRecFile.Width = 1
         End If
         UpdateLayoutFlags()
         LayoutControls()
     End Sub
 
     Private Sub UpdateLayoutFlags()
-        If ExportMenuItem.Checked And ImportMenuItem.Checked Then
+        If m_M_HideChannels.Checked And m_M_HideRecFiles.Checked Then
         End If
     End Sub
 
@@ -275,11 +275,11 @@ MainErrHandle:
         End If
     End Sub
 
-    Private Sub OnExitClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AboutMenuItem.Click
+    Private Sub OnExitClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Exit.Click
         ExitTheApp()
     End Sub
 
-    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SettingsMenuItem.Click
+    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_RecordingDevices.Click
 
         ChangeMainFormTopMost()
 
@@ -287,7 +287,7 @@ MainErrHandle:
 
     End Sub
 
-    Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
+    Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles m_M_Open.Click
         Dim objOpenDialog As New System.Windows.Forms.OpenFileDialog()
 
         objOpenDialog.InitialDirectory = NativeMethods.Display.MovieFolder
@@ -313,7 +313,7 @@ MainErrHandle:
     End Sub
 
 #Region "SelectingWindowText"
-    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles NotifyMenuItem.Click
+    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HowToWork.Click
         ChangeMainFormTopMost()
         ' The first-start watchdog shows the same form modeless; then it is only brought forward.
         If My.Forms.HowToWork.Visible Then
@@ -324,14 +324,14 @@ MainErrHandle:
     End Sub
 
 
-    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles HelpMenuItem.Click
+    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Rec_A_Format.Click
         ChangeMainFormTopMost()
         UiStrings.gl = StringResolver.GetString(2131693163)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
 
-    Private Sub OnWebsiteClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PasteMenuItem.Click
+    Private Sub OnWebsiteClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_AppSite.Click
         System.Diagnostics.Process.Start(UiStrings.WebsiteAddress)
     End Sub
 
@@ -341,7 +341,7 @@ MainErrHandle:
         My.Forms.AboutForm.ShowDialog()
     End Sub
 
-    Private Sub OnSupportClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CopyMenuItem.Click
+    Private Sub OnSupportClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Forum.Click
         System.Diagnostics.Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131693147))
     End Sub
 #End Region

@@ -6,62 +6,62 @@ Partial Public Class MainForm
     '---------------------------------------------------------------------------------------------------------
     '  CLASS EVENT handlers
     '---------------------------------------------------------------------------------------------------------
-    Private Sub OnRightClickMenuOpening(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles ListBoxFile.MouseDown
+    Private Sub OnRightClickMenuOpening(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles FileListBoxRecFileList.MouseDown
         '右クリックでコンテキストメニュー表示、デフォルトログファイルによってメニュー制御
         If i.Button = MouseButtons.Right Then
             '監視ログファイル名、ツールチップ変更
-            ScreenshotMenuItem.Text = UiStrings.eh
-            ScreenshotMenuItem.ToolTipText = UiStrings.ei
+            m_RecFileList_OpenFolder.Text = UiStrings.eh
+            m_RecFileList_OpenFolder.ToolTipText = UiStrings.ei
             '監視ログファイルが存在する場合（デフォルトログバインドがある場合）bindログ項目表示
-            If ListBoxFile.FileName.Length > 0 Then
-                FullscreenMenuItem.Enabled = True
-                ToolStripMenuItemFromMe.Enabled = True
-                ContextOpenDefEventLogToolStripMenuItem.Enabled = True
-                ContextOpenDefEventLogFolderToolStripMenuItem.Enabled = True
+            If FileListBoxRecFileList.FileName.Length > 0 Then
+                m_RecFileList_Rename.Enabled = True
+                m_RecFileList_Delete.Enabled = True
+                m_RecFileList_AverageSplit.Enabled = True
+                m_RecFileList_GetPartOf.Enabled = True
                 ' Menu texts are rebuilt on every right-click, so they follow the current
-                ' LstNotice.FileName.
-                FullscreenMenuItem.Text = UiStrings.ej & StringResolver.GetString(2131704981) & ListBoxFile.FileName
-                FullscreenMenuItem.ToolTipText = UiStrings.ek
-                ToolStripMenuItemFromMe.Text = UiStrings.em & StringResolver.GetString(2131704981) & ListBoxFile.FileName
-                ToolStripMenuItemFromMe.ToolTipText = UiStrings.en
+                ' FileListBoxRecFileList.FileName.
+                m_RecFileList_Rename.Text = UiStrings.ej & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                m_RecFileList_Rename.ToolTipText = UiStrings.ek
+                m_RecFileList_Delete.Text = UiStrings.em & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                m_RecFileList_Delete.ToolTipText = UiStrings.en
                 'ログファイル名から拡張子を抜き出し取得
-                Dim FileExtension As String = ListBoxFile.FileName
+                Dim FileExtension As String = FileListBoxRecFileList.FileName
                 ' Keeps the last four characters, e.g. "notice.txt" gives ".txt". The ToUpper
                 ' below makes the match ignore case on the file name side.
                 FileExtension = FileExtension.Substring(FileExtension.Length - 4)
                 ' When none of the three matches, the two open items are disabled even though a
                 ' log is bound.
                 If FileExtension.ToUpper = StringResolver.GetString(2131693119) Or FileExtension.ToUpper = StringResolver.GetString(2131693096) Or FileExtension.ToUpper = StringResolver.GetString(2131693093) Then
-                    ContextOpenDefEventLogToolStripMenuItem.Text = UiStrings.ep & StringResolver.GetString(2131704981) & ListBoxFile.FileName
-                    ContextOpenDefEventLogToolStripMenuItem.ToolTipText = UiStrings.eq
-                    ContextOpenDefEventLogFolderToolStripMenuItem.Text = UiStrings.er & StringResolver.GetString(2131704981) & ListBoxFile.FileName
-                    ContextOpenDefEventLogFolderToolStripMenuItem.ToolTipText = UiStrings.es
+                    m_RecFileList_AverageSplit.Text = UiStrings.ep & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                    m_RecFileList_AverageSplit.ToolTipText = UiStrings.eq
+                    m_RecFileList_GetPartOf.Text = UiStrings.er & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                    m_RecFileList_GetPartOf.ToolTipText = UiStrings.es
                 Else
-                    ContextOpenDefEventLogToolStripMenuItem.Text = UiStrings.ep
-                    ContextOpenDefEventLogToolStripMenuItem.Enabled = False
-                    ContextOpenDefEventLogFolderToolStripMenuItem.Text = UiStrings.er
-                    ContextOpenDefEventLogFolderToolStripMenuItem.Enabled = False
+                    m_RecFileList_AverageSplit.Text = UiStrings.ep
+                    m_RecFileList_AverageSplit.Enabled = False
+                    m_RecFileList_GetPartOf.Text = UiStrings.er
+                    m_RecFileList_GetPartOf.Enabled = False
                 End If
             Else
                 '監視ログファイルがない場合(デフォルトログバインドがない場合）
-                FullscreenMenuItem.Text = UiStrings.ej
-                ToolStripMenuItemFromMe.Text = UiStrings.em
-                ContextOpenDefEventLogToolStripMenuItem.Text = UiStrings.ep
-                ContextOpenDefEventLogFolderToolStripMenuItem.Text = UiStrings.er
+                m_RecFileList_Rename.Text = UiStrings.ej
+                m_RecFileList_Delete.Text = UiStrings.em
+                m_RecFileList_AverageSplit.Text = UiStrings.ep
+                m_RecFileList_GetPartOf.Text = UiStrings.er
                 ' With no bound log, every log item is disabled and shows its bare label.
-                FullscreenMenuItem.Enabled = False
-                ToolStripMenuItemFromMe.Enabled = False
-                ContextOpenDefEventLogToolStripMenuItem.Enabled = False
-                ContextOpenDefEventLogFolderToolStripMenuItem.Enabled = False
+                m_RecFileList_Rename.Enabled = False
+                m_RecFileList_Delete.Enabled = False
+                m_RecFileList_AverageSplit.Enabled = False
+                m_RecFileList_GetPartOf.Enabled = False
             End If
 
             'ログ観フォルダーを表示,開く
-            ContextMenuItem_Refresh.Text = UiStrings.et
-            ContextMenuItem_Refresh.ToolTipText = UiStrings.eu
+            m_RecFileList_SelectOutFolder.Text = UiStrings.et
+            m_RecFileList_SelectOutFolder.ToolTipText = UiStrings.eu
         End If
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles ExitMenuItem.Click
+    Private Sub ShowOptionsDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AV_Format.Click
         ChangeMainFormTopMost()
         ' gl is set before ShowDialog; the options, about and license handlers differ only in this
         ' value.
@@ -69,78 +69,78 @@ Partial Public Class MainForm
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ToggleReconnect(ByVal e As Object, ByVal i As System.EventArgs) Handles UpdateMenuItem.Click
-        If UpdateMenuItem.Checked = True Then
-            UpdateMenuItem.Checked = False
+    Private Sub ToggleReconnect(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoReconnect.Click
+        If m_M_AutoReconnect.Checked = True Then
+            m_M_AutoReconnect.Checked = False
         Else
-            UpdateMenuItem.Checked = True
+            m_M_AutoReconnect.Checked = True
         End If
         ' The check is copied to rb.xa and also drives TimerReconnect, so that timer runs only
         ' while the item is checked.
-        NativeMethods.Options.ReadyPlay = UpdateMenuItem.Checked
-        TimerReconnect.Enabled = UpdateMenuItem.Checked
+        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
+        TimerReconnect.Enabled = m_M_AutoReconnect.Checked
     End Sub
 
-    Private Sub ToggleSettingB(ByVal e As Object, ByVal i As System.EventArgs) Handles AdvancedMenuItem.Click
+    Private Sub ToggleSettingB(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoPlayLastChannel.Click
         '枠内コントロール表示非表示
-        If AdvancedMenuItem.Checked = True Then
-            AdvancedMenuItem.Checked = False
+        If m_M_AutoPlayLastChannel.Checked = True Then
+            m_M_AutoPlayLastChannel.Checked = False
             ' The check and rb.xb always flip together.
             NativeMethods.Options.CloseDialog = False
         Else
-            AdvancedMenuItem.Checked = True
+            m_M_AutoPlayLastChannel.Checked = True
             NativeMethods.Options.CloseDialog = True
         End If
     End Sub
 
-    Private Sub ShowAboutDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles StopMenuItem.Click
+    Private Sub ShowAboutDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AC_Format.Click
         ChangeMainFormTopMost()
         UiStrings.gl = StringResolver.GetString(2131693069)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ShowLicenseDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles StartMenuItem.Click
+    Private Sub ShowLicenseDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AS_Format.Click
         ChangeMainFormTopMost()
         UiStrings.gl = StringResolver.GetString(2131693563)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ToggleTopMost(ByVal e As Object, ByVal i As System.EventArgs) Handles ClearMenuItem.Click
-        If ClearMenuItem.Checked = True Then
-            ClearMenuItem.Checked = False
+    Private Sub ToggleTopMost(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_TopMost.Click
+        If m_M_TopMost.Checked = True Then
+            m_M_TopMost.Checked = False
             NativeMethods.Options.AutoArrange = False
         Else
-            ClearMenuItem.Checked = True
+            m_M_TopMost.Checked = True
             NativeMethods.Options.AutoArrange = True
         End If
         ' TopMost follows the check, which rb.wx also records.
-        Me.TopMost = ClearMenuItem.Checked
+        Me.TopMost = m_M_TopMost.Checked
     End Sub
 
-    Private Sub ToggleEncodingPreview(ByVal e As Object, ByVal i As System.EventArgs) Handles LogMenuItem.Click
-        If LogMenuItem.Checked = True Then
-            LogMenuItem.Checked = False
+    Private Sub ToggleEncodingPreview(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_PreviewCamera.Click
+        If m_M_PreviewCamera.Checked = True Then
+            m_M_PreviewCamera.Checked = False
             NativeMethods.Display.AutoRecord = False
-            MediaPlayer.Visible = True
-            StatusLabel.Visible = True
-            ChannelLabel.Visible = True
+            AxWindowsMediaPlayer1.Visible = True
+            LabelMediaInfo.Visible = True
+            LabelPlayingTime.Visible = True
             PictureBoxCam.Visible = False
             ' Turning the preview off stops sw and shows the player and both labels again.
             EncoderState.WmeCam.Stop()
 
             ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         Else
-            LogMenuItem.Checked = True
+            m_M_PreviewCamera.Checked = True
             NativeMethods.Display.AutoRecord = True
-            MediaPlayer.Visible = False
-            StatusLabel.Text = String.Empty
-            ChannelLabel.Text = String.Empty
-            StatusLabel.Visible = False
-            ChannelLabel.Visible = False
+            AxWindowsMediaPlayer1.Visible = False
+            LabelMediaInfo.Text = String.Empty
+            LabelPlayingTime.Text = String.Empty
+            LabelMediaInfo.Visible = False
+            LabelPlayingTime.Visible = False
             PictureBoxCam.Visible = True
             ' The player and labels are hidden and the player is closed before StartPreview, which
             ' on failure turns the check and ra.wk back off.
-            MediaPlayer.close()
+            AxWindowsMediaPlayer1.close()
             ButtonTextAndTip(StringResolver.GetString(2131698183), 0)
 
             StartPreview()
@@ -154,9 +154,9 @@ Partial Public Class MainForm
         PictureBoxCam.Height = EncoderState.sz.Height
         PictureBoxCam.Width = EncoderState.sz.Width
         ' Centres the preview over the player area, below the menu bar. A 640x480 player with a
-        ' 320x240 preview gives Top = 120 + MainMenu.Height and Left = 160.
-        PictureBoxCam.Top = CInt((MediaPlayer.Height - PictureBoxCam.Height) / 2) + MainMenu.Height
-        PictureBoxCam.Left = CInt((MediaPlayer.Width - PictureBoxCam.Width) / 2)
+        ' 320x240 preview gives Top = 120 + m_M.Height and Left = 160.
+        PictureBoxCam.Top = CInt((AxWindowsMediaPlayer1.Height - PictureBoxCam.Height) / 2) + m_M.Height
+        PictureBoxCam.Left = CInt((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2)
         EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
         EncoderState.WmeCam.Start()
 
@@ -179,14 +179,14 @@ L0:
                 MessageBox.Show(Err.Number & StringResolver.GetString(2131698785) & Err.Description, NativeMethods.AppInfo.Title)
         End Select
         ' Clears the menu check and ra.wk so they again match a visible player.
-        LogMenuItem.Checked = False
+        m_M_PreviewCamera.Checked = False
         NativeMethods.Display.AutoRecord = False
-        MediaPlayer.Visible = True
+        AxWindowsMediaPlayer1.Visible = True
         PictureBoxCam.Visible = False
         EncoderState.UpdateCapturePreview(9999)
     End Sub
 
-    Private Sub HandleCursorHover(ByVal e As Object, ByVal i As System.EventArgs) Handles StatusTimer.Tick
+    Private Sub HandleCursorHover(ByVal e As Object, ByVal i As System.EventArgs) Handles TimerRestricMouse.Tick
         Dim pos As System.Drawing.Point
         pos = Windows.Forms.Cursor.Position  '現在のカーソルの位置
 
@@ -198,12 +198,12 @@ L0:
         End If
     End Sub
 
-    Private Sub ToggleSettingC(ByVal e As Object, ByVal i As System.EventArgs) Handles ThemeMenuItem.Click
-        If ThemeMenuItem.Checked = True Then
-            ThemeMenuItem.Checked = False
+    Private Sub ToggleSettingC(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
+        If m_M_RestrictMouseAreaOnScreen.Checked = True Then
+            m_M_RestrictMouseAreaOnScreen.Checked = False
             NativeMethods.Options.DisplayInBlack = False
         Else
-            ThemeMenuItem.Checked = True
+            m_M_RestrictMouseAreaOnScreen.Checked = True
             NativeMethods.Options.DisplayInBlack = True
         End If
     End Sub
@@ -225,228 +225,228 @@ L0:
 
     End Sub
 
-    Private Sub UpdatePlaybackButtons(ByVal e As System.Object, ByVal i As System.EventArgs) Handles MediaPlayer.StatusChange
+    Private Sub UpdatePlaybackButtons(ByVal e As System.Object, ByVal i As System.EventArgs) Handles AxWindowsMediaPlayer1.StatusChange
         ' These are separate If statements, not ElseIf, so for an idle state both this step and
         ' that state's own block below run.
-        If MediaPlayer.playState = WMPPlayState.wmppsMediaEnded Or MediaPlayer.playState = WMPPlayState.wmppsStopped Or MediaPlayer.playState = WMPPlayState.wmppsReady Or MediaPlayer.playState = WMPPlayState.wmppsUndefined Then
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined Then
             '未受信状態
-            If btnRequestTorrent_esci.Text = UiStrings.df Then
+            If ButtonRecTVCam.Text = UiStrings.df Then
                 '録音動作中でない
                 TimerRecFileSize.Enabled = False
                 ' Timers, sk and the encoder process are stopped only when the record label shows
                 ' df, which the comment marks as not recording.
                 EncoderState.Encoder3.Stop()
                 ApplyIdleState(2)
-                StatusTimer.Enabled = False
+                TimerRestricMouse.Enabled = False
                 StopProcess()
             End If
         End If
         ' Duration above zero means media with a known length. A live stream reports 0 and takes
-        ' the next block, which sets Tag 1 images and moves TextCnt back to LC1.
-        If MediaPlayer.playState = WMPPlayState.wmppsPlaying And MediaPlayer.currentMedia.duration > 0 Then
-            ClearReStart.Image = ButtonImages.ty()
-            ClearReStart.ToolTipText = UiStrings.ez
+        ' the next block, which sets Tag 1 images and moves LabelProgressTop back to LabelProgressBack.
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying And AxWindowsMediaPlayer1.currentMedia.duration > 0 Then
+            ButtonPlay.Image = ButtonImages.ty()
+            ButtonPlay.ToolTipText = UiStrings.ez
             ' Each Tag is set together with its image; keep the pair in step when changing either.
-            ClearReStart.Tag = 2
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tr()
-            ClearPause.Tag = 2
-            ClearStop.Image = ButtonImages.to()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = True
-            LabelVersioneAggiornamentoRecente.Enabled = True
+            ButtonPlay.Tag = 2
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tr()
+            LabelFastReverse.Tag = 2
+            LabelFastForward.Image = ButtonImages.to()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = True
+            LabelProgressTop.Enabled = True
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsPlaying And MediaPlayer.currentMedia.duration = 0 Then
-            ClearReStart.Image = ButtonImages.tx()
-            ClearReStart.Tag = 1
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = True
-            LabelVersioneAggiornamentoRecente.Enabled = True
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying And AxWindowsMediaPlayer1.currentMedia.duration = 0 Then
+            ButtonPlay.Image = ButtonImages.tx()
+            ButtonPlay.Tag = 1
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = True
+            LabelProgressTop.Enabled = True
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsScanReverse Then
-            ClearReStart.Image = ButtonImages.ty()
-            ClearReStart.Tag = 2
-            ClearReStart.ToolTipText = UiStrings.ez
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.ts()
-            ClearPause.Tag = 2
-            ClearStop.Image = ButtonImages.to()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = True
-            LabelVersioneAggiornamentoRecente.Enabled = False
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanReverse Then
+            ButtonPlay.Image = ButtonImages.ty()
+            ButtonPlay.Tag = 2
+            ButtonPlay.ToolTipText = UiStrings.ez
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.ts()
+            LabelFastReverse.Tag = 2
+            LabelFastForward.Image = ButtonImages.to()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = True
+            LabelProgressTop.Enabled = False
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsScanForward Then
-            ClearReStart.Image = ButtonImages.ty()
-            ClearReStart.Tag = 2
-            ClearReStart.ToolTipText = UiStrings.ez
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tr()
-            ClearPause.Tag = 2
-            ClearStop.Image = ButtonImages.tp()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = True
-            LabelVersioneAggiornamentoRecente.Enabled = False
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanForward Then
+            ButtonPlay.Image = ButtonImages.ty()
+            ButtonPlay.Tag = 2
+            ButtonPlay.ToolTipText = UiStrings.ez
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tr()
+            LabelFastReverse.Tag = 2
+            LabelFastForward.Image = ButtonImages.tp()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = True
+            LabelProgressTop.Enabled = False
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsTransitioning Then
-            ClearReStart.Image = ButtonImages.tx()
-            ClearReStart.Tag = 1
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsTransitioning Then
+            ButtonPlay.Image = ButtonImages.tx()
+            ButtonPlay.Tag = 1
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsReconnecting Then
-            ClearReStart.Image = ButtonImages.tx()
-            ClearReStart.Tag = 1
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReconnecting Then
+            ButtonPlay.Image = ButtonImages.tx()
+            ButtonPlay.Tag = 1
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsWaiting Then
-            ClearReStart.Image = ButtonImages.tx()
-            ClearReStart.Tag = 1
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsWaiting Then
+            ButtonPlay.Image = ButtonImages.tx()
+            ButtonPlay.Tag = 1
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsBuffering Then
-            ClearReStart.Image = ButtonImages.tz()
-            ClearReStart.Tag = 3
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsBuffering Then
+            ButtonPlay.Image = ButtonImages.tz()
+            ButtonPlay.Tag = 3
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsStopped Then
-            ClearReStart.Image = ButtonImages.tz()
-            ClearReStart.Tag = 3
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.ub()
-            ClearPlayPos.Tag = 1
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.to()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Then
+            ButtonPlay.Image = ButtonImages.tz()
+            ButtonPlay.Tag = 3
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.ub()
+            ButtonStop.Tag = 1
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.to()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsMediaEnded Then
-            ClearReStart.Image = ButtonImages.tz()
-            ClearReStart.Tag = 3
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.ub()
-            ClearPlayPos.Tag = 1
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.to()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Then
+            ButtonPlay.Image = ButtonImages.tz()
+            ButtonPlay.Tag = 3
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.ub()
+            ButtonStop.Tag = 1
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.to()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsPaused Then
-            ClearReStart.Image = ButtonImages.tz()
-            ClearReStart.Tag = 3
-            ClearReStart.ToolTipText = UiStrings.fa
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPaused Then
+            ButtonPlay.Image = ButtonImages.tz()
+            ButtonPlay.Tag = 3
+            ButtonPlay.ToolTipText = UiStrings.fa
 
-            ClearPlayPos.Image = ButtonImages.uc()
-            ClearPlayPos.Tag = 2
-            ClearPause.Image = ButtonImages.tr()
-            ClearPause.Tag = 2
-            ClearStop.Image = ButtonImages.to()
-            ClearStop.Tag = 2
-            UsersUpDown.Enabled = False
-            LabelVersioneAggiornamentoRecente.Enabled = False
+            ButtonStop.Image = ButtonImages.uc()
+            ButtonStop.Tag = 2
+            LabelFastReverse.Image = ButtonImages.tr()
+            LabelFastReverse.Tag = 2
+            LabelFastForward.Image = ButtonImages.to()
+            LabelFastForward.Tag = 2
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelProgressTop.Enabled = False
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsReady Then
-            ClearReStart.Image = ButtonImages.tz()
-            ClearReStart.Tag = 3
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.ub()
-            ClearPlayPos.Tag = 1
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Then
+            ButtonPlay.Image = ButtonImages.tz()
+            ButtonPlay.Tag = 3
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.ub()
+            ButtonStop.Tag = 1
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        If MediaPlayer.playState = WMPPlayState.wmppsUndefined Then
-            ClearReStart.Image = ButtonImages.tx()
-            ClearReStart.Tag = 1
-            ClearReStart.ToolTipText = UiStrings.ey
-            ClearPlayPos.Image = ButtonImages.ub()
-            ClearPlayPos.Tag = 1
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
-            UsersUpDown.Enabled = False
-            ChannelLabel.Text = String.Empty
-            LabelVersioneAggiornamentoRecente.Enabled = False
-            LabelVersioneAggiornamentoRecente.Left = btnInfoMostraPanel1.Left
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined Then
+            ButtonPlay.Image = ButtonImages.tx()
+            ButtonPlay.Tag = 1
+            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonStop.Image = ButtonImages.ub()
+            ButtonStop.Tag = 1
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
+            NumericUpDownPlaySpeed.Enabled = False
+            LabelPlayingTime.Text = String.Empty
+            LabelProgressTop.Enabled = False
+            LabelProgressTop.Left = LabelProgressBack.Left
         End If
         ' Runs after every state block, so when the file at qs is missing the pause and stop
         ' buttons fall back to the tq and arj images with Tag 1, whatever the play state set
         ' above.
         If System.IO.File.Exists(NativeMethods.PlayFile) = False Then
-            ClearPause.Image = ButtonImages.tq()
-            ClearPause.Tag = 1
-            ClearStop.Image = ButtonImages.arj()
-            ClearStop.Tag = 1
+            LabelFastReverse.Image = ButtonImages.tq()
+            LabelFastReverse.Tag = 1
+            LabelFastForward.Image = ButtonImages.arj()
+            LabelFastForward.Tag = 1
         End If
         ' The status text is read before the close below runs for a stopped player.
-        StatusLabel.Text = Space(4) & MediaPlayer.status
+        LabelMediaInfo.Text = Space(4) & AxWindowsMediaPlayer1.status
         ' Maps the play rate onto the bar around zero: rate 1.0 gives 0, 1.5 gives 5 and 0.5 gives
         ' -5.
-        UsersUpDown.Value = CInt(MediaPlayer.settings.rate * 10) - 10
-        If MediaPlayer.playState = WMPPlayState.wmppsStopped Then
-            MediaPlayer.close()
+        NumericUpDownPlaySpeed.Value = CInt(AxWindowsMediaPlayer1.settings.rate * 10) - 10
+        If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Then
+            AxWindowsMediaPlayer1.close()
         End If
     End Sub
 
@@ -461,7 +461,7 @@ L0:
         End If
     End Sub
 
-    Private Sub ShowOptionsPanel(ByVal e As Object, ByVal i As System.EventArgs) Handles RecordMenuItem.Click
+    Private Sub ShowOptionsPanel(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_CameraDevices.Click
         ChangeMainFormTopMost()
         My.Forms.CameraDeviceForm.ShowDialog()
     End Sub
@@ -474,59 +474,59 @@ L0:
         Dim mainFormFrame As Double = Me.Left + CInt(Me.Width / 2)
         Dim rc As System.Drawing.Rectangle = System.Windows.Forms.Screen.PrimaryScreen.Bounds
         If mainFormFrame < rc.Width / 2 Then
-            ' Left half: Panel3 then Panel2 from the left edge, with the player and Panel1 to
-            ' their right.
-            TabControlRlated.Left = 0
-            PanelPlayVideo.Left = TabControlRlated.Width
-            MediaPlayer.Left = TabControlRlated.Width + PanelPlayVideo.Width
-            PanelSliderRewind.Left = TabControlRlated.Width + PanelPlayVideo.Width
-            PanelBroadcast.Left = 0
+            ' Left half: PanelChannel then PanelRecFile from the left edge, with the player and
+            ' PanelButton to their right.
+            PanelChannel.Left = 0
+            PanelRecFile.Left = PanelChannel.Width
+            AxWindowsMediaPlayer1.Left = PanelChannel.Width + PanelRecFile.Width
+            PanelButton.Left = PanelChannel.Width + PanelRecFile.Width
+            PanelAds.Left = 0
             ' A hidden preview box only takes the player width. A visible one is recentred over
-            ' the player, offset by Panel1.Left on this side.
+            ' the player, offset by PanelButton.Left on this side.
             If PictureBoxCam.Visible = False Then
-                PictureBoxCam.Width = MediaPlayer.Width
+                PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
             Else
-                PictureBoxCam.Left = PanelSliderRewind.Left + CInt((MediaPlayer.Width - PictureBoxCam.Width) / 2)
+                PictureBoxCam.Left = PanelButton.Left + CInt((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2)
             End If
-            ToolStripButtonPausePlay.Left = PanelSliderRewind.Width - ToolStripButtonPausePlay.Width
-            btnRequestTorrent_esci.Left = CInt((PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2)
-            ToolStripButtonPlay.Left = 0
+            ButtonRecScreen.Left = PanelButton.Width - ButtonRecScreen.Width
+            ButtonRecTVCam.Left = CInt((PanelButton.Width - ButtonRecTVCam.Width) / 2)
+            ButtonRecVoice.Left = 0
         Else
-            ' Right half mirrors it: the player and Panel1 sit at the left edge, and Panel2 and
-            ' Panel3 follow the player.
-            MediaPlayer.Left = 0
-            PanelSliderRewind.Left = 0
-            PanelBroadcast.Left = PanelSliderRewind.Right
-            PanelPlayVideo.Left = MediaPlayer.Width
-            TabControlRlated.Left = MediaPlayer.Width + PanelPlayVideo.Width
+            ' Right half mirrors it: the player and PanelButton sit at the left edge, and
+            ' PanelRecFile and PanelChannel follow the player.
+            AxWindowsMediaPlayer1.Left = 0
+            PanelButton.Left = 0
+            PanelAds.Left = PanelButton.Right
+            PanelRecFile.Left = AxWindowsMediaPlayer1.Width
+            PanelChannel.Left = AxWindowsMediaPlayer1.Width + PanelRecFile.Width
 
             If PictureBoxCam.Visible = False Then
-                PictureBoxCam.Width = MediaPlayer.Width
+                PictureBoxCam.Width = AxWindowsMediaPlayer1.Width
             Else
-                PictureBoxCam.Left = CInt((MediaPlayer.Width - PictureBoxCam.Width) / 2)
+                PictureBoxCam.Left = CInt((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2)
 
             End If
-            ToolStripButtonPausePlay.Left = 0
-            btnRequestTorrent_esci.Left = CInt((PanelSliderRewind.Width - btnRequestTorrent_esci.Width) / 2)
-            ToolStripButtonPlay.Left = PanelSliderRewind.Width - ToolStripButtonPlay.Width
+            ButtonRecScreen.Left = 0
+            ButtonRecTVCam.Left = CInt((PanelButton.Width - ButtonRecTVCam.Width) / 2)
+            ButtonRecVoice.Left = PanelButton.Width - ButtonRecVoice.Width
         End If
 
-        ' Runs for both sides: ChannelLabel is right-aligned in Panel1, and StatusLabel fills the
+        ' Runs for both sides: LabelPlayingTime is right-aligned in PanelButton, and LabelMediaInfo fills the
         ' width to its left.
-        ChannelLabel.Left = PanelSliderRewind.Left + PanelSliderRewind.Width - ChannelLabel.Width
-        StatusLabel.Left = PanelSliderRewind.Left
-        StatusLabel.Width = ChannelLabel.Left - PanelSliderRewind.Left
+        LabelPlayingTime.Left = PanelButton.Left + PanelButton.Width - LabelPlayingTime.Width
+        LabelMediaInfo.Left = PanelButton.Left
+        LabelMediaInfo.Width = LabelPlayingTime.Left - PanelButton.Left
     End Sub
 
-    Private Sub DrawSeparatorLine(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ToolStripButtonPausePlay.Paint
+    Private Sub DrawSeparatorLine(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
         ' Lines are drawn only while qo is True. Each is horizontal, running from x to x + 9 at
         ' one y.
         If NativeMethods.qo = True Then
 
             Dim p As New Pen(Color.Black, 1)
 
-            ' Which coordinate pair is used depends on whether CmdExit currently shows cv.
-            If ToolStripButtonPausePlay.Text = UiStrings.cv Then
+            ' Which coordinate pair is used depends on whether ButtonRecScreen currently shows cv.
+            If ButtonRecScreen.Text = UiStrings.cv Then
 
                 i.Graphics.DrawLine(p, UiStrings.cz, UiStrings.da, UiStrings.cz + 9, UiStrings.da)
 
@@ -540,13 +540,13 @@ L0:
         End If
     End Sub
 
-    Private Sub DrawSecondarySeparator(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles btnRequestTorrent_esci.Paint
+    Private Sub DrawSecondarySeparator(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
         If NativeMethods.qo = True Then
 
             Dim p As New Pen(Color.Black, 1)
 
-            ' Same pattern as DrawSeparatorLine, keyed on RecordStatusLabel showing dd.
-            If btnRequestTorrent_esci.Text = UiStrings.dd Then
+            ' Same pattern as DrawSeparatorLine, keyed on ButtonRecTVCam showing dd.
+            If ButtonRecTVCam.Text = UiStrings.dd Then
 
                 i.Graphics.DrawLine(p, UiStrings.dh, UiStrings.di, UiStrings.dh + 9, UiStrings.di)
 

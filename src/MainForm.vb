@@ -54,10 +54,17 @@ Partial Public Class MainForm
     Friend WithEvents m_M_Forum As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_AppSite As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_M_About As System.Windows.Forms.ToolStripMenuItem
+    ''' <summary>
+    ''' Public, unlike most fields here, so code outside this assembly can reach this timer.
+    ''' Narrowing it to Friend breaks any such caller; the same applies to ListBoxChannels and
+    ''' TimerReconnect.
+    ''' </summary>
+    Public WithEvents TimerRecFileSize As Timer
     Friend WithEvents TimerRestricMouse As System.Windows.Forms.Timer
     Friend WithEvents TimerCheckUpdate As System.Windows.Forms.Timer
     Friend WithEvents LabelPlayingTime As System.Windows.Forms.Label
     Friend WithEvents PanelChannel As System.Windows.Forms.Panel
+    Public WithEvents ListBoxChannels As ListBox
     Friend WithEvents m_ListBoxChannels As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents m_ListBoxChannels_Add As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_Delete As System.Windows.Forms.ToolStripMenuItem
@@ -66,15 +73,26 @@ Partial Public Class MainForm
     Friend WithEvents m_ListBoxChannels_ExportChannels As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_ListBoxChannels_SearchMoreChannel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LabelChannels As System.Windows.Forms.Label
+    ''' <summary>
+    ''' WebBrowser, like the ActiveX player below, must be created and used on an STA thread.
+    ''' </summary>
     Friend WithEvents WebBrowserAdsCheck As System.Windows.Forms.WebBrowser
     Friend WithEvents TimerAdsShow As System.Windows.Forms.Timer
     Friend WithEvents TimerLimitedUserDefinition As System.Windows.Forms.Timer
     Friend WithEvents TimerShowHelp As System.Windows.Forms.Timer
+    Friend WithEvents BufferTimer As Timer
     Friend WithEvents TimerTrialVersionLimited As System.Windows.Forms.Timer
+    ''' <summary>
+    ''' This ActiveX wrapper only works if the Windows Media Player COM component is registered on
+    ''' the machine.
+    ''' </summary>
     Friend WithEvents AxWindowsMediaPlayer1 As AxWMPLib.AxWindowsMediaPlayer
     Friend WithEvents TimerLoadMainFormState As System.Windows.Forms.Timer
     Friend WithEvents m_RecFileList_Rename As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents TimerReconnect As Timer
     Friend WithEvents m_RecFileList_OpenFolder As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Public WithEvents PictureBoxCam As System.Windows.Forms.PictureBox
     Friend WithEvents m_RecFileList_Delete As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_RecFileList As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents m_RecFileList_AverageSplit As System.Windows.Forms.ToolStripMenuItem

@@ -143,7 +143,7 @@ Public Class OpenURLForm
         ' action runs. The dialog is closed right after.
         Me.Top = -900
         My.Forms.MainForm.m_M_Open_Click( _
-            My.Forms.MainForm.OpenMenuItem, _
+            My.Forms.MainForm.m_M_Open, _
             New System.EventArgs)
         Me.Close()
     End Sub

@@ -9,8 +9,8 @@ Public Class ChannelTests
             Assert.Equal(New Object() {"R- news"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
             f.ListBoxChannels.SelectedIndex = 0
             Raise(f.ListBoxChannels, "OnDoubleClick", EventArgs.Empty)
-            Assert.Equal("http://localhost/news", f.MediaPlayer.URL)
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
+            Assert.Equal("http://localhost/news", f.AxWindowsMediaPlayer1.URL)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
             f.Close()
         End Using
     End Sub
@@ -29,10 +29,10 @@ Public Class ChannelTests
             key.SetValue("T- jazz", "http://localhost/jazz")
         End Using
         Using f As MainForm = Started()
-            Answering(DialogResult.None, Sub() f.MoveDownMenuItem.PerformClick(), Sub(d) Choose(d, exported))
+            Answering(DialogResult.None, Sub() f.m_ListBoxChannels_ExportChannels.PerformClick(), Sub(d) Choose(d, exported))
             Assert.Equal(New String() {header, "T- news", "http://localhost/news", "T- jazz", "http://localhost/jazz"}, File.ReadAllLines(exported))
             Dim refused As Integer
-            Answering(DialogResult.None, Sub() f.MoveUpMenuItem.PerformClick(),
+            Answering(DialogResult.None, Sub() f.m_ListBoxChannels_ImportChannels.PerformClick(),
                       Sub(d)
                           Choose(d, bare)
                           If d.GetType().Name <> "MessageBoxForm" Then Return
@@ -41,7 +41,7 @@ Public Class ChannelTests
                       End Sub)
             Assert.True(refused > 0)
             Assert.Equal(2, f.ListBoxChannels.Items.Count)
-            Answering(DialogResult.None, Sub() f.MoveUpMenuItem.PerformClick(), Sub(d) Choose(d, headed))
+            Answering(DialogResult.None, Sub() f.m_ListBoxChannels_ImportChannels.PerformClick(), Sub(d) Choose(d, headed))
             Assert.Equal(New Object() {"T- news", "T- jazz", "R- rock"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
             Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416))
                 Assert.Equal("http://localhost/rock", key.GetValue("R- rock"))

@@ -6,10 +6,10 @@ Public Class MainFormTests
         ClearSettings()
         Using f As MainForm = Started()
             Assert.True(f.Visible)
-            Assert.True(f.MainMenu.Items.Count >= 4)
-            Assert.Contains(f.ListBoxChannels, f.TabControlRlated.Controls.Cast(Of Control)())
-            Assert.Contains(f.ListBoxFile, f.PanelPlayVideo.Controls.Cast(Of Control)())
-            Assert.Same(f, f.MediaPlayer.FindForm())
+            Assert.True(f.m_M.Items.Count >= 4)
+            Assert.Contains(f.ListBoxChannels, f.PanelChannel.Controls.Cast(Of Control)())
+            Assert.Contains(f.FileListBoxRecFileList, f.PanelRecFile.Controls.Cast(Of Control)())
+            Assert.Same(f, f.AxWindowsMediaPlayer1.FindForm())
             f.Close()
         End Using
     End Sub
@@ -24,7 +24,7 @@ Public Class MainFormTests
         NativeMethods.Display.Left = 0
         Using f As MainForm = Started()
             Assert.Equal(120, NativeMethods.Display.Left)
-            Raise(f.HeartbeatTimer, "OnTick", EventArgs.Empty)
+            Raise(f.TimerLoadMainFormState, "OnTick", EventArgs.Empty)
             Assert.Equal(120, f.Left)
             f.Close()
         End Using

@@ -3,13 +3,13 @@ Public Class OptionsHelpTests
     Public Sub AlwaysOnTopChangesTheWindowAtOnceAndIsSaved()
         ClearSettings()
         Using f As MainForm = Started()
-            f.ClearMenuItem.PerformClick()
+            f.m_M_TopMost.PerformClick()
             Assert.True(f.TopMost)
             f.Close()
         End Using
         NativeMethods.Options.AutoArrange = False
         Using f As MainForm = Started()
-            Assert.True(f.ClearMenuItem.Checked)
+            Assert.True(f.m_M_TopMost.Checked)
             Assert.True(f.TopMost)
             f.Close()
         End Using
@@ -20,7 +20,7 @@ Public Class OptionsHelpTests
         ClearSettings()
         Dim site As String = Nothing
         Using f As MainForm = Started()
-            Answering(DialogResult.Cancel, Sub() f.DeleteMenuItem.PerformClick(),
+            Answering(DialogResult.Cancel, Sub() f.m_M_About.PerformClick(),
                       Sub(d) site = CType(d, AboutForm).TextBoxAppSite.Text)
             f.Close()
         End Using
@@ -32,7 +32,7 @@ Public Class OptionsHelpTests
     Public Sub ARecordFormatChosenIsKeptForItsKind()
         ClearSettings()
         Using f As MainForm = Started()
-            Answering(DialogResult.OK, Sub() f.StartMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_Rec_AS_Format.PerformClick(),
                       Sub(d) CType(d, RecordFormatForm).ProfileList.SelectedItem = EncoderState.DefaultVideoFormat)
             Assert.Equal(EncoderState.DefaultVideoFormat, EncoderState._profileInfo.File)
             f.Close()
@@ -43,7 +43,7 @@ Public Class OptionsHelpTests
     Public Sub EachOptionIsSavedOnCloseAndReadAtTheNextStart()
         ClearSettings()
         Using f As MainForm = Started()
-            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {f.ImportMenuItem, f.ExportMenuItem, f.UpdateMenuItem, f.AdvancedMenuItem, f.ThemeMenuItem, f.HideMenuItem}
+            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {f.m_M_HideRecFiles, f.m_M_HideChannels, f.m_M_AutoReconnect, f.m_M_AutoPlayLastChannel, f.m_M_RestrictMouseAreaOnScreen, f.m_M_LivePlaybackRecScreen}
                 item.PerformClick()
             Next
             f.Close()
@@ -51,9 +51,9 @@ Public Class OptionsHelpTests
         NativeMethods.Options = New NativeMethods.OptionFlags With {.OpenWindows = True}
         Using f As MainForm = Started()
             Assert.Equal(New Boolean() {True, True, True, True, True, False},
-                         New Boolean() {f.ImportMenuItem.Checked, f.ExportMenuItem.Checked, f.UpdateMenuItem.Checked, f.AdvancedMenuItem.Checked, f.ThemeMenuItem.Checked, f.HideMenuItem.Checked})
-            Assert.Equal(1, f.PanelPlayVideo.Width)
-            Assert.Equal(1, f.TabControlRlated.Width)
+                         New Boolean() {f.m_M_HideRecFiles.Checked, f.m_M_HideChannels.Checked, f.m_M_AutoReconnect.Checked, f.m_M_AutoPlayLastChannel.Checked, f.m_M_RestrictMouseAreaOnScreen.Checked, f.m_M_LivePlaybackRecScreen.Checked})
+            Assert.Equal(1, f.PanelRecFile.Width)
+            Assert.Equal(1, f.PanelChannel.Width)
             f.Close()
         End Using
     End Sub
@@ -63,8 +63,8 @@ Public Class OptionsHelpTests
         ClearSettings()
         Using f As MainForm = Started()
             Dim width As Integer = f.Width
-            f.ImportMenuItem.PerformClick()
-            Assert.Equal(1, f.PanelPlayVideo.Width)
+            f.m_M_HideRecFiles.PerformClick()
+            Assert.Equal(1, f.PanelRecFile.Width)
             Assert.Equal(width - CInt(NativeMethods.RecScreenOverlayFormOfset) + 1, f.Width)
             f.Close()
         End Using
@@ -77,14 +77,14 @@ Public Class OptionsHelpTests
             key.SetValue("R- news", "http://localhost/news")
         End Using
         Using f As MainForm = Started()
-            f.AdvancedMenuItem.PerformClick()
+            f.m_M_AutoPlayLastChannel.PerformClick()
             f.ListBoxChannels.SelectedIndex = 0
             Raise(f.ListBoxChannels, "OnDoubleClick", EventArgs.Empty)
             f.Close()
         End Using
         NativeMethods.PlayFile = String.Empty
         Using f As MainForm = Started()
-            Assert.Equal("http://localhost/news", f.MediaPlayer.URL)
+            Assert.Equal("http://localhost/news", f.AxWindowsMediaPlayer1.URL)
             Assert.Equal(0, f.ListBoxChannels.SelectedIndex)
             f.Close()
         End Using
@@ -95,7 +95,7 @@ Public Class OptionsHelpTests
         ClearSettings()
         Dim texts As String() = Nothing
         Using f As MainForm = Started()
-            Answering(DialogResult.Cancel, Sub() f.NotifyMenuItem.PerformClick(),
+            Answering(DialogResult.Cancel, Sub() f.m_M_HowToWork.PerformClick(),
                       Sub(d) texts = {d.Text, CType(d, HowToWork).LabelYouTube01.Text, CType(d, HowToWork).WhyBlackScreenLink.Text})
             f.Close()
         End Using
@@ -106,16 +106,16 @@ Public Class OptionsHelpTests
     Public Sub HowToWorkOpensByItselfOnlyAtTheFirstStart()
         ClearSettings()
         Using f As MainForm = Started()
-            Raise(f.WatchdogTimer, "OnTick", EventArgs.Empty)
+            Raise(f.TimerShowHelp, "OnTick", EventArgs.Empty)
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.HowToWork.Visible)
             ' The menu item, while that window is open, brings it forward.
-            f.NotifyMenuItem.PerformClick()
+            f.m_M_HowToWork.PerformClick()
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.HowToWork.Visible)
             LivePlayRecorder32.My.MyProject.Forms.HowToWork.Close()
             f.Close()
         End Using
         Using f As MainForm = Started()
-            Assert.False(f.WatchdogTimer.Enabled)
+            Assert.False(f.TimerShowHelp.Enabled)
             f.Close()
         End Using
     End Sub
@@ -124,7 +124,7 @@ Public Class OptionsHelpTests
     Public Sub HelpOnlineForumAndSiteStartTheBrowserWhichFailsHere()
         ClearSettings()
         Using f As MainForm = Started()
-            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {f.SearchMenuItem, f.CopyMenuItem, f.PasteMenuItem}
+            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {f.m_M_HelpOnline, f.m_M_Forum, f.m_M_AppSite}
                 Dim e As Exception = Record.Exception(Sub() item.PerformClick())
                 Assert.IsType(Of ComponentModel.Win32Exception)(e)
                 Assert.Contains("Process.Start", e.StackTrace)
@@ -137,9 +137,9 @@ Public Class OptionsHelpTests
     Public Sub TheUpdateCheckRunsOnceAfterStart()
         ClearSettings()
         Using f As MainForm = Started()
-            Assert.True(f.ChannelTimer.Enabled)
-            Raise(f.ChannelTimer, "OnTick", EventArgs.Empty)
-            Assert.False(f.ChannelTimer.Enabled)
+            Assert.True(f.TimerCheckUpdate.Enabled)
+            Raise(f.TimerCheckUpdate, "OnTick", EventArgs.Empty)
+            Assert.False(f.TimerCheckUpdate.Enabled)
             f.Close()
         End Using
     End Sub

@@ -17,7 +17,7 @@ Public Class PlayerTests
     Public Sub AddStoresANewRadioChannel()
         ClearSettings()
         Using f As MainForm = Started()
-            Answering(DialogResult.Cancel, Sub() f.ChannelRemoveItem.PerformClick(), Sub(d) FillChannel(d, "jazz", "http://localhost/jazz"))
+            Answering(DialogResult.Cancel, Sub() f.m_ListBoxChannels_Add.PerformClick(), Sub(d) FillChannel(d, "jazz", "http://localhost/jazz"))
             Assert.Equal(New Object() {"R- jazz"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
             Assert.Equal(New String() {"R- jazz"}, Channels().GetValueNames())
             Assert.Equal("http://localhost/jazz", Channels().GetValue("R- jazz"))
@@ -39,7 +39,7 @@ Public Class PlayerTests
     Public Sub EditChangesNameUrlAndType()
         Using f As MainForm = WithChannelA()
             Dim done As Boolean
-            Answering(DialogResult.Cancel, Sub() f.OrdineAlfabeticoToolStripMenuItem.PerformClick(),
+            Answering(DialogResult.Cancel, Sub() f.m_ListBoxChannels_Edit.PerformClick(),
                       Sub(d)
                           Dim c As EditChannelForm = TryCast(d, EditChannelForm)
                           If c Is Nothing OrElse done Then Return
@@ -96,9 +96,9 @@ Public Class PlayerTests
         Using f As MainForm = WithChannelA()
             Channels().SetValue("R- b", "http://localhost/b")
             f.ListBoxChannels.Items.Add("R- b")
-            Answering(DialogResult.No, Sub() f.ChannelAddItem.PerformClick())
+            Answering(DialogResult.No, Sub() f.m_ListBoxChannels_Delete.PerformClick())
             Assert.Equal(2, f.ListBoxChannels.Items.Count)
-            Answering(DialogResult.Yes, Sub() f.ChannelAddItem.PerformClick())
+            Answering(DialogResult.Yes, Sub() f.m_ListBoxChannels_Delete.PerformClick())
             Assert.Equal(New Object() {"R- b"}, f.ListBoxChannels.Items.Cast(Of Object)().ToArray())
             Answering(DialogResult.Yes, Sub() Raise(f.ListBoxChannels, "OnKeyDown", New KeyEventArgs(Keys.Delete)))
             Assert.Empty(f.ListBoxChannels.Items)
@@ -112,9 +112,9 @@ Public Class PlayerTests
         ClearSettings()
         Dim file As String = IO.Path.Combine(Recording(), StringResolver.GetString(2131702237))
         Using f As MainForm = Started()
-            Answering(DialogResult.None, Sub() f.OpenMenuItem.PerformClick(), Sub(d) Choose(d, file))
-            Assert.Equal(file, f.MediaPlayer.URL)
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
+            Answering(DialogResult.None, Sub() f.m_M_Open.PerformClick(), Sub(d) Choose(d, file))
+            Assert.Equal(file, f.AxWindowsMediaPlayer1.URL)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
             f.Close()
         End Using
     End Sub
@@ -124,18 +124,18 @@ Public Class PlayerTests
         ClearSettings()
         Using f As MainForm = Started()
             Dim afterBlank As String = Nothing
-            Answering(DialogResult.Cancel, Sub() f.FolderMenuItem.PerformClick(),
+            Answering(DialogResult.Cancel, Sub() f.m_M_OpenURL.PerformClick(),
                       Sub(d)
                           Dim u As OpenURLForm = TryCast(d, OpenURLForm)
                           If u Is Nothing OrElse afterBlank IsNot Nothing Then Return
                           u.UrlComboBox.Text = "  "
                           u.ButtonOK.PerformClick()
-                          afterBlank = f.MediaPlayer.URL & "|" & u.Visible
+                          afterBlank = f.AxWindowsMediaPlayer1.URL & "|" & u.Visible
                           u.UrlComboBox.Text = "http://localhost/radio"
                           u.ButtonOK.PerformClick()
                       End Sub)
             Assert.Equal("|True", afterBlank)
-            Assert.Equal("http://localhost/radio", f.MediaPlayer.URL)
+            Assert.Equal("http://localhost/radio", f.AxWindowsMediaPlayer1.URL)
             f.Close()
         End Using
     End Sub
@@ -145,7 +145,7 @@ Public Class PlayerTests
         ClearSettings()
         Using f As MainForm = Started()
             Dim browsed As Boolean, dialogs As Integer
-            Answering(DialogResult.None, Sub() f.FolderMenuItem.PerformClick(),
+            Answering(DialogResult.None, Sub() f.m_M_OpenURL.PerformClick(),
                       Sub(d)
                           Dim u As OpenURLForm = TryCast(d, OpenURLForm)
                           If u Is Nothing Then
@@ -172,13 +172,13 @@ Public Class PlayerTests
         Dim file As String = IO.Path.Combine(Recording(), StringResolver.GetString(2131702237))
         Using f As MainForm = Started()
             f.ToPlay(file)
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
-            f.ClearReStart.PerformClick()
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, f.MediaPlayer.playState)
-            f.ClearReStart.PerformClick()
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
-            f.ClearPlayPos.PerformClick()
-            Assert.NotEqual(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
+            f.ButtonPlay.PerformClick()
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPaused, f.AxWindowsMediaPlayer1.playState)
+            f.ButtonPlay.PerformClick()
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
+            f.ButtonStop.PerformClick()
+            Assert.NotEqual(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
             f.Close()
         End Using
     End Sub
@@ -190,20 +190,20 @@ Public Class PlayerTests
         Using f As MainForm = Started()
             f.ToPlay(file)
             ' The track runs from X 90 to 140 for volume 0 to 100: a click 25 px in gives 50.
-            Raise(f.btnChangeNomeUtente, "OnMouseDown", Click(25))
-            Raise(f.btnChangeNomeUtente, "OnMouseClick", Click(25))
-            Assert.Equal(50, f.MediaPlayer.settings.volume)
-            f.voice.PerformClick()
-            Assert.Equal(0, f.MediaPlayer.settings.volume)
-            f.voice.PerformClick()
-            Assert.Equal(50, f.MediaPlayer.settings.volume)
-            f.UsersUpDown.Value = 5
-            Assert.Equal(1.5, f.MediaPlayer.settings.rate)
-            Assert.Equal("5", f.lblUsersOnline.Text)
+            Raise(f.LabelVolumeBack, "OnMouseDown", Click(25))
+            Raise(f.LabelVolumeBack, "OnMouseClick", Click(25))
+            Assert.Equal(50, f.AxWindowsMediaPlayer1.settings.volume)
+            f.ButtonMute.PerformClick()
+            Assert.Equal(0, f.AxWindowsMediaPlayer1.settings.volume)
+            f.ButtonMute.PerformClick()
+            Assert.Equal(50, f.AxWindowsMediaPlayer1.settings.volume)
+            f.NumericUpDownPlaySpeed.Value = 5
+            Assert.Equal(1.5, f.AxWindowsMediaPlayer1.settings.rate)
+            Assert.Equal("5", f.LabelPlaySpeed.Text)
             ' Half-way along the seek track seeks to half the length.
-            Raise(f.btnInfoMostraPanel1, "OnMouseDown", Click(f.btnInfoMostraPanel1.Width \ 2))
-            Raise(f.btnInfoMostraPanel1, "OnMouseClick", Click(f.btnInfoMostraPanel1.Width \ 2))
-            Assert.Equal(f.MediaPlayer.currentMedia.duration / 2, f.MediaPlayer.Ctlcontrols.currentPosition, 1)
+            Raise(f.LabelProgressBack, "OnMouseDown", Click(f.LabelProgressBack.Width \ 2))
+            Raise(f.LabelProgressBack, "OnMouseClick", Click(f.LabelProgressBack.Width \ 2))
+            Assert.Equal(f.AxWindowsMediaPlayer1.currentMedia.duration / 2, f.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition, 1)
             f.Close()
         End Using
     End Sub
@@ -214,11 +214,11 @@ Public Class PlayerTests
         Dim file As String = IO.Path.Combine(Recording(3), StringResolver.GetString(2131702237))
         Using f As MainForm = Started()
             f.ToPlay(file)
-            f.MediaPlayer.Ctlcontrols.currentPosition = 2
-            f.ClearReStart.PerformClick()
-            Raise(f.TimerIntervalOperazioni, "OnTick", EventArgs.Empty)
+            f.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = 2
+            f.ButtonPlay.PerformClick()
+            Raise(f.TimerPlaying, "OnTick", EventArgs.Empty)
             Dim zero As String = StringResolver.GetString(2131697767), sep As String = StringResolver.GetString(2131701409)
-            Assert.EndsWith(zero & "0" & sep & zero & "2", f.ChannelLabel.Text)
+            Assert.EndsWith(zero & "0" & sep & zero & "2", f.LabelPlayingTime.Text)
             f.Close()
         End Using
     End Sub
@@ -227,12 +227,12 @@ Public Class PlayerTests
     Public Sub ADroppedStreamIsOpenedAgainWithAutoReconnect()
         ClearSettings()
         Using f As MainForm = Started()
-            f.UpdateMenuItem.PerformClick()
+            f.m_M_AutoReconnect.PerformClick()
             NativeMethods.PlayFile = "http://localhost/live"
             f.ToPlay(NativeMethods.PlayFile)
-            f.MediaPlayer.close()
+            f.AxWindowsMediaPlayer1.close()
             Raise(f.TimerReconnect, "OnTick", EventArgs.Empty)
-            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.MediaPlayer.playState)
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, f.AxWindowsMediaPlayer1.playState)
             f.Close()
         End Using
     End Sub

@@ -27,7 +27,7 @@ Public Class RecordingTests
             NativeMethods.Display.RecordFolder = folder
             Dim before As Integer = IO.Directory.GetParent(folder).GetFiles().Length
             Dim asked As Boolean = False
-            Answering(DialogResult.No, Sub() f.ToolStripButtonPlay.PerformClick(), Sub(m) asked = True)
+            Answering(DialogResult.No, Sub() f.ButtonRecVoice.PerformClick(), Sub(m) asked = True)
             Assert.True(asked)
             Assert.Empty(IO.Directory.GetFiles(folder))
             Assert.Equal(before, IO.Directory.GetParent(folder).GetFiles().Length)
@@ -40,24 +40,24 @@ Public Class RecordingTests
         ClearSettings()
         Using f As MainForm = Started()
             NativeMethods.Display.RecordFolder = NewFolder()
-            Answering(DialogResult.OK, Sub() f.LogMenuItem.PerformClick())
+            Answering(DialogResult.OK, Sub() f.m_M_PreviewCamera.PerformClick())
             Assert.True(f.PictureBoxCam.Visible)
-            f.btnRequestTorrent_esci.PerformClick()
+            f.ButtonRecTVCam.PerformClick()
             Dim file As String = NativeMethods.RecFileName
             Assert.StartsWith(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972), file)
             Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
             Pump(1500)
             ' While recording, the size timer shows the file's size in KB; more than an empty file's 1.
-            Dim shown As String = f.LabelDescrizioneTV.Text
+            Dim shown As String = f.LabelRecFileSize.Text
             Assert.Matches("^\d+" & StringResolver.GetString(2131703978) & "$", shown)
             Assert.True(CInt(shown.Substring(0, shown.Length - 10)) > 1, shown)
-            f.btnRequestTorrent_esci.PerformClick()
+            f.ButtonRecTVCam.PerformClick()
             Dim size As Long = New IO.FileInfo(file).Length
             Pump(1200)
             Assert.Equal(size, New IO.FileInfo(file).Length)
             f.GetType().GetMethod("OnRecFileSizeTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, New Object() {Nothing, EventArgs.Empty})
-            Assert.Equal((size \ 1024 + 1) & StringResolver.GetString(2131703978), f.LabelDescrizioneTV.Text)
-            Assert.True(f.ToolStripButtonPlay.Enabled, "idle")
+            Assert.Equal((size \ 1024 + 1) & StringResolver.GetString(2131703978), f.LabelRecFileSize.Text)
+            Assert.True(f.ButtonRecVoice.Enabled, "idle")
             f.Close()
         End Using
     End Sub
@@ -67,7 +67,7 @@ Public Class RecordingTests
         ClearSettings()
         Using f As MainForm = Started()
             NativeMethods.Display.RecordFolder = NewFolder()
-            Answering(DialogResult.OK, Sub() f.MinimizeMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_RecordTimeLength.PerformClick(),
                       Sub(d)
                           Dim t As RecordTimeLengthForm = TryCast(d, RecordTimeLengthForm)
                           If t Is Nothing OrElse Not t.Visible Then Return
@@ -79,12 +79,12 @@ Public Class RecordingTests
                 Assert.Equal(0, CInt(key.GetValue(StringResolver.GetString(2131701449))))
             End Using
             Assert.Equal(2UI, NativeMethods.RecordSettings.FileSize)
-            Answering(DialogResult.OK, Sub() f.LogMenuItem.PerformClick())
-            f.btnRequestTorrent_esci.PerformClick()
-            Assert.False(f.ToolStripButtonPlay.Enabled)
+            Answering(DialogResult.OK, Sub() f.m_M_PreviewCamera.PerformClick())
+            f.ButtonRecTVCam.PerformClick()
+            Assert.False(f.ButtonRecVoice.Enabled)
             Pump(3500)
             ' Two seconds in, the quick timer stopped it: the buttons are free and the file stays put.
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            Assert.True(f.ButtonRecVoice.Enabled)
             Dim size As Long = New IO.FileInfo(NativeMethods.RecFileName).Length
             Assert.InRange(size, 44 + 2 * 16000, 44 + 4 * 16000)
             Pump(1100)
@@ -98,7 +98,7 @@ Public Class RecordingTests
         ClearSettings()
         Using f As MainForm = LivePlayRecorder32.My.MyProject.Forms.MainForm
             f.Show()
-            Answering(DialogResult.OK, Sub() f.ShowMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_SystemWideHotkey.PerformClick(),
                       Sub(d)
                           Dim h As SystemWideHotkeyForm = TryCast(d, SystemWideHotkeyForm)
                           If h Is Nothing OrElse Not h.Visible OrElse h.RecScreenCheckBox.Checked Then Return
@@ -118,7 +118,7 @@ Public Class RecordingTests
             Assert.Equal(2UI, CUInt(NativeMethods.HotKeys.ScreenModifiers))
             ' Changing an enabled key: the old one is given back (a Windows call that fails here) and the new one is still kept.
             Dim changed As Boolean = False
-            Answering(DialogResult.OK, Sub() f.ShowMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_SystemWideHotkey.PerformClick(),
                       Sub(d)
                           Dim h As SystemWideHotkeyForm = TryCast(d, SystemWideHotkeyForm)
                           If h Is Nothing OrElse Not h.Visible OrElse changed Then Return
@@ -140,11 +140,11 @@ Public Class RecordingTests
             Assert.False(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
             ' While a camera recording has the screen button disabled, its key does nothing.
             NativeMethods.Display.RecordFolder = NewFolder()
-            Answering(DialogResult.OK, Sub() f.LogMenuItem.PerformClick())
-            f.btnRequestTorrent_esci.PerformClick()
+            Answering(DialogResult.OK, Sub() f.m_M_PreviewCamera.PerformClick())
+            f.ButtonRecTVCam.PerformClick()
             wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC002), IntPtr.Zero)})
             Assert.False(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
-            f.btnRequestTorrent_esci.PerformClick()
+            f.ButtonRecTVCam.PerformClick()
             wndProc.Invoke(f, New Object() {Message.Create(f.Handle, &H312, New IntPtr(&HC002), IntPtr.Zero)})
             Assert.True(LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Visible)
             LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.Close()
@@ -157,8 +157,8 @@ Public Class RecordingTests
         ClearSettings()
         Using f As MainForm = Started()
             NativeMethods.Display.RecordFolder = NewFolder()
-            f.ThemeMenuItem.PerformClick()
-            f.ToolStripButtonPausePlay.PerformClick()
+            f.m_M_RestrictMouseAreaOnScreen.PerformClick()
+            f.ButtonRecScreen.PerformClick()
             Dim o As RecScreenOverlayForm = LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm
             Assert.True(o.Visible)
             Dim top As Integer = o.Top, left As Integer = o.Left
@@ -176,12 +176,12 @@ Public Class RecordingTests
             Cursor.Position = New Point(area.X + area.Width \ 2, area.Y + area.Height \ 2)
             Pump(1500)
             Assert.Equal(New Point(area.Right + 12, area.Bottom + 12), Cursor.Position)
-            f.ToolStripButtonPausePlay.PerformClick()
+            f.ButtonRecScreen.PerformClick()
             Dim size As Long = New IO.FileInfo(file).Length
             Assert.True(size > 44, CStr(size))
             Pump(1100)
             Assert.Equal(size, New IO.FileInfo(file).Length)
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            Assert.True(f.ButtonRecVoice.Enabled)
             f.Close()
         End Using
     End Sub
@@ -191,7 +191,7 @@ Public Class RecordingTests
         ClearSettings()
         Dim chosen As String = Nothing, audio As String = Nothing
         Using f As MainForm = Started()
-            Answering(DialogResult.OK, Sub() f.SettingsMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_RecordingDevices.PerformClick(),
                       Sub(d)
                           Dim a As AudioDeviceForm = TryCast(d, AudioDeviceForm)
                           If a Is Nothing OrElse Not a.Visible OrElse a.ComboBoxOK.Items.Count = 0 Then Return
@@ -200,7 +200,7 @@ Public Class RecordingTests
                           a.ButtonOK.PerformClick()
                       End Sub)
             Assert.NotNull(audio)
-            Answering(DialogResult.OK, Sub() f.RecordMenuItem.PerformClick(),
+            Answering(DialogResult.OK, Sub() f.m_M_CameraDevices.PerformClick(),
                       Sub(d)
                           Dim c As CameraDeviceForm = TryCast(d, CameraDeviceForm)
                           If c Is Nothing OrElse Not c.Visible Then Return
@@ -226,23 +226,23 @@ Public Class RecordingTests
             NativeMethods.Display.RecordFolder = NewFolder()
             f.ListBoxChannels.SelectedIndex = 0
             Raise(f.ListBoxChannels, "OnDoubleClick", EventArgs.Empty)
-            f.btnRequestTorrent_esci.PerformClick()
+            f.ButtonRecTVCam.PerformClick()
             Dim file As String = NativeMethods.RecFileName
             Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
             Assert.True(IO.File.Exists(file))
-            Assert.False(f.ToolStripButtonPlay.Enabled)
+            Assert.False(f.ButtonRecVoice.Enabled)
             Pump(1200)
-            f.btnRequestTorrent_esci.PerformClick()
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            f.ButtonRecTVCam.PerformClick()
+            Assert.True(f.ButtonRecVoice.Enabled)
             Dim size As Long = New IO.FileInfo(file).Length
             Assert.True(size > 44, CStr(size))
             Pump(1100)
             Assert.Equal(size, New IO.FileInfo(file).Length)
             ' A folder that can't be made: the tries give up, nothing is recorded and the buttons stay free.
             NativeMethods.Display.RecordFolder = IO.Path.Combine(IO.Path.GetTempFileName(), "x")
-            f.btnRequestTorrent_esci.PerformClick()
+            f.ButtonRecTVCam.PerformClick()
             Assert.False(IO.File.Exists(NativeMethods.RecFileName))
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            Assert.True(f.ButtonRecVoice.Enabled)
             f.Close()
         End Using
     End Sub
@@ -252,7 +252,7 @@ Public Class RecordingTests
         ClearSettings()
         Using f As MainForm = Started()
             NativeMethods.Display.RecordFolder = NewFolder()
-            f.ToolStripButtonPausePlay.PerformClick()
+            f.ButtonRecScreen.PerformClick()
             LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.ButtonRecFullScreen.PerformClick()
             Assert.True(IO.File.Exists(NativeMethods.RecFileName))
             Dim screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
@@ -260,14 +260,14 @@ Public Class RecordingTests
             Assert.Equal(New Integer() {0, 0, 0, 0}, New Integer() {v.CroppingTopMargin, v.CroppingBottomMargin, v.CroppingLeftMargin, v.CroppingRightMargin})
             ' The cursor guard is the screen widened by 10 on each side.
             Assert.Equal(New Integer() {-10, screen.Width + 10, -10, screen.Height + 10}, New Integer() {NativeMethods.MIDLE_responLeft, NativeMethods.MIDLE_responRight, NativeMethods.MIDLE_responUp, NativeMethods.MIDLE_responDown})
-            f.ToolStripButtonPausePlay.PerformClick()
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            f.ButtonRecScreen.PerformClick()
+            Assert.True(f.ButtonRecVoice.Enabled)
             ' A folder that can't be made: the tries give up, nothing is recorded and the buttons stay free.
             NativeMethods.Display.RecordFolder = IO.Path.Combine(IO.Path.GetTempFileName(), "x")
-            f.ToolStripButtonPausePlay.PerformClick()
+            f.ButtonRecScreen.PerformClick()
             LivePlayRecorder32.My.MyProject.Forms.RecScreenOverlayForm.ButtonRecFullScreen.PerformClick()
             Assert.False(IO.File.Exists(NativeMethods.RecFileName))
-            Assert.True(f.ToolStripButtonPlay.Enabled)
+            Assert.True(f.ButtonRecVoice.Enabled)
             f.Close()
         End Using
     End Sub

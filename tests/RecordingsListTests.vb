@@ -14,8 +14,8 @@ Public Class RecordingsListTests
         If Not File.Exists(folder & "\" & Name) Then File.Copy(Path.Combine(folder, Name), folder & "\" & Name)
         Dim f As MainForm = Started()
         NativeMethods.Display.RecordFolder = folder
-        f.ListBoxFile.Path = folder
-        f.ListBoxFile.SelectedIndex = 0
+        f.FileListBoxRecFileList.Path = folder
+        f.FileListBoxRecFileList.SelectedIndex = 0
         Return f
     End Function
 
@@ -33,29 +33,29 @@ Public Class RecordingsListTests
         Using f As MainForm = Shown(folder)
             Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
             ' Choose folder: the list and the recording folder follow the dialog, and closing saves it.
-            f.ListBoxFile.Path = Path.GetTempPath()
-            Answering(DialogResult.OK, Sub() f.ContextMenuItem_Refresh.PerformClick())
-            Assert.Equal(folder, f.ListBoxFile.Path)
-            Assert.Equal(New String() {Name}, f.ListBoxFile.Items.Cast(Of String)().ToArray())
-            f.ListBoxFile.SelectedIndex = 0
-            Assert.Equal(Int(New FileInfo(acted).Length / 1024) + 1 & StringResolver.GetString(2131703978), f.LabelDescrizioneTV.Text)
+            f.FileListBoxRecFileList.Path = Path.GetTempPath()
+            Answering(DialogResult.OK, Sub() f.m_RecFileList_SelectOutFolder.PerformClick())
+            Assert.Equal(folder, f.FileListBoxRecFileList.Path)
+            Assert.Equal(New String() {Name}, f.FileListBoxRecFileList.Items.Cast(Of String)().ToArray())
+            f.FileListBoxRecFileList.SelectedIndex = 0
+            Assert.Equal(Int(New FileInfo(acted).Length / 1024) + 1 & StringResolver.GetString(2131703978), f.LabelRecFileSize.Text)
 
-            Raise(f.ListBoxFile, "OnDoubleClick", EventArgs.Empty)
-            Assert.Equal(acted, f.MediaPlayer.URL)
-            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Raise(f.FileListBoxRecFileList, "OnDoubleClick", EventArgs.Empty)
+            Assert.Equal(acted, f.AxWindowsMediaPlayer1.URL)
+            Answering(DialogResult.Yes, Sub() f.m_RecFileList_Delete.PerformClick())
             Assert.True(File.Exists(acted))
 
-            f.ClearPlayPos.PerformClick()
-            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            f.ButtonStop.PerformClick()
+            Answering(DialogResult.Yes, Sub() f.m_RecFileList_Delete.PerformClick())
             Assert.False(File.Exists(acted))
-            Assert.Equal(0, f.ListBoxFile.SelectedIndex)
+            Assert.Equal(0, f.FileListBoxRecFileList.SelectedIndex)
 
-            InDialog(Sub() f.FullscreenMenuItem.PerformClick(), Sub(d)
+            InDialog(Sub() f.m_RecFileList_Rename.PerformClick(), Sub(d)
                                                                    CType(d, FileRename).TextBoxFileName.Text = "renamed.wav"
                                                                    CType(d, FileRename).ButtonOK.PerformClick()
                                                                End Sub)
             Assert.True(File.Exists(Path.Combine(folder, "renamed.wav")))
-            Assert.Empty(f.ListBoxFile.Items)
+            Assert.Empty(f.FileListBoxRecFileList.Items)
             f.Close()
             Using key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704973))
                 Assert.Equal(folder, key.GetValue(StringResolver.GetString(2131705318)))
@@ -69,7 +69,7 @@ Public Class RecordingsListTests
         Using f As MainForm = Shown(folder)
             Dim refused As Boolean, starts As Integer
             Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
-            InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
+            InDialog(Sub() f.m_RecFileList_AverageSplit.PerformClick(), Sub(d)
                                                                                          Dim s As AverageSplitForm = CType(d, AverageSplitForm)
                                                                                          SetTime(s.ComboBoxSplitHour, s.ComboBoxSplitMinute, s.ComboBoxSplitSecond, 0)
                                                                                          s.ButtonSplit.PerformClick()
@@ -103,7 +103,7 @@ Public Class RecordingsListTests
             Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
             File.WriteAllText(String.Format(part, "001"), "")
             File.WriteAllText(String.Format(part, "003"), "")
-            InDialog(Sub() f.ContextOpenDefEventLogFolderToolStripMenuItem.PerformClick(), Sub(d)
+            InDialog(Sub() f.m_RecFileList_GetPartOf.PerformClick(), Sub(d)
                                                                                                Dim c As GetPartOfForm = CType(d, GetPartOfForm)
                                                                                                ' The fields left untouched open at 0.
                                                                                                c.ComboBoxStartSecond.SelectedItem = "1"
@@ -129,19 +129,19 @@ Public Class RecordingsListTests
         Dim folder As String = Nothing
         Using f As MainForm = Shown(folder)
             Dim right As New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)
-            Raise(f.ListBoxFile, "OnMouseDown", right)
-            Assert.True(f.FullscreenMenuItem.Enabled And f.ToolStripMenuItemFromMe.Enabled)
-            Assert.Equal(UiStrings.em & StringResolver.GetString(2131704981) & Name, f.ToolStripMenuItemFromMe.Text)
+            Raise(f.FileListBoxRecFileList, "OnMouseDown", right)
+            Assert.True(f.m_RecFileList_Rename.Enabled And f.m_RecFileList_Delete.Enabled)
+            Assert.Equal(UiStrings.em & StringResolver.GetString(2131704981) & Name, f.m_RecFileList_Delete.Text)
             ' The name's last four characters are not one of the (placeholder) extensions: no split or cut.
-            Assert.False(f.ContextOpenDefEventLogToolStripMenuItem.Enabled Or f.ContextOpenDefEventLogFolderToolStripMenuItem.Enabled)
-            Assert.Equal(UiStrings.ep, f.ContextOpenDefEventLogToolStripMenuItem.Text)
+            Assert.False(f.m_RecFileList_AverageSplit.Enabled Or f.m_RecFileList_GetPartOf.Enabled)
+            Assert.Equal(UiStrings.ep, f.m_RecFileList_AverageSplit.Text)
             ' The folder command is a hidden string: the run fails and the exception reaches the user.
-            Assert.Throws(Of IO.FileNotFoundException)(Sub() f.ScreenshotMenuItem.PerformClick())
+            Assert.Throws(Of IO.FileNotFoundException)(Sub() f.m_RecFileList_OpenFolder.PerformClick())
 
-            f.ListBoxFile.SelectedIndex = -1
-            Raise(f.ListBoxFile, "OnMouseDown", right)
-            Assert.False(f.FullscreenMenuItem.Enabled Or f.ToolStripMenuItemFromMe.Enabled)
-            Assert.Equal(UiStrings.em, f.ToolStripMenuItemFromMe.Text)
+            f.FileListBoxRecFileList.SelectedIndex = -1
+            Raise(f.FileListBoxRecFileList, "OnMouseDown", right)
+            Assert.False(f.m_RecFileList_Rename.Enabled Or f.m_RecFileList_Delete.Enabled)
+            Assert.Equal(UiStrings.em, f.m_RecFileList_Delete.Text)
         End Using
     End Sub
 
@@ -150,7 +150,7 @@ Public Class RecordingsListTests
         Dim folder As String = Nothing
         Using f As MainForm = Shown(folder, 3)
             Dim part As String = folder & "\" & Name.Substring(0, Name.Length - 4) & "_{0}" & Name.Substring(Name.Length - 4)
-            InDialog(Sub() f.ContextOpenDefEventLogToolStripMenuItem.PerformClick(), Sub(d)
+            InDialog(Sub() f.m_RecFileList_AverageSplit.PerformClick(), Sub(d)
                                                                                          Dim s As AverageSplitForm = CType(d, AverageSplitForm)
                                                                                          Dim stopAtTwo As EventHandler = Sub()
                                                                                                                              If s.LabelFileIndex.Text.StartsWith("2/") Then s.ButtonStop.PerformClick()
@@ -175,9 +175,9 @@ Public Class RecordingsListTests
         Using f As MainForm = Shown(folder)
             Dim acted As String = folder & StringResolver.GetString(2131697972) & Name
             File.Delete(Path.Combine(folder, Name))
-            Answering(DialogResult.Yes, Sub() f.ToolStripMenuItemFromMe.PerformClick())
+            Answering(DialogResult.Yes, Sub() f.m_RecFileList_Delete.PerformClick())
             Assert.False(File.Exists(acted))
-            Assert.Equal(-1, f.ListBoxFile.SelectedIndex)
+            Assert.Equal(-1, f.FileListBoxRecFileList.SelectedIndex)
         End Using
     End Sub
 End Class
