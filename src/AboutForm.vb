@@ -25,10 +25,10 @@ Public Class AboutForm
     End Sub
 
     Private Sub Form_AboutForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call ShowFormL()
+        Call FormTextsLoad()
     End Sub
 
-    Private Sub ShowFormL()
+    Private Sub FormTextsLoad()
         ' A failing assignment is skipped and the rest still run, so that control keeps its
         ' designer text.
         On Error Resume Next

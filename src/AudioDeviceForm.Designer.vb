@@ -25,7 +25,7 @@ Me.LabelNotice = New System.Windows.Forms.Label
 Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
 Me.ButtonOK = New System.Windows.Forms.Button
 Me.ButtonClose = New System.Windows.Forms.Button
-Me.ComboBoxOK = New System.Windows.Forms.ComboBox
+Me.ComboBoxDevice = New System.Windows.Forms.ComboBox
 Me.ButtonApply = New System.Windows.Forms.Button
 Me.SuspendLayout()
 '
@@ -62,14 +62,14 @@ Me.ButtonClose.TabIndex = 10
 Me.ButtonClose.Text = "&Close"
 Me.ButtonClose.UseVisualStyleBackColor = True
 '
-'ComboBoxOK
+'ComboBoxDevice
 '
-Me.ComboBoxOK.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-Me.ComboBoxOK.FormattingEnabled = True
-Me.ComboBoxOK.Location = New System.Drawing.Point(61, 17)
-Me.ComboBoxOK.Name = "ComboBoxOK"
-Me.ComboBoxOK.Size = New System.Drawing.Size(259, 21)
-Me.ComboBoxOK.TabIndex = 8
+Me.ComboBoxDevice.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+Me.ComboBoxDevice.FormattingEnabled = True
+Me.ComboBoxDevice.Location = New System.Drawing.Point(61, 17)
+Me.ComboBoxDevice.Name = "ComboBoxDevice"
+Me.ComboBoxDevice.Size = New System.Drawing.Size(259, 21)
+Me.ComboBoxDevice.TabIndex = 8
 '
 'ButtonApply
 '
@@ -91,7 +91,7 @@ Me.Controls.Add(Me.ButtonApply)
 Me.Controls.Add(Me.LabelNotice)
 Me.Controls.Add(Me.ButtonOK)
 Me.Controls.Add(Me.ButtonClose)
-Me.Controls.Add(Me.ComboBoxOK)
+Me.Controls.Add(Me.ComboBoxDevice)
 Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
 Me.MaximizeBox = False
 Me.MaximumSize = New System.Drawing.Size(1280, 153)
@@ -108,6 +108,6 @@ End Sub
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents ButtonOK As System.Windows.Forms.Button
     Friend WithEvents ButtonClose As System.Windows.Forms.Button
-    Friend WithEvents ComboBoxOK As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxDevice As System.Windows.Forms.ComboBox
     Friend WithEvents ButtonApply As System.Windows.Forms.Button
 End Class

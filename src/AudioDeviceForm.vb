@@ -12,13 +12,13 @@ Public Class AudioDeviceForm
         ' Every value fills the device list.
         Select Case NativeMethods.MediaPlayerVersion
             Case 2600
-                AudioDeviceForm_Resize()
+                ListAudioDevices()
             Case Else
-                AudioDeviceForm_Resize()
+                ListAudioDevices()
         End Select
-        AudioDeviceForm_Resize2()
-        ' Setting ComboBoxOK.Text during loading raises TextChanged, which enables Reload, so
-        ' Reload is turned off again here after the list is filled.
+        AudioDeviceForm_ButtonTipText()
+        ' Setting ComboBoxDevice.Text during loading raises TextChanged, which enables Apply, so
+        ' Apply is turned off again here after the list is filled.
         ButtonApply.Enabled = False
 
     End Sub
@@ -27,33 +27,33 @@ Public Class AudioDeviceForm
 
     End Sub
 
-    Private Sub AudioDeviceForm_Resize()
+    Private Sub ListAudioDevices()
 
         ' A failing call does not stop the dialog from opening; execution goes on with the next
         ' statement.
         On Error Resume Next
 
-        ComboBoxOK.Items.Clear()
+        ComboBoxDevice.Items.Clear()
 
         Dim oEnc As New WMEncoderLib.WMEncoder
-        Dim oPlugins As WMEncoderLib.IWMEncSourcePluginInfoManager = CType(oEnc, WMEncoderLib.IWMEncoder2).SourcePluginInfoManager
-        Dim oDevices As WMEncoderLib.IWMEncDeviceControlPluginInfoManager = CType(oEnc, WMEncoderLib.IWMEncoder2).DeviceControlPluginInfoManager
-        Dim sources As WMEncoderLib.IWMEncPluginInfo
+        Dim oPlugins As WMEncoderLib.IWMEncSourcePluginInfoManager = oEnc.SourcePluginInfoManager
+        Dim oDevices As WMEncoderLib.IWMEncDeviceControlPluginInfoManager = oEnc.DeviceControlPluginInfoManager
+        Dim pluginInfo As WMEncoderLib.IWMEncPluginInfo
         Dim i As Integer
         Dim n As Integer
         For i = 0 To oPlugins.Count - 1
-            sources = oPlugins.Item(i)
+            pluginInfo = oPlugins.Item(i)
             ' Only plugins of this scheme type that report resources are read; each of their items
             ' is listed when the plugin's media type is audio.
-            If sources.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And sources.Resources Then
-                For n = 0 To sources.Count - 1
-                    If sources.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
-                        ComboBoxOK.Items.Add(sources.Item(n))
+            If pluginInfo.SchemeType = "{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}" And pluginInfo.Resources Then
+                For n = 0 To pluginInfo.Count - 1
+                    If pluginInfo.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Then
+                        ComboBoxDevice.Items.Add(pluginInfo.Item(n))
                     End If
-                    If sources.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO Then
+                    If pluginInfo.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO Then
 
                     End If
-                    If sources.MediaType = (WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Or WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) Then
+                    If pluginInfo.MediaType = (WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Or WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) Then
 
                     End If
                 Next
@@ -64,12 +64,12 @@ Public Class AudioDeviceForm
         ' The saved source is "AUDIODEV:" followed by the device name; the prefix is 9 characters,
         ' so Substring(9) gives the name used to preselect the saved device.
         If UCase(EncoderState._profileSettings.AudioInputDevice.Substring(0, 9)) = "AUDIODEV:" Then
-            ComboBoxOK.Text = EncoderState._profileSettings.AudioInputDevice.Substring(9)
+            ComboBoxDevice.Text = EncoderState._profileSettings.AudioInputDevice.Substring(9)
         End If
 
     End Sub
 
-    Private Sub AudioDeviceForm_Resize2()
+    Private Sub AudioDeviceForm_ButtonTipText()
         Me.Text = UiStrings.Text1560
         LabelNotice.Text = UiStrings.Msg1560
         ButtonOK.Text = UiStrings.Msg1561
@@ -86,10 +86,8 @@ Public Class AudioDeviceForm
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
 
-        If ComboBoxOK.Text.Length = 0 Then Exit Sub
-        Dim request As Boolean
-        request = Reload()
-        If request = True Then
+        If ComboBoxDevice.Text.Length = 0 Then Exit Sub
+        If AudioDevice_Apply() = True Then
 
             Me.Close()
         End If
@@ -97,10 +95,8 @@ Public Class AudioDeviceForm
     End Sub
 
     Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
-        If ComboBoxOK.Text.Length = 0 Then Exit Sub
-        Dim request As Boolean
-        request = Reload()
-        If request = True Then
+        If ComboBoxDevice.Text.Length = 0 Then Exit Sub
+        If AudioDevice_Apply() = True Then
 
             ButtonApply.Enabled = False
 
@@ -108,15 +104,15 @@ Public Class AudioDeviceForm
 
     End Sub
 
-    Private Function Reload() As Boolean
+    Private Function AudioDevice_Apply() As Boolean
 
-        ' True unless an error jumps to Err; callers close the dialog or disable Reload only on
+        ' True unless an error jumps to Err; callers close the dialog or disable Apply only on
         ' True.
-        Reload = True
+        AudioDevice_Apply = True
         On Error GoTo Err
         ' The new source is saved before any restart, so it stays saved even when the restart
         ' fails and False is returned.
-        EncoderState._profileSettings.AudioInputDevice = "AUDIODEV:" & ComboBoxOK.Text
+        EncoderState._profileSettings.AudioInputDevice = "AUDIODEV:" & ComboBoxDevice.Text
         If EncoderState.WmeCam.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
 
             ' The device setup runs between Stop and Start, and the preview is set up and started
@@ -128,28 +124,28 @@ Public Class AudioDeviceForm
             EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32)
             EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            MainForm.ButtonTextAndTip("Preview is running.", 0)
+            MainForm.ButtonTextAndTip("Preview is running.", e0Language.simpChnese)
 
         Else
 
-            MainForm.ButtonTextAndTip(UiStrings.Msg1329, 0)
+            MainForm.ButtonTextAndTip(UiStrings.Msg1329, e0Language.simpChnese)
 
         End If
 
-        MainForm.ButtonTextAndTip(UiStrings.Msg1289, 0)
-        MainForm.ButtonTextAndTip(UiStrings.Msg1286, 0)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1289, e0Language.simpChnese)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1286, e0Language.simpChnese)
         Exit Function
 
 Err:
 
-        Reload = False
+        AudioDevice_Apply = False
         MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, NativeMethods.AppInfo.Title)
 
     End Function
 
-    Private Sub AudioDeviceForm_Resize2(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub AudioDeviceForm_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Keeps a 130-pixel margin; at the minimum width of 397 the list is 267 wide.
-        ComboBoxOK.Width = Me.Width - 130
+        ComboBoxDevice.Width = Me.Width - 130
 
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
@@ -177,7 +173,7 @@ Err:
 
         End If
     End Sub
-    Private Sub ComboBoxOK_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOK.TextChanged
+    Private Sub ComboBoxDevice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDevice.TextChanged
         ButtonApply.Enabled = True
     End Sub
 End Class

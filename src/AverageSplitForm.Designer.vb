@@ -37,7 +37,7 @@ Partial Class AverageSplitForm
         Me.LabelFileIndex = New System.Windows.Forms.Label
         Me.ButtonSplit = New System.Windows.Forms.Button
         Me.ButtonClose = New System.Windows.Forms.Button
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ProgressTimer = New System.Windows.Forms.Timer(Me.components)
         Me.LabelOutputFolderName = New System.Windows.Forms.Label
         Me.LabelOutputFolder = New System.Windows.Forms.Label
         Me.LabelPerClip = New System.Windows.Forms.Label
@@ -167,7 +167,7 @@ Partial Class AverageSplitForm
         Me.ButtonClose.Text = "关闭"
         Me.ButtonClose.UseVisualStyleBackColor = True
         '
-        'Timer1
+        'ProgressTimer
         '
         '
         'LabelOutputFolderName
@@ -227,7 +227,7 @@ Partial Class AverageSplitForm
         Me.LabelElapsedtimeText.Text = "已用时间："
         Me.LabelElapsedtimeText.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Form4
+        'AverageSplitForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -252,7 +252,7 @@ Partial Class AverageSplitForm
         Me.Controls.Add(Me.LabelFileIndex)
         Me.Controls.Add(Me.ButtonSplit)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = "Form4"
+        Me.Name = "AverageSplitForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "分割录制文件"
         Me.ResumeLayout(False)
@@ -272,7 +272,7 @@ Partial Class AverageSplitForm
     Friend WithEvents LabelFileIndex As System.Windows.Forms.Label '文件序号
     Friend WithEvents ButtonSplit As System.Windows.Forms.Button
     Friend WithEvents ButtonClose As System.Windows.Forms.Button
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
     Friend WithEvents LabelOutputFolderName As System.Windows.Forms.Label
     Friend WithEvents LabelOutputFolder As System.Windows.Forms.Label '文件夹
     Friend WithEvents LabelPerClip As System.Windows.Forms.Label

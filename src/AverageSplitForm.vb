@@ -3,39 +3,39 @@ Imports Microsoft.Win32
 Public Class AverageSplitForm
     '分割文件
     Private WithEvents AverageBasicEdit As WMEncoderLib.WMEncBasicEdit
-    Dim SplitStatus As Boolean '分割状况
+    Dim Finished As Boolean '分割状况
     Dim SecondInterval As Decimal '分割间隔时间
-    Dim SecondAlreadyProcessed As Decimal '文件总时长
-    Dim SecondClipDuration As Decimal '划分后每片的时长
-    Dim ClipFileNumber As ULong '经划分后产生的文件个数
+    Dim SourceDuration As Decimal '文件总时长
+    Dim ClipDuration As Decimal '划分后每片的时长
+    Dim ClipFileCount As ULong '经划分后产生的文件个数
     Dim ClipFileStartIndex As ULong '划分文件起始序列号
-    Dim ClipFileIndex As Decimal '当前片段的截止点
+    Dim EndTime As Decimal '当前片段的截止点
     Dim OutputSourceFileNameOnly As String '文件名
-    Dim OutputSourceFileName As String '文件序号部分
+    Dim OutputFileNumber As String '文件序号部分
     Dim OutputSourceFileExtendOnly As String '只扩展名
     Dim IsCancel As Boolean '是否取消操作
     '当前时间
-    Dim System_Now As Date 'System.DateTime
+    Dim BegunTime As Date 'System.DateTime
 
 
     Private Sub AverageSplitForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim L As Integer '
+        Dim stemLength As Integer '
         IsCancel = False '初始化
         '
-        L = MainForm.FileListBoxRecFileList.FileName.Length - 4
+        stemLength = MainForm.FileListBoxRecFileList.FileName.Length - 4
         '
-        LabelSourceFileName.Text = MainForm.FileListBoxRecFileList.FileName.Substring(0, L) '录制文件名
+        LabelSourceFileName.Text = MainForm.FileListBoxRecFileList.FileName.Substring(0, stemLength) '录制文件名
         '设置控件文本
         LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName & MainForm.FileListBoxRecFileList.FileName
         LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & HandlePublicConst.StringFileName
-        OutputSourceFileNameOnly = MainForm.FileListBoxRecFileList.FileName.Substring(0, L)
+        OutputSourceFileNameOnly = MainForm.FileListBoxRecFileList.FileName.Substring(0, stemLength)
         ' This takes the last four characters as the extension with its dot, such as ".wmv". The
         ' rest of the name is the output prefix.
-        OutputSourceFileExtendOnly = MainForm.FileListBoxRecFileList.FileName.Substring(L, 4)
+        OutputSourceFileExtendOnly = MainForm.FileListBoxRecFileList.FileName.Substring(stemLength, 4)
 
-        ' Saved values must be read before LoadComboDate, which selects them in the combo boxes.
+        ' Saved values must be read before SetComboBox, which selects them in the combo boxes.
         GetSplitMediaFileParams()
-        LoadComboDate()
+        SetComboBox()
         InitForm()
 
         ProgressBar.Value = 0
@@ -47,10 +47,10 @@ Public Class AverageSplitForm
         NativeMethods.SplitSetting.ClipSecond = CUShort(ComboBoxSplitSecond.Text)
         ' The clip length is kept in milliseconds. For example, 0:05:30 gives (300 + 30) * 1000 =
         ' 330000.
-        SecondClipDuration = (NativeMethods.SplitSetting.ClipHour * 3600 + NativeMethods.SplitSetting.ClipMinute * 60 + NativeMethods.SplitSetting.ClipSecond) * 1000
+        ClipDuration = (NativeMethods.SplitSetting.ClipHour * 3600 + NativeMethods.SplitSetting.ClipMinute * 60 + NativeMethods.SplitSetting.ClipSecond) * 1000
         ' With 0:00:00 nothing starts, which also keeps the division in ExecuteClip from getting a
         ' zero divisor.
-        If SecondClipDuration <= 0 Then
+        If ClipDuration <= 0 Then
             Return
         End If
         ClipFileStartIndex = 0
@@ -58,9 +58,9 @@ Public Class AverageSplitForm
         ButtonStop.Enabled = True
         ButtonSplit.Enabled = False
         ButtonClose.Enabled = False
-        GetSplitPara()
+        SaveSplitPara()
         ' This is the start time for the elapsed-time display.
-        System_Now = Now
+        BegunTime = Now
         ExecuteClip(ClipFileStartIndex)
     End Sub
 
@@ -68,7 +68,7 @@ Public Class AverageSplitForm
         Close()
     End Sub
 
-    Private Sub LoadComboDate()
+    Private Sub SetComboBox()
         Dim I As UShort
         '
         I = 0
@@ -92,14 +92,14 @@ Public Class AverageSplitForm
     '
     Private Sub AverageBasicEdit_OnStateChange(ByVal enumState As WMEncoderLib.WMENC_BASICEDIT_STATE) Handles AverageBasicEdit.OnStateChange
         If enumState = WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED Then
-            SplitStatus = True
-            ' ClipFileIndex holds the end of the clip just written. Move on only while that end is
+            Finished = True
+            ' EndTime holds the end of the clip just written. Move on only while that end is
             ' short of the duration and the user has not stopped.
-            If ClipFileIndex < SecondAlreadyProcessed And Not IsCancel Then
+            If EndTime < SourceDuration And Not IsCancel Then
                 ClipFileStartIndex += 1
                 ExecuteClip(ClipFileStartIndex)
             Else
-                Timer1.Enabled = False
+                ProgressTimer.Enabled = False
                 ' This branch runs both when the last clip is done and after a stop.
                 LabelSplitState.Text = UiStrings.StringSplitState
                 MainForm.FileListBoxRecFileList.Refresh()
@@ -109,10 +109,10 @@ Public Class AverageSplitForm
             End If
         End If
     End Sub
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub ProgressTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgressTimer.Tick
         ' Once stopped, the timer turns itself off and no longer reads the editor.
         If IsCancel Then
-            Timer1.Enabled = False
+            ProgressTimer.Enabled = False
             Return
         End If
         ProgressBar.Value = AverageBasicEdit.ProgressPercent '更新进度条
@@ -124,7 +124,7 @@ Public Class AverageSplitForm
         End Select
 
         ' GetTimeStr reads the DateDiff result as a count of seconds.
-        LabelElapsedtime.Text = GetTimeStr(DateDiff(StringResolver.GetString(2131697964), System_Now, Now))
+        LabelElapsedtime.Text = GetTimeStr(DateDiff(StringResolver.GetString(2131697964), BegunTime, Now))
     End Sub
 
     ''' <summary>
@@ -136,46 +136,46 @@ Public Class AverageSplitForm
         Else
             ClipFileStartIndex = FileClipStartIndex '将产生的序列码具体值
             ExecuteClip = False '初始化
-            Timer1.Enabled = False
-            SplitStatus = False '分割状态为"未分割"
+            ProgressTimer.Enabled = False
+            Finished = False '分割状态为"未分割"
             ' Each clip gets a new editor object. Rebinding the WithEvents field routes state
             ' events from the newest one.
             AverageBasicEdit = New WMEncoderLib.WMEncBasicEdit '创建一项分割
             AverageBasicEdit.MediaFile = LabelSourceFileName.Text '分割文件
-            ' Duration is compared and divided in the same units as SecondClipDuration.
-            SecondAlreadyProcessed = AverageBasicEdit.Duration '文件总时长
+            ' Duration is compared and divided in the same units as ClipDuration.
+            SourceDuration = AverageBasicEdit.Duration '文件总时长
             '
 
-            If (SecondClipDuration > SecondAlreadyProcessed) Then
-                SecondClipDuration = SecondAlreadyProcessed
+            If (ClipDuration > SourceDuration) Then
+                ClipDuration = SourceDuration
             End If
             '
-            ClipFileNumber = Fix((SecondAlreadyProcessed) / SecondClipDuration) ' 计算分割后的文件个数
-            If (SecondAlreadyProcessed Mod SecondClipDuration) > 0 Then
-                ClipFileNumber += 1
+            ClipFileCount = Fix((SourceDuration) / ClipDuration) ' 计算分割后的文件个数
+            If (SourceDuration Mod ClipDuration) > 0 Then
+                ClipFileCount += 1
             End If
-            LabelFileIndex.Text = ((ClipFileStartIndex) + 1) & "/" & ClipFileNumber
+            LabelFileIndex.Text = ((ClipFileStartIndex) + 1) & "/" & ClipFileCount
             '
-            OutputSourceFileName = "000" & ((ClipFileStartIndex) + 1)
-            OutputSourceFileName = OutputSourceFileName.Substring(OutputSourceFileName.Length - 3)
-            AverageBasicEdit.OutputFile = LabelOutputFolderName.Text & OutputSourceFileNameOnly & "_" & OutputSourceFileName & OutputSourceFileExtendOnly
+            OutputFileNumber = "000" & ((ClipFileStartIndex) + 1)
+            OutputFileNumber = OutputFileNumber.Substring(OutputFileNumber.Length - 3)
+            AverageBasicEdit.OutputFile = LabelOutputFolderName.Text & OutputSourceFileNameOnly & "_" & OutputFileNumber & OutputSourceFileExtendOnly
             AverageBasicEdit.Index = True '创建分割文件
             ' MarkIn is the clip index times the clip length. MarkOut is capped at the file
             ' duration, so the last clip may be shorter. For example, index 2 with a 300000 clip
             ' in a 700000 file runs from 600000 to 700000.
-            AverageBasicEdit.MarkIn = CDec(ClipFileStartIndex) * SecondClipDuration '截取起始点分割
-            If (AverageBasicEdit.MarkIn + SecondClipDuration) > SecondAlreadyProcessed Then '
-                ClipFileIndex = SecondAlreadyProcessed '截取截止点
+            AverageBasicEdit.MarkIn = CDec(ClipFileStartIndex) * ClipDuration '截取起始点分割
+            If (AverageBasicEdit.MarkIn + ClipDuration) > SourceDuration Then '
+                EndTime = SourceDuration '截取截止点
             Else
-                ClipFileIndex = AverageBasicEdit.MarkIn + SecondClipDuration
+                EndTime = AverageBasicEdit.MarkIn + ClipDuration
             End If
-            AverageBasicEdit.MarkOut = ClipFileIndex
+            AverageBasicEdit.MarkOut = EndTime
             AverageBasicEdit.Start() '开始分割
-            Timer1.Enabled = True '控件_分割分时计数
-            ' Wait here, pumping messages, until OnStateChange sees the stop and sets SplitStatus.
+            ProgressTimer.Enabled = True '控件_分割分时计数
+            ' Wait here, pumping messages, until OnStateChange sees the stop and sets Finished.
             ' The handler starts the next clip from inside this loop, so the calls nest one level
             ' per clip. Each outer call only finishes after the inner ones have returned.
-            While Not SplitStatus
+            While Not Finished
                 System.Windows.Forms.Application.DoEvents()
             End While
             ProgressBar.Value = 100 '分割完毕
@@ -184,15 +184,15 @@ Public Class AverageSplitForm
             ExecuteClip = True
         End If
     End Function
-    Private Sub GetSplitPara()
+    Private Sub SaveSplitPara()
         ' Any error here skips saving without telling the user.
-        On Error GoTo File_not_exist
+        On Error GoTo Save_failure
         NativeMethods.SplitSetting.ClipHour = CUShort(ComboBoxSplitHour.Text) '将组合框中的时、分、秒值保存
         NativeMethods.SplitSetting.ClipMinute = CUShort(ComboBoxSplitMinute.Text)
         NativeMethods.SplitSetting.ClipSecond = CUShort(ComboBoxSplitSecond.Text)
         SaveSplitMediaFile() '将分割时间参数存入注册表
         Exit Sub
-File_not_exist:
+Save_failure:
 
     End Sub
     Private Sub GetSplitMediaFileParams()
@@ -297,14 +297,13 @@ Save_failure:
     ''' resolver's separator. Hours from 100 up keep only their last two digits.
     ''' </summary>
     Public Function GetTimeStr(ByVal lTime As Long) As String
-        Dim TimeStr, HourStr, MinuteStr As String
+        Dim HourStr, MinuteStr As String
         Dim SecondStr As String = "0" & (lTime Mod 60)
         SecondStr = SecondStr.Substring(SecondStr.Length - 2)
         MinuteStr = "0" & (Int(lTime / 60) Mod 60)
         MinuteStr = MinuteStr.Substring(MinuteStr.Length - 2)
         HourStr = "0" & Int(lTime / 3600)
         HourStr = HourStr.Substring(HourStr.Length - 2)
-        TimeStr = HourStr & StringResolver.GetString(2131701409) & MinuteStr & StringResolver.GetString(2131701409) & SecondStr
-        Return TimeStr
+        Return HourStr & StringResolver.GetString(2131701409) & MinuteStr & StringResolver.GetString(2131701409) & SecondStr
     End Function
 End Class

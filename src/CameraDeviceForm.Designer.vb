@@ -23,7 +23,7 @@ Partial Class CameraDeviceForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CameraDeviceForm))
         Me.ButtonOk = New System.Windows.Forms.Button
         Me.ButtonClose = New System.Windows.Forms.Button
-        Me.ComboBoxOk = New System.Windows.Forms.ComboBox
+        Me.ComboBoxDevice = New System.Windows.Forms.ComboBox
         Me.LabelNotice = New System.Windows.Forms.Label
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.ButtonApply = New System.Windows.Forms.Button
@@ -49,14 +49,14 @@ Partial Class CameraDeviceForm
         Me.ButtonClose.Text = "閉じる(&C)"
         Me.ButtonClose.UseVisualStyleBackColor = True
         '
-        'ComboBoxOk
+        'ComboBoxDevice
         '
-        Me.ComboBoxOk.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ComboBoxOk.FormattingEnabled = True
-        Me.ComboBoxOk.Location = New System.Drawing.Point(58, 12)
-        Me.ComboBoxOk.Name = "ComboBoxOK"
-        Me.ComboBoxOk.Size = New System.Drawing.Size(259, 21)
-        Me.ComboBoxOk.TabIndex = 4
+        Me.ComboBoxDevice.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxDevice.FormattingEnabled = True
+        Me.ComboBoxDevice.Location = New System.Drawing.Point(58, 12)
+        Me.ComboBoxDevice.Name = "ComboBoxDevice"
+        Me.ComboBoxDevice.Size = New System.Drawing.Size(259, 21)
+        Me.ComboBoxDevice.TabIndex = 4
         '
         'LabelNotice
         '
@@ -91,7 +91,7 @@ Partial Class CameraDeviceForm
         Me.Controls.Add(Me.LabelNotice)
         Me.Controls.Add(Me.ButtonOk)
         Me.Controls.Add(Me.ButtonClose)
-        Me.Controls.Add(Me.ComboBoxOk)
+        Me.Controls.Add(Me.ComboBoxDevice)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MaximumSize = New System.Drawing.Size(1280, 150)
@@ -106,7 +106,7 @@ Partial Class CameraDeviceForm
     End Sub
     Friend WithEvents ButtonOk As System.Windows.Forms.Button
     Friend WithEvents ButtonClose As System.Windows.Forms.Button
-    Friend WithEvents ComboBoxOk As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxDevice As System.Windows.Forms.ComboBox
     Public WithEvents LabelNotice As System.Windows.Forms.Label
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents ButtonApply As System.Windows.Forms.Button

@@ -5,7 +5,7 @@ Public Class CameraDeviceForm
         '各ボタン  Tooltip関連
         CameraDeviceForm_ButtonTipText()
 
-        Me.ComboBoxOk.Items.Clear()
+        Me.ComboBoxDevice.Items.Clear()
 
         ' This encoder instance is local and serves only to enumerate source plugins.
         Dim objEncoder As New WMEncoderLib.WMEncoder
@@ -30,10 +30,10 @@ Public Class CameraDeviceForm
                     ' MediaType belongs to the plugin, so every item of a video or audio+video
                     ' plugin is added, and audio-only plugins add nothing.
                     If pluginInfo.MediaType = WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO Then
-                        Me.ComboBoxOk.Items.Add(pluginInfo.Item(itemIndex))
+                        Me.ComboBoxDevice.Items.Add(pluginInfo.Item(itemIndex))
                     End If
                     If pluginInfo.MediaType = (WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_AUDIO Or WMEncoderLib.WMENC_SOURCE_TYPE.WMENC_VIDEO) Then
-                        Me.ComboBoxOk.Items.Add(pluginInfo.Item(itemIndex))
+                        Me.ComboBoxDevice.Items.Add(pluginInfo.Item(itemIndex))
                     End If
                 Next
 
@@ -45,12 +45,12 @@ Public Class CameraDeviceForm
         ' written by CameraDevice_Apply. On a DropDownList, setting Text selects the matching
         ' item, so a device that is no longer listed leaves nothing selected.
         If EncoderState._profileSettings.VideoInputDevice.Substring(0, 9) = "カメラ{name}" Then
-            Me.ComboBoxOk.Text = EncoderState._profileSettings.VideoInputDevice.Substring(9)
+            Me.ComboBoxDevice.Text = EncoderState._profileSettings.VideoInputDevice.Substring(9)
         End If
 
         ' With no video-capable device there is nothing to pick, so the user is told and the
         ' dialog closes.
-        If Me.ComboBoxOk.Items.Count < 1 Then
+        If Me.ComboBoxDevice.Items.Count < 1 Then
             MessageBox.Show(UiStrings.cameraDeviceMessage02, NativeMethods.AppInfo.Title)
             Me.Close()
         End If
@@ -83,7 +83,7 @@ Public Class CameraDeviceForm
 
     End Sub
 
-    Private Sub CameraDeviceForm_Close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
+    Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
 
         Me.Close()
 
@@ -98,9 +98,9 @@ Public Class CameraDeviceForm
 
     End Sub
 
-    Private Sub CameraDevice_OKButton(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click
+    Private Sub ButtonOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOk.Click
 
-        If Me.ComboBoxOk.Text.Length = 0 Then
+        If Me.ComboBoxDevice.Text.Length = 0 Then
             Exit Sub
         End If
 
@@ -110,9 +110,9 @@ Public Class CameraDeviceForm
 
     End Sub
 
-    Private Sub CameraDevice_ApplyButton(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
+    Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
 
-        If Me.ComboBoxOk.Text.Length = 0 Then
+        If Me.ComboBoxDevice.Text.Length = 0 Then
             Exit Sub
         End If
 
@@ -131,7 +131,7 @@ Public Class CameraDeviceForm
         ' stored by then.
         On Error GoTo error_button
 
-        EncoderState._profileSettings.VideoInputDevice = "カメラ{name}" & Me.ComboBoxOk.Text
+        EncoderState._profileSettings.VideoInputDevice = "カメラ{name}" & Me.ComboBoxDevice.Text
         If EncoderState.WmeCam.RunState = WMEncoderLib.WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then
 
             ' The preview is rebuilt between Stop and Start. The view is bound to the main form's
@@ -143,7 +143,7 @@ Public Class CameraDeviceForm
             EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32())
             EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            MainForm.ButtonTextAndTip("", 0) 'recordObj.Start後
+            MainForm.ButtonTextAndTip("", e0Language.simpChnese) ' after WmeCam.Start
 
         Else
             EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
@@ -158,7 +158,7 @@ error_button:
 
     End Function
 
-    Private Sub CameraDevice_ComboBoxOK_LineTopPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOk.Paint
+    Private Sub ButtonOk_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOk.Paint
         If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             ' Draws a 1-pixel black horizontal line from X to X+9, only in full-screen mode.
@@ -167,7 +167,7 @@ error_button:
         End If
     End Sub
 
-    Private Sub CameraDevice_ComboBoxOK_LineBottomPointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+    Private Sub ButtonClose_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX01, UiStrings.cameraDeviceLineY01, UiStrings.cameraDeviceLineX01 + 9, UiStrings.cameraDeviceLineY01)
@@ -175,7 +175,7 @@ error_button:
         End If
     End Sub
 
-    Private Sub CameraDevice_ComboBoxOK_LinePointer(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
+    Private Sub ButtonApply_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
         If NativeMethods.qo = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
             e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX02, UiStrings.cameraDeviceLineY02, UiStrings.cameraDeviceLineX02 + 9, UiStrings.cameraDeviceLineY02)
@@ -187,10 +187,10 @@ error_button:
     Private Sub Form_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' The combo box keeps a margin of twice its left offset on the right. For example, Width
         ' 400 gives 400 − 58 × 3 = 226.
-        Me.ComboBoxOk.Width = Me.Width - Me.ComboBoxOk.Left * 3
+        Me.ComboBoxDevice.Width = Me.Width - Me.ComboBoxDevice.Left * 3
     End Sub
 
-    Private Sub ComboBoxOK_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOk.TextChanged
+    Private Sub ComboBoxDevice_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDevice.TextChanged
         Me.ButtonApply.Enabled = True
     End Sub
 

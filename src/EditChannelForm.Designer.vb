@@ -27,12 +27,12 @@ Partial Class EditChannelForm
         Me.TextBoxChannelName = New System.Windows.Forms.TextBox
         Me.ButtonClose = New System.Windows.Forms.Button
         Me.ButtonSave = New System.Windows.Forms.Button
-        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.PanelChannelType = New System.Windows.Forms.Panel
         Me.RadioButtonTV = New System.Windows.Forms.RadioButton
         Me.RadioButtonRadio = New System.Windows.Forms.RadioButton
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.ButtonApply = New System.Windows.Forms.Button
-        Me.Panel1.SuspendLayout()
+        Me.PanelChannelType.SuspendLayout()
         Me.SuspendLayout()
         '
         'LabelChannelURL
@@ -88,14 +88,14 @@ Partial Class EditChannelForm
         Me.ButtonSave.Text = "OK"
         Me.ButtonSave.UseVisualStyleBackColor = True
         '
-        'Panel1
+        'PanelChannelType
         '
-        Me.Panel1.Controls.Add(Me.RadioButtonTV)
-        Me.Panel1.Controls.Add(Me.RadioButtonRadio)
-        Me.Panel1.Location = New System.Drawing.Point(29, 81)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(498, 35)
-        Me.Panel1.TabIndex = 20
+        Me.PanelChannelType.Controls.Add(Me.RadioButtonTV)
+        Me.PanelChannelType.Controls.Add(Me.RadioButtonRadio)
+        Me.PanelChannelType.Location = New System.Drawing.Point(29, 81)
+        Me.PanelChannelType.Name = "PanelChannelType"
+        Me.PanelChannelType.Size = New System.Drawing.Size(498, 35)
+        Me.PanelChannelType.TabIndex = 20
         '
         'RadioButtonTV
         '
@@ -136,7 +136,7 @@ Partial Class EditChannelForm
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(574, 172)
         Me.Controls.Add(Me.ButtonApply)
-        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.PanelChannelType)
         Me.Controls.Add(Me.LabelChannelURL)
         Me.Controls.Add(Me.LabelChannelName)
         Me.Controls.Add(Me.TextBoxChannelURL)
@@ -151,8 +151,8 @@ Partial Class EditChannelForm
         Me.Name = "EditChannelForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Kanal bearbeiten"
-        Me.Panel1.ResumeLayout(False)
-        Me.Panel1.PerformLayout()
+        Me.PanelChannelType.ResumeLayout(False)
+        Me.PanelChannelType.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -163,7 +163,7 @@ Partial Class EditChannelForm
     Friend WithEvents TextBoxChannelName As System.Windows.Forms.TextBox
     Friend WithEvents ButtonClose As System.Windows.Forms.Button
     Friend WithEvents ButtonSave As System.Windows.Forms.Button
-    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PanelChannelType As System.Windows.Forms.Panel
     Friend WithEvents RadioButtonTV As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButtonRadio As System.Windows.Forms.RadioButton
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip

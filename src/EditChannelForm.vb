@@ -7,20 +7,20 @@ Public Class EditChannelForm
     End Sub
 
     Private Sub EditChannelForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        SetLanguageFile()
+        FormTextsLoad()
 
         If SelectedChannel.Substring(0, 1) = ChannelURLTypeRadio Then Me.RadioButtonRadio.Checked = True
         If SelectedChannel.Substring(0, 1) = ChannelURLTypeTV Then Me.RadioButtonTV.Checked = True
 
         Me.TextBoxChannelName.Text = SelectedChannel.Substring(2).TrimStart()
-        Me.TextBoxChannelURL.Text = CStr(SelectedChannelURL)
+        Me.TextBoxChannelURL.Text = SelectedChannelURL
 
         ' Filling the fields above raises the change handlers, which enable Apply; this resets it
         ' so the dialog opens with Apply disabled.
         Me.ButtonApply.Enabled = False
     End Sub
 
-    Private Sub SetLanguageFile()
+    Private Sub FormTextsLoad()
 
         Me.Text = FormEditChannelText
 
@@ -87,7 +87,7 @@ Public Class EditChannelForm
     End Sub
 
     Private Sub ButtonApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonApply.Click
-        If SaveForm() = True Then
+        If SaveChannel() = True Then
             Me.ButtonApply.Enabled = False
         Else
             Me.ButtonApply.Enabled = True
@@ -99,24 +99,24 @@ Public Class EditChannelForm
     End Sub
 
     Private Sub ButtonSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonSave.Click
-        If SaveForm() = True Then Me.Close()
+        If SaveChannel() = True Then Me.Close()
     End Sub
 
-    Private Function SaveForm() As Boolean
+    Private Function SaveChannel() As Boolean
         Dim RKey As RegistryKey
-        SaveForm = True
+        SaveChannel = True
         ' Any failure below jumps to L0 and returns False, so Apply stays enabled.
         On Error GoTo L0
         ' A name made only of spaces counts as empty.
         If Trim(Me.TextBoxChannelName.Text).Length = 0 Then
             ' The trailing spaces widen the message box.
             MessageBox.Show(FormEditChannelErrortextxEmpty + Space(100), AppInfo.Title)
-            SaveForm = False
+            SaveChannel = False
             Exit Function
         End If
         If Trim(Me.TextBoxChannelURL.Text).Length = 0 Then
             MessageBox.Show(FormEditChannelErrortextURLEmpty + Space(100), AppInfo.Title)
-            SaveForm = False
+            SaveChannel = False
             Exit Function
         End If
 
@@ -152,7 +152,7 @@ Public Class EditChannelForm
             SelectedChannelIndex = editedIndex
             MainForm.ListBoxChannels.Items.Insert(SelectedChannelIndex, Trim(_KeyToSave))
             RKey = Registry.CurrentUser.OpenSubKey(RegKey, True)
-            ' If the old value no longer exists this throws, and SaveForm returns False although
+            ' If the old value no longer exists this throws, and SaveChannel returns False although
             ' the new value is already stored.
             RKey.DeleteValue(SelectedChannel)
             RKey.Close()
@@ -161,7 +161,7 @@ Public Class EditChannelForm
         MainForm.ListBoxChannels.SelectedIndex = SelectedChannelIndex
         Exit Function
 L0:
-        SaveForm = False
+        SaveChannel = False
         MessageBox.Show(CStr(Err.Number) + " - " + Err.Description, AppInfo.Title)
         Exit Function
     End Function

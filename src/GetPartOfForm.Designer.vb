@@ -24,7 +24,7 @@ Partial Class GetPartOfForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(GetPartOfForm))
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.ProgressTimer = New System.Windows.Forms.Timer(Me.components)
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.LabelElapsedtimeText = New System.Windows.Forms.Label
         Me.LabelElapsedtime = New System.Windows.Forms.Label
@@ -33,9 +33,9 @@ Partial Class GetPartOfForm
         Me.LabelOutputFolderName = New System.Windows.Forms.Label
         Me.LabelOutputFolder = New System.Windows.Forms.Label
         Me.ButtonClose = New System.Windows.Forms.Button
-        Me.LabelSplitSecond = New System.Windows.Forms.Label
-        Me.LabelSplitMinute = New System.Windows.Forms.Label
-        Me.LabelSplitHour = New System.Windows.Forms.Label
+        Me.LabelSecond = New System.Windows.Forms.Label
+        Me.LabelMinute = New System.Windows.Forms.Label
+        Me.LabelHour = New System.Windows.Forms.Label
         Me.ComboBoxStartMinute = New System.Windows.Forms.ComboBox
         Me.ComboBoxStartHour = New System.Windows.Forms.ComboBox
         Me.ComboBoxStartSecond = New System.Windows.Forms.ComboBox
@@ -117,35 +117,35 @@ Partial Class GetPartOfForm
         Me.ButtonClose.Text = "閉じる"
         Me.ButtonClose.UseVisualStyleBackColor = True
         '
-        'LabelSplitSecond
+        'LabelSecond
         '
-        Me.LabelSplitSecond.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelSplitSecond.Location = New System.Drawing.Point(289, 79)
-        Me.LabelSplitSecond.Name = "LabelSplitSecond"
-        Me.LabelSplitSecond.Size = New System.Drawing.Size(70, 17)
-        Me.LabelSplitSecond.TabIndex = 120
-        Me.LabelSplitSecond.Text = "秒"
-        Me.LabelSplitSecond.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelSecond.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelSecond.Location = New System.Drawing.Point(289, 79)
+        Me.LabelSecond.Name = "LabelSecond"
+        Me.LabelSecond.Size = New System.Drawing.Size(70, 17)
+        Me.LabelSecond.TabIndex = 120
+        Me.LabelSecond.Text = "秒"
+        Me.LabelSecond.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'LabelSplitMinute
+        'LabelMinute
         '
-        Me.LabelSplitMinute.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelSplitMinute.Location = New System.Drawing.Point(199, 79)
-        Me.LabelSplitMinute.Name = "LabelSplitMinute"
-        Me.LabelSplitMinute.Size = New System.Drawing.Size(70, 17)
-        Me.LabelSplitMinute.TabIndex = 119
-        Me.LabelSplitMinute.Text = "分"
-        Me.LabelSplitMinute.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelMinute.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelMinute.Location = New System.Drawing.Point(199, 79)
+        Me.LabelMinute.Name = "LabelMinute"
+        Me.LabelMinute.Size = New System.Drawing.Size(70, 17)
+        Me.LabelMinute.TabIndex = 119
+        Me.LabelMinute.Text = "分"
+        Me.LabelMinute.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'LabelSplitHour
+        'LabelHour
         '
-        Me.LabelSplitHour.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelSplitHour.Location = New System.Drawing.Point(113, 79)
-        Me.LabelSplitHour.Name = "LabelSplitHour"
-        Me.LabelSplitHour.Size = New System.Drawing.Size(70, 17)
-        Me.LabelSplitHour.TabIndex = 118
-        Me.LabelSplitHour.Text = "時"
-        Me.LabelSplitHour.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LabelHour.Font = New System.Drawing.Font("MS UI Gothic", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelHour.Location = New System.Drawing.Point(113, 79)
+        Me.LabelHour.Name = "LabelHour"
+        Me.LabelHour.Size = New System.Drawing.Size(70, 17)
+        Me.LabelHour.TabIndex = 118
+        Me.LabelHour.Text = "時"
+        Me.LabelHour.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'ComboBoxStartMinute
         '
@@ -271,9 +271,9 @@ Partial Class GetPartOfForm
         Me.Controls.Add(Me.LabelOutputFolderName)
         Me.Controls.Add(Me.LabelOutputFolder)
         Me.Controls.Add(Me.ButtonClose)
-        Me.Controls.Add(Me.LabelSplitSecond)
-        Me.Controls.Add(Me.LabelSplitMinute)
-        Me.Controls.Add(Me.LabelSplitHour)
+        Me.Controls.Add(Me.LabelSecond)
+        Me.Controls.Add(Me.LabelMinute)
+        Me.Controls.Add(Me.LabelHour)
         Me.Controls.Add(Me.ComboBoxStartMinute)
         Me.Controls.Add(Me.ComboBoxStartHour)
         Me.Controls.Add(Me.ComboBoxStartSecond)
@@ -290,7 +290,7 @@ Partial Class GetPartOfForm
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ProgressTimer As System.Windows.Forms.Timer
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents LabelElapsedtimeText As System.Windows.Forms.Label
     Friend WithEvents LabelElapsedtime As System.Windows.Forms.Label
@@ -299,9 +299,9 @@ Partial Class GetPartOfForm
     Friend WithEvents LabelOutputFolderName As System.Windows.Forms.Label
     Friend WithEvents LabelOutputFolder As System.Windows.Forms.Label
     Friend WithEvents ButtonClose As System.Windows.Forms.Button
-    Friend WithEvents LabelSplitSecond As System.Windows.Forms.Label
-    Friend WithEvents LabelSplitMinute As System.Windows.Forms.Label
-    Friend WithEvents LabelSplitHour As System.Windows.Forms.Label
+    Friend WithEvents LabelSecond As System.Windows.Forms.Label
+    Friend WithEvents LabelMinute As System.Windows.Forms.Label
+    Friend WithEvents LabelHour As System.Windows.Forms.Label
     Friend WithEvents ComboBoxStartMinute As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBoxStartHour As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBoxStartSecond As System.Windows.Forms.ComboBox

@@ -9,11 +9,11 @@ Public Class GetPartOfForm
     Private WithEvents GetPartOfBasicEdit As WMEncBasicEdit
     Private Stopping As Boolean
 
-    Private StrartTime As Decimal
+    Private StartTime As Decimal
     Private EndTime As Decimal
     Private SourceDuration As Decimal
 
-    Private OutputFile As String
+    Private OutputSourceFileNameOnly As String
     Private OutputExtension As String
     Private Finished As Boolean
 
@@ -25,18 +25,18 @@ Public Class GetPartOfForm
         Stopping = False
         ' The file name must end in a four-character extension including the dot: "rec.wmv"
         ' (length 7) gives 3, so the stem is "rec" and the extension ".wmv".
-        Dim sLastPosition As Integer = My.Forms.MainForm.FileListBoxRecFileList.FileName.Length - 4
+        Dim stemLength As Integer = My.Forms.MainForm.FileListBoxRecFileList.FileName.Length - 4
 
-        LabelSourceFileName.Text = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, sLastPosition)
+        LabelSourceFileName.Text = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, stemLength)
         LabelSourceFileName.Text = NativeMethods.Display.RecordFolder & "\" & My.Forms.MainForm.FileListBoxRecFileList.FileName
         LabelOutputFolderName.Text = NativeMethods.Display.RecordFolder & "\"
 
-        OutputFile = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, sLastPosition)
-        OutputExtension = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(sLastPosition, 4)
+        OutputSourceFileNameOnly = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(0, stemLength)
+        OutputExtension = My.Forms.MainForm.FileListBoxRecFileList.FileName.Substring(stemLength, 4)
 
         ' set default data.
         SetComboBox()
-        EventLabel()
+        InitForm()
 
         ProgressBar.Value = 0
     End Sub
@@ -75,16 +75,16 @@ Public Class GetPartOfForm
         ComboBoxEndMinute.Text = "0"
         ComboBoxEndSecond.Text = "0"
     End Sub
-    Private Sub EventLabel()
+    Private Sub InitForm()
 
         ' Changing Display Language
         Me.Text = UiStrings.Textshukakiribetsu
 
         LabelSourceFile.Text = UiStrings.Textfilename
         LabelOutputFolder.Text = UiStrings.Textsavefilepass
-        LabelSplitHour.Text = UiStrings.TextHour
-        LabelSplitMinute.Text = UiStrings.TextMinute
-        LabelSplitSecond.Text = UiStrings.TextSecond
+        LabelHour.Text = UiStrings.TextHour
+        LabelMinute.Text = UiStrings.TextMinute
+        LabelSecond.Text = UiStrings.TextSecond
         LabelStartPosition.Text = UiStrings.Texthyojikaishi
         LabelEndPosition.Text = UiStrings.Texthyojishuryo
         LabelSplitState.Text = UiStrings.TextProgress
@@ -110,7 +110,7 @@ Public Class GetPartOfForm
         ButtonClose.Enabled = True
 
         ' The stopped state that follows sets Finished, which ends the wait loop in
-        ' ExecuteEntropyCoding.
+        ' ExecuteClip.
         GetPartOfBasicEdit.Stop()
     End Sub
 
@@ -122,7 +122,6 @@ Public Class GetPartOfForm
         Dim a_strSecond As String
         Dim a_strMinute As String
         Dim a_strHour As String
-        Dim a_strTime As String
 
         a_strSecond = "0" & CStr(lTime Mod 60)
         a_strSecond = a_strSecond.Substring(a_strSecond.Length - 2)
@@ -130,9 +129,7 @@ Public Class GetPartOfForm
         a_strMinute = a_strMinute.Substring(a_strMinute.Length - 2)
         a_strHour = "0" & CStr(Int(lTime / 3600))
         a_strHour = a_strHour.Substring(a_strHour.Length - 2)
-        a_strTime = a_strHour & ":" & a_strMinute & ":" & a_strSecond
-
-        Return a_strTime
+        Return a_strHour & ":" & a_strMinute & ":" & a_strSecond
     End Function
 #End Region
 #End Region
@@ -146,16 +143,16 @@ Public Class GetPartOfForm
         End If
 
         '// Get Start Time.
-        StrartTime = CDec(CUShort(ComboBoxStartHour.Text) * 3600 + CUShort(ComboBoxStartMinute.Text) * 60 + CUShort(ComboBoxStartSecond.Text))
-        StrartTime = StrartTime * 1000
+        StartTime = CDec(CUShort(ComboBoxStartHour.Text) * 3600 + CUShort(ComboBoxStartMinute.Text) * 60 + CUShort(ComboBoxStartSecond.Text))
+        StartTime = StartTime * 1000
         EndTime = CDec(CUShort(ComboBoxEndHour.Text) * 3600 + CUShort(ComboBoxEndMinute.Text) * 60 + CUShort(ComboBoxEndSecond.Text))
         EndTime = EndTime * 1000
         ' Both times zero means there is nothing to cut.
-        If StrartTime <= 0 And EndTime <= 0 Then
+        If StartTime <= 0 And EndTime <= 0 Then
             Return
         End If
         ' A zero end means "to the end of the source". Any other end must lie after the start.
-        If StrartTime >= EndTime And EndTime > 0 Then
+        If StartTime >= EndTime And EndTime > 0 Then
             Return
         End If
 
@@ -167,20 +164,20 @@ Public Class GetPartOfForm
 
         BegunTime = Now
 
-        ExecuteEntropyCoding()
+        ExecuteClip()
     End Sub
-    Private Function ExecuteEntropyCoding() As Boolean
-        ExecuteEntropyCoding = False
+    Private Function ExecuteClip() As Boolean
+        ExecuteClip = False
         Dim Counter As Integer
 
         If Stopping = True Then
             Return False
         End If
 
-        ExecuteEntropyCoding = False
+        ExecuteClip = False
         ' The timer stays off until Start, so no tick reads the new edit object before it is
         ' running.
-        Timer1.Enabled = False
+        ProgressTimer.Enabled = False
         Finished = False
 
         GetPartOfBasicEdit = New WMEncBasicEdit
@@ -202,7 +199,7 @@ Public Class GetPartOfForm
         For Counter = 1 To 999
             TmpOutputfile = "000" & Counter
             TmpOutputfile = TmpOutputfile.Substring(TmpOutputfile.Length - 3)
-            TmpOutputfile = LabelOutputFolderName.Text & OutputFile & "_" & TmpOutputfile & OutputExtension
+            TmpOutputfile = LabelOutputFolderName.Text & OutputSourceFileNameOnly & "_" & TmpOutputfile & OutputExtension
             If System.IO.File.Exists(TmpOutputfile) = False Then
                 Exit For
             End If
@@ -210,12 +207,12 @@ Public Class GetPartOfForm
 
         GetPartOfBasicEdit.OutputFile() = TmpOutputfile
         GetPartOfBasicEdit.Index() = True
-        GetPartOfBasicEdit.MarkIn() = StrartTime
+        GetPartOfBasicEdit.MarkIn() = StartTime
         GetPartOfBasicEdit.MarkOut() = EndTime
         GetPartOfBasicEdit.Start()
 
         ' start timer
-        Timer1.Enabled = True
+        ProgressTimer.Enabled = True
 
         ' waiting while running
         Do Until Finished = True
@@ -228,7 +225,7 @@ Public Class GetPartOfForm
 
         ' complete and set button status
         ButtonStop.Enabled = False
-        ExecuteEntropyCoding = True
+        ExecuteClip = True
     End Function
 
 #Region "Spliting Event Handlers"
@@ -238,17 +235,17 @@ Public Class GetPartOfForm
         ' If editting is stopped.
         If NewState = WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED Then
             ' Setting Stopping as well makes a timer tick still pending switch the timer off; the
-            ' wait loop in ExecuteEntropyCoding clears it again once it ends.
+            ' wait loop in ExecuteClip clears it again once it ends.
             Finished = True
             Stopping = True
 
             '1 * Disable timer
-            Timer1.Enabled = False
+            ProgressTimer.Enabled = False
 
             '2 * Change display of Encoding state to Finish.
             LabelSplitState.Text = UiStrings.TextFinish
 
-            '3 * Reflesh the player control
+            '3 * Refresh the recordings list
             Call My.Forms.MainForm.FileListBoxRecFileList.Refresh()
             ButtonSplit.Enabled = True
             ButtonClose.Enabled = True
@@ -257,18 +254,18 @@ Public Class GetPartOfForm
     End Sub
 
     ' handle timer event
-    Private Sub Timer1_Elapsed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub ProgressTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProgressTimer.Tick
 
         ' Ticks can still arrive after stopping, so the timer turns itself off here.
         If Stopping = True Then
-            Timer1.Enabled = False
+            ProgressTimer.Enabled = False
             Return
         End If
 
-        '1* Reflesh the status of ProgressBar
+        '1* Refresh the status of ProgressBar
         Me.ProgressBar.Value = GetPartOfBasicEdit.ProgressPercent()
 
-        '2* Reflesh the status of Encoding state.
+        '2* Refresh the status of Encoding state.
         Select Case GetPartOfBasicEdit.RunState()
 
             Case WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_RUNNING
@@ -278,15 +275,15 @@ Public Class GetPartOfForm
                 Me.LabelSplitState.Text = UiStrings.TextFinish
         End Select
 
-        '3* Reflesh elapsed Time
+        '3* Refresh elapsed Time
         Me.LabelElapsedtime.Text = GetTimeStr(DateDiff("s", BegunTime, Now))
     End Sub
 #End Region
 #End Region
 
-#Region "Event Handler 'LineShape'"
+#Region "Button Paint handlers"
     '文字列にアンダーラインを描画するButton.PaintのEventハンドラ. 
-    Private Sub LineShape1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
+    Private Sub ButtonSplit_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
         ' Draws a 9-pixel underline at the position given in UiStrings, and only when
         ' UnderlineFlag is set.
         If NativeMethods.qo = True Then
@@ -297,7 +294,7 @@ Public Class GetPartOfForm
             p.Dispose()
         End If
     End Sub
-    Private Sub LineShape2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
+    Private Sub ButtonStop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
         If NativeMethods.qo = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
@@ -306,7 +303,7 @@ Public Class GetPartOfForm
             p.Dispose()
         End If
     End Sub
-    Private Sub LineShape_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
+    Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         If NativeMethods.qo = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)

@@ -81,7 +81,7 @@ Partial Class OpenURLForm
         '
         Me.UrlComboBox.FormattingEnabled = True
         Me.UrlComboBox.Location = New System.Drawing.Point(53, 33)
-        Me.UrlComboBox.Name = "ComboBox1"
+        Me.UrlComboBox.Name = "UrlComboBox"
         Me.UrlComboBox.Size = New System.Drawing.Size(464, 21)
         Me.UrlComboBox.TabIndex = 0
         '

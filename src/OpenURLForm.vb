@@ -62,7 +62,7 @@ Public Class OpenURLForm
 
     End Sub
 
-    Private Sub ComboBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles UrlComboBox.KeyDown
+    Private Sub UrlComboBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles UrlComboBox.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
                 ' Enter goes through the same path as the OK button, including the empty-input
@@ -79,7 +79,7 @@ Public Class OpenURLForm
         If Trim(UrlComboBox.Text).Length = 0 Then
             Exit Sub
         End If
-        ' The trimmed address is stored in URL_temp before playback starts, so it is set even if
+        ' The trimmed address is stored in PlayFile before playback starts, so it is set even if
         ' ToPlay fails.
         PlayFile = Trim(UrlComboBox.Text)
         My.Forms.MainForm.ToPlay(PlayFile)

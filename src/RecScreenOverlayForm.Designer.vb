@@ -32,7 +32,7 @@ Partial Class RecScreenOverlayForm
         Me.LabelWidthNumber = New System.Windows.Forms.Label
         Me.LabelHeightNumber = New System.Windows.Forms.Label
         Me.LabelTopNumber = New System.Windows.Forms.Label
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.PositionTimer = New System.Windows.Forms.Timer(Me.components)
         Me.ButtonRight = New System.Windows.Forms.Button
         Me.ButtonLeft = New System.Windows.Forms.Button
         Me.ButtonUp = New System.Windows.Forms.Button
@@ -143,10 +143,10 @@ Partial Class RecScreenOverlayForm
         Me.LabelTopNumber.TabIndex = 10
         Me.LabelTopNumber.Text = "000"
         '
-        'Timer1
+        'PositionTimer
         '
-        Me.Timer1.Enabled = True
-        Me.Timer1.Interval = 500
+        Me.PositionTimer.Enabled = True
+        Me.PositionTimer.Interval = 500
         '
         'ButtonRight
         '
@@ -248,7 +248,7 @@ Partial Class RecScreenOverlayForm
     Friend WithEvents LabelWidthNumber As System.Windows.Forms.Label
     Friend WithEvents LabelHeightNumber As System.Windows.Forms.Label
     Friend WithEvents LabelTopNumber As System.Windows.Forms.Label
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents PositionTimer As System.Windows.Forms.Timer
     Friend WithEvents ButtonRight As System.Windows.Forms.Button
     Friend WithEvents ButtonLeft As System.Windows.Forms.Button
     Friend WithEvents ButtonUp As System.Windows.Forms.Button

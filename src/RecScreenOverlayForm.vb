@@ -107,7 +107,7 @@ Public Class RecScreenOverlayForm
     ''' <summary>
     ''' The labels are polled, so they can lag a drag or resize by up to half a second.
     ''' </summary>
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub PositionTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PositionTimer.Tick
         LabelTopNumber.Text = Me.Top
         LabelHeightNumber.Text = Me.Height
         LabelLeftNumber.Text = Me.Left

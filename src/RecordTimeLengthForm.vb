@@ -62,11 +62,11 @@ Public Class RecordTimeLengthForm
         Me.LabelRecordTimeLengthSecond.Text = UiStrings.RecordTimeLengthSecondText
         Me.LabelRecordTimeLengthNotice.Text = UiStrings.RecordTimeLengthNoticeText
         Me.ButtonOK.Text = UiStrings.RecordTimeLengthOkText
-        Me.ToolTip1.SetToolTip(CType(Me.ButtonOK, System.Windows.Forms.Control), UiStrings.RecordTimeLengthOkToolTip)
+        Me.ToolTip1.SetToolTip(Me.ButtonOK, UiStrings.RecordTimeLengthOkToolTip)
         Me.ButtonClose.Text = UiStrings.RecordTimeLengthCloseText
-        Me.ToolTip1.SetToolTip(CType(Me.ButtonClose, System.Windows.Forms.Control), UiStrings.RecordTimeLengthCloseToolTip)
+        Me.ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.RecordTimeLengthCloseToolTip)
         Me.ButtonApply.Text = UiStrings.RecordTimeLengthApplyText
-        Me.ToolTip1.SetToolTip(CType(Me.ButtonApply, System.Windows.Forms.Control), UiStrings.RecordTimeLengthApplyToolTip)
+        Me.ToolTip1.SetToolTip(Me.ButtonApply, UiStrings.RecordTimeLengthApplyToolTip)
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
         '输出线条

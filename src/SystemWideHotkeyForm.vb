@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Dialog that edits the two system-wide hotkeys, one for screen recording and one for voice
-''' recording. The hotkeys are registered against frmStartPage's window handle, not this dialog's,
+''' recording. The hotkeys are registered against MainForm's window handle, not this dialog's,
 ''' so they stay active after this dialog closes.
 ''' </summary>
 Public Class SystemWideHotkeyForm
@@ -10,7 +10,7 @@ Public Class SystemWideHotkeyForm
     ''' entries. Items are appended, not replaced, so calling this a second time would list every
     ''' entry twice. It runs once, from Load.
     ''' </summary>
-    Private Sub ComboBoxDisplayClear()
+    Private Sub SetComboBox()
 
         RecVoiceModifiersBox.Items.Add(StringResolver.GetString(2131692113))
         RecVoiceModifiersBox.Items.Add(StringResolver.GetString(2131692109))
@@ -141,7 +141,7 @@ Public Class SystemWideHotkeyForm
         ' loaded.
         Call ButtonDisplayTextToolTip()
 
-        Call ComboBoxDisplayClear()
+        Call SetComboBox()
         ' Saved modifiers and key override the defaults only when that hotkey is enabled. A
         ' disabled hotkey keeps the defaults, and its boxes stay disabled as set in the designer.
         ' Setting Checked to True raises CheckedChanged, which enables the boxes.
@@ -223,7 +223,7 @@ Public Class SystemWideHotkeyForm
     Private Sub ApplyHotkeysSettings()
 
 
-        ' Any error from the start-page calls or from building a message is skipped, and execution
+        ' Any error from the MainForm calls or from building a message is skipped, and execution
         ' goes on with the next statement. A failed registration therefore gives no error and can
         ' still be followed by a confirmation.
         On Error Resume Next
@@ -324,7 +324,7 @@ Public Class SystemWideHotkeyForm
 
     ''' <summary>
     ''' The voice settings must be stored before SaveSystemWideHotKeyRecVoice and
-    ''' RegSystemWideHotKeyRecVoice run, because those start-page routines run right after the
+    ''' RegSystemWideHotKeyRecVoice run, because those MainForm routines run right after the
     ''' globals are set.
     ''' </summary>
     Private Sub StartRegisterHotKeysRecVoice()
@@ -372,7 +372,7 @@ Public Class SystemWideHotkeyForm
 
     ''' <summary>
     ''' Mirrors StartRegisterHotKeysRecVoice for the screen hotkey. The globals are updated before
-    ''' the start page saves and registers them.
+    ''' MainForm saves and registers them.
     ''' </summary>
     Private Sub StartRegisterHotKeysRecScreen()
         On Error Resume Next
@@ -512,7 +512,7 @@ Public Class SystemWideHotkeyForm
     End Sub
 
     ''' <summary>
-    ''' Also raised when Load and ComboBoxDisplayClear set Text in code. That is why Load disables
+    ''' Also raised when Load and SetComboBox set Text in code. That is why Load disables
     ''' Apply at the end.
     ''' </summary>
     Private Sub RecScreenModifiersBox_TextChanged(ByVal sender As System.Object, _

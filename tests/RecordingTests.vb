@@ -194,9 +194,9 @@ Public Class RecordingTests
             Answering(DialogResult.OK, Sub() f.m_M_RecordingDevices.PerformClick(),
                       Sub(d)
                           Dim a As AudioDeviceForm = TryCast(d, AudioDeviceForm)
-                          If a Is Nothing OrElse Not a.Visible OrElse a.ComboBoxOK.Items.Count = 0 Then Return
-                          a.ComboBoxOK.SelectedIndex = 0
-                          audio = CStr(a.ComboBoxOK.SelectedItem)
+                          If a Is Nothing OrElse Not a.Visible OrElse a.ComboBoxDevice.Items.Count = 0 Then Return
+                          a.ComboBoxDevice.SelectedIndex = 0
+                          audio = CStr(a.ComboBoxDevice.SelectedItem)
                           a.ButtonOK.PerformClick()
                       End Sub)
             Assert.NotNull(audio)
@@ -204,8 +204,8 @@ Public Class RecordingTests
                       Sub(d)
                           Dim c As CameraDeviceForm = TryCast(d, CameraDeviceForm)
                           If c Is Nothing OrElse Not c.Visible Then Return
-                          c.ComboBoxOk.SelectedIndex = 0
-                          chosen = CStr(c.ComboBoxOk.SelectedItem)
+                          c.ComboBoxDevice.SelectedIndex = 0
+                          chosen = CStr(c.ComboBoxDevice.SelectedItem)
                           c.ButtonOk.PerformClick()
                       End Sub)
             f.Close()
