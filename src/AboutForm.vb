@@ -21,7 +21,7 @@ Public Class AboutForm
 #Region "Form events"
 
     Private Sub AboutForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If NativeMethods.qa = True Then MainForm.TopMost = True
+        If NativeMethods.MainFormWasTopMost = True Then MainForm.TopMost = True
     End Sub
 
     Private Sub Form_AboutForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -32,24 +32,24 @@ Public Class AboutForm
         ' A failing assignment is skipped and the rest still run, so that control keeps its
         ' designer text.
         On Error Resume Next
-        Me.Text = UiStrings.iz
+        Me.Text = UiStrings.AboutFormText
 
-        ButtonClose.Text = UiStrings.jj
-        ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.jk)
+        ButtonClose.Text = UiStrings.AboutCloseText
+        ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.AboutCloseToolTip)
 
-        LabelAppName.Text = UiStrings.ja
-        LabelVersion.Text = UiStrings.jb & NativeMethods.AppInfo.BuildText
-        LabelOS.Text = UiStrings.jc
-        LabelAppEmail.Text = UiStrings.jd
-        ToolTip1.SetToolTip(Me.TextBoxAppEmail, UiStrings.je)
-        LabelAppSite.Text = UiStrings.jf
-        ToolTip1.SetToolTip(Me.TextBoxAppSite, UiStrings.jg)
+        LabelAppName.Text = UiStrings.AboutAppNameText
+        LabelVersion.Text = UiStrings.AboutVersionText & NativeMethods.AppInfo.BuildText
+        LabelOS.Text = UiStrings.AboutOSText
+        LabelAppEmail.Text = UiStrings.AboutAppEmailText
+        ToolTip1.SetToolTip(Me.TextBoxAppEmail, UiStrings.AboutAppEmailToolTip)
+        LabelAppSite.Text = UiStrings.AboutAppSiteText
+        ToolTip1.SetToolTip(Me.TextBoxAppSite, UiStrings.AboutAppSiteToolTip)
 
         NativeMethods.pu = True
-        TextBoxAppEmail.Text = NativeMethods.AppInfo.Description
+        TextBoxAppEmail.Text = NativeMethods.AppInfo.Email
         TextBoxAppSite.Text = NativeMethods.AppInfo.WebSite
-        LabelAppCompany.Text = Mid(NativeMethods.AppInfo.WebSite, 12) & UiStrings.jh
-        LabelAuthor.Text = UiStrings.ji
+        LabelAppCompany.Text = Mid(NativeMethods.AppInfo.WebSite, 12) & UiStrings.AboutAppCompanyText
+        LabelAuthor.Text = UiStrings.AboutAuthorText
     End Sub
 
 #End Region
@@ -64,13 +64,13 @@ Public Class AboutForm
         Me.Close()
         Exit Sub
 MARKER1:
-        MessageBox.Show(Err.Number & UiStrings.ip & Err.Description, NativeMethods.AppInfo.Title)
+        MessageBox.Show(Err.Number & UiStrings.AboutErrorSeparator & Err.Description, NativeMethods.AppInfo.Title)
     End Sub
 
     Private Sub TextBoxAppEmail_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxAppEmail.DoubleClick
         On Error GoTo MARKER1
         ' Any failure is ignored and the form stays open.
-        Process.Start(UiStrings.iq & TextBoxAppEmail.Text)
+        Process.Start(UiStrings.AboutEmailLinkPrefix & TextBoxAppEmail.Text)
         Exit Sub
 MARKER1:
     End Sub
@@ -80,9 +80,9 @@ MARKER1:
 #Region "Control Events"
 
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim myPen As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(myPen, UiStrings.jl, UiStrings.jm, UiStrings.jl + 9, UiStrings.jm)
+            e.Graphics.DrawLine(myPen, UiStrings.AboutCloseLineX, UiStrings.AboutCloseLineY, UiStrings.AboutCloseLineX + 9, UiStrings.AboutCloseLineY)
             myPen.Dispose()
         End If
     End Sub

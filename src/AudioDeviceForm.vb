@@ -70,14 +70,14 @@ Public Class AudioDeviceForm
     End Sub
 
     Private Sub AudioDeviceForm_ButtonTipText()
-        Me.Text = UiStrings.Text1560
-        LabelNotice.Text = UiStrings.Msg1560
-        ButtonOK.Text = UiStrings.Msg1561
-        ToolTip1.SetToolTip(ButtonOK, UiStrings.Msg1562)
-        ButtonClose.Text = UiStrings.Msg1563
-        ToolTip1.SetToolTip(ButtonClose, UiStrings.Msg1564)
-        ButtonApply.Text = UiStrings.Msg1565
-        ToolTip1.SetToolTip(ButtonApply, UiStrings.Msg1566)
+        Me.Text = UiStrings.AudioDeviceFormText
+        LabelNotice.Text = UiStrings.AudioDeviceNoticeText
+        ButtonOK.Text = UiStrings.AudioDeviceOkText
+        ToolTip1.SetToolTip(ButtonOK, UiStrings.AudioDeviceOkToolTip)
+        ButtonClose.Text = UiStrings.AudioDeviceCloseText
+        ToolTip1.SetToolTip(ButtonClose, UiStrings.AudioDeviceCloseToolTip)
+        ButtonApply.Text = UiStrings.AudioDeviceApplyText
+        ToolTip1.SetToolTip(ButtonApply, UiStrings.AudioDeviceApplyToolTip)
     End Sub
 
     Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
@@ -119,21 +119,21 @@ Public Class AudioDeviceForm
             ' only after the encoder runs again.
             EncoderState.WmeCam.Stop()
 
-            EncoderState.UpdateCapturePreview(EncoderState.registryInt02)
+            EncoderState.UpdateCapturePreview(EncoderState.CamVideoSourceIndex)
             EncoderState.WmeCam.Start()
             EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32)
             EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            MainForm.ButtonTextAndTip("Preview is running.", e0Language.simpChnese)
+            MainForm.ButtonTextAndTip("Preview is running.", 0)
 
         Else
 
-            MainForm.ButtonTextAndTip(UiStrings.Msg1329, e0Language.simpChnese)
+            MainForm.ButtonTextAndTip(UiStrings.Msg1329, 0)
 
         End If
 
-        MainForm.ButtonTextAndTip(UiStrings.Msg1289, e0Language.simpChnese)
-        MainForm.ButtonTextAndTip(UiStrings.Msg1286, e0Language.simpChnese)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1289, 0)
+        MainForm.ButtonTextAndTip(UiStrings.Msg1286, 0)
         Exit Function
 
 Err:
@@ -149,25 +149,25 @@ Err:
 
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Dim MyPen As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(MyPen, UiStrings.Bok_x, UiStrings.Bok_y, UiStrings.Bok_x + 9, UiStrings.Bok_y)
+            e.Graphics.DrawLine(MyPen, UiStrings.AudioDeviceOkLineX, UiStrings.AudioDeviceOkLineY, UiStrings.AudioDeviceOkLineX + 9, UiStrings.AudioDeviceOkLineY)
             MyPen.Dispose()
 
         End If
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Dim MyPen As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(MyPen, UiStrings.Bcl_x, UiStrings.Bcl_y, UiStrings.Bcl_x + 9, UiStrings.Bcl_y)
+            e.Graphics.DrawLine(MyPen, UiStrings.AudioDeviceCloseLineX, UiStrings.AudioDeviceCloseLineY, UiStrings.AudioDeviceCloseLineX + 9, UiStrings.AudioDeviceCloseLineY)
             MyPen.Dispose()
 
         End If
     End Sub
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Dim MyPen As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(MyPen, UiStrings.Bap_x, UiStrings.Bap_y, UiStrings.Bap_x + 9, UiStrings.Bap_y)
+            e.Graphics.DrawLine(MyPen, UiStrings.AudioDeviceApplyLineX, UiStrings.AudioDeviceApplyLineY, UiStrings.AudioDeviceApplyLineX + 9, UiStrings.AudioDeviceApplyLineY)
             MyPen.Dispose()
 
 

@@ -246,16 +246,16 @@ Save_failure:
         LabelSplitState.Text = UiStrings.StringSplitState
         LabelElapsedtimeText.Text = UiStrings.StringElapsedtime
         ButtonSplit.Text = UiStrings.StringBeginSplit
-        ToolTip1.SetToolTip(ButtonSplit, UiStrings.StringToolTip1)
+        ToolTip1.SetToolTip(ButtonSplit, UiStrings.StringBeginSplitToolTip)
         ButtonStop.Text = UiStrings.StringStopSplit
-        ToolTip1.SetToolTip(ButtonStop, UiStrings.StringToolTip4)
+        ToolTip1.SetToolTip(ButtonStop, UiStrings.StringStopSplitToolTip)
         ButtonClose.Text = UiStrings.StringClose
-        ToolTip1.SetToolTip(ButtonClose, UiStrings.StringToolTip2)
+        ToolTip1.SetToolTip(ButtonClose, UiStrings.StringCloseToolTip)
     End Sub
 
     Private Sub ButtonSplit_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
         Dim Mypen As Pen
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.SplitUnderlineLeft, _
@@ -268,7 +268,7 @@ Save_failure:
 
     Private Sub ButtonStop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
         Dim Mypen As Pen
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.StopUnderlineLeft, _
@@ -281,7 +281,7 @@ Save_failure:
 
     Private Sub ButtonClose_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         Dim Mypen As Pen
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
             Mypen = New Pen(Color.Black, 1.0)
             e.Graphics.DrawLine(Mypen, _
             UiStrings.CloseUnderlineLeft, _

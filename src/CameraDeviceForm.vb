@@ -51,7 +51,7 @@ Public Class CameraDeviceForm
         ' With no video-capable device there is nothing to pick, so the user is told and the
         ' dialog closes.
         If Me.ComboBoxDevice.Items.Count < 1 Then
-            MessageBox.Show(UiStrings.cameraDeviceMessage02, NativeMethods.AppInfo.Title)
+            MessageBox.Show(UiStrings.CameraDeviceNoDeviceMessage, NativeMethods.AppInfo.Title)
             Me.Close()
         End If
 
@@ -64,22 +64,22 @@ Public Class CameraDeviceForm
     Private Sub CameraDeviceForm_ButtonTipText()
 
         'フォームタイトル
-        Me.Text = UiStrings.cameraDeviceTitle00
+        Me.Text = UiStrings.CameraDeviceFormText
 
         'カメラデバイス名の説明文
-        Me.LabelNotice.Text = UiStrings.cameraDeviceMessage00
+        Me.LabelNotice.Text = UiStrings.CameraDeviceNoticeText
 
         'OKボタン
-        Me.ButtonOk.Text = UiStrings.cameraDeviceButton00
-        Me.ToolTip1.SetToolTip(Me.ButtonOk, UiStrings.cameraDeviceToolTip00)
+        Me.ButtonOk.Text = UiStrings.CameraDeviceOkText
+        Me.ToolTip1.SetToolTip(Me.ButtonOk, UiStrings.CameraDeviceOkToolTip)
 
         'Closeボタン
-        Me.ButtonClose.Text = UiStrings.cameraDeviceButton01
-        Me.ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.cameraDeviceToolTip01)
+        Me.ButtonClose.Text = UiStrings.CameraDeviceCloseText
+        Me.ToolTip1.SetToolTip(Me.ButtonClose, UiStrings.CameraDeviceCloseToolTip)
 
         'Applyボタン
-        Me.ButtonApply.Text = UiStrings.cameraDeviceButton02
-        Me.ToolTip1.SetToolTip(Me.ButtonApply, UiStrings.cameraDeviceToolTip02)
+        Me.ButtonApply.Text = UiStrings.CameraDeviceApplyText
+        Me.ToolTip1.SetToolTip(Me.ButtonApply, UiStrings.CameraDeviceApplyToolTip)
 
     End Sub
 
@@ -92,7 +92,7 @@ Public Class CameraDeviceForm
     Private Sub CameraDeviceForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Restores the main form's always-on-top state when that option is set.
-        If NativeMethods.qa = True Then
+        If NativeMethods.MainFormWasTopMost = True Then
             MainForm.TopMost = True
         End If
 
@@ -137,16 +137,16 @@ Public Class CameraDeviceForm
             ' The preview is rebuilt between Stop and Start. The view is bound to the main form's
             ' camera box and started only once the encoder runs again.
             EncoderState.WmeCam.Stop()
-            EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
+            EncoderState.UpdateCapturePreview(CUShort(EncoderState.CamVideoSourceIndex))
 
             EncoderState.WmeCam.Start()
             EncoderState.WmeDataViewMovingPicCam.SetViewProperties(EncoderState.DataViewCamIndex, MainForm.PictureBoxCam.Handle.ToInt32())
             EncoderState.WmeDataViewMovingPicCam.StartView(EncoderState.DataViewCamIndex)
 
-            MainForm.ButtonTextAndTip("", e0Language.simpChnese) ' after WmeCam.Start
+            MainForm.ButtonTextAndTip("", 0) ' after WmeCam.Start
 
         Else
-            EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
+            EncoderState.UpdateCapturePreview(CUShort(EncoderState.CamVideoSourceIndex))
         End If
 
         Exit Function
@@ -159,26 +159,26 @@ error_button:
     End Function
 
     Private Sub ButtonOk_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOk.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
-            ' Draws a 1-pixel black horizontal line from X to X+9, only in full-screen mode.
-            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX00, UiStrings.cameraDeviceLineY00, UiStrings.cameraDeviceLineX00 + 9, UiStrings.cameraDeviceLineY00)
+            ' Draws a 1-pixel black horizontal line from X to X+9, only while UnderlineFlag is set.
+            e.Graphics.DrawLine(myPen, UiStrings.CameraDeviceOkLineX, UiStrings.CameraDeviceOkLineY, UiStrings.CameraDeviceOkLineX + 9, UiStrings.CameraDeviceOkLineY)
             myPen.Dispose()
         End If
     End Sub
 
     Private Sub ButtonClose_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
-            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX01, UiStrings.cameraDeviceLineY01, UiStrings.cameraDeviceLineX01 + 9, UiStrings.cameraDeviceLineY01)
+            e.Graphics.DrawLine(myPen, UiStrings.CameraDeviceCloseLineX, UiStrings.CameraDeviceCloseLineY, UiStrings.CameraDeviceCloseLineX + 9, UiStrings.CameraDeviceCloseLineY)
             myPen.Dispose()
         End If
     End Sub
 
     Private Sub ButtonApply_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim myPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
-            e.Graphics.DrawLine(myPen, UiStrings.cameraDeviceLineX02, UiStrings.cameraDeviceLineY02, UiStrings.cameraDeviceLineX02 + 9, UiStrings.cameraDeviceLineY02)
+            e.Graphics.DrawLine(myPen, UiStrings.CameraDeviceApplyLineX, UiStrings.CameraDeviceApplyLineY, UiStrings.CameraDeviceApplyLineX + 9, UiStrings.CameraDeviceApplyLineY)
             myPen.Dispose()
         End If
     End Sub

@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 Public Class EditChannelForm
 
     Private Sub EditChannelForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If qa Then MainForm.TopMost = True
+        If MainFormWasTopMost Then MainForm.TopMost = True
     End Sub
 
     Private Sub EditChannelForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -42,25 +42,25 @@ Public Class EditChannelForm
     End Sub
 
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If qo Then
+        If UnderlineFlag Then
             Dim p As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(p, ButtonCloseHotkeyX, ButtonCloseHotkeyY, ButtonCloseHotkeyX + 8, ButtonCloseHotkeyY)
+            e.Graphics.DrawLine(p, FormEditChannelLineXCancel, FormEditChannelLineYCancel, FormEditChannelLineXCancel + 8, FormEditChannelLineYCancel)
             p.Dispose()
         End If
     End Sub
 
     Private Sub ButtonSave_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSave.Paint
-        If qo Then
+        If UnderlineFlag Then
             Dim p As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(p, ButtonSaveHotkeyX, ButtonSaveHotkeyY, ButtonSaveHotkeyX + 8, ButtonSaveHotkeyY)
+            e.Graphics.DrawLine(p, FormEditChannelLineXOK, FormEditChannelLineYOK, FormEditChannelLineXOK + 8, FormEditChannelLineYOK)
             p.Dispose()
         End If
     End Sub
 
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
-        If qo Then
+        If UnderlineFlag Then
             Dim p As New Pen(Color.Black, 1)
-            e.Graphics.DrawLine(p, ButtonApplyHotkeyX, ButtonApplyHotkeyY, ButtonApplyHotkeyX + 8, ButtonApplyHotkeyY)
+            e.Graphics.DrawLine(p, FormEditChannelLineXApply, FormEditChannelLineYApply, FormEditChannelLineXApply + 8, FormEditChannelLineYApply)
             p.Dispose()
         End If
     End Sub
@@ -110,7 +110,7 @@ Public Class EditChannelForm
         ' A name made only of spaces counts as empty.
         If Trim(Me.TextBoxChannelName.Text).Length = 0 Then
             ' The trailing spaces widen the message box.
-            MessageBox.Show(FormEditChannelErrortextxEmpty + Space(100), AppInfo.Title)
+            MessageBox.Show(FormEditChannelErrortextNameEmpty + Space(100), AppInfo.Title)
             SaveChannel = False
             Exit Function
         End If

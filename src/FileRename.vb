@@ -37,7 +37,7 @@ ErrExit_Sub:
 
     Private Sub FileRename_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' ChangeMainFormTopMost cleared the main window's TopMost before the dialog opened.
-        If NativeMethods.qa = True Then MainForm.TopMost = True
+        If NativeMethods.MainFormWasTopMost = True Then MainForm.TopMost = True
     End Sub
 
 End Class

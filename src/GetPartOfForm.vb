@@ -78,23 +78,23 @@ Public Class GetPartOfForm
     Private Sub InitForm()
 
         ' Changing Display Language
-        Me.Text = UiStrings.Textshukakiribetsu
+        Me.Text = UiStrings.TextGetPartOfCaption
 
-        LabelSourceFile.Text = UiStrings.Textfilename
-        LabelOutputFolder.Text = UiStrings.Textsavefilepass
+        LabelSourceFile.Text = UiStrings.TextSourceFileName
+        LabelOutputFolder.Text = UiStrings.TextOutputDir
         LabelHour.Text = UiStrings.TextHour
         LabelMinute.Text = UiStrings.TextMinute
         LabelSecond.Text = UiStrings.TextSecond
-        LabelStartPosition.Text = UiStrings.Texthyojikaishi
-        LabelEndPosition.Text = UiStrings.Texthyojishuryo
+        LabelStartPosition.Text = UiStrings.TextStartPosition
+        LabelEndPosition.Text = UiStrings.TextEndPosition
         LabelSplitState.Text = UiStrings.TextProgress
-        LabelElapsedtimeText.Text = UiStrings.Textkiribetsuojikan
+        LabelElapsedtimeText.Text = UiStrings.TextElapsedtime
         ButtonSplit.Text = UiStrings.TextSplit
-        ButtonStop.Text = UiStrings.Texttyuusi
-        ButtonClose.Text = UiStrings.Texttojiru
+        ButtonStop.Text = UiStrings.TextStop
+        ButtonClose.Text = UiStrings.TextClose
 
-        ToolTip1.SetToolTip(ButtonSplit, UiStrings.Textkiribetsutooltip)
-        ToolTip1.SetToolTip(ButtonStop, UiStrings.Texttyuusitooltip)
+        ToolTip1.SetToolTip(ButtonSplit, UiStrings.TextSplitTooltip)
+        ToolTip1.SetToolTip(ButtonStop, UiStrings.TextStopTooltip)
         ToolTip1.SetToolTip(ButtonClose, UiStrings.TextCloseTooltip)
     End Sub
 
@@ -269,7 +269,7 @@ Public Class GetPartOfForm
         Select Case GetPartOfBasicEdit.RunState()
 
             Case WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_RUNNING
-                Me.LabelSplitState.Text = UiStrings.Textkiribetsuchu
+                Me.LabelSplitState.Text = UiStrings.TextSplitDoing
 
             Case WMEncoderLib.WMENC_BASICEDIT_STATE.WMENC_BASICEDIT_STOPPED
                 Me.LabelSplitState.Text = UiStrings.TextFinish
@@ -286,29 +286,29 @@ Public Class GetPartOfForm
     Private Sub ButtonSplit_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonSplit.Paint
         ' Draws a 9-pixel underline at the position given in UiStrings, and only when
         ' UnderlineFlag is set.
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
-            e.Graphics.DrawLine(p, UiStrings.Textexit_lineShapelocationx, UiStrings.Textexit_lineShapelocationy, UiStrings.Textexit_lineShapelocationx + 9, UiStrings.Textexit_lineShapelocationy)
+            e.Graphics.DrawLine(p, UiStrings.GetPartOfSplitLineX, UiStrings.GetPartOfSplitLineY, UiStrings.GetPartOfSplitLineX + 9, UiStrings.GetPartOfSplitLineY)
             p.Dispose()
         End If
     End Sub
     Private Sub ButtonStop_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonStop.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
-            e.Graphics.DrawLine(p, UiStrings.Textexit2_lineShapelocationx, UiStrings.Textexit2_lineShapelocationy, UiStrings.Textexit2_lineShapelocationx + 9, UiStrings.Textexit2_lineShapelocationy)
+            e.Graphics.DrawLine(p, UiStrings.GetPartOfStopLineX, UiStrings.GetPartOfStopLineY, UiStrings.GetPartOfStopLineX + 9, UiStrings.GetPartOfStopLineY)
             p.Dispose()
         End If
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             'ペンを描画する
             Dim p As New System.Drawing.Pen(Color.Black, 1)
             'アンダーラインを描画する
-            e.Graphics.DrawLine(p, UiStrings.FormStatetextxNow_lineShapeEndlocationx, UiStrings.FormStatetextxNow_lineShapeEndlocationy, UiStrings.FormStatetextxNow_lineShapeEndlocationx + 9, UiStrings.FormStatetextxNow_lineShapeEndlocationy)
+            e.Graphics.DrawLine(p, UiStrings.GetPartOfCloseLineX, UiStrings.GetPartOfCloseLineY, UiStrings.GetPartOfCloseLineX + 9, UiStrings.GetPartOfCloseLineY)
             p.Dispose()
         End If
     End Sub

@@ -22,18 +22,18 @@ Partial Public Class MainForm
 
 
     Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecVoice.Paint
-        If NativeMethods.qo Then
+        If NativeMethods.UnderlineFlag Then
 
             Dim sgPen As New Pen(Color.Black, 1)
             ' The marker is a horizontal line from X to X + 9, placed by which text the play
             ' button shows.
-            If Me.ButtonRecVoice.Text = UiStrings.TimeNowEnd Then
+            If Me.ButtonRecVoice.Text = UiStrings.VoiceRecLineText Then
 
-                e.Graphics.DrawLine(sgPen, UiStrings.TimeNowEndX, UiStrings.TimeNowEndY, UiStrings.TimeNowEndX + 9, UiStrings.TimeNowEndY)
+                e.Graphics.DrawLine(sgPen, UiStrings.VoiceRecLineX, UiStrings.VoiceRecLineY, UiStrings.VoiceRecLineX + 9, UiStrings.VoiceRecLineY)
 
             Else
 
-                e.Graphics.DrawLine(sgPen, UiStrings.TimeNowStartX, UiStrings.TimeNowStartY, UiStrings.TimeNowStartX + 9, UiStrings.TimeNowStartY)
+                e.Graphics.DrawLine(sgPen, UiStrings.VoiceRecOtherLineX, UiStrings.VoiceRecOtherLineY, UiStrings.VoiceRecOtherLineX + 9, UiStrings.VoiceRecOtherLineY)
             End If
             sgPen.Dispose()
 
@@ -81,7 +81,7 @@ Partial Public Class MainForm
         ' set back to 2.
         If Me.ButtonStop.Tag = 2 Then
             Me.AxWindowsMediaPlayer1.close()
-            NativeMethods.Options.ReadyPlay = False
+            NativeMethods.Options.AutoReconnect = False
             Me.ButtonStop.Tag = 1
         End If
 
@@ -109,7 +109,7 @@ Partial Public Class MainForm
             Case 2
                 Me.AxWindowsMediaPlayer1.Ctlcontrols.pause()
             Case 3
-                NativeMethods.Options.ReadyPlay = Me.m_M_AutoReconnect.Checked
+                NativeMethods.Options.AutoReconnect = Me.m_M_AutoReconnect.Checked
                 Me.TimerReconnect.Enabled = Me.m_M_AutoReconnect.Checked
                 Me.AxWindowsMediaPlayer1.Ctlcontrols.play()
         End Select

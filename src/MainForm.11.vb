@@ -9,7 +9,7 @@ Partial Public Class MainForm
         Dim myString_r As String = String.Empty
         Dim i As Integer = 0
         Dim i_EI As Integer = 0
-        myOpenFileDialog.InitialDirectory = NativeMethods.Display.MusicFolder
+        myOpenFileDialog.InitialDirectory = NativeMethods.Display.ChannelFileFolder
         myOpenFileDialog.Filter = UiStrings.TextFilesFilter + StringResolver.GetString(2131693468)
         If (myOpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             Using myStream As System.IO.StreamReader = New System.IO.StreamReader(myOpenFileDialog.FileName)
@@ -52,7 +52,7 @@ Partial Public Class MainForm
                 ListBoxChannels.Items.Add(myKey.GetValueNames()(i - 1))
             Next
             myKey.Close()
-            NativeMethods.Display.MusicFolder = My.Computer.FileSystem.GetFileInfo(myOpenFileDialog.FileName).DirectoryName
+            NativeMethods.Display.ChannelFileFolder = My.Computer.FileSystem.GetFileInfo(myOpenFileDialog.FileName).DirectoryName
         End If
     End Sub
 
@@ -60,7 +60,7 @@ Partial Public Class MainForm
         ' Export needs at least two channels.
         If Me.ListBoxChannels.Items.Count < 2 Then Exit Sub
         Dim mySaveFileDialog As System.Windows.Forms.SaveFileDialog = New System.Windows.Forms.SaveFileDialog()
-        mySaveFileDialog.InitialDirectory = NativeMethods.Display.MusicFolder
+        mySaveFileDialog.InitialDirectory = NativeMethods.Display.ChannelFileFolder
         mySaveFileDialog.Filter = UiStrings.TextFilesFilter + StringResolver.GetString(2131693468)
         If (mySaveFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
 
@@ -79,7 +79,7 @@ Partial Public Class MainForm
                 myKey.Close()
                 myStream.Close()
             End Using
-            NativeMethods.Display.MusicFolder = My.Computer.FileSystem.GetFileInfo(mySaveFileDialog.FileName).DirectoryName
+            NativeMethods.Display.ChannelFileFolder = My.Computer.FileSystem.GetFileInfo(mySaveFileDialog.FileName).DirectoryName
         End If
     End Sub
 
@@ -95,9 +95,9 @@ Partial Public Class MainForm
         Dim strOften As String = String.Empty
         Select Case Content_String
             Case StringResolver.GetString(2131698664)
-                ' And evaluates both sides, so VoiceMainKey must not be Nothing. The hotkey text
+                ' And evaluates both sides, so VoiceModifiersText must not be Nothing. The hotkey text
                 ' appears only when the hotkey is enabled and has a main key.
-                If NativeMethods.HotKeys.VoiceHotKeyEnabled And NativeMethods.HotKeys.VoiceMainKey.Length > 0 Then strOften = NativeMethods.HotKeys.VoiceMainKey + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.VoiceOtherKey Else strOften = String.Empty
+                If NativeMethods.HotKeys.VoiceHotKeyEnabled And NativeMethods.HotKeys.VoiceModifiersText.Length > 0 Then strOften = NativeMethods.HotKeys.VoiceModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.VoiceKeyText Else strOften = String.Empty
                 ' Language values other than the two handled here leave the caption and tooltip
                 ' unchanged.
                 Select Case i_UShort
@@ -105,42 +105,42 @@ Partial Public Class MainForm
                         Me.ButtonRecVoice.Text = UiStrings.VoiceRecStartText
                         ' PlayerSource must be at least 9 characters long, or Substring(9) throws.
                         ' Only the text after the first 9 characters is shown.
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.ButtonRecVoice.Text = UiStrings.VoiceRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ButtonRecVoice.Text = UiStrings.VoiceRecStopText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStopTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698673)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.ButtonRecTVCam.Text = UiStrings.StopRecText
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStartText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat)
                     Case e0Language.English
-                        Me.ButtonRecTVCam.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputVideoFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStopText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStopTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698660)
-                If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenMainKey.Length > 0 Then strOften = NativeMethods.HotKeys.ScreenMainKey + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenOtherKey Else strOften = String.Empty
+                If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenModifiersText.Length > 0 Then strOften = NativeMethods.HotKeys.ScreenModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenKeyText Else strOften = String.Empty
                 Select Case i_UShort
                     Case e0Language.simpChnese
                         Me.ButtonRecScreen.Text = UiStrings.ScreenRecStartText
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                     Case e0Language.English
-                        Me.ButtonRecScreen.Text = UiStrings.ScreenRecStartTextEng
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.File + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ButtonRecScreen.Text = UiStrings.ScreenRecStopText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStopTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698183)
                 Select Case i_UShort
                     Case e0Language.simpChnese
-                        Me.ButtonRecTVCam.Text = UiStrings.StopRecText
+                        Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStartText
                         ' LiveSource carries the same 9-character minimum as PlayerSource.
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.TVRecFormat)
                     Case e0Language.English
-                        Me.ButtonRecTVCam.Text = UiStrings.StopRecTextEng
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.StopRecTipEng + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.OutputAudioFormat)
+                        Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStopText
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStopTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.TVRecFormat)
                 End Select
                 Exit Sub
             Case Else
@@ -331,8 +331,8 @@ ErrExit_Sub:
         On Error GoTo ErrExit_Sub
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131692907), False)
         If key IsNot Nothing Then
-            NativeMethods.HotKeys.VoiceMainKey = key.GetValue(StringResolver.GetString(2131692853))
-            NativeMethods.HotKeys.VoiceOtherKey = key.GetValue(StringResolver.GetString(2131692818))
+            NativeMethods.HotKeys.VoiceModifiersText = key.GetValue(StringResolver.GetString(2131692853))
+            NativeMethods.HotKeys.VoiceKeyText = key.GetValue(StringResolver.GetString(2131692818))
             ' The flag is saved as CStr text and converted back to Boolean on this assignment.
             NativeMethods.HotKeys.VoiceHotKeyEnabled = key.GetValue(StringResolver.GetString(2131692285))
             key.Close()
@@ -343,15 +343,15 @@ ErrExit_Sub:
 ' disabled with empty key names.
 ErrExit_Sub:
         NativeMethods.HotKeys.VoiceHotKeyEnabled = False
-        NativeMethods.HotKeys.VoiceMainKey = String.Empty
-        NativeMethods.HotKeys.VoiceOtherKey = String.Empty
+        NativeMethods.HotKeys.VoiceModifiersText = String.Empty
+        NativeMethods.HotKeys.VoiceKeyText = String.Empty
     End Sub
 
     Public Sub SaveSystemWideHotKeyRecVoice()
         On Error GoTo ErrExit_Sub
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131692907))
-        key.SetValue(StringResolver.GetString(2131692853), NativeMethods.HotKeys.VoiceMainKey, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131692818), NativeMethods.HotKeys.VoiceOtherKey, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131692853), NativeMethods.HotKeys.VoiceModifiersText, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131692818), NativeMethods.HotKeys.VoiceKeyText, RegistryValueKind.String)
         ' Stored as text so ReadSystemWideHotKeyRecVoice can convert it back. CreateSubKey opens
         ' the key, or creates it if it does not exist.
         key.SetValue(StringResolver.GetString(2131692285), CStr(NativeMethods.HotKeys.VoiceHotKeyEnabled), RegistryValueKind.String)
@@ -364,8 +364,8 @@ ErrExit_Sub:
         On Error GoTo ErrExit_Sub
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131692258), False)
         If key IsNot Nothing Then
-            NativeMethods.HotKeys.ScreenMainKey = key.GetValue(StringResolver.GetString(2131692207))
-            NativeMethods.HotKeys.ScreenOtherKey = key.GetValue(StringResolver.GetString(2131692175))
+            NativeMethods.HotKeys.ScreenModifiersText = key.GetValue(StringResolver.GetString(2131692207))
+            NativeMethods.HotKeys.ScreenKeyText = key.GetValue(StringResolver.GetString(2131692175))
             NativeMethods.HotKeys.ScreenHotKeyEnabled = key.GetValue(StringResolver.GetString(2131692137))
             key.Close()
             Exit Sub
@@ -374,16 +374,16 @@ ErrExit_Sub:
 ' Reached on an error or a missing key, leaving the screen hotkey disabled.
 ErrExit_Sub:
         NativeMethods.HotKeys.ScreenHotKeyEnabled = False
-        NativeMethods.HotKeys.ScreenMainKey = String.Empty
-        NativeMethods.HotKeys.ScreenOtherKey = String.Empty
+        NativeMethods.HotKeys.ScreenModifiersText = String.Empty
+        NativeMethods.HotKeys.ScreenKeyText = String.Empty
     End Sub
 
     Public Sub SaveSystemWideHotKeyRecScreen()
         On Error GoTo ErrExit_Sub
 
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131692258))
-        key.SetValue(StringResolver.GetString(2131692207), NativeMethods.HotKeys.ScreenMainKey, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131692175), NativeMethods.HotKeys.ScreenOtherKey, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131692207), NativeMethods.HotKeys.ScreenModifiersText, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131692175), NativeMethods.HotKeys.ScreenKeyText, RegistryValueKind.String)
         key.SetValue(StringResolver.GetString(2131692137), CStr(NativeMethods.HotKeys.ScreenHotKeyEnabled), RegistryValueKind.String)
         key.Close()
         Exit Sub
@@ -396,11 +396,11 @@ ErrExit_Sub:
 
         Dim imode As Int32
         If (NativeMethods.HotKeys.VoiceHotKeyEnabled = True) Then
-            If Not String.IsNullOrEmpty(NativeMethods.HotKeys.VoiceMainKey) Then
+            If Not String.IsNullOrEmpty(NativeMethods.HotKeys.VoiceModifiersText) Then
                 ' These are RegisterHotKey modifier flags. The combined values are sums of single
                 ' flags: 6 = 4 + 2, 5 = 4 + 1, 3 = 2 + 1. A main key matching no case keeps
                 ' whatever VoiceModifiers held before.
-                Select Case NativeMethods.HotKeys.VoiceMainKey
+                Select Case NativeMethods.HotKeys.VoiceModifiersText
                     Case StringResolver.GetString(2131692113)
                         NativeMethods.HotKeys.VoiceModifiers = 4
                     Case StringResolver.GetString(2131692109)
@@ -419,7 +419,7 @@ ErrExit_Sub:
                 NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.VoiceAtomId)
                 NativeMethods.HotKeys.VoiceAtomId = NativeMethods.GlobalAddAtomA(StringResolver.GetString(2131692038))
                 Dim key As System.IntPtr = Me.Handle
-                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.VoiceAtomId, CInt(NativeMethods.HotKeys.VoiceModifiers), GetKeyCode(NativeMethods.HotKeys.VoiceOtherKey))
+                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.VoiceAtomId, CInt(NativeMethods.HotKeys.VoiceModifiers), GetKeyCode(NativeMethods.HotKeys.VoiceKeyText))
             End If
         End If
         Exit Sub
@@ -432,10 +432,10 @@ ErrExit_Sub:
 
         Dim imode As Int32
         If (NativeMethods.HotKeys.ScreenHotKeyEnabled = True) Then
-            If Not String.IsNullOrEmpty(NativeMethods.HotKeys.ScreenMainKey) Then
+            If Not String.IsNullOrEmpty(NativeMethods.HotKeys.ScreenModifiersText) Then
                 ' Same flag mapping as RegSystemWideHotKeyRecVoice. Unmatched keys keep the
                 ' previous ScreenModifiers.
-                Select Case NativeMethods.HotKeys.ScreenMainKey
+                Select Case NativeMethods.HotKeys.ScreenModifiersText
                     Case StringResolver.GetString(2131692113)
                         NativeMethods.HotKeys.ScreenModifiers = 4
                     Case StringResolver.GetString(2131692109)
@@ -453,7 +453,7 @@ ErrExit_Sub:
                 NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.ScreenAtomId)
                 NativeMethods.HotKeys.ScreenAtomId = NativeMethods.GlobalAddAtomA(StringResolver.GetString(2131692519))
                 Dim key As System.IntPtr = Me.Handle
-                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.ScreenAtomId, CInt(NativeMethods.HotKeys.ScreenModifiers), GetKeyCode(NativeMethods.HotKeys.ScreenOtherKey))
+                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.ScreenAtomId, CInt(NativeMethods.HotKeys.ScreenModifiers), GetKeyCode(NativeMethods.HotKeys.ScreenKeyText))
             End If
         End If
         Exit Sub

@@ -157,10 +157,10 @@ Partial Public Class MainForm
         ' step.
         If m_M_LivePlaybackRecScreen.Checked Then
             m_M_LivePlaybackRecScreen.Checked = False
-            NativeMethods.Options.OpenWindows = False
+            NativeMethods.Options.LivePlaybackRecScreen = False
         Else
             m_M_LivePlaybackRecScreen.Checked = True
-            NativeMethods.Options.OpenWindows = True
+            NativeMethods.Options.LivePlaybackRecScreen = True
         End If
     End Sub
 

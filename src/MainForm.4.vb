@@ -205,53 +205,53 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub ApplyLocalizedTexts()
         Me.Text = NativeMethods.AppInfo.Title
-        m_M_File.Text = UiStrings.ToolsMenuText
+        m_M_File.Text = UiStrings.FileMenuText
         m_M_Open.Text = UiStrings.OpenMenuText
-        m_M_OpenURL.Text = UiStrings.FolderMenuText
-        m_M_PreviewCamera.Text = UiStrings.LogMenuText
-        m_M_Exit.Text = UiStrings.AboutMenuText
-        m_M_InputDevices.Text = UiStrings.PauseMenuText
-        m_M_RecordingDevices.Text = UiStrings.SettingsMenuText
-        m_M_CameraDevices.Text = UiStrings.RecordMenuText
-        m_M_Rec_Format.Text = UiStrings.ViewMenuText
-        m_M_Rec_A_Format.Text = UiStrings.HelpMenuText
-        m_M_Rec_AV_Format.Text = UiStrings.ExitMenuText
-        m_M_Rec_AC_Format.Text = UiStrings.StopMenuText
-        m_M_Rec_AS_Format.Text = UiStrings.StartMenuText
-        m_M_Options.Text = UiStrings.PlaylistMenuText
-        m_M_TopMost.Text = UiStrings.ClearMenuText
-        m_M_HideChannels.Text = UiStrings.ExportMenuText
-        m_M_HideRecFiles.Text = UiStrings.ImportMenuText
-        m_M_AutoReconnect.Text = UiStrings.UpdateMenuText
-        m_M_AutoPlayLastChannel.Text = UiStrings.AutoPlayMenuText
-        m_M_RestrictMouseAreaOnScreen.Text = UiStrings.ThemeMenuText
-        m_M_RecordingMute.Text = UiStrings.FilterMenuText
-        m_M_LivePlaybackRecScreen.Text = UiStrings.HideMenuText
-        m_M_SystemWideHotkey.Text = UiStrings.ShowMenuText
-        m_M_RecordTimeLength.Text = UiStrings.MinimizeMenuText
-        m_M_Help.Text = UiStrings.SoundMenuText
-        m_M_HowToWork.Text = UiStrings.NotifyMenuText
-        m_M_HelpOnline.Text = UiStrings.SearchMenuText
-        m_M_Forum.Text = UiStrings.CopyMenuText
-        m_M_AppSite.Text = UiStrings.PasteMenuText
-        m_M_About.Text = UiStrings.DeleteMenuText
-        LabelOutputFiles.Text = UiStrings.CaptureMenuText
-        LabelChannels.Text = UiStrings.RecordingLabelText
+        m_M_OpenURL.Text = UiStrings.OpenURLMenuText
+        m_M_PreviewCamera.Text = UiStrings.PreviewCameraMenuText
+        m_M_Exit.Text = UiStrings.ExitMenuText
+        m_M_InputDevices.Text = UiStrings.InputDevicesMenuText
+        m_M_RecordingDevices.Text = UiStrings.RecordingDevicesMenuText
+        m_M_CameraDevices.Text = UiStrings.CameraDevicesMenuText
+        m_M_Rec_Format.Text = UiStrings.RecFormatMenuText
+        m_M_Rec_A_Format.Text = UiStrings.RecAFormatMenuText
+        m_M_Rec_AV_Format.Text = UiStrings.RecAVFormatMenuText
+        m_M_Rec_AC_Format.Text = UiStrings.RecACFormatMenuText
+        m_M_Rec_AS_Format.Text = UiStrings.RecASFormatMenuText
+        m_M_Options.Text = UiStrings.OptionsMenuText
+        m_M_TopMost.Text = UiStrings.TopMostMenuText
+        m_M_HideChannels.Text = UiStrings.HideChannelsMenuText
+        m_M_HideRecFiles.Text = UiStrings.HideRecFilesMenuText
+        m_M_AutoReconnect.Text = UiStrings.AutoReconnectMenuText
+        m_M_AutoPlayLastChannel.Text = UiStrings.AutoPlayLastChannelMenuText
+        m_M_RestrictMouseAreaOnScreen.Text = UiStrings.RestrictMouseAreaOnScreenMenuText
+        m_M_RecordingMute.Text = UiStrings.RecordingMuteMenuText
+        m_M_LivePlaybackRecScreen.Text = UiStrings.LivePlaybackRecScreenMenuText
+        m_M_SystemWideHotkey.Text = UiStrings.SystemWideHotkeyMenuText
+        m_M_RecordTimeLength.Text = UiStrings.RecordTimeLengthMenuText
+        m_M_Help.Text = UiStrings.HelpMenuText
+        m_M_HowToWork.Text = UiStrings.HowToWorkMenuText
+        m_M_HelpOnline.Text = UiStrings.HelpOnlineMenuText
+        m_M_Forum.Text = UiStrings.ForumMenuText
+        m_M_AppSite.Text = UiStrings.AppSiteMenuText
+        m_M_About.Text = UiStrings.AboutMenuText
+        LabelOutputFiles.Text = UiStrings.OutputFilesLabelText
+        LabelChannels.Text = UiStrings.ChannelsLabelText
         ButtonTextAndTip(StringResolver.GetString(2131698660), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         ButtonTextAndTip(StringResolver.GetString(2131698664), 0)
-        ButtonPlay.ToolTipText = UiStrings.ChannelDownTip
-        ButtonStop.ToolTipText = UiStrings.ChannelUpTip
+        ButtonPlay.ToolTipText = UiStrings.PlayButtonTip
+        ButtonStop.ToolTipText = UiStrings.StopButtonTip
         ButtonMute.ToolTipText = UiStrings.MuteTip
 
-        ToolTip1.SetToolTip(Me.NumericUpDownPlaySpeed, UiStrings.VolumeUpTip)
-        ToolTip1.SetToolTip(Me.LabelFastReverse, UiStrings.VolumeDownTip)
-        ToolTip1.SetToolTip(Me.LabelPlaySpeed, UiStrings.VolumeIconTip)
-        ToolTip1.SetToolTip(Me.LabelFastForward, UiStrings.VolumeSliderTip)
+        ToolTip1.SetToolTip(Me.NumericUpDownPlaySpeed, UiStrings.PlaySpeedTip)
+        ToolTip1.SetToolTip(Me.LabelFastReverse, UiStrings.FastReverseTip)
+        ToolTip1.SetToolTip(Me.LabelPlaySpeed, UiStrings.PlaySpeedLabelTip)
+        ToolTip1.SetToolTip(Me.LabelFastForward, UiStrings.FastForwardTip)
         ToolTip1.SetToolTip(Me.ListBoxChannels, UiStrings.ChannelListTip)
         ToolTip1.SetToolTip(Me.FileListBoxRecFileList, UiStrings.FileListTip)
-        Me.LinkLabelNewVersion.Text = UiStrings.NowPlayingText
-        ToolTip1.SetToolTip(Me.LinkLabelNewVersion, UiStrings.NowPlayingTip)
+        Me.LinkLabelNewVersion.Text = UiStrings.NewVersionLinkText
+        ToolTip1.SetToolTip(Me.LinkLabelNewVersion, UiStrings.NewVersionLinkTip)
     End Sub
 
     Private Sub InitializeAppInfo()
@@ -269,8 +269,8 @@ Partial Public Class MainForm
         Else
             NativeMethods.AppInfo.Edition = UiStrings.EditionB
         End If
-        NativeMethods.AppInfo.Description = UiStrings.Description
-        NativeMethods.AppInfo.WebSite = UiStrings.Copyright
+        NativeMethods.AppInfo.Email = UiStrings.Email
+        NativeMethods.AppInfo.WebSite = UiStrings.WebSite
         If UiStrings.MaxIntValue < UiStrings.DefaultBufferSize Then
             NativeMethods.AppInfo.Title = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText & StringResolver.GetString(2131705066)
             NativeMethods.AppInfo.ShortTitle = NativeMethods.AppInfo.ProductName & StringResolver.GetString(2131705075) & NativeMethods.AppInfo.BuildText & StringResolver.GetString(2131705066)
@@ -297,7 +297,7 @@ Partial Public Class MainForm
     Public Sub ToPlay(ByRef tmpFileURL As String)
         On Error Resume Next
         ' Saves the auto-reconnect menu state each time playback starts.
-        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
+        NativeMethods.Options.AutoReconnect = m_M_AutoReconnect.Checked
         ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         m_M_PreviewCamera.Checked = False
         PictureBoxCam.Visible = False
@@ -330,32 +330,32 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub RestoreUiState()
         On Error Resume Next
-        m_M_AutoReconnect.Checked = NativeMethods.Options.ReadyPlay
-        m_M_AutoPlayLastChannel.Checked = NativeMethods.Options.CloseDialog
-        m_M_RestrictMouseAreaOnScreen.Checked = NativeMethods.Options.DisplayInBlack
-        m_M_LivePlaybackRecScreen.Checked = NativeMethods.Options.OpenWindows
-        m_M_RecordingMute.Checked = NativeMethods.Options.ShowDvr
+        m_M_AutoReconnect.Checked = NativeMethods.Options.AutoReconnect
+        m_M_AutoPlayLastChannel.Checked = NativeMethods.Options.AutoPlayLastChannel
+        m_M_RestrictMouseAreaOnScreen.Checked = NativeMethods.Options.RestrictMouseArea
+        m_M_LivePlaybackRecScreen.Checked = NativeMethods.Options.LivePlaybackRecScreen
+        m_M_RecordingMute.Checked = NativeMethods.Options.RecordingMute
         Dim cuServKey As RegistryKey
         Dim i As Integer
         ' The thumb moves half a pixel per volume unit. Volume 100 puts it 50 px right of the
         ' track's X.
-        PictureBoxVolumeTop.Left = LabelVolumeBack.Location.X + CInt(NativeMethods.Display.ListBoxPercent / 2)
-        AxWindowsMediaPlayer1.settings.volume = CInt(NativeMethods.Display.ListBoxPercent)
+        PictureBoxVolumeTop.Left = LabelVolumeBack.Location.X + CInt(NativeMethods.Display.Volume / 2)
+        AxWindowsMediaPlayer1.settings.volume = CInt(NativeMethods.Display.Volume)
         FileListBoxRecFileList.Path = NativeMethods.Display.RecordFolder
         m_M_PreviewCamera.Checked = False
-        m_M_TopMost.Checked = NativeMethods.Options.AutoArrange
+        m_M_TopMost.Checked = NativeMethods.Options.AlwaysOnTop
         TopMost = m_M_TopMost.Checked
-        m_M_HideChannels.Checked = NativeMethods.Options.SaveLogin
-        m_M_HideRecFiles.Checked = NativeMethods.Options.AutoPlay
+        m_M_HideChannels.Checked = NativeMethods.Options.HideChannels
+        m_M_HideRecFiles.Checked = NativeMethods.Options.HideRecFiles
         ' A hidden panel gets 1 px, not 0. The layout subtracts these widths from the player
         ' width.
         If m_M_HideChannels.Checked = False Then
-            PanelChannel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            PanelChannel.Width = CInt(NativeMethods.SidePanelWidth)
         Else
             PanelChannel.Width = 1
         End If
         If m_M_HideRecFiles.Checked = False Then
-            PanelRecFile.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            PanelRecFile.Width = CInt(NativeMethods.SidePanelWidth)
         Else
             PanelRecFile.Width = 1
         End If
@@ -366,12 +366,12 @@ Partial Public Class MainForm
             ' The loop does not stop at a match, so with duplicate names the last match stays
             ' selected. With no match, the selection is left unchanged.
             For i = 0 To ListBoxChannels.Items.Count - 1
-                If ListBoxChannels.Items(i).ToString() = NativeMethods.Options.AutoReg Then
+                If ListBoxChannels.Items(i).ToString() = NativeMethods.Options.LastChannel Then
                     ListBoxChannels.SelectedIndex = i
                 End If
             Next
             cuServKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
-            NativeMethods.PlayFile = CStr(cuServKey.GetValue(NativeMethods.Options.AutoReg))
+            NativeMethods.PlayFile = CStr(cuServKey.GetValue(NativeMethods.Options.LastChannel))
             cuServKey.Close()
             ToPlay(NativeMethods.PlayFile)
         End If
@@ -432,7 +432,7 @@ Partial Public Class MainForm
         ' Closes the current media before ToPlay sets the new URL.
         AxWindowsMediaPlayer1.close()
         ' Saved so that RestoreUiState can reselect and replay this channel.
-        NativeMethods.Options.AutoReg = tmpSelectedChannel
+        NativeMethods.Options.LastChannel = tmpSelectedChannel
         TimerReconnect.Enabled = m_M_AutoReconnect.Checked
 
         ToPlay(NativeMethods.PlayFile)

@@ -26,10 +26,10 @@ Partial Public Class MainForm
             Exit Sub
         End If
 
-        ' The button text alone decides the direction: RECVALUE means start recording, and any
+        ' The button text alone decides the direction: VoiceRecIdleText means start recording, and any
         ' other text means stop.
-        If ButtonRecVoice.Text = UiStrings.RECVALUE Then
-            EncoderState.SetRecordFlag(CUShort(EncoderState.RecordIndex))
+        If ButtonRecVoice.Text = UiStrings.VoiceRecIdleText Then
+            EncoderState.ResetVoiceEncoder(CUShort(EncoderState.RecordIndex))
             EncoderState.RecFile = EncoderState._encoder.File
             'record code begin
             Dim tm_years As String
@@ -112,27 +112,27 @@ ERR_H:
             _selectedChannel = ListBoxChannels.Text
             NativeMethods.SelectedChannelIndex = ListBoxChannels.SelectedIndex
             NativeMethods.SelectedChannel = _selectedChannel
-            m_ListBoxChannels_Add.Text = UiStrings.SETALL
-            m_ListBoxChannels_Add.ToolTipText = UiStrings.SETALLTOOLTIP
+            m_ListBoxChannels_Add.Text = UiStrings.ChannelAddMenuText
+            m_ListBoxChannels_Add.ToolTipText = UiStrings.ChannelAddMenuTip
             ' With no channel selected, the channel-specific items are disabled and show their
             ' plain labels.
             If _selectedChannel.Length > 0 Then
                 m_ListBoxChannels_Delete.Enabled = True
                 m_ListBoxChannels_Edit.Enabled = True
-                m_ListBoxChannels_Delete.Text = UiStrings.DELLIST & StringResolver.GetString(2131704981) & _selectedChannel
-                m_ListBoxChannels_Delete.ToolTipText = UiStrings.DELLISTTOOLTIP
-                m_ListBoxChannels_Edit.Text = UiStrings.DELLISTALL & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
-                m_ListBoxChannels_Edit.ToolTipText = UiStrings.DELLISTALLTOOLTIP
+                m_ListBoxChannels_Delete.Text = UiStrings.ChannelDeleteMenuText & StringResolver.GetString(2131704981) & _selectedChannel
+                m_ListBoxChannels_Delete.ToolTipText = UiStrings.ChannelDeleteMenuTip
+                m_ListBoxChannels_Edit.Text = UiStrings.ChannelEditMenuText & StringResolver.GetString(2131704981) & NativeMethods.SelectedChannel
+                m_ListBoxChannels_Edit.ToolTipText = UiStrings.ChannelEditMenuTip
             Else
-                m_ListBoxChannels_Delete.Text = UiStrings.DELLIST
-                m_ListBoxChannels_Edit.Text = UiStrings.DELLISTALL
+                m_ListBoxChannels_Delete.Text = UiStrings.ChannelDeleteMenuText
+                m_ListBoxChannels_Edit.Text = UiStrings.ChannelEditMenuText
                 m_ListBoxChannels_Delete.Enabled = False
                 m_ListBoxChannels_Edit.Enabled = False
             End If
 
-            m_ListBoxChannels_ImportChannels.Text = UiStrings.OPENFOLDER
-            m_ListBoxChannels_ExportChannels.Text = UiStrings.FULLSCREENMENU
-            m_ListBoxChannels_SearchMoreChannel.Text = UiStrings.HELPMENU
+            m_ListBoxChannels_ImportChannels.Text = UiStrings.ChannelImportMenuText
+            m_ListBoxChannels_ExportChannels.Text = UiStrings.ChannelExportMenuText
+            m_ListBoxChannels_SearchMoreChannel.Text = UiStrings.ChannelSearchMoreMenuText
 
         End If
     End Sub
@@ -247,7 +247,7 @@ ERR_H:
         With NativeMethods.Display
             ' The distance of the splitter from 90 is doubled. X = 110 and X = 70 both give
             ' 40, because of Abs.
-            .ListBoxPercent = CUInt(Math.Abs(PictureBoxVolumeTop.Location.X - 90) * 2)
+            .Volume = CUInt(Math.Abs(PictureBoxVolumeTop.Location.X - 90) * 2)
         End With
 
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704973))
@@ -255,14 +255,14 @@ ERR_H:
         key.SetValue(StringResolver.GetString(2131704906), NativeMethods.Display.Top, RegistryValueKind.DWord)
         key.SetValue(StringResolver.GetString(2131704892), NativeMethods.Display.Width, RegistryValueKind.DWord)
         key.SetValue(StringResolver.GetString(2131704867), NativeMethods.Display.Height, RegistryValueKind.DWord)
-        ' Maximized and AutoRecord are stored as the strings that CStr makes from the Boolean.
+        ' Maximized and PreviewCamera are stored as the strings that CStr makes from the Boolean.
         ' ReadMainFormSet converts them back on assignment.
         key.SetValue(StringResolver.GetString(2131704841), CStr(NativeMethods.Display.Maximized), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131705328), NativeMethods.Display.ListBoxPercent, RegistryValueKind.DWord)
+        key.SetValue(StringResolver.GetString(2131705328), NativeMethods.Display.Volume, RegistryValueKind.DWord)
         key.SetValue(StringResolver.GetString(2131705318), NativeMethods.Display.RecordFolder, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131705281), NativeMethods.Display.MusicFolder, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131705259), NativeMethods.Display.MovieFolder, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131705238), CStr(NativeMethods.Display.AutoRecord), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131705281), NativeMethods.Display.ChannelFileFolder, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131705259), NativeMethods.Display.OpenFileFolder, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131705238), CStr(NativeMethods.Display.PreviewCamera), RegistryValueKind.String)
         key.Close()
         Exit Sub
 ERR_H:
@@ -282,11 +282,11 @@ ERR_H:
         NativeMethods.Display.Width = key.GetValue(StringResolver.GetString(2131704892))
         NativeMethods.Display.Height = key.GetValue(StringResolver.GetString(2131704867))
         NativeMethods.Display.Maximized = key.GetValue(StringResolver.GetString(2131704841))
-        NativeMethods.Display.ListBoxPercent = key.GetValue(StringResolver.GetString(2131705328))
+        NativeMethods.Display.Volume = key.GetValue(StringResolver.GetString(2131705328))
         NativeMethods.Display.RecordFolder = key.GetValue(StringResolver.GetString(2131705318))
-        NativeMethods.Display.MusicFolder = key.GetValue(StringResolver.GetString(2131705281))
-        NativeMethods.Display.MovieFolder = key.GetValue(StringResolver.GetString(2131705259))
-        NativeMethods.Display.AutoRecord = key.GetValue(StringResolver.GetString(2131705238))
+        NativeMethods.Display.ChannelFileFolder = key.GetValue(StringResolver.GetString(2131705281))
+        NativeMethods.Display.OpenFileFolder = key.GetValue(StringResolver.GetString(2131705259))
+        NativeMethods.Display.PreviewCamera = key.GetValue(StringResolver.GetString(2131705238))
 
         ' A saved position that lies off the primary screen resets both size and position to
         ' fixed values. Only Left and Top are checked, not Width or Height.
@@ -314,19 +314,19 @@ ERR_H:
         NativeMethods.Display.Left = 366
         NativeMethods.Display.Top = 150
         NativeMethods.Display.Maximized = False
-        NativeMethods.Display.ListBoxPercent = 40
+        NativeMethods.Display.Volume = 40
         NativeMethods.Display.RecordFolder = System.Windows.Forms.Application.StartupPath & StringResolver.GetString(2131705202)
-        NativeMethods.Display.MusicFolder = System.Windows.Forms.Application.StartupPath
-        NativeMethods.Display.MovieFolder = System.Windows.Forms.Application.StartupPath
-        NativeMethods.Display.AutoRecord = False
+        NativeMethods.Display.ChannelFileFolder = System.Windows.Forms.Application.StartupPath
+        NativeMethods.Display.OpenFileFolder = System.Windows.Forms.Application.StartupPath
+        NativeMethods.Display.PreviewCamera = False
     End Sub
 
     Public Sub InitInputDevice()
         On Error Resume Next
-        EncoderState._profileSettings.VideoInputDevice = EncoderState.CurrentVideoDevice
-        EncoderState._profileSettings.AudioInputDevice = EncoderState.CurrentAudioDevice
-        EncoderState._profileSettings.CompressAudioDevice = EncoderState.CurrentAudioCodec
-        EncoderState._profileSettings.CompressVideoDevice = EncoderState.CurrentVideoCodec
+        EncoderState._profileSettings.VideoInputDevice = EncoderState.DefaultVideoDevice
+        EncoderState._profileSettings.AudioInputDevice = EncoderState.DefaultAudioDevice
+        EncoderState._profileSettings.CompressAudioDevice = EncoderState.DefaultAudioCodec
+        EncoderState._profileSettings.CompressVideoDevice = EncoderState.DefaultVideoCodec
     End Sub
 
     Private Sub SaveInputDevice()
@@ -364,10 +364,10 @@ ERR_H:
         On Error GoTo ERR_H
         Dim key As RegistryKey
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704526))
-        key.SetValue(StringResolver.GetString(2131704475), EncoderState._profileInfo.OutputVideoFormat, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704453), EncoderState._profileInfo.OutputAudioFormat, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704430), EncoderState._profileInfo.RecordingProfile, RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704395), EncoderState._profileInfo.File, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704475), EncoderState._profileInfo.VoiceRecFormat, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704453), EncoderState._profileInfo.TVRecFormat, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704430), EncoderState._profileInfo.CamRecFormat, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704395), EncoderState._profileInfo.ScreenRecFormat, RegistryValueKind.String)
         key.Close()
         Exit Sub
 ERR_H:
@@ -381,10 +381,10 @@ ERR_H:
         If key Is Nothing Then
             GoTo ERR_H
         End If
-        EncoderState._profileInfo.OutputVideoFormat = key.GetValue(StringResolver.GetString(2131704475))
-        EncoderState._profileInfo.OutputAudioFormat = key.GetValue(StringResolver.GetString(2131704453))
-        EncoderState._profileInfo.RecordingProfile = key.GetValue(StringResolver.GetString(2131704430))
-        EncoderState._profileInfo.File = key.GetValue(StringResolver.GetString(2131704395))
+        EncoderState._profileInfo.VoiceRecFormat = key.GetValue(StringResolver.GetString(2131704475))
+        EncoderState._profileInfo.TVRecFormat = key.GetValue(StringResolver.GetString(2131704453))
+        EncoderState._profileInfo.CamRecFormat = key.GetValue(StringResolver.GetString(2131704430))
+        EncoderState._profileInfo.ScreenRecFormat = key.GetValue(StringResolver.GetString(2131704395))
         key.Close()
         Exit Sub
 ERR_H:
@@ -394,29 +394,29 @@ ERR_H:
 
     Public Sub InitRecFormat()
         On Error Resume Next
-        EncoderState._profileInfo.OutputVideoFormat = EncoderState.DefaultVideoFormat
-        EncoderState._profileInfo.OutputAudioFormat = EncoderState.DefaultAudioFormat
-        EncoderState._profileInfo.RecordingProfile = EncoderState.DefaultProfile
-        EncoderState._profileInfo.File = EncoderState.DefaultFile
+        EncoderState._profileInfo.VoiceRecFormat = EncoderState.DefaultVoiceRecFormat
+        EncoderState._profileInfo.TVRecFormat = EncoderState.DefaultTVRecFormat
+        EncoderState._profileInfo.CamRecFormat = EncoderState.DefaultCamRecFormat
+        EncoderState._profileInfo.ScreenRecFormat = EncoderState.DefaultScreenRecFormat
     End Sub
 
     Private Sub SaveOptions()
         On Error Resume Next
-        ' ReadyPlay is taken from the menu check state so that the saved value matches what
+        ' AutoReconnect is taken from the menu check state so that the saved value matches what
         ' the user sees.
-        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
+        NativeMethods.Options.AutoReconnect = m_M_AutoReconnect.Checked
 
         Dim key As RegistryKey
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704372))
-        key.SetValue(StringResolver.GetString(2131704332), CStr(NativeMethods.Options.AutoArrange), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704818), CStr(NativeMethods.Options.SaveLogin), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704799), CStr(NativeMethods.Options.AutoPlay), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704760), CStr(NativeMethods.Options.ReadyPlay), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704740), CStr(NativeMethods.Options.CloseDialog), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704710), CStr(NativeMethods.Options.DisplayInBlack), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704670), CStr(NativeMethods.Options.OpenWindows), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704626), CStr(NativeMethods.Options.ShowDvr), RegistryValueKind.String)
-        key.SetValue(StringResolver.GetString(2131704606), NativeMethods.Options.AutoReg, RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704332), CStr(NativeMethods.Options.AlwaysOnTop), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704818), CStr(NativeMethods.Options.HideChannels), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704799), CStr(NativeMethods.Options.HideRecFiles), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704760), CStr(NativeMethods.Options.AutoReconnect), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704740), CStr(NativeMethods.Options.AutoPlayLastChannel), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704710), CStr(NativeMethods.Options.RestrictMouseArea), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704670), CStr(NativeMethods.Options.LivePlaybackRecScreen), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704626), CStr(NativeMethods.Options.RecordingMute), RegistryValueKind.String)
+        key.SetValue(StringResolver.GetString(2131704606), NativeMethods.Options.LastChannel, RegistryValueKind.String)
         key.Close()
     End Sub
 
@@ -430,30 +430,30 @@ ERR_H:
             InitOptions()
             Exit Sub
         End If
-        NativeMethods.Options.AutoArrange = key.GetValue(StringResolver.GetString(2131704332))
-        NativeMethods.Options.SaveLogin = key.GetValue(StringResolver.GetString(2131704818))
-        NativeMethods.Options.AutoPlay = key.GetValue(StringResolver.GetString(2131704799))
-        NativeMethods.Options.ReadyPlay = key.GetValue(StringResolver.GetString(2131704760))
-        NativeMethods.Options.CloseDialog = key.GetValue(StringResolver.GetString(2131704740))
-        NativeMethods.Options.DisplayInBlack = key.GetValue(StringResolver.GetString(2131704710))
-        NativeMethods.Options.OpenWindows = key.GetValue(StringResolver.GetString(2131704670))
-        NativeMethods.Options.ShowDvr = key.GetValue(StringResolver.GetString(2131704626))
-        NativeMethods.Options.AutoReg = key.GetValue(StringResolver.GetString(2131704606))
+        NativeMethods.Options.AlwaysOnTop = key.GetValue(StringResolver.GetString(2131704332))
+        NativeMethods.Options.HideChannels = key.GetValue(StringResolver.GetString(2131704818))
+        NativeMethods.Options.HideRecFiles = key.GetValue(StringResolver.GetString(2131704799))
+        NativeMethods.Options.AutoReconnect = key.GetValue(StringResolver.GetString(2131704760))
+        NativeMethods.Options.AutoPlayLastChannel = key.GetValue(StringResolver.GetString(2131704740))
+        NativeMethods.Options.RestrictMouseArea = key.GetValue(StringResolver.GetString(2131704710))
+        NativeMethods.Options.LivePlaybackRecScreen = key.GetValue(StringResolver.GetString(2131704670))
+        NativeMethods.Options.RecordingMute = key.GetValue(StringResolver.GetString(2131704626))
+        NativeMethods.Options.LastChannel = key.GetValue(StringResolver.GetString(2131704606))
 
         key.Close()
     End Sub
 
     Public Sub InitOptions()
         On Error Resume Next
-        NativeMethods.Options.AutoArrange = False
-        NativeMethods.Options.SaveLogin = False
-        NativeMethods.Options.AutoPlay = False
-        NativeMethods.Options.ReadyPlay = False
-        NativeMethods.Options.CloseDialog = False
-        NativeMethods.Options.DisplayInBlack = False
-        NativeMethods.Options.OpenWindows = True
-        NativeMethods.Options.ShowDvr = False
-        NativeMethods.Options.AutoReg = String.Empty
+        NativeMethods.Options.AlwaysOnTop = False
+        NativeMethods.Options.HideChannels = False
+        NativeMethods.Options.HideRecFiles = False
+        NativeMethods.Options.AutoReconnect = False
+        NativeMethods.Options.AutoPlayLastChannel = False
+        NativeMethods.Options.RestrictMouseArea = False
+        NativeMethods.Options.LivePlaybackRecScreen = True
+        NativeMethods.Options.RecordingMute = False
+        NativeMethods.Options.LastChannel = String.Empty
         ' Only this defaults path turns on TimerShowHelp. ReadOptions with a stored key leaves
         ' it unchanged.
         TimerShowHelp.Enabled = True
@@ -487,10 +487,10 @@ ERR_H:
         ' Top and Left share value names with the main-form settings but live under a
         ' different key. Height and Width use their own names. A failure part-way leaves the
         ' fields read so far set and the rest unchanged.
-        NativeMethods.Timing.Top = key.GetValue(StringResolver.GetString(2131704906))
-        NativeMethods.Timing.Height = key.GetValue(StringResolver.GetString(2131704019))
-        NativeMethods.Timing.Left = key.GetValue(StringResolver.GetString(2131704921))
-        NativeMethods.Timing.Width = key.GetValue(StringResolver.GetString(2131704006))
+        NativeMethods.RecScreenArea.Top = key.GetValue(StringResolver.GetString(2131704906))
+        NativeMethods.RecScreenArea.Height = key.GetValue(StringResolver.GetString(2131704019))
+        NativeMethods.RecScreenArea.Left = key.GetValue(StringResolver.GetString(2131704921))
+        NativeMethods.RecScreenArea.Width = key.GetValue(StringResolver.GetString(2131704006))
         key.Close()
         Exit Sub
 
@@ -502,10 +502,10 @@ ERR_H:
         On Error GoTo ERR_H
         Dim key As RegistryKey
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704057))
-        key.SetValue(StringResolver.GetString(2131704906), NativeMethods.Timing.Top, RegistryValueKind.DWord)
-        key.SetValue(StringResolver.GetString(2131704019), NativeMethods.Timing.Height, RegistryValueKind.DWord)
-        key.SetValue(StringResolver.GetString(2131704921), NativeMethods.Timing.Left, RegistryValueKind.DWord)
-        key.SetValue(StringResolver.GetString(2131704006), NativeMethods.Timing.Width, RegistryValueKind.DWord)
+        key.SetValue(StringResolver.GetString(2131704906), NativeMethods.RecScreenArea.Top, RegistryValueKind.DWord)
+        key.SetValue(StringResolver.GetString(2131704019), NativeMethods.RecScreenArea.Height, RegistryValueKind.DWord)
+        key.SetValue(StringResolver.GetString(2131704921), NativeMethods.RecScreenArea.Left, RegistryValueKind.DWord)
+        key.SetValue(StringResolver.GetString(2131704006), NativeMethods.RecScreenArea.Width, RegistryValueKind.DWord)
         key.Close()
         Exit Sub
 
@@ -513,15 +513,15 @@ ERR_H:
     End Sub
 
     Private Sub InitTimingSettings()
-        NativeMethods.Timing.Top = 300
-        NativeMethods.Timing.Height = 337
-        NativeMethods.Timing.Left = 194
-        NativeMethods.Timing.Width = 450
+        NativeMethods.RecScreenArea.Top = 300
+        NativeMethods.RecScreenArea.Height = 337
+        NativeMethods.RecScreenArea.Left = 194
+        NativeMethods.RecScreenArea.Width = 450
     End Sub
 
     Private Sub OnReconnectTick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerReconnect.Tick
 
-        If NativeMethods.Options.ReadyPlay = False Then
+        If NativeMethods.Options.AutoReconnect = False Then
             Exit Sub
         End If
 
@@ -539,10 +539,10 @@ ERR_H:
                 TimerReconnect.Enabled = False
                 AxWindowsMediaPlayer1.close()
             Else
-                ' A hidden player means playback was abandoned, so ReadyPlay is cleared to
+                ' A hidden player means playback was abandoned, so AutoReconnect is cleared to
                 ' stop further retries.
                 If AxWindowsMediaPlayer1.Visible = False Then
-                    NativeMethods.Options.ReadyPlay = False
+                    NativeMethods.Options.AutoReconnect = False
                     AxWindowsMediaPlayer1.close()
                     Exit Sub
                 End If
@@ -636,7 +636,7 @@ ERR_H:
             Exit Sub
         End If
         If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName) Then
-            MessageBox.Show(UiStrings.REMIND3, NativeMethods.AppInfo.Title)     '正播放，直接退出
+            MessageBox.Show(UiStrings.RecFileRenameInUseMessage, NativeMethods.AppInfo.Title)     '正播放，直接退出
             Exit Sub
         Else
             ChangeMainFormTopMost()
@@ -670,7 +670,7 @@ ERR_H:
 
         ' A file that is currently playing is never renamed or deleted.
         If IsFileInUse(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName) Then
-            MessageBox.Show(UiStrings.REMIND1, NativeMethods.AppInfo.Title)   '正播放，直接退出
+            MessageBox.Show(UiStrings.RecFileDeleteInUseMessage, NativeMethods.AppInfo.Title)   '正播放，直接退出
             Exit Sub
         End If
         tmp_index = FileListBoxRecFileList.SelectedIndex

@@ -17,10 +17,10 @@ Partial Public Class MainForm
             ' A source value of 0 counts as no device selected. The user may then open the help
             ' link.
             If EncoderState.CamVideoSourceValue = 0 Then
-                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
+                If MessageBox.Show(UiStrings.NoVideoSourceMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.NoVideoSourceHelpUrl)
             Else
                 ' This button text means no recording is running, so a click starts one.
-                If ButtonRecTVCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If ButtonRecTVCam.Text = UiStrings.TVCamRecIdleText Then
                     StartNewRecording()
                 Else
                     ' Otherwise the camera encoder is stopped, prepared again and restarted. As in
@@ -35,8 +35,8 @@ Partial Public Class MainForm
                 End If
             End If
         Else
-            If EncoderState.PBarVideoSourceValue = 0 Then
-                If MessageBox.Show(UiStrings.MsgE003String, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.mePBarFormHelpLnkLblHyperlink)
+            If EncoderState.PBarAudioSourceValue = 0 Then
+                If MessageBox.Show(UiStrings.NoVideoSourceMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then Process.Start(UiStrings.NoVideoSourceHelpUrl)
             Else
                 ' With no file, or nothing playing, or no known source size, there is nothing to
                 ' size from and the click does nothing.
@@ -46,7 +46,7 @@ Partial Public Class MainForm
                 If AxWindowsMediaPlayer1.playState = WMPLib.WMPPlayState.wmppsReady Then Exit Sub
                 If AxWindowsMediaPlayer1.currentMedia.imageSourceHeight <= 0 Or AxWindowsMediaPlayer1.currentMedia.imageSourceWidth <= 0 Then Exit Sub
                 ' -------------- GET AND SET WIDTH ETC -----------------------
-                If ButtonRecTVCam.Text = UiStrings.PBarButtonEasyCamWaitTextNo Then
+                If ButtonRecTVCam.Text = UiStrings.TVCamRecIdleText Then
                     ' Returns a maximized form to normal state at the same size and pins it at 0,0
                     ' before NudgeWindowUntilReady shifts Top and Left.
                     If Me.WindowState = FormWindowState.Maximized Then
@@ -62,7 +62,7 @@ Partial Public Class MainForm
                     ' the full-size case below starts from them.
                     _fileSizeMb = AxWindowsMediaPlayer1.currentMedia.imageSourceHeight
                     _elapsedSeconds = AxWindowsMediaPlayer1.currentMedia.imageSourceWidth
-                    Select Case EncoderState._profileInfo.OutputAudioFormat
+                    Select Case EncoderState._profileInfo.TVRecFormat
                         Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                             ' Half size: 1280x720 gives 640x360. CInt rounds half to even, so a
                             ' 641-pixel width gives 320.
@@ -232,8 +232,8 @@ Partial Public Class MainForm
                 End Select
             Case StringResolver.GetString(2131693289)
                 ' Both counters step together on each tick.
-                NativeMethods.Timing.Left = NativeMethods.Timing.Left + 1
-                NativeMethods.Timing.Width = CUInt(NativeMethods.Timing.Width + 1)
+                NativeMethods.RecScreenArea.Left = NativeMethods.RecScreenArea.Left + 1
+                NativeMethods.RecScreenArea.Width = CUInt(NativeMethods.RecScreenArea.Width + 1)
         End Select
     End Sub
 End Class

@@ -27,12 +27,12 @@ Partial Public Class MainForm
 
       ' These bounds are taken from the offsets before they are made even below, so they can
       ' differ from the crop margins by one pixel.
-      NativeMethods.MIDLE_responLeft = V_i - 16
-      NativeMethods.MIDLE_responRight = V_i + _elapsedSeconds + 2
-      NativeMethods.MIDLE_responXAxis = V_i + CInt(_elapsedSeconds / 2)
-      NativeMethods.MIDLE_responUp = H_i - 28
-      NativeMethods.MIDLE_responDown = H_i + _fileSizeMb + 2
-      NativeMethods.MIDLE_responYAxis = H_i + CInt(_fileSizeMb / 2)
+      NativeMethods.MouseAreaLeft = V_i - 16
+      NativeMethods.MouseAreaRight = V_i + _elapsedSeconds + 2
+      NativeMethods.MouseAreaCenterX = V_i + CInt(_elapsedSeconds / 2)
+      NativeMethods.MouseAreaTop = H_i - 28
+      NativeMethods.MouseAreaBottom = H_i + _fileSizeMb + 2
+      NativeMethods.MouseAreaCenterY = H_i + CInt(_fileSizeMb / 2)
 
       ' Each crop margin is made even by dropping one pixel, so 61 becomes 60.
       If H_y Mod 2 <> 0 Then
@@ -54,7 +54,7 @@ Partial Public Class MainForm
       EncoderState.VideoSource3.CroppingLeftMargin = V_i
       EncoderState.VideoSource3.CroppingRightMargin = V_y
 
-      EncoderState.OutputFile = EncoderState.Encoder3.File
+      EncoderState.OutputFile3 = EncoderState.Encoder3.File
 
       Dim yy, MM, dd, HH, mi, ss As String
       ' Every part comes from the same instant.
@@ -69,21 +69,21 @@ Partial Public Class MainForm
       Dim endfix As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
       NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & endfix
 
-      EncoderState.OutputFile.LocalFileName = NativeMethods.RecFileName
+      EncoderState.OutputFile3.LocalFileName = NativeMethods.RecFileName
 
       '开始录像
       EncoderState.Encoder3.PrepareToEncode(True)
       EncoderState.Encoder3.Start()
-      If NativeMethods.Options.DisplayInBlack = True Then
+      If NativeMethods.Options.RestrictMouseArea = True Then
 
          Dim TT As String
          ' Each coordinate keeps only the last five characters of its prefixed text. A combined
          ' length under five raises an error that ends in DoErr.
          TT = StringResolver.GetString(2131693280) & _
-            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responLeft).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responLeft).Length - 5, 5) & _
-            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responUp).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responUp).Length - 5, 5) & _
-            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responRight).Length - 5, 5) & _
-            (StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Substring((StringResolver.GetString(2131693267) & NativeMethods.MIDLE_responDown).Length - 5, 5)
+            (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaLeft).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaLeft).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaTop).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaTop).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaRight).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaRight).Length - 5, 5) & _
+            (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaBottom).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaBottom).Length - 5, 5)
 
          TimerRestricMouse.Enabled = True
 
@@ -102,7 +102,7 @@ Partial Public Class MainForm
       ' Keeps the form responsive until the encoder has created the output file. There is no time
       ' limit.
       While True
-         If System.IO.File.Exists(EncoderState.OutputFile.LocalFileName) Then
+         If System.IO.File.Exists(EncoderState.OutputFile3.LocalFileName) Then
             Exit While
          End If
          System.Windows.Forms.Application.DoEvents()
@@ -147,10 +147,10 @@ DoErr:
       End If
 
       ' The position is copied before the selection form is closed.
-      NativeMethods.Timing.Top = My.Forms.RecScreenOverlayForm.Top
-      NativeMethods.Timing.Left = My.Forms.RecScreenOverlayForm.Left
-      NativeMethods.Timing.Height = My.Forms.RecScreenOverlayForm.Height
-      NativeMethods.Timing.Width = My.Forms.RecScreenOverlayForm.Width
+      NativeMethods.RecScreenArea.Top = My.Forms.RecScreenOverlayForm.Top
+      NativeMethods.RecScreenArea.Left = My.Forms.RecScreenOverlayForm.Left
+      NativeMethods.RecScreenArea.Height = My.Forms.RecScreenOverlayForm.Height
+      NativeMethods.RecScreenArea.Width = My.Forms.RecScreenOverlayForm.Width
 
       My.Forms.RecScreenOverlayForm.Close()
       Dim R As Long
@@ -159,7 +159,7 @@ DoErr:
 Starting:
       R = 0
 
-      R = StartRec_AS(NativeMethods.Timing.Top, NativeMethods.Timing.Left, NativeMethods.Timing.Height, NativeMethods.Timing.Width)
+      R = StartRec_AS(NativeMethods.RecScreenArea.Top, NativeMethods.RecScreenArea.Left, NativeMethods.RecScreenArea.Height, NativeMethods.RecScreenArea.Width)
       If R = 0 Then
          Return
       End If

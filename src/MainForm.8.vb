@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
         ' Full-screen mode ignores the passed rectangle and uses the primary screen's bounds,
         ' which also drive the cropping margins below.
-        If NativeMethods.DesignationArea Then
+        If NativeMethods.FullScreen Then
             RecScreenOverlayFormTop = 0
             RecScreenOverlayFormLeft = 0
             RecScreenOverlayFormHeight = Screen.PrimaryScreen.Bounds.Height
@@ -25,7 +25,7 @@ Partial Public Class MainForm
         ' The output video size depends on the profile's mode name. Each Case lists several names
         ' that share one size. If no name matches, the size fields keep the values from the
         ' previous call, or 0 on the first call.
-        Dim RecFileSize_AS As String = EncoderState._profileInfo.File
+        Dim RecFileSize_AS As String = EncoderState._profileInfo.ScreenRecFormat
         Select Case RecFileSize_AS
             Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                 ' A 1000 x 600 region gives 500 x 300. CInt rounds halves to even, so a width of
@@ -80,10 +80,10 @@ Partial Public Class MainForm
         ' Each margin is the distance from a screen edge to the region plus a per-edge adjustment.
         ' On a 1080-high screen, a region at top 100 with height 500 leaves a bottom margin of
         ' 1080 - 100 - 500 = 480 before adjustment.
-        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenTop1
-        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenHeight1
-        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenLeft1
-        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenWidth1
+        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenTopAdd
+        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenBottomAdd
+        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenLeftAdd
+        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenRightAdd
         ' A region that reaches past a screen edge would give a negative margin, so margins are
         ' clamped to zero.
         If RecPixelLeftTop_AS < 0 Then RecPixelLeftTop_AS = 0
@@ -126,26 +126,26 @@ Partial Public Class MainForm
         ' The recording state is applied only after Start has returned without error.
         ApplyRecordingState(3)
 
-        NativeMethods.MIDLE_responLeft = RecScreenOverlayFormLeft - 10
-        NativeMethods.MIDLE_responRight = RecScreenOverlayFormLeft + RecScreenOverlayFormWidth + 10
+        NativeMethods.MouseAreaLeft = RecScreenOverlayFormLeft - 10
+        NativeMethods.MouseAreaRight = RecScreenOverlayFormLeft + RecScreenOverlayFormWidth + 10
         ' The centre lines are the middle of the region. A left edge of 100 with width 800 gives a
         ' vertical line at x = 500.
-        NativeMethods.MIDLE_responXAxis = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
+        NativeMethods.MouseAreaCenterX = RecScreenOverlayFormLeft + CInt(RecScreenOverlayFormWidth / 2)
 
-        NativeMethods.MIDLE_responUp = RecScreenOverlayFormTop - 10
-        NativeMethods.MIDLE_responDown = RecScreenOverlayFormTop + RecScreenOverlayFormHeight + 10
-        NativeMethods.MIDLE_responYAxis = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
+        NativeMethods.MouseAreaTop = RecScreenOverlayFormTop - 10
+        NativeMethods.MouseAreaBottom = RecScreenOverlayFormTop + RecScreenOverlayFormHeight + 10
+        NativeMethods.MouseAreaCenterY = RecScreenOverlayFormTop + CInt(RecScreenOverlayFormHeight / 2)
 
-        If NativeMethods.Options.DisplayInBlack Then
+        If NativeMethods.Options.RestrictMouseArea Then
             Dim DelimCoords As String
             ' Each coordinate is joined to a prefix and cut to its last five characters, so every
             ' field has the same width. Substring throws if the joined text is shorter than five
             ' characters.
             DelimCoords = StringResolver.GetString(2131693280) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responLeft)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responLeft)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responUp)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responRight)).Length - 5, 5) &
-                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MIDLE_responDown)).Length - 5, 5)
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaLeft)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaLeft)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaTop)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaTop)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaRight)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaRight)).Length - 5, 5) &
+                (StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaBottom)).Substring((StringResolver.GetString(2131693267) & CStr(NativeMethods.MouseAreaBottom)).Length - 5, 5)
             TimerRestricMouse.Enabled = True
             ' The helper program is started only when it exists in the installation directory. It
             ' receives the coordinate string as its arguments.
@@ -190,10 +190,10 @@ MainErrHandle:
         ' Errors are ignored so that the remaining stop steps still run after one of them fails.
         On Error Resume Next
         ' The button text decides which branch runs: the preview branch or the recording branch.
-        If ButtonRecScreen.Text = UiStrings.StartPreviewText Then
+        If ButtonRecScreen.Text = UiStrings.ScreenRecIdleText Then
             PictureBoxCam.Visible = False
             m_M_PreviewCamera.Checked = False
-            NativeMethods.Display.AutoRecord = False
+            NativeMethods.Display.PreviewCamera = False
             Me.AxWindowsMediaPlayer1.Visible = True
             ' Stop is called only when the preview encoder is not already stopped.
             If EncoderState.WmeCam.RunState <> WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then
@@ -217,13 +217,13 @@ MainErrHandle:
     Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideChannels.Click
         If m_M_HideChannels.Checked Then
             m_M_HideChannels.Checked = False
-            NativeMethods.Options.SaveLogin = False
-            Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            PanelChannel.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            NativeMethods.Options.HideChannels = False
+            Me.Width = CInt(Me.Width + NativeMethods.SidePanelWidth - 1)
+            PanelChannel.Width = CInt(NativeMethods.SidePanelWidth)
         Else
             m_M_HideChannels.Checked = True
-            NativeMethods.Options.SaveLogin = True
-            Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
+            NativeMethods.Options.HideChannels = True
+            Me.Width = CInt(Me.Width - NativeMethods.SidePanelWidth + 1)
             PanelChannel.Width = 1
         End If
         UpdateLayoutFlags()
@@ -236,13 +236,13 @@ MainErrHandle:
     Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideRecFiles.Click
         If m_M_HideRecFiles.Checked Then
             Me.m_M_HideRecFiles.Checked = False
-            NativeMethods.Options.AutoPlay = False
-            Me.Width = CInt(Me.Width + NativeMethods.RecScreenOverlayFormOfset - 1)
-            PanelRecFile.Width = CInt(NativeMethods.RecScreenOverlayFormOfset)
+            NativeMethods.Options.HideRecFiles = False
+            Me.Width = CInt(Me.Width + NativeMethods.SidePanelWidth - 1)
+            PanelRecFile.Width = CInt(NativeMethods.SidePanelWidth)
         Else
             Me.m_M_HideRecFiles.Checked = True
-            NativeMethods.Options.AutoPlay = True
-            Me.Width = CInt(Me.Width - NativeMethods.RecScreenOverlayFormOfset + 1)
+            NativeMethods.Options.HideRecFiles = True
+            Me.Width = CInt(Me.Width - NativeMethods.SidePanelWidth + 1)
             PanelRecFile.Width = 1
         End If
         UpdateLayoutFlags()
@@ -290,7 +290,7 @@ MainErrHandle:
     Public Sub m_M_Open_Click(ByVal Sender As Object, ByVal e As System.EventArgs) Handles m_M_Open.Click
         Dim objOpenDialog As New System.Windows.Forms.OpenFileDialog()
 
-        objOpenDialog.InitialDirectory = NativeMethods.Display.MovieFolder
+        objOpenDialog.InitialDirectory = NativeMethods.Display.OpenFileFolder
         objOpenDialog.Title = UiStrings.OpenTitle
 
         objOpenDialog.Filter = UiStrings.FilesFilter
@@ -304,7 +304,7 @@ MainErrHandle:
                 Exit Sub
             End If
             ' The chosen file's directory becomes the starting folder for the next Open dialog.
-            NativeMethods.Display.MovieFolder = My.Computer.FileSystem.GetFileInfo(objOpenDialog.FileName).DirectoryName
+            NativeMethods.Display.OpenFileFolder = My.Computer.FileSystem.GetFileInfo(objOpenDialog.FileName).DirectoryName
             NativeMethods.PlayFile = Trim(NativeMethods.PlayFile)
 
             ToPlay(NativeMethods.PlayFile)
@@ -326,7 +326,7 @@ MainErrHandle:
 
     Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Rec_A_Format.Click
         ChangeMainFormTopMost()
-        UiStrings.gl = StringResolver.GetString(2131693163)
+        UiStrings.RecordFormatKind = StringResolver.GetString(2131693163)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 

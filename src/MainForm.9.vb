@@ -10,8 +10,8 @@ Partial Public Class MainForm
         '右クリックでコンテキストメニュー表示、デフォルトログファイルによってメニュー制御
         If i.Button = MouseButtons.Right Then
             '監視ログファイル名、ツールチップ変更
-            m_RecFileList_OpenFolder.Text = UiStrings.eh
-            m_RecFileList_OpenFolder.ToolTipText = UiStrings.ei
+            m_RecFileList_OpenFolder.Text = UiStrings.RecFileOpenFolderMenuText
+            m_RecFileList_OpenFolder.ToolTipText = UiStrings.RecFileOpenFolderMenuTip
             '監視ログファイルが存在する場合（デフォルトログバインドがある場合）bindログ項目表示
             If FileListBoxRecFileList.FileName.Length > 0 Then
                 m_RecFileList_Rename.Enabled = True
@@ -20,10 +20,10 @@ Partial Public Class MainForm
                 m_RecFileList_GetPartOf.Enabled = True
                 ' Menu texts are rebuilt on every right-click, so they follow the current
                 ' FileListBoxRecFileList.FileName.
-                m_RecFileList_Rename.Text = UiStrings.ej & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
-                m_RecFileList_Rename.ToolTipText = UiStrings.ek
-                m_RecFileList_Delete.Text = UiStrings.em & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
-                m_RecFileList_Delete.ToolTipText = UiStrings.en
+                m_RecFileList_Rename.Text = UiStrings.RecFileRenameMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                m_RecFileList_Rename.ToolTipText = UiStrings.RecFileRenameMenuTip
+                m_RecFileList_Delete.Text = UiStrings.RecFileDeleteMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                m_RecFileList_Delete.ToolTipText = UiStrings.RecFileDeleteMenuTip
                 'ログファイル名から拡張子を抜き出し取得
                 Dim FileExtension As String = FileListBoxRecFileList.FileName
                 ' Keeps the last four characters, e.g. "notice.txt" gives ".txt". The ToUpper
@@ -32,22 +32,22 @@ Partial Public Class MainForm
                 ' When none of the three matches, the two open items are disabled even though a
                 ' log is bound.
                 If FileExtension.ToUpper = StringResolver.GetString(2131693119) Or FileExtension.ToUpper = StringResolver.GetString(2131693096) Or FileExtension.ToUpper = StringResolver.GetString(2131693093) Then
-                    m_RecFileList_AverageSplit.Text = UiStrings.ep & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
-                    m_RecFileList_AverageSplit.ToolTipText = UiStrings.eq
-                    m_RecFileList_GetPartOf.Text = UiStrings.er & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
-                    m_RecFileList_GetPartOf.ToolTipText = UiStrings.es
+                    m_RecFileList_AverageSplit.Text = UiStrings.RecFileAverageSplitMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                    m_RecFileList_AverageSplit.ToolTipText = UiStrings.RecFileAverageSplitMenuTip
+                    m_RecFileList_GetPartOf.Text = UiStrings.RecFileGetPartOfMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
+                    m_RecFileList_GetPartOf.ToolTipText = UiStrings.RecFileGetPartOfMenuTip
                 Else
-                    m_RecFileList_AverageSplit.Text = UiStrings.ep
+                    m_RecFileList_AverageSplit.Text = UiStrings.RecFileAverageSplitMenuText
                     m_RecFileList_AverageSplit.Enabled = False
-                    m_RecFileList_GetPartOf.Text = UiStrings.er
+                    m_RecFileList_GetPartOf.Text = UiStrings.RecFileGetPartOfMenuText
                     m_RecFileList_GetPartOf.Enabled = False
                 End If
             Else
                 '監視ログファイルがない場合(デフォルトログバインドがない場合）
-                m_RecFileList_Rename.Text = UiStrings.ej
-                m_RecFileList_Delete.Text = UiStrings.em
-                m_RecFileList_AverageSplit.Text = UiStrings.ep
-                m_RecFileList_GetPartOf.Text = UiStrings.er
+                m_RecFileList_Rename.Text = UiStrings.RecFileRenameMenuText
+                m_RecFileList_Delete.Text = UiStrings.RecFileDeleteMenuText
+                m_RecFileList_AverageSplit.Text = UiStrings.RecFileAverageSplitMenuText
+                m_RecFileList_GetPartOf.Text = UiStrings.RecFileGetPartOfMenuText
                 ' With no bound log, every log item is disabled and shows its bare label.
                 m_RecFileList_Rename.Enabled = False
                 m_RecFileList_Delete.Enabled = False
@@ -56,16 +56,16 @@ Partial Public Class MainForm
             End If
 
             'ログ観フォルダーを表示,開く
-            m_RecFileList_SelectOutFolder.Text = UiStrings.et
-            m_RecFileList_SelectOutFolder.ToolTipText = UiStrings.eu
+            m_RecFileList_SelectOutFolder.Text = UiStrings.RecFileSelectOutFolderMenuText
+            m_RecFileList_SelectOutFolder.ToolTipText = UiStrings.RecFileSelectOutFolderMenuTip
         End If
     End Sub
 
     Private Sub ShowOptionsDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AV_Format.Click
         ChangeMainFormTopMost()
-        ' gl is set before ShowDialog; the options, about and license handlers differ only in this
-        ' value.
-        UiStrings.gl = StringResolver.GetString(2131693086)
+        ' RecordFormatKind is set before ShowDialog; the four record-format handlers differ only in
+        ' this value.
+        UiStrings.RecordFormatKind = StringResolver.GetString(2131693086)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
@@ -77,7 +77,7 @@ Partial Public Class MainForm
         End If
         ' The check is copied to rb.xa and also drives TimerReconnect, so that timer runs only
         ' while the item is checked.
-        NativeMethods.Options.ReadyPlay = m_M_AutoReconnect.Checked
+        NativeMethods.Options.AutoReconnect = m_M_AutoReconnect.Checked
         TimerReconnect.Enabled = m_M_AutoReconnect.Checked
     End Sub
 
@@ -86,32 +86,32 @@ Partial Public Class MainForm
         If m_M_AutoPlayLastChannel.Checked = True Then
             m_M_AutoPlayLastChannel.Checked = False
             ' The check and rb.xb always flip together.
-            NativeMethods.Options.CloseDialog = False
+            NativeMethods.Options.AutoPlayLastChannel = False
         Else
             m_M_AutoPlayLastChannel.Checked = True
-            NativeMethods.Options.CloseDialog = True
+            NativeMethods.Options.AutoPlayLastChannel = True
         End If
     End Sub
 
     Private Sub ShowAboutDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AC_Format.Click
         ChangeMainFormTopMost()
-        UiStrings.gl = StringResolver.GetString(2131693069)
+        UiStrings.RecordFormatKind = StringResolver.GetString(2131693069)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
     Private Sub ShowLicenseDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AS_Format.Click
         ChangeMainFormTopMost()
-        UiStrings.gl = StringResolver.GetString(2131693563)
+        UiStrings.RecordFormatKind = StringResolver.GetString(2131693563)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
     Private Sub ToggleTopMost(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_TopMost.Click
         If m_M_TopMost.Checked = True Then
             m_M_TopMost.Checked = False
-            NativeMethods.Options.AutoArrange = False
+            NativeMethods.Options.AlwaysOnTop = False
         Else
             m_M_TopMost.Checked = True
-            NativeMethods.Options.AutoArrange = True
+            NativeMethods.Options.AlwaysOnTop = True
         End If
         ' TopMost follows the check, which rb.wx also records.
         Me.TopMost = m_M_TopMost.Checked
@@ -120,7 +120,7 @@ Partial Public Class MainForm
     Private Sub ToggleEncodingPreview(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_PreviewCamera.Click
         If m_M_PreviewCamera.Checked = True Then
             m_M_PreviewCamera.Checked = False
-            NativeMethods.Display.AutoRecord = False
+            NativeMethods.Display.PreviewCamera = False
             AxWindowsMediaPlayer1.Visible = True
             LabelMediaInfo.Visible = True
             LabelPlayingTime.Visible = True
@@ -131,7 +131,7 @@ Partial Public Class MainForm
             ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
         Else
             m_M_PreviewCamera.Checked = True
-            NativeMethods.Display.AutoRecord = True
+            NativeMethods.Display.PreviewCamera = True
             AxWindowsMediaPlayer1.Visible = False
             LabelMediaInfo.Text = String.Empty
             LabelPlayingTime.Text = String.Empty
@@ -151,13 +151,13 @@ Partial Public Class MainForm
         On Error GoTo L0
         ' Any error from here jumps to L0, which reports it and puts the player back in place of
         ' the preview.
-        PictureBoxCam.Height = EncoderState.sz.Height
-        PictureBoxCam.Width = EncoderState.sz.Width
+        PictureBoxCam.Height = EncoderState.VideoSource4.Height
+        PictureBoxCam.Width = EncoderState.VideoSource4.Width
         ' Centres the preview over the player area, below the menu bar. A 640x480 player with a
         ' 320x240 preview gives Top = 120 + m_M.Height and Left = 160.
         PictureBoxCam.Top = CInt((AxWindowsMediaPlayer1.Height - PictureBoxCam.Height) / 2) + m_M.Height
         PictureBoxCam.Left = CInt((AxWindowsMediaPlayer1.Width - PictureBoxCam.Width) / 2)
-        EncoderState.UpdateCapturePreview(CUShort(EncoderState.registryInt02))
+        EncoderState.UpdateCapturePreview(CUShort(EncoderState.CamVideoSourceIndex))
         EncoderState.WmeCam.Start()
 
         ' The view properties take the picture box handle and are set before StartView, after the
@@ -170,17 +170,17 @@ L0:
         ' description from Err.
         Select Case Err.Number
             Case -1072882806
-                MessageBox.Show(EncoderState._profileSettings.VideoInputDevice.Substring(9) & StringResolver.GetString(2131704981) & UiStrings.bi, NativeMethods.AppInfo.Title)
+                MessageBox.Show(EncoderState._profileSettings.VideoInputDevice.Substring(9) & StringResolver.GetString(2131704981) & UiStrings.StartPreviewErrorMessageC00D1B8A, NativeMethods.AppInfo.Title)
             Case -1072889742
-                MessageBox.Show(UiStrings.bj, NativeMethods.AppInfo.Title)
+                MessageBox.Show(UiStrings.StartPreviewErrorMessageC00D0072, NativeMethods.AppInfo.Title)
             Case -1072882844
-                MessageBox.Show(UiStrings.bk, NativeMethods.AppInfo.Title)
+                MessageBox.Show(UiStrings.StartPreviewErrorMessageC00D1B64, NativeMethods.AppInfo.Title)
             Case Else
                 MessageBox.Show(Err.Number & StringResolver.GetString(2131698785) & Err.Description, NativeMethods.AppInfo.Title)
         End Select
         ' Clears the menu check and ra.wk so they again match a visible player.
         m_M_PreviewCamera.Checked = False
-        NativeMethods.Display.AutoRecord = False
+        NativeMethods.Display.PreviewCamera = False
         AxWindowsMediaPlayer1.Visible = True
         PictureBoxCam.Visible = False
         EncoderState.UpdateCapturePreview(9999)
@@ -192,19 +192,19 @@ L0:
 
         ' Bounds are inclusive on all four sides. A cursor inside qh..qj by qk..qm is moved two
         ' pixels past the bottom-right corner, e.g. qj=100 and qm=50 put it at (102, 52).
-        If (pos.X >= NativeMethods.MIDLE_responLeft And Windows.Forms.Cursor.Position.X <= NativeMethods.MIDLE_responRight And _
-            Windows.Forms.Cursor.Position.Y >= NativeMethods.MIDLE_responUp And Windows.Forms.Cursor.Position.Y <= NativeMethods.MIDLE_responDown) Then
-            NativeMethods.SetCursorPos(NativeMethods.MIDLE_responRight + 2, NativeMethods.MIDLE_responDown + 2)
+        If (pos.X >= NativeMethods.MouseAreaLeft And Windows.Forms.Cursor.Position.X <= NativeMethods.MouseAreaRight And _
+            Windows.Forms.Cursor.Position.Y >= NativeMethods.MouseAreaTop And Windows.Forms.Cursor.Position.Y <= NativeMethods.MouseAreaBottom) Then
+            NativeMethods.SetCursorPos(NativeMethods.MouseAreaRight + 2, NativeMethods.MouseAreaBottom + 2)
         End If
     End Sub
 
     Private Sub ToggleSettingC(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
         If m_M_RestrictMouseAreaOnScreen.Checked = True Then
             m_M_RestrictMouseAreaOnScreen.Checked = False
-            NativeMethods.Options.DisplayInBlack = False
+            NativeMethods.Options.RestrictMouseArea = False
         Else
             m_M_RestrictMouseAreaOnScreen.Checked = True
-            NativeMethods.Options.DisplayInBlack = True
+            NativeMethods.Options.RestrictMouseArea = True
         End If
     End Sub
 
@@ -230,11 +230,11 @@ L0:
         ' that state's own block below run.
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined Then
             '未受信状態
-            If ButtonRecTVCam.Text = UiStrings.df Then
+            If ButtonRecTVCam.Text = UiStrings.TVCamRecNotRecordingText Then
                 '録音動作中でない
                 TimerRecFileSize.Enabled = False
-                ' Timers, sk and the encoder process are stopped only when the record label shows
-                ' df, which the comment marks as not recording.
+                ' The timers, Encoder3 and the restrict-mouse process are stopped only when the button
+                ' shows TVCamRecNotRecordingText, which the comment marks as not recording.
                 EncoderState.Encoder3.Stop()
                 ApplyIdleState(2)
                 TimerRestricMouse.Enabled = False
@@ -245,7 +245,7 @@ L0:
         ' the next block, which sets Tag 1 images and moves LabelProgressTop back to LabelProgressBack.
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying And AxWindowsMediaPlayer1.currentMedia.duration > 0 Then
             ButtonPlay.Image = ButtonImages.ty()
-            ButtonPlay.ToolTipText = UiStrings.ez
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonPausableTip
             ' Each Tag is set together with its image; keep the pair in step when changing either.
             ButtonPlay.Tag = 2
             ButtonStop.Image = ButtonImages.uc()
@@ -260,7 +260,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPlaying And AxWindowsMediaPlayer1.currentMedia.duration = 0 Then
             ButtonPlay.Image = ButtonImages.tx()
             ButtonPlay.Tag = 1
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tq()
@@ -274,7 +274,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanReverse Then
             ButtonPlay.Image = ButtonImages.ty()
             ButtonPlay.Tag = 2
-            ButtonPlay.ToolTipText = UiStrings.ez
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.ts()
@@ -287,7 +287,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsScanForward Then
             ButtonPlay.Image = ButtonImages.ty()
             ButtonPlay.Tag = 2
-            ButtonPlay.ToolTipText = UiStrings.ez
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tr()
@@ -300,7 +300,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsTransitioning Then
             ButtonPlay.Image = ButtonImages.tx()
             ButtonPlay.Tag = 1
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tq()
@@ -315,7 +315,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReconnecting Then
             ButtonPlay.Image = ButtonImages.tx()
             ButtonPlay.Tag = 1
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tq()
@@ -330,7 +330,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsWaiting Then
             ButtonPlay.Image = ButtonImages.tx()
             ButtonPlay.Tag = 1
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tq()
@@ -345,7 +345,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsBuffering Then
             ButtonPlay.Image = ButtonImages.tz()
             ButtonPlay.Tag = 3
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
             LabelFastReverse.Image = ButtonImages.tq()
@@ -360,7 +360,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Then
             ButtonPlay.Image = ButtonImages.tz()
             ButtonPlay.Tag = 3
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.ub()
             ButtonStop.Tag = 1
             LabelFastReverse.Image = ButtonImages.tq()
@@ -375,7 +375,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Then
             ButtonPlay.Image = ButtonImages.tz()
             ButtonPlay.Tag = 3
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.ub()
             ButtonStop.Tag = 1
             LabelFastReverse.Image = ButtonImages.tq()
@@ -390,7 +390,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsPaused Then
             ButtonPlay.Image = ButtonImages.tz()
             ButtonPlay.Tag = 3
-            ButtonPlay.ToolTipText = UiStrings.fa
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonPausedTip
 
             ButtonStop.Image = ButtonImages.uc()
             ButtonStop.Tag = 2
@@ -404,7 +404,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Then
             ButtonPlay.Image = ButtonImages.tz()
             ButtonPlay.Tag = 3
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.ub()
             ButtonStop.Tag = 1
             LabelFastReverse.Image = ButtonImages.tq()
@@ -419,7 +419,7 @@ L0:
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined Then
             ButtonPlay.Image = ButtonImages.tx()
             ButtonPlay.Tag = 1
-            ButtonPlay.ToolTipText = UiStrings.ey
+            ButtonPlay.ToolTipText = UiStrings.PlayButtonNotPausableTip
             ButtonStop.Image = ButtonImages.ub()
             ButtonStop.Tag = 1
             LabelFastReverse.Image = ButtonImages.tq()
@@ -451,12 +451,12 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Saves the current TopMost in qa before clearing it, so a dialog opened next is not kept
+    ''' Saves the current TopMost in MainFormWasTopMost before clearing it, so a dialog opened next is not kept
     ''' under this form.
     ''' </summary>
     Public Sub ChangeMainFormTopMost()
-        NativeMethods.qa = Me.TopMost
-        If NativeMethods.qa Then
+        NativeMethods.MainFormWasTopMost = Me.TopMost
+        If NativeMethods.MainFormWasTopMost Then
             Me.TopMost = False
         End If
     End Sub
@@ -519,20 +519,20 @@ L0:
     End Sub
 
     Private Sub DrawSeparatorLine(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
-        ' Lines are drawn only while qo is True. Each is horizontal, running from x to x + 9 at
+        ' Lines are drawn only while UnderlineFlag is True. Each is horizontal, running from x to x + 9 at
         ' one y.
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
 
             Dim p As New Pen(Color.Black, 1)
 
-            ' Which coordinate pair is used depends on whether ButtonRecScreen currently shows cv.
-            If ButtonRecScreen.Text = UiStrings.cv Then
+            ' Which coordinate pair is used depends on whether ButtonRecScreen currently shows ScreenRecLineText.
+            If ButtonRecScreen.Text = UiStrings.ScreenRecLineText Then
 
-                i.Graphics.DrawLine(p, UiStrings.cz, UiStrings.da, UiStrings.cz + 9, UiStrings.da)
+                i.Graphics.DrawLine(p, UiStrings.ScreenRecLineX, UiStrings.ScreenRecLineY, UiStrings.ScreenRecLineX + 9, UiStrings.ScreenRecLineY)
 
             Else
 
-                i.Graphics.DrawLine(p, UiStrings.db, UiStrings.dc, UiStrings.db + 9, UiStrings.dc)
+                i.Graphics.DrawLine(p, UiStrings.ScreenRecOtherLineX, UiStrings.ScreenRecOtherLineY, UiStrings.ScreenRecOtherLineX + 9, UiStrings.ScreenRecOtherLineY)
 
             End If
             p.Dispose()
@@ -541,18 +541,18 @@ L0:
     End Sub
 
     Private Sub DrawSecondarySeparator(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
 
             Dim p As New Pen(Color.Black, 1)
 
-            ' Same pattern as DrawSeparatorLine, keyed on ButtonRecTVCam showing dd.
-            If ButtonRecTVCam.Text = UiStrings.dd Then
+            ' Same pattern as DrawSeparatorLine, keyed on ButtonRecTVCam showing TVCamRecLineText.
+            If ButtonRecTVCam.Text = UiStrings.TVCamRecLineText Then
 
-                i.Graphics.DrawLine(p, UiStrings.dh, UiStrings.di, UiStrings.dh + 9, UiStrings.di)
+                i.Graphics.DrawLine(p, UiStrings.TVCamRecLineX, UiStrings.TVCamRecLineY, UiStrings.TVCamRecLineX + 9, UiStrings.TVCamRecLineY)
 
             Else
 
-                i.Graphics.DrawLine(p, UiStrings.dj, UiStrings.dk, UiStrings.dj + 9, UiStrings.dk)
+                i.Graphics.DrawLine(p, UiStrings.TVCamRecOtherLineX, UiStrings.TVCamRecOtherLineY, UiStrings.TVCamRecOtherLineX + 9, UiStrings.TVCamRecOtherLineY)
 
             End If
             p.Dispose()

@@ -18,7 +18,7 @@ Module UiStrings
     Public DefaultBufferSize As Integer = 200
     ''' <summary>
     ''' The numbers are lookup keys and are passed as they stand. Several fields share a key, such
-    ''' as Text3, Text4 and Text59, so they start with equal text. They are still separate fields,
+    ''' as ProductName, ShortName and Text59, so they start with equal text. They are still separate fields,
     ''' and reassigning one leaves the others unchanged.
     ''' </summary>
     Public Text2 As String = StringResolver.GetString(2131694691)
@@ -26,15 +26,15 @@ Module UiStrings
     Public ShortName As String = StringResolver.GetString(2131694654)
     Public EditionA As String = StringResolver.GetString(2131694639)
     Public EditionB As String = StringResolver.GetString(2131694639)
-    Public Description As String = StringResolver.GetString(2131692939)
-    Public Copyright As String = StringResolver.GetString(2131694601)
+    Public Email As String = StringResolver.GetString(2131692939)
+    Public WebSite As String = StringResolver.GetString(2131694601)
     Public HomeSite As String = StringResolver.GetString(2131694601)
     Public WebsiteAddress As String = StringResolver.GetString(2131694601)
     Public URL As String = StringResolver.GetString(2131694601)
     Public Text11 As String = StringResolver.GetString(2131695066)
     Public Text12 As String = StringResolver.GetString(2131694998)
     ''' <summary>
-    ''' Flag1 starts True. A Boolean field with no initializer, like those in NativeMethods, starts
+    ''' UseAutoConnectLive starts True. A Boolean field with no initializer, like those in NativeMethods, starts
     ''' False.
     ''' </summary>
     Public UseAutoConnectLive As Boolean = True
@@ -47,41 +47,41 @@ Module UiStrings
     Public Text19 As String = StringResolver.GetString(2131694129)
     Public Text20 As String = StringResolver.GetString(2131694528)
     Public Text21 As String = StringResolver.GetString(2131694527)
-    Public ToolsMenuText As String = StringResolver.GetString(2131694504)
+    Public FileMenuText As String = StringResolver.GetString(2131694504)
     Public OpenMenuText As String = StringResolver.GetString(2131694501)
-    Public FolderMenuText As String = StringResolver.GetString(2131693923)
-    Public bi As String = StringResolver.GetString(2131693908)
-    Public bj As String = StringResolver.GetString(2131693893)
-    Public bk As String = StringResolver.GetString(2131693872)
-    Public LogMenuText As String = StringResolver.GetString(2131693861)
-    Public AboutMenuText As String = StringResolver.GetString(2131693826)
-    Public PauseMenuText As String = StringResolver.GetString(2131697407)
-    Public SettingsMenuText As String = StringResolver.GetString(2131697388)
-    Public RecordMenuText As String = StringResolver.GetString(2131697373)
-    Public ViewMenuText As String = StringResolver.GetString(2131697344)
-    Public HelpMenuText As String = StringResolver.GetString(2131697329)
-    Public ExitMenuText As String = StringResolver.GetString(2131697326)
-    Public StopMenuText As String = StringResolver.GetString(2131697297)
-    Public StartMenuText As String = StringResolver.GetString(2131697284)
-    Public PlaylistMenuText As String = StringResolver.GetString(2131697271)
-    Public ClearMenuText As String = StringResolver.GetString(2131697248)
-    Public ExportMenuText As String = StringResolver.GetString(2131697233)
-    Public ImportMenuText As String = StringResolver.GetString(2131697222)
-    Public UpdateMenuText As String = StringResolver.GetString(2131697199)
-    Public AutoPlayMenuText As String = StringResolver.GetString(2131697170)
-    Public ThemeMenuText As String = StringResolver.GetString(2131697653)
-    Public FilterMenuText As String = StringResolver.GetString(2131697608)
-    Public HideMenuText As String = StringResolver.GetString(2131697593)
-    Public ShowMenuText As String = StringResolver.GetString(2131697578)
-    Public MinimizeMenuText As String = StringResolver.GetString(2131697567)
-    Public SoundMenuText As String = StringResolver.GetString(2131697548)
-    Public NotifyMenuText As String = StringResolver.GetString(2131697548)
-    Public SearchMenuText As String = StringResolver.GetString(2131697529)
-    Public CopyMenuText As String = StringResolver.GetString(2131697526)
-    Public PasteMenuText As String = StringResolver.GetString(2131697509)
-    Public DeleteMenuText As String = StringResolver.GetString(2131697502)
-    Public CaptureMenuText As String = StringResolver.GetString(2131697475)
-    Public RecordingLabelText As String = StringResolver.GetString(2131697460)
+    Public OpenURLMenuText As String = StringResolver.GetString(2131693923)
+    Public StartPreviewErrorMessageC00D1B8A As String = StringResolver.GetString(2131693908)
+    Public StartPreviewErrorMessageC00D0072 As String = StringResolver.GetString(2131693893)
+    Public StartPreviewErrorMessageC00D1B64 As String = StringResolver.GetString(2131693872)
+    Public PreviewCameraMenuText As String = StringResolver.GetString(2131693861)
+    Public ExitMenuText As String = StringResolver.GetString(2131693826)
+    Public InputDevicesMenuText As String = StringResolver.GetString(2131697407)
+    Public RecordingDevicesMenuText As String = StringResolver.GetString(2131697388)
+    Public CameraDevicesMenuText As String = StringResolver.GetString(2131697373)
+    Public RecFormatMenuText As String = StringResolver.GetString(2131697344)
+    Public RecAFormatMenuText As String = StringResolver.GetString(2131697329)
+    Public RecAVFormatMenuText As String = StringResolver.GetString(2131697326)
+    Public RecACFormatMenuText As String = StringResolver.GetString(2131697297)
+    Public RecASFormatMenuText As String = StringResolver.GetString(2131697284)
+    Public OptionsMenuText As String = StringResolver.GetString(2131697271)
+    Public TopMostMenuText As String = StringResolver.GetString(2131697248)
+    Public HideChannelsMenuText As String = StringResolver.GetString(2131697233)
+    Public HideRecFilesMenuText As String = StringResolver.GetString(2131697222)
+    Public AutoReconnectMenuText As String = StringResolver.GetString(2131697199)
+    Public AutoPlayLastChannelMenuText As String = StringResolver.GetString(2131697170)
+    Public RestrictMouseAreaOnScreenMenuText As String = StringResolver.GetString(2131697653)
+    Public RecordingMuteMenuText As String = StringResolver.GetString(2131697608)
+    Public LivePlaybackRecScreenMenuText As String = StringResolver.GetString(2131697593)
+    Public SystemWideHotkeyMenuText As String = StringResolver.GetString(2131697578)
+    Public RecordTimeLengthMenuText As String = StringResolver.GetString(2131697567)
+    Public HelpMenuText As String = StringResolver.GetString(2131697548)
+    Public HowToWorkMenuText As String = StringResolver.GetString(2131697548)
+    Public HelpOnlineMenuText As String = StringResolver.GetString(2131697529)
+    Public ForumMenuText As String = StringResolver.GetString(2131697526)
+    Public AppSiteMenuText As String = StringResolver.GetString(2131697509)
+    Public AboutMenuText As String = StringResolver.GetString(2131697502)
+    Public OutputFilesLabelText As String = StringResolver.GetString(2131697475)
+    Public ChannelsLabelText As String = StringResolver.GetString(2131697460)
     Public Text57 As String = StringResolver.GetString(2131694504)
     Public Text58 As String = StringResolver.GetString(2131697433)
     Public Text59 As String = StringResolver.GetString(2131694654)
@@ -89,40 +89,40 @@ Module UiStrings
     Public Text61 As String = StringResolver.GetString(2131696887)
     Public Text62 As String = StringResolver.GetString(2131696858)
     Public Text63 As String = StringResolver.GetString(2131696845)
-    Public cv As String = StringResolver.GetString(2131696828)
+    Public ScreenRecLineText As String = StringResolver.GetString(2131696828)
     Public Text65 As String = StringResolver.GetString(2131696803)
     Public Text66 As String = StringResolver.GetString(2131696770)
     Public Text67 As String = StringResolver.GetString(2131696759)
     ''' <summary>
-    ''' The Width and Height fields are Short, which holds -32768 to 32767. Assigning a larger
+    ''' The X and Y line offsets are Short, which holds -32768 to 32767. Assigning a larger
     ''' Integer throws OverflowException; for example, CShort(40000) fails. Each pair is a separate
-    ''' public field, so changing one size does not affect any other pair.
+    ''' public field, so changing one pair does not affect any other pair.
     ''' </summary>
-    Public cz As Short = 27
-    Public da As Short = 20
-    Public db As Short = 32
-    Public dc As Short = 20
-    Public dd As String = StringResolver.GetString(2131696726)
+    Public ScreenRecLineX As Short = 27
+    Public ScreenRecLineY As Short = 20
+    Public ScreenRecOtherLineX As Short = 32
+    Public ScreenRecOtherLineY As Short = 20
+    Public TVCamRecLineText As String = StringResolver.GetString(2131696726)
     Public Text69 As String = StringResolver.GetString(2131696693)
-    Public df As String = StringResolver.GetString(2131696656)
+    Public TVCamRecNotRecordingText As String = StringResolver.GetString(2131696656)
     Public Text71 As String = StringResolver.GetString(2131696645)
-    Public dh As Short = 16
-    Public di As Short = 20
-    Public dj As Short = 43
-    Public dk As Short = 20
+    Public TVCamRecLineX As Short = 16
+    Public TVCamRecLineY As Short = 20
+    Public TVCamRecOtherLineX As Short = 43
+    Public TVCamRecOtherLineY As Short = 20
     ''' <summary>
-    ''' Text72 is declared Object even though it holds a String. Under Option Strict On, callers
+    ''' VoiceRecLineText is declared Object even though it holds a String. Under Option Strict On, callers
     ''' must convert it, for example with CStr, before passing it where a String is expected. Under
     ''' Option Strict Off, operations on it bind late.
     ''' </summary>
-    Public TimeNowEnd As Object = StringResolver.GetString(2131697114)
+    Public VoiceRecLineText As Object = StringResolver.GetString(2131697114)
     Public Text73 As String = StringResolver.GetString(2131697103)
     Public Text74 As String = StringResolver.GetString(2131697072)
     Public Text75 As String = StringResolver.GetString(2131697061)
-    Public TimeNowEndX As Short = 33
-    Public TimeNowEndY As Short = 20
-    Public TimeNowStartX As Short = 33
-    Public TimeNowStartY As Short = 20
+    Public VoiceRecLineX As Short = 33
+    Public VoiceRecLineY As Short = 20
+    Public VoiceRecOtherLineX As Short = 33
+    Public VoiceRecOtherLineY As Short = 20
     Public Text76 As String = StringResolver.GetString(2131697032)
     Public Text77 As String = StringResolver.GetString(2131696995)
     Public Text78 As String = StringResolver.GetString(2131696976)
@@ -137,72 +137,72 @@ Module UiStrings
     Public Text87 As String = StringResolver.GetString(2131696285)
     Public Text88 As String = StringResolver.GetString(2131696244)
     Public Text89 As String = StringResolver.GetString(2131696177)
-    Public eh As String = StringResolver.GetString(2131696160)
-    Public ei As String = StringResolver.GetString(2131696151)
-    Public ej As String = StringResolver.GetString(2131696130)
+    Public RecFileOpenFolderMenuText As String = StringResolver.GetString(2131696160)
+    Public RecFileOpenFolderMenuTip As String = StringResolver.GetString(2131696151)
+    Public RecFileRenameMenuText As String = StringResolver.GetString(2131696130)
     ''' <summary>
     ''' Space(30) appends thirty spaces after the looked-up text, so a 12-character result becomes
     ''' 42 characters. Trimming the value removes that padding.
     ''' </summary>
-    Public ek As String = StringResolver.GetString(2131696631) & Space(30)
+    Public RecFileRenameMenuTip As String = StringResolver.GetString(2131696631) & Space(30)
     Public Text94 As String = StringResolver.GetString(2131696953)
-    Public em As String = StringResolver.GetString(2131696946)
+    Public RecFileDeleteMenuText As String = StringResolver.GetString(2131696946)
     ''' <summary>
-    ''' This field gets the same thirty-space padding as Text93. For example, a 20-character result
+    ''' This field gets the same thirty-space padding as RecFileRenameMenuTip. For example, a 20-character result
     ''' becomes 50 characters.
     ''' </summary>
-    Public en As String = StringResolver.GetString(2131696598) & Space(30)
+    Public RecFileDeleteMenuTip As String = StringResolver.GetString(2131696598) & Space(30)
     Public Text97 As String = StringResolver.GetString(2131696565)
-    Public ep As String = StringResolver.GetString(2131696546)
-    Public eq As String = StringResolver.GetString(2131696535)
-    Public er As String = StringResolver.GetString(2131696516)
-    Public es As String = StringResolver.GetString(2131696489)
-    Public et As String = StringResolver.GetString(2131696489)
-    Public eu As String = StringResolver.GetString(2131696476)
+    Public RecFileAverageSplitMenuText As String = StringResolver.GetString(2131696546)
+    Public RecFileAverageSplitMenuTip As String = StringResolver.GetString(2131696535)
+    Public RecFileGetPartOfMenuText As String = StringResolver.GetString(2131696516)
+    Public RecFileGetPartOfMenuTip As String = StringResolver.GetString(2131696489)
+    Public RecFileSelectOutFolderMenuText As String = StringResolver.GetString(2131696489)
+    Public RecFileSelectOutFolderMenuTip As String = StringResolver.GetString(2131696476)
     Public Text104 As String = StringResolver.GetString(2131696449)
     Public Text105 As String = StringResolver.GetString(2131696440)
     Public Text106 As String = StringResolver.GetString(2131696437)
-    Public ey As String = StringResolver.GetString(2131696430)
-    Public ez As String = StringResolver.GetString(2131696411)
-    Public fa As String = StringResolver.GetString(2131696404)
+    Public PlayButtonNotPausableTip As String = StringResolver.GetString(2131696430)
+    Public PlayButtonPausableTip As String = StringResolver.GetString(2131696411)
+    Public PlayButtonPausedTip As String = StringResolver.GetString(2131696404)
     Public Text110 As String = StringResolver.GetString(2131696385)
     Public Text111 As String = StringResolver.GetString(2131695866)
     Public Text112 As String = StringResolver.GetString(2131695866)
     Public Text113 As String = StringResolver.GetString(2131695851)
     Public Text114 As String = StringResolver.GetString(2131695844)
     Public Text115 As String = StringResolver.GetString(2131695825)
-    Public ChannelDownTip As String = String.Empty
-    Public ChannelUpTip As String = String.Empty
+    Public PlayButtonTip As String = String.Empty
+    Public StopButtonTip As String = String.Empty
     Public MuteTip As String = String.Empty
-    Public VolumeUpTip As String = String.Empty
-    Public VolumeDownTip As String = String.Empty
-    Public VolumeIconTip As String = String.Empty
-    Public VolumeSliderTip As String = String.Empty
+    Public PlaySpeedTip As String = String.Empty
+    Public FastReverseTip As String = String.Empty
+    Public PlaySpeedLabelTip As String = String.Empty
+    Public FastForwardTip As String = String.Empty
     Public ChannelListTip As String = String.Empty
     Public FileListTip As String = String.Empty
-    Public NowPlayingText As String = String.Empty
-    Public NowPlayingTip As String = String.Empty
+    Public NewVersionLinkText As String = String.Empty
+    Public NewVersionLinkTip As String = String.Empty
     Public NOTREGMSG1 As String = String.Empty
-    Public RECVALUE As String = String.Empty
-    Public SETALL As String = String.Empty
-    Public SETALLTOOLTIP As String = String.Empty
-    Public DELLIST As String = String.Empty
-    Public DELLISTTOOLTIP As String = String.Empty
-    Public DELLISTALL As String = String.Empty
-    Public DELLISTALLTOOLTIP As String = String.Empty
-    Public OPENFOLDER As String = String.Empty
-    Public FULLSCREENMENU As String = String.Empty
-    Public HELPMENU As String = String.Empty
+    Public VoiceRecIdleText As String = String.Empty
+    Public ChannelAddMenuText As String = String.Empty
+    Public ChannelAddMenuTip As String = String.Empty
+    Public ChannelDeleteMenuText As String = String.Empty
+    Public ChannelDeleteMenuTip As String = String.Empty
+    Public ChannelEditMenuText As String = String.Empty
+    Public ChannelEditMenuTip As String = String.Empty
+    Public ChannelImportMenuText As String = String.Empty
+    Public ChannelExportMenuText As String = String.Empty
+    Public ChannelSearchMoreMenuText As String = String.Empty
     Public REALYDELETESTR1 As String = String.Empty
     Public REALYDELETESTR2 As String = String.Empty
-    Public REMIND3 As String = String.Empty
-    Public REMIND1 As String = String.Empty
-    Public MsgE003String As String = String.Empty
-    Public mePBarFormHelpLnkLblHyperlink As String = String.Empty
-    Public PBarButtonEasyCamWaitTextNo As String = String.Empty
+    Public RecFileRenameInUseMessage As String = String.Empty
+    Public RecFileDeleteInUseMessage As String = String.Empty
+    Public NoVideoSourceMessage As String = String.Empty
+    Public NoVideoSourceHelpUrl As String = String.Empty
+    Public TVCamRecIdleText As String = String.Empty
     Public DriverMissingMessage As String = String.Empty
     Public DriverDownloadUrl As String = String.Empty
-    Public StartPreviewText As String = String.Empty
+    Public ScreenRecIdleText As String = String.Empty
     Public OpenTitle As String = String.Empty
     Public FilesFilter As String = String.Empty
     Public FileNotFound As String = String.Empty
@@ -214,58 +214,58 @@ Module UiStrings
     Public OnlyTextFileMessage As String = String.Empty
     Public VoiceRecStartText As String = String.Empty
     Public VoiceRecStartTip As String = String.Empty
-    Public VoiceRecStartTextEng As String = Space(1)
-    Public VoiceRecStartTipEng As String = String.Empty
+    Public VoiceRecStopText As String = Space(1)
+    Public VoiceRecStopTip As String = String.Empty
     Public SourceLabel As String = String.Empty
     Public OutputLabel As String = String.Empty
     Public HotKeyLabel As String = String.Empty
-    Public StopRecText As String = String.Empty
-    Public StopRecTip As String = String.Empty
-    Public StopRecTextEng As String = Space(1)
-    Public StopRecTipEng As String = String.Empty
+    Public TVCamRecStartText As String = String.Empty
+    Public TVCamRecStartTip As String = String.Empty
+    Public TVCamRecStopText As String = Space(1)
+    Public TVCamRecStopTip As String = String.Empty
     Public RecordTypeLabel As String = String.Empty
     Public VoiceTypeName As String = String.Empty
     Public ScreenRecStartText As String = String.Empty
     Public ScreenRecStartTip As String = String.Empty
-    Public ScreenRecStartTextEng As String = Space(1)
-    Public ScreenRecStartTipEng As String = String.Empty
+    Public ScreenRecStopText As String = Space(1)
+    Public ScreenRecStopTip As String = String.Empty
     Public ScreenTypeName As String = String.Empty
     Public NoscriptUrl As String = String.Empty
     Public TrialLimitMessage As String = String.Empty
-    Public cameraDeviceMessage02 As String = StringResolver.GetString(2131695808)
-    Public cameraDeviceTitle00 As String = StringResolver.GetString(2131697373)
-    Public cameraDeviceMessage00 As String = StringResolver.GetString(2131695779)
-    Public cameraDeviceButton00 As String = StringResolver.GetString(2131695748)
-    Public cameraDeviceToolTip00 As String = StringResolver.GetString(2131695721)
-    Public cameraDeviceLineX00 As Short = 32
-    Public cameraDeviceLineY00 As Short = 20
-    Public cameraDeviceButton01 As String = StringResolver.GetString(2131695664)
-    Public cameraDeviceToolTip01 As String = StringResolver.GetString(2131695653)
-    Public cameraDeviceLineX01 As Short = 32
-    Public cameraDeviceLineY01 As Short = 20
-    Public cameraDeviceButton02 As String = StringResolver.GetString(2131695636)
-    Public cameraDeviceToolTip02 As String = StringResolver.GetString(2131696121)
-    Public cameraDeviceLineX02 As Short = 32
-    Public cameraDeviceLineY02 As Short = 20
-    Public Text1560 As String = StringResolver.GetString(2131697388)
-    Public Msg1560 As String = StringResolver.GetString(2131695779)
-    Public Msg1561 As String = StringResolver.GetString(2131695748)
-    Public Msg1562 As String = StringResolver.GetString(2131695721)
-    Public Bok_x As Short = 32
-    Public Bok_y As Short = 20
-    Public Msg1563 As String = StringResolver.GetString(2131695664)
-    Public Msg1564 As String = StringResolver.GetString(2131695653)
-    Public Bcl_x As Short = 32
-    Public Bcl_y As Short = 20
-    Public Msg1565 As String = StringResolver.GetString(2131695636)
-    Public Msg1566 As String = StringResolver.GetString(2131696121)
-    Public Bap_x As Short = 32
-    Public Bap_y As Short = 20
+    Public CameraDeviceNoDeviceMessage As String = StringResolver.GetString(2131695808)
+    Public CameraDeviceFormText As String = StringResolver.GetString(2131697373)
+    Public CameraDeviceNoticeText As String = StringResolver.GetString(2131695779)
+    Public CameraDeviceOkText As String = StringResolver.GetString(2131695748)
+    Public CameraDeviceOkToolTip As String = StringResolver.GetString(2131695721)
+    Public CameraDeviceOkLineX As Short = 32
+    Public CameraDeviceOkLineY As Short = 20
+    Public CameraDeviceCloseText As String = StringResolver.GetString(2131695664)
+    Public CameraDeviceCloseToolTip As String = StringResolver.GetString(2131695653)
+    Public CameraDeviceCloseLineX As Short = 32
+    Public CameraDeviceCloseLineY As Short = 20
+    Public CameraDeviceApplyText As String = StringResolver.GetString(2131695636)
+    Public CameraDeviceApplyToolTip As String = StringResolver.GetString(2131696121)
+    Public CameraDeviceApplyLineX As Short = 32
+    Public CameraDeviceApplyLineY As Short = 20
+    Public AudioDeviceFormText As String = StringResolver.GetString(2131697388)
+    Public AudioDeviceNoticeText As String = StringResolver.GetString(2131695779)
+    Public AudioDeviceOkText As String = StringResolver.GetString(2131695748)
+    Public AudioDeviceOkToolTip As String = StringResolver.GetString(2131695721)
+    Public AudioDeviceOkLineX As Short = 32
+    Public AudioDeviceOkLineY As Short = 20
+    Public AudioDeviceCloseText As String = StringResolver.GetString(2131695664)
+    Public AudioDeviceCloseToolTip As String = StringResolver.GetString(2131695653)
+    Public AudioDeviceCloseLineX As Short = 32
+    Public AudioDeviceCloseLineY As Short = 20
+    Public AudioDeviceApplyText As String = StringResolver.GetString(2131695636)
+    Public AudioDeviceApplyToolTip As String = StringResolver.GetString(2131696121)
+    Public AudioDeviceApplyLineX As Short = 32
+    Public AudioDeviceApplyLineY As Short = 20
     Public Msg1329 As String = String.Empty
     Public Msg1289 As String = String.Empty
     Public Msg1286 As String = String.Empty
     Public Text133 As String = StringResolver.GetString(2131696114)
-    Public gl As String = StringResolver.GetString(2131696089)
+    Public RecordFormatKind As String = StringResolver.GetString(2131696089)
     Public Text135 As String = StringResolver.GetString(2131696078)
     Public Text136 As String = StringResolver.GetString(2131696055)
     Public Text137 As String = StringResolver.GetString(2131696016)
@@ -286,12 +286,12 @@ Module UiStrings
     Public OverlayToolTip As String = StringResolver.GetString(2131715720)
     Public StartText As String = StringResolver.GetString(2131715631)
     Public StartToolTip As String = StringResolver.GetString(2131715600)
-    Public RecButtonX1 As Short = 23
-    Public RecButtonY1 As Short = 18
+    Public StartLineX As Short = 23
+    Public StartLineY As Short = 18
     Public CancelText As String = StringResolver.GetString(2131695664)
     Public CancelToolTip As String = StringResolver.GetString(2131716095)
-    Public CancelButtonX1 As Short = 23
-    Public CancelButtonY1 As Short = 18
+    Public CancelLineX As Short = 23
+    Public CancelLineY As Short = 18
     Public TopText As String = StringResolver.GetString(2131716076)
     Public HeightText As String = StringResolver.GetString(2131716071)
     Public LeftText As String = StringResolver.GetString(2131716062)
@@ -301,20 +301,20 @@ Module UiStrings
     Public OpenURLForm_OpenLable As String = StringResolver.GetString(2131694504)
     Public OpenURLForm_OkButton As String = StringResolver.GetString(2131695748)
     ''' <summary>
-    ''' Text159 starts as String.Empty, not a lookup result. Unlike Text1, it is never Nothing at
+    ''' OpenURLForm_OkButtonTTip starts as String.Empty, not a lookup result. Unlike Text1, it is never Nothing at
     ''' startup, so .Length returns 0 instead of throwing.
     ''' </summary>
     Public OpenURLForm_OkButtonTTip As String = String.Empty
-    Public ButtonOK_x As Short = 32
-    Public ButtonOK_y As Short = 20
+    Public OpenURLForm_OkButtonLineX As Short = 32
+    Public OpenURLForm_OkButtonLineY As Short = 20
     Public OpenURLForm_CancelButton As String = StringResolver.GetString(2131695664)
     Public OpenURLForm_CancelButtonTTip As String = String.Empty
-    Public ButtonCancel_x As Short = 33
-    Public ButtonCancel_y As Short = 20
+    Public OpenURLForm_CancelButtonLineX As Short = 33
+    Public OpenURLForm_CancelButtonLineY As Short = 20
     Public OpenURLForm_BrowseButton As String = StringResolver.GetString(2131715957)
     Public OpenURLForm_BrowseButtonTTip As String = String.Empty
-    Public ButtonBrowse_x As Short = 33
-    Public ButtonBrowse_y As Short = 20
+    Public OpenURLForm_BrowseButtonLineX As Short = 33
+    Public OpenURLForm_BrowseButtonLineY As Short = 20
     Public Text164 As String = StringResolver.GetString(2131715942)
     Public Text165 As String = StringResolver.GetString(2131695748)
     Public Text166 As String = StringResolver.GetString(2131715913)
@@ -328,22 +328,22 @@ Module UiStrings
     Public Text170 As String = StringResolver.GetString(2131696121)
     Public Width23 As Short = 43
     Public Height23 As Short = 20
-    Public ip As String = StringResolver.GetString(2131715910)
-    Public iq As String = StringResolver.GetString(2131715881)
-    Public iz As String = StringResolver.GetString(2131697502)
-    Public ja As String = StringResolver.GetString(2131694654)
-    Public jb As String = StringResolver.GetString(2131715864)
-    Public jc As String = StringResolver.GetString(2131715849)
-    Public jd As String = StringResolver.GetString(2131715298)
-    Public je As String = StringResolver.GetString(2131715281)
-    Public jf As String = StringResolver.GetString(2131715248)
-    Public jg As String = StringResolver.GetString(2131715247)
-    Public jh As String = StringResolver.GetString(2131715212)
-    Public ji As String = StringResolver.GetString(2131715195)
-    Public jj As String = StringResolver.GetString(2131715174)
-    Public jk As String = StringResolver.GetString(2131695653)
-    Public jl As Short = 32
-    Public jm As Short = 20
+    Public AboutErrorSeparator As String = StringResolver.GetString(2131715910)
+    Public AboutEmailLinkPrefix As String = StringResolver.GetString(2131715881)
+    Public AboutFormText As String = StringResolver.GetString(2131697502)
+    Public AboutAppNameText As String = StringResolver.GetString(2131694654)
+    Public AboutVersionText As String = StringResolver.GetString(2131715864)
+    Public AboutOSText As String = StringResolver.GetString(2131715849)
+    Public AboutAppEmailText As String = StringResolver.GetString(2131715298)
+    Public AboutAppEmailToolTip As String = StringResolver.GetString(2131715281)
+    Public AboutAppSiteText As String = StringResolver.GetString(2131715248)
+    Public AboutAppSiteToolTip As String = StringResolver.GetString(2131715247)
+    Public AboutAppCompanyText As String = StringResolver.GetString(2131715212)
+    Public AboutAuthorText As String = StringResolver.GetString(2131715195)
+    Public AboutCloseText As String = StringResolver.GetString(2131715174)
+    Public AboutCloseToolTip As String = StringResolver.GetString(2131695653)
+    Public AboutCloseLineX As Short = 32
+    Public AboutCloseLineY As Short = 20
     Public sSysWideHotFormText As String = StringResolver.GetString(2131696995)
     Public sSysWideHotOkText As String = StringResolver.GetString(2131715147)
     Public sSysWideHotOkTip As String = StringResolver.GetString(2131715132)
@@ -392,8 +392,8 @@ Module UiStrings
     Public strConHowToWorkYouTube01 As String = StringResolver.GetString(2131715364)
     Public strConHowToWorkYouTubeButton As String = StringResolver.GetString(2131715345)
     ''' <summary>
-    ''' The LayoutValue fields are plain Integers with no range check. The pair 30 and 120 appears
-    ''' twice, at LayoutValue1/2 and LayoutValue5/6, as independent fields.
+    ''' The intConHowToWork...Left fields are plain Integers with no range check. The pair 30 and 120
+    ''' appears twice, for the YouTube and the Voice rows, as independent fields.
     ''' </summary>
     Public intConHowToWorkYouTubeButtonLeft As Integer = 30
     Public strConHowToWorkYouTube02 As String = StringResolver.GetString(2131715330)
@@ -420,14 +420,14 @@ Module UiStrings
     Public strConHowToWorkNoSound As String = StringResolver.GetString(2131714574)
     Public strConHowToWorkLinkLabelWhyBlackScreen As String = StringResolver.GetString(2131715033)
     Public FormEditChannelText As String = StringResolver.GetString(2131697578)
-    Public FormEditChannelErrortextxEmpty As String = StringResolver.GetString(2131715008)
+    Public FormEditChannelErrortextNameEmpty As String = StringResolver.GetString(2131715008)
     Public FormEditChannelErrortextURLEmpty As String = StringResolver.GetString(2131714987)
     Public Text239 As String = StringResolver.GetString(2131714980)
     Public Text240 As String = StringResolver.GetString(2131714987)
     Public FormEditChannelTextOK As String = StringResolver.GetString(2131715147)
     Public FormEditChannelTextTooltipOK As String = StringResolver.GetString(2131714945)
-    Public ButtonSaveHotkeyX As Short = 33
-    Public ButtonSaveHotkeyY As Short = 20
+    Public FormEditChannelLineXOK As Short = 33
+    Public FormEditChannelLineYOK As Short = 20
     Public RadioChannelText As String = StringResolver.GetString(2131714922)
     Public RadioChannelTooltip As String = StringResolver.GetString(2131714895)
     Public TVChannelText As String = StringResolver.GetString(2131714276)
@@ -436,12 +436,12 @@ Module UiStrings
     Public LabelChannelURLText As String = StringResolver.GetString(2131714105)
     Public FormEditChannelTextCancel As String = StringResolver.GetString(2131695664)
     Public FormEditChannelTextTooltipCancel As String = StringResolver.GetString(2131695653)
-    Public ButtonCloseHotkeyX As Short = 33
-    Public ButtonCloseHotkeyY As Short = 20
+    Public FormEditChannelLineXCancel As Short = 33
+    Public FormEditChannelLineYCancel As Short = 20
     Public FormEditChannelTextApply As String = StringResolver.GetString(2131695636)
     Public FormEditChannelTextTooltipApply As String = StringResolver.GetString(2131696121)
-    Public ButtonApplyHotkeyX As Short = 32
-    Public ButtonApplyHotkeyY As Short = 20
+    Public FormEditChannelLineXApply As Short = 32
+    Public FormEditChannelLineYApply As Short = 20
     Public RecordTimeLengthFormText As String = StringResolver.GetString(2131697567)
     Public RecordTimeLengthDayText As String = StringResolver.GetString(2131714084)
     Public RecordTimeLengthHourText As String = StringResolver.GetString(2131714079)
@@ -470,42 +470,42 @@ Module UiStrings
     Public StringSplitState As String = StringResolver.GetString(2131696440)
     Public StringElapsedtime As String = StringResolver.GetString(2131714476)
     Public StringBeginSplit As String = StringResolver.GetString(2131714461)
-    Public StringToolTip1 As String = StringResolver.GetString(2131714454)
+    Public StringBeginSplitToolTip As String = StringResolver.GetString(2131714454)
     Public StringSplitDoing As String = StringResolver.GetString(2131714427)
     Public SplitUnderlineLeft As Short = 33
     Public SplitUnderlineTop As Short = 19
     Public StringStopSplit As String = StringResolver.GetString(2131696770)
-    Public StringToolTip4 As String = StringResolver.GetString(2131714408)
+    Public StringStopSplitToolTip As String = StringResolver.GetString(2131714408)
     Public StopUnderlineLeft As Short = 33
     Public StopUnderlineTop As Short = 20
     Public StringClose As String = StringResolver.GetString(2131695664)
-    Public StringToolTip2 As String = StringResolver.GetString(2131695653)
+    Public StringCloseToolTip As String = StringResolver.GetString(2131695653)
     Public CloseUnderlineLeft As Short = 33
     Public CloseUnderlineTop As Short = 20
-    Public Textshukakiribetsu As String = StringResolver.GetString(2131696535)
-    Public Textfilename As String = StringResolver.GetString(2131714527)
-    Public Textsavefilepass As String = StringResolver.GetString(2131714510)
+    Public TextGetPartOfCaption As String = StringResolver.GetString(2131696535)
+    Public TextSourceFileName As String = StringResolver.GetString(2131714527)
+    Public TextOutputDir As String = StringResolver.GetString(2131714510)
     Public TextHour As String = StringResolver.GetString(2131714079)
     Public TextMinute As String = StringResolver.GetString(2131714056)
     Public TextSecond As String = StringResolver.GetString(2131714053)
-    Public Texthyojikaishi As String = StringResolver.GetString(2131714393)
-    Public Texthyojishuryo As String = StringResolver.GetString(2131714390)
+    Public TextStartPosition As String = StringResolver.GetString(2131714393)
+    Public TextEndPosition As String = StringResolver.GetString(2131714390)
     Public TextProgress As String = StringResolver.GetString(2131696440)
     Public TextFinish As String = StringResolver.GetString(2131696440)
-    Public Textkiribetsuojikan As String = StringResolver.GetString(2131714476)
+    Public TextElapsedtime As String = StringResolver.GetString(2131714476)
     Public TextSplit As String = StringResolver.GetString(2131714461)
-    Public Textkiribetsutooltip As String = StringResolver.GetString(2131714454)
-    Public Textkiribetsuchu As String = StringResolver.GetString(2131714427)
-    Public Textexit_lineShapelocationx As Short = 33
-    Public Textexit_lineShapelocationy As Short = 19
-    Public Texttyuusi As String = StringResolver.GetString(2131696770)
-    Public Texttyuusitooltip As String = StringResolver.GetString(2131714408)
-    Public Textexit2_lineShapelocationx As Short = 33
-    Public Textexit2_lineShapelocationy As Short = 20
-    Public Texttojiru As String = StringResolver.GetString(2131695664)
+    Public TextSplitTooltip As String = StringResolver.GetString(2131714454)
+    Public TextSplitDoing As String = StringResolver.GetString(2131714427)
+    Public GetPartOfSplitLineX As Short = 33
+    Public GetPartOfSplitLineY As Short = 19
+    Public TextStop As String = StringResolver.GetString(2131696770)
+    Public TextStopTooltip As String = StringResolver.GetString(2131714408)
+    Public GetPartOfStopLineX As Short = 33
+    Public GetPartOfStopLineY As Short = 20
+    Public TextClose As String = StringResolver.GetString(2131695664)
     Public TextCloseTooltip As String = StringResolver.GetString(2131695653)
-    Public FormStatetextxNow_lineShapeEndlocationx As Short = 33
-    Public FormStatetextxNow_lineShapeEndlocationy As Short = 20
+    Public GetPartOfCloseLineX As Short = 33
+    Public GetPartOfCloseLineY As Short = 20
 End Module
 
 ''' <summary>
@@ -515,34 +515,34 @@ End Module
 ''' </summary>
 Module NativeMethods
     ''' <summary>
-    ''' CurrentRecord and the other structure-typed fields are value types. Dim r = CurrentRecord
-    ''' makes a copy, and changes to r do not reach CurrentRecord until r is assigned back. Setting
-    ''' a member directly, as in CurrentRecord.FirstEnabled = True, changes the field itself.
+    ''' HotKeys and the other structure-typed fields are value types. Dim r = HotKeys makes a copy,
+    ''' and changes to r do not reach HotKeys until r is assigned back. Setting a member directly,
+    ''' as in HotKeys.VoiceHotKeyEnabled = True, changes the field itself.
     ''' </summary>
-    Public HotKeys As ProcessRecord
+    Public HotKeys As HotKeySettings
     Public RecordSettings As TimeStamp
-    Public SplitSetting As ColorValues
+    Public SplitSetting As SplitClipLength
     Public pu As Boolean
-    Public DesignationArea As Boolean
+    Public FullScreen As Boolean
     Public MediaPlayerVersion As Integer
     Public WordValue1 As UShort
     Public RecFileName As String
     Public RecordAllowed As Boolean
-    Public qa As Boolean
-    Public RecScreenLeft1 As Integer
-    Public RecScreenTop1 As Integer
-    Public RecScreenWidth1 As Integer
-    Public RecScreenHeight1 As Integer
+    Public MainFormWasTopMost As Boolean
+    Public RecScreenLeftAdd As Integer
+    Public RecScreenTopAdd As Integer
+    Public RecScreenRightAdd As Integer
+    Public RecScreenBottomAdd As Integer
     Public RefreshCount As Integer
     Public RefreshSecs As Integer
-    Public MIDLE_responLeft As Integer
-    Public MIDLE_responXAxis As Integer
-    Public MIDLE_responRight As Integer
-    Public MIDLE_responUp As Integer
-    Public MIDLE_responYAxis As Integer
-    Public MIDLE_responDown As Integer
+    Public MouseAreaLeft As Integer
+    Public MouseAreaCenterX As Integer
+    Public MouseAreaRight As Integer
+    Public MouseAreaTop As Integer
+    Public MouseAreaCenterY As Integer
+    Public MouseAreaBottom As Integer
     Public SelectedChannel As String
-    Public qo As Boolean
+    Public UnderlineFlag As Boolean
     Public RefreshSuccess As Boolean
     Public WordValue2 As UShort
     Public WordValue3 As UShort
@@ -555,7 +555,7 @@ Module NativeMethods
     Public AppInfo As SessionDetails
     Public Display As DisplayInfo
     Public Options As OptionFlags
-    Public Timing As Dimensions
+    Public RecScreenArea As Dimensions
 
     ''' <summary>
     ''' RegisterHotKey returns nonzero on success. It returns zero on failure, for example when the
@@ -633,28 +633,29 @@ Module NativeMethods
         Return SystemInformation.DragSize.Height
     End Function
 
-    Public RecScreenOverlayFormOfset As UInteger = 135UI
+    Public SidePanelWidth As UInteger = 135UI
 
     ''' <summary>
-    ''' ProcessRecord holds two groups of fields with the same shape. Each group has a flag, a name,
-    ''' a UShort number (0 to 65535), a text and an Integer. Its Strings start as Nothing.
+    ''' HotKeySettings holds the voice and the screen hot key in two groups of the same shape: the
+    ''' enabled flag, the modifiers text, the RegisterHotKey modifier flags made from it, the key text
+    ''' and the atom id. Its Strings start as Nothing.
     ''' </summary>
-    Public Structure ProcessRecord
+    Public Structure HotKeySettings
         Public VoiceHotKeyEnabled As Boolean
-        Public VoiceMainKey As String
+        Public VoiceModifiersText As String
         Public VoiceModifiers As UShort
-        Public VoiceOtherKey As String
+        Public VoiceKeyText As String
         Public VoiceAtomId As Integer
         Public ScreenHotKeyEnabled As Boolean
-        Public ScreenMainKey As String
+        Public ScreenModifiersText As String
         Public ScreenModifiers As UShort
-        Public ScreenOtherKey As String
+        Public ScreenKeyText As String
         Public ScreenAtomId As Integer
     End Structure
 
     ''' <summary>
-    ''' Each Part is a UShort from 0 to 65535, and Total is a UInteger from 0 to 4294967295. Total
-    ''' is stored on its own and is not computed from the parts in this structure.
+    ''' Day, Hour, Minute and Second are UShorts from 0 to 65535, and FileSize is a UInteger from 0 to
+    ''' 4294967295. FileSize is stored on its own and is not computed from the parts in this structure.
     ''' </summary>
     Public Structure TimeStamp
         Public Day As UShort
@@ -665,17 +666,17 @@ Module NativeMethods
     End Structure
 
     ''' <summary>
-    ''' The channels are UShort, so they can hold values up to 65535. Passing a value above 255 to
-    ''' Color.FromArgb throws ArgumentException.
+    ''' The clip length of AverageSplitForm, in hours, minutes and seconds, each a UShort. The form
+    ''' saves it to the registry and reads it back.
     ''' </summary>
-    Public Structure ColorValues
+    Public Structure SplitClipLength
         Public ClipHour As UShort
         Public ClipMinute As UShort
         Public ClipSecond As UShort
     End Structure
 
     ''' <summary>
-    ''' PositionX and PositionY are signed and may be negative. Width and Height are UInteger, so
+    ''' Left and Top are signed and may be negative. Width and Height are UInteger, so
     ''' subtracting a larger value from a smaller one throws OverflowException; for example, 100UI -
     ''' 200UI fails.
     ''' </summary>
@@ -685,19 +686,19 @@ Module NativeMethods
         Public Width As UInteger
         Public Height As UInteger
         Public Maximized As Boolean
-        Public ListBoxPercent As UInteger
+        Public Volume As UInteger
         Public RecordFolder As String
-        Public MusicFolder As String
-        Public MovieFolder As String
-        Public AutoRecord As Boolean
+        Public ChannelFileFolder As String
+        Public OpenFileFolder As String
+        Public PreviewCamera As Boolean
     End Structure
 
     ''' <summary>
-    ''' SessionDetails has eleven String members, which start as Nothing, and one UInteger, Number,
+    ''' SessionDetails has eleven String members, which start as Nothing, and one UInteger, BuildNumber,
     ''' which starts at 0.
     ''' </summary>
     Public Structure SessionDetails
-        Public Description As String
+        Public Email As String
         Public ProductName As String
         Public Edition As String
         Public WebSite As String
@@ -712,22 +713,22 @@ Module NativeMethods
     End Structure
 
     ''' <summary>
-    ''' OptionFlags starts with every option False and OptionText as Nothing.
+    ''' OptionFlags starts with every Boolean option False and LastChannel as Nothing.
     ''' </summary>
     Public Structure OptionFlags
-        Public AutoArrange As Boolean
-        Public SaveLogin As Boolean
-        Public AutoPlay As Boolean
-        Public ReadyPlay As Boolean
-        Public CloseDialog As Boolean
-        Public DisplayInBlack As Boolean
-        Public OpenWindows As Boolean
-        Public AutoReg As String
-        Public ShowDvr As Boolean
+        Public AlwaysOnTop As Boolean
+        Public HideChannels As Boolean
+        Public HideRecFiles As Boolean
+        Public AutoReconnect As Boolean
+        Public AutoPlayLastChannel As Boolean
+        Public RestrictMouseArea As Boolean
+        Public LivePlaybackRecScreen As Boolean
+        Public LastChannel As String
+        Public RecordingMute As Boolean
     End Structure
 
     ''' <summary>
-    ''' X and Y are signed, and Width and Height are unsigned. CInt(Width) throws OverflowException
+    ''' Left and Top are signed, and Width and Height are unsigned. CInt(Width) throws OverflowException
     ''' when Width is above 2147483647.
     ''' </summary>
     Public Structure Dimensions
@@ -739,9 +740,10 @@ Module NativeMethods
 End Module
 
 ''' <summary>
-''' This module holds four parallel sets of Windows Media Encoder COM objects. Each field stays
-''' Nothing until assigned. Setting a field to Nothing does not release the COM object at once;
-''' release happens at garbage collection unless Marshal.ReleaseComObject or FinalReleaseComObject
+''' This module holds four parallel sets of Windows Media Encoder COM objects. Each field but
+''' Encoder3, WmeCam and VideoSource4, which are created at start, stays Nothing until assigned.
+''' Setting a field to Nothing does not release the COM object at once; release happens at
+''' garbage collection unless Marshal.ReleaseComObject or FinalReleaseComObject
 ''' is called. These are shared module fields, so an assigned object stays reachable for the life of
 ''' the process unless the field is cleared.
 ''' </summary>
@@ -782,48 +784,48 @@ Module EncoderState
     Public Profile3 As WMEncoderLib.IWMEncProfile
     Public CustomProfile3 As WMEncoderLib.WMEncProfile2
     Public Audience3 As WMEncoderLib.IWMEncAudienceObj
-    Public OutputFile As WMEncoderLib.IWMEncFile
-    Public PBarVideoSourceValue As Integer = SourceCount(False)
+    Public OutputFile3 As WMEncoderLib.IWMEncFile
+    Public PBarAudioSourceValue As Integer = SourceCount(False)
     Public VideoSourceIndex As Integer
     Public WmeCam As New WMEncoderLib.WMEncoder
     Public SourceGroups4 As WMEncoderLib.IWMEncSourceGroupCollection
     Public SourceGroup4 As WMEncoderLib.IWMEncSourceGroup2
-    Public sz As WMEncoderLib.IWMEncVideoSource2 = New WMEncoderLib.WMEncVideoSource
+    Public VideoSource4 As WMEncoderLib.IWMEncVideoSource2 = New WMEncoderLib.WMEncVideoSource
     Public AudioSource4 As WMEncoderLib.IWMEncAudioSource
     Public Profiles4 As WMEncoderLib.IWMEncProfileCollection
     Public Profile4 As WMEncoderLib.IWMEncProfile
     Public OutputFile4 As WMEncoderLib.IWMEncFile
     Public CamVideoSourceValue As Integer = SourceCount(True)
-    Public registryInt02 As Integer
+    Public CamVideoSourceIndex As Integer
     ''' <summary>
-    ''' DataViewIndex starts at 0, and DataViews and DataView start as Nothing.
+    ''' DataViewCamIndex starts at 0, and DataViews and WmeDataViewMovingPicCam start as Nothing.
     ''' </summary>
     Public DataViews As WMEncoderLib.IWMEncDataViewCollection
     Public WmeDataViewMovingPicCam As WMPREVIEWLib.WMEncDataView
     Public DataViewCamIndex As Integer
     ''' <summary>
     ''' These strings are resolved once, during this module's shared initialization, in the same way
-    ''' as UiStrings. EncoderText2 and EncoderText3 share a key, and so do EncoderText6 and
-    ''' EncoderText7.
+    ''' as UiStrings. DefaultTVRecFormat and DefaultCamRecFormat share a key, and so do
+    ''' DefaultAudioDevice and DefaultAudioCodec.
     ''' </summary>
-    Public DefaultVideoFormat As String = StringResolver.GetString(2131717438)
-    Public DefaultAudioFormat As String = StringResolver.GetString(2131691131)
-    Public DefaultProfile As String = StringResolver.GetString(2131691131)
-    Public DefaultFile As String = StringResolver.GetString(2131691071)
-    Public CurrentVideoDevice As String = StringResolver.GetString(2131717420)
-    Public CurrentAudioDevice As String = StringResolver.GetString(2131717376)
-    Public CurrentAudioCodec As String = StringResolver.GetString(2131717376)
-    Public CurrentVideoCodec As String = StringResolver.GetString(2131716835)
+    Public DefaultVoiceRecFormat As String = StringResolver.GetString(2131717438)
+    Public DefaultTVRecFormat As String = StringResolver.GetString(2131691131)
+    Public DefaultCamRecFormat As String = StringResolver.GetString(2131691131)
+    Public DefaultScreenRecFormat As String = StringResolver.GetString(2131691071)
+    Public DefaultVideoDevice As String = StringResolver.GetString(2131717420)
+    Public DefaultAudioDevice As String = StringResolver.GetString(2131717376)
+    Public DefaultAudioCodec As String = StringResolver.GetString(2131717376)
+    Public DefaultVideoCodec As String = StringResolver.GetString(2131716835)
 
     ''' <summary>
     ''' ProfileInfo and ProfileSettings are value types with String members that start as Nothing.
     ''' Copying one copies all four members.
     ''' </summary>
     Public Structure ProfileInfo
-        Public OutputVideoFormat As String
-        Public OutputAudioFormat As String
-        Public RecordingProfile As String
-        Public File As String
+        Public VoiceRecFormat As String
+        Public TVRecFormat As String
+        Public CamRecFormat As String
+        Public ScreenRecFormat As String
     End Structure
 
     Public Structure ProfileSettings
@@ -862,8 +864,8 @@ ErrExit_Function:
     ''' index is the device index; 9998 rebuilds for the current device after a recording, and 9999
     ''' tears the set down: the view is dropped and an idle encoder is left, because the device
     ''' dialogs read WmeCam.RunState whether or not a preview runs. A previous encoder and view of the
-    ''' set are stopped first. The video source sz stays, because the preview is sized from it before
-    ''' this is called.
+    ''' set are stopped first. The video source VideoSource4 stays, because the preview is sized from
+    ''' it before this is called.
     ''' </summary>
     Public Sub UpdateCapturePreview(ByVal index As UShort)
         If WmeDataViewMovingPicCam IsNot Nothing Then WmeDataViewMovingPicCam.StopView(DataViewCamIndex)
@@ -882,7 +884,7 @@ ErrExit_Function:
     ''' Builds set one (voice) afresh for a device index: a new encoder and its file. A previous
     ''' encoder of the set is stopped first. The caller releases the encoder after each recording.
     ''' </summary>
-    Public Sub SetRecordFlag(ByVal index As UShort)
+    Public Sub ResetVoiceEncoder(ByVal index As UShort)
         If _encoder IsNot Nothing Then _encoder.Stop()
         _encoder = New WMEncoderLib.WMEncoder
         RecFile = _encoder.File
@@ -908,7 +910,7 @@ ErrExit_Function:
     Public Sub SetWmeVideoSize(ByVal index As UShort, ByVal width As UShort, ByVal height As UShort)
         If Encoder3 IsNot Nothing Then Encoder3.Stop()
         Encoder3 = New WMEncoderLib.WMEncoder
-        OutputFile = Encoder3.File
+        OutputFile3 = Encoder3.File
         VideoSource3 = New WMEncoderLib.WMEncVideoSource
         VideoSource3.Width = width
         VideoSource3.Height = height

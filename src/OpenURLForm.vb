@@ -10,7 +10,7 @@ Public Class OpenURLForm
         Handles Me.FormClosing
         'close event
 
-        If NativeMethods.qa = True Then
+        If NativeMethods.MainFormWasTopMost = True Then
             ' Topmost is restored only when the saved flag is set. Otherwise the main window's
             ' setting is left unchanged.
             My.Forms.MainForm.TopMost = True
@@ -91,16 +91,16 @@ Public Class OpenURLForm
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonOK.Paint
-        ' Draws a 10-pixel line, from x to x + 9, only when button back colors are changed.
-        If qo = True Then
+        ' Draws a 10-pixel line, from x to x + 9, only while UnderlineFlag is set.
+        If UnderlineFlag = True Then
             Dim objPen As New Pen( _
             Color.Black, 1)
             e.Graphics.DrawLine( _
                 objPen, _
-                UiStrings.ButtonOK_x, _
-                UiStrings.ButtonOK_y, _
-                UiStrings.ButtonOK_x + 9, _
-                UiStrings.ButtonOK_y)
+                UiStrings.OpenURLForm_OkButtonLineX, _
+                UiStrings.OpenURLForm_OkButtonLineY, _
+                UiStrings.OpenURLForm_OkButtonLineX + 9, _
+                UiStrings.OpenURLForm_OkButtonLineY)
             objPen.Dispose()
         End If
     End Sub
@@ -108,11 +108,11 @@ Public Class OpenURLForm
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonCancel.Paint
-        If qo = True Then
+        If UnderlineFlag = True Then
             Dim objPen As New Pen( _
                 Color.Black, 1)
             e.Graphics.DrawLine( _
-                objPen, UiStrings.ButtonCancel_x, UiStrings.ButtonCancel_y, UiStrings.ButtonCancel_x + 9, UiStrings.ButtonCancel_y)
+                objPen, UiStrings.OpenURLForm_CancelButtonLineX, UiStrings.OpenURLForm_CancelButtonLineY, UiStrings.OpenURLForm_CancelButtonLineX + 9, UiStrings.OpenURLForm_CancelButtonLineY)
             objPen.Dispose()
         End If
     End Sub
@@ -120,15 +120,15 @@ Public Class OpenURLForm
         ByVal sender As Object, _
         ByVal e As System.Windows.Forms.PaintEventArgs) _
         Handles ButtonBrowse.Paint
-        If qo = True Then
+        If UnderlineFlag = True Then
             Dim objPen As New Pen( _
                 Color.Black, 1)
             e.Graphics.DrawLine( _
                 objPen, _
-                UiStrings.ButtonBrowse_x, _
-                UiStrings.ButtonBrowse_y, _
-                UiStrings.ButtonBrowse_x + 9, _
-                UiStrings.ButtonBrowse_y)
+                UiStrings.OpenURLForm_BrowseButtonLineX, _
+                UiStrings.OpenURLForm_BrowseButtonLineY, _
+                UiStrings.OpenURLForm_BrowseButtonLineX + 9, _
+                UiStrings.OpenURLForm_BrowseButtonLineY)
             objPen.Dispose()
         End If
     End Sub

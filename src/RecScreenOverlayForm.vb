@@ -13,10 +13,10 @@ Public Class RecScreenOverlayForm
 
     Private Sub RecScreenOverlayForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         RecScreenOverlayForm_Init()
-        Me.Top = Timing.Top
-        Me.Left = Timing.Left
-        Me.Height = Timing.Height
-        Me.Width = Timing.Width
+        Me.Top = RecScreenArea.Top
+        Me.Left = RecScreenArea.Left
+        Me.Height = RecScreenArea.Height
+        Me.Width = RecScreenArea.Width
         ' Moves these buttons above the client area, which hides them. They are not removed or
         ' disabled.
         ButtonUp.Top = -100
@@ -86,19 +86,19 @@ Public Class RecScreenOverlayForm
     End Sub
 
     Private Sub ButtonStart_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles ButtonStart.Paint
-        If qo = True Then
+        If UnderlineFlag = True Then
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
-            e.Graphics.DrawLine(p, UiStrings.RecButtonX1, UiStrings.RecButtonY1, UiStrings.RecButtonX1 + 9, UiStrings.RecButtonY1)
+            e.Graphics.DrawLine(p, UiStrings.StartLineX, UiStrings.StartLineY, UiStrings.StartLineX + 9, UiStrings.StartLineY)
             p.Dispose()
         End If
     End Sub
 
     Private Sub ButtonCancel_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles ButtonCancel.Paint
-        If qo = True Then
+        If UnderlineFlag = True Then
             Dim p As Pen
             p = New Pen(System.Drawing.Color.Red, 1)
-            e.Graphics.DrawLine(p, UiStrings.CancelButtonX1, UiStrings.CancelButtonY1, UiStrings.CancelButtonX1 + 9, UiStrings.CancelButtonY1)
+            e.Graphics.DrawLine(p, UiStrings.CancelLineX, UiStrings.CancelLineY, UiStrings.CancelLineX + 9, UiStrings.CancelLineY)
             p.Dispose()
 
         End If
@@ -134,15 +134,15 @@ Public Class RecScreenOverlayForm
     Private Sub ButtonRecFullScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRecFullScreen.Click
         On Error GoTo err_
 
-        If Options.OpenWindows = False Then
+        If Options.LivePlaybackRecScreen = False Then
             MessageBox.Show(UiStrings.RecScreenMessage, AppInfo.Title)
         Else
-            ' The full-screen path passes all zeros with DesignationArea True to StartRec_AS_Pre.
-            RecScreenLeft1 = 0
-            RecScreenTop1 = 0
-            RecScreenWidth1 = 0
-            RecScreenHeight1 = 0
-            DesignationArea = True
+            ' The full-screen path passes all zeros with FullScreen True to StartRec_AS_Pre.
+            RecScreenLeftAdd = 0
+            RecScreenTopAdd = 0
+            RecScreenRightAdd = 0
+            RecScreenBottomAdd = 0
+            FullScreen = True
             MainForm.StartRec_AS_Pre()
             Exit Sub
         End If
@@ -157,17 +157,17 @@ err_:
         ' frame then closes, the same as after any error.
         On Error GoTo err_
 
-        If Options.OpenWindows = False Then
+        If Options.LivePlaybackRecScreen = False Then
             MessageBox.Show(UiStrings.RecScreenMessage, AppInfo.Title)
         Else
-            RecScreenLeft1 = GetSystemMetrics(&H45)
-            RecScreenTop1 = GetSystemMetrics(&H45)
-            RecScreenWidth1 = GetSystemMetrics(&H44)
-            RecScreenHeight1 = GetSystemMetrics(&H44)
+            RecScreenLeftAdd = GetSystemMetrics(&H45)
+            RecScreenTopAdd = GetSystemMetrics(&H45)
+            RecScreenRightAdd = GetSystemMetrics(&H44)
+            RecScreenBottomAdd = GetSystemMetrics(&H44)
             ' Puts the pointer 10 pixels in from the frame's left edge and 20 pixels below its
             ' bottom, outside the frame.
             SetCursorPos(Me.Left + 10, Me.Bottom + 20)
-            DesignationArea = False
+            FullScreen = False
             MainForm.StartRec_AS_Pre()
             ' Skips err_, so the frame stays open once recording has been started.
             Exit Sub

@@ -70,7 +70,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonOK_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonOK.Paint
         '输出线条
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             ' The line position comes from the language strings, so it can follow each caption.
@@ -81,7 +81,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonClose_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonClose.Paint
         '输出线条
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthCloseLineX, UiStrings.RecordTimeLengthCloseLineY, UiStrings.RecordTimeLengthCloseLineX + 9, UiStrings.RecordTimeLengthCloseLineY)
@@ -90,7 +90,7 @@ Public Class RecordTimeLengthForm
     End Sub
     Private Sub ButtonApply_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonApply.Paint
         '输出线条
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
             Dim PenBlack As New Drawing.Pen(Color.Black, 1)
 
             e.Graphics.DrawLine(PenBlack, UiStrings.RecordTimeLengthApplyLineX, UiStrings.RecordTimeLengthApplyLineY, UiStrings.RecordTimeLengthApplyLineX + 9, UiStrings.RecordTimeLengthApplyLineY)

@@ -149,15 +149,15 @@ Public Class SystemWideHotkeyForm
             Me.RecVoiceCheckBox.Checked = False
         Else
             Me.RecVoiceCheckBox.Checked = True
-            RecVoiceModifiersBox.Text = NativeMethods.HotKeys.VoiceMainKey
-            RecVoiceKeyBox.Text = NativeMethods.HotKeys.VoiceOtherKey
+            RecVoiceModifiersBox.Text = NativeMethods.HotKeys.VoiceModifiersText
+            RecVoiceKeyBox.Text = NativeMethods.HotKeys.VoiceKeyText
         End If
         If NativeMethods.HotKeys.ScreenHotKeyEnabled = False Then
             Me.RecScreenCheckBox.Checked = False
         Else
             Me.RecScreenCheckBox.Checked = True
-            RecScreenModifiersBox.Text = NativeMethods.HotKeys.ScreenMainKey
-            RecScreenKeyBox.Text = NativeMethods.HotKeys.ScreenOtherKey
+            RecScreenModifiersBox.Text = NativeMethods.HotKeys.ScreenModifiersText
+            RecScreenKeyBox.Text = NativeMethods.HotKeys.ScreenKeyText
         End If
 
         ' Setting Checked and Text above raises the CheckedChanged and TextChanged handlers, which
@@ -268,8 +268,8 @@ Public Class SystemWideHotkeyForm
         ' because both boxes are checked.
         If Me.RecScreenCheckBox.Checked = True And Me.RecVoiceCheckBox.Checked = True Then
 
-            If NativeMethods.HotKeys.ScreenMainKey = NativeMethods.HotKeys.VoiceMainKey _
-                And NativeMethods.HotKeys.ScreenOtherKey = NativeMethods.HotKeys.VoiceOtherKey Then
+            If NativeMethods.HotKeys.ScreenModifiersText = NativeMethods.HotKeys.VoiceModifiersText _
+                And NativeMethods.HotKeys.ScreenKeyText = NativeMethods.HotKeys.VoiceKeyText Then
                 Exit Sub
             End If
         End If
@@ -301,8 +301,8 @@ Public Class SystemWideHotkeyForm
         If Me.RecScreenCheckBox.Checked = False Then
 
             NativeMethods.HotKeys.ScreenHotKeyEnabled = False
-            NativeMethods.HotKeys.ScreenMainKey = String.Empty
-            NativeMethods.HotKeys.ScreenOtherKey = String.Empty
+            NativeMethods.HotKeys.ScreenModifiersText = String.Empty
+            NativeMethods.HotKeys.ScreenKeyText = String.Empty
             Call NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.ScreenAtomId)
             Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
                                     NativeMethods.HotKeys.ScreenAtomId)
@@ -312,8 +312,8 @@ Public Class SystemWideHotkeyForm
         If Me.RecVoiceCheckBox.Checked = False Then
 
             NativeMethods.HotKeys.VoiceHotKeyEnabled = False
-            NativeMethods.HotKeys.VoiceMainKey = String.Empty
-            NativeMethods.HotKeys.VoiceOtherKey = String.Empty
+            NativeMethods.HotKeys.VoiceModifiersText = String.Empty
+            NativeMethods.HotKeys.VoiceKeyText = String.Empty
             Call NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.VoiceAtomId)
             Call NativeMethods.UnregisterHotKey(MainForm.Handle.ToInt32(), _
                                     NativeMethods.HotKeys.VoiceAtomId)
@@ -343,8 +343,8 @@ Public Class SystemWideHotkeyForm
             End If
 
             NativeMethods.HotKeys.VoiceHotKeyEnabled = True
-            NativeMethods.HotKeys.VoiceMainKey = Me.RecVoiceModifiersBox.Text
-            NativeMethods.HotKeys.VoiceOtherKey = Me.RecVoiceKeyBox.Text
+            NativeMethods.HotKeys.VoiceModifiersText = Me.RecVoiceModifiersBox.Text
+            NativeMethods.HotKeys.VoiceKeyText = Me.RecVoiceKeyBox.Text
 
         Else
 
@@ -357,8 +357,8 @@ Public Class SystemWideHotkeyForm
             End If
 
             NativeMethods.HotKeys.VoiceHotKeyEnabled = False
-            NativeMethods.HotKeys.VoiceMainKey = String.Empty
-            NativeMethods.HotKeys.VoiceOtherKey = String.Empty
+            NativeMethods.HotKeys.VoiceModifiersText = String.Empty
+            NativeMethods.HotKeys.VoiceKeyText = String.Empty
 
         End If
 
@@ -390,8 +390,8 @@ Public Class SystemWideHotkeyForm
             End If
 
             NativeMethods.HotKeys.ScreenHotKeyEnabled = True
-            NativeMethods.HotKeys.ScreenMainKey = Me.RecScreenModifiersBox.Text
-            NativeMethods.HotKeys.ScreenOtherKey = Me.RecScreenKeyBox.Text
+            NativeMethods.HotKeys.ScreenModifiersText = Me.RecScreenModifiersBox.Text
+            NativeMethods.HotKeys.ScreenKeyText = Me.RecScreenKeyBox.Text
 
         Else
 
@@ -404,8 +404,8 @@ Public Class SystemWideHotkeyForm
             End If
 
             NativeMethods.HotKeys.ScreenHotKeyEnabled = False
-            NativeMethods.HotKeys.ScreenMainKey = String.Empty
-            NativeMethods.HotKeys.ScreenOtherKey = String.Empty
+            NativeMethods.HotKeys.ScreenModifiersText = String.Empty
+            NativeMethods.HotKeys.ScreenKeyText = String.Empty
 
         End If
 
@@ -460,13 +460,13 @@ Public Class SystemWideHotkeyForm
     End Sub
 
     ''' <summary>
-    ''' When colors are enabled, draws a one-pixel black line along a fixed top offset. It runs from
+    ''' While UnderlineFlag is set, draws a one-pixel black line along a fixed top offset. It runs from
     ''' intButtonCloseStart to intButtonCloseStart + 9, which covers 10 pixels.
     ''' </summary>
     Private Sub CloseButton_Paint(ByVal sender As Object, _
                                   ByVal e As System.Windows.Forms.PaintEventArgs) Handles CloseButton.Paint
 
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonCloseStart, UiStrings.intButtonCloseBackgroundLineTop, _
@@ -483,7 +483,7 @@ Public Class SystemWideHotkeyForm
     Private Sub OkButton_Paint(ByVal sender As Object, _
                                ByVal e As System.Windows.Forms.PaintEventArgs) Handles OkButton.Paint
 
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonOKStart, UiStrings.intButtonOKBackgroundLineTop, _
@@ -500,7 +500,7 @@ Public Class SystemWideHotkeyForm
     Private Sub ApplyButton_Paint(ByVal sender As Object, _
                                    ByVal e As System.Windows.Forms.PaintEventArgs) Handles ApplyButton.Paint
 
-        If NativeMethods.qo = True Then
+        If NativeMethods.UnderlineFlag = True Then
 
             Dim Pen2 As New Pen(Color.Black, 1)
             e.Graphics.DrawLine(Pen2, UiStrings.intButtonApplyStart, UiStrings.intButtonApplyBackgroundLineTop, _

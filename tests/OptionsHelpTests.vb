@@ -7,7 +7,7 @@ Public Class OptionsHelpTests
             Assert.True(f.TopMost)
             f.Close()
         End Using
-        NativeMethods.Options.AutoArrange = False
+        NativeMethods.Options.AlwaysOnTop = False
         Using f As MainForm = Started()
             Assert.True(f.m_M_TopMost.Checked)
             Assert.True(f.TopMost)
@@ -33,8 +33,8 @@ Public Class OptionsHelpTests
         ClearSettings()
         Using f As MainForm = Started()
             Answering(DialogResult.OK, Sub() f.m_M_Rec_AS_Format.PerformClick(),
-                      Sub(d) CType(d, RecordFormatForm).ProfileList.SelectedItem = EncoderState.DefaultVideoFormat)
-            Assert.Equal(EncoderState.DefaultVideoFormat, EncoderState._profileInfo.File)
+                      Sub(d) CType(d, RecordFormatForm).ProfileList.SelectedItem = EncoderState.DefaultVoiceRecFormat)
+            Assert.Equal(EncoderState.DefaultVoiceRecFormat, EncoderState._profileInfo.ScreenRecFormat)
             f.Close()
         End Using
     End Sub
@@ -48,7 +48,7 @@ Public Class OptionsHelpTests
             Next
             f.Close()
         End Using
-        NativeMethods.Options = New NativeMethods.OptionFlags With {.OpenWindows = True}
+        NativeMethods.Options = New NativeMethods.OptionFlags With {.LivePlaybackRecScreen = True}
         Using f As MainForm = Started()
             Assert.Equal(New Boolean() {True, True, True, True, True, False},
                          New Boolean() {f.m_M_HideRecFiles.Checked, f.m_M_HideChannels.Checked, f.m_M_AutoReconnect.Checked, f.m_M_AutoPlayLastChannel.Checked, f.m_M_RestrictMouseAreaOnScreen.Checked, f.m_M_LivePlaybackRecScreen.Checked})
@@ -65,7 +65,7 @@ Public Class OptionsHelpTests
             Dim width As Integer = f.Width
             f.m_M_HideRecFiles.PerformClick()
             Assert.Equal(1, f.PanelRecFile.Width)
-            Assert.Equal(width - CInt(NativeMethods.RecScreenOverlayFormOfset) + 1, f.Width)
+            Assert.Equal(width - CInt(NativeMethods.SidePanelWidth) + 1, f.Width)
             f.Close()
         End Using
     End Sub

@@ -171,7 +171,7 @@ Public Class RecordingTests
             Assert.False(o.Visible)
             Dim file As String = NativeMethods.RecFileName
             Assert.Matches(DateTimeName(2131689747), file.Substring((NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972)).Length))
-            Assert.Equal(New Rectangle(area.X, area.Y, area.Width, area.Height), New Rectangle(NativeMethods.Timing.Left, NativeMethods.Timing.Top, NativeMethods.Timing.Width, NativeMethods.Timing.Height))
+            Assert.Equal(New Rectangle(area.X, area.Y, area.Width, area.Height), New Rectangle(NativeMethods.RecScreenArea.Left, NativeMethods.RecScreenArea.Top, NativeMethods.RecScreenArea.Width, NativeMethods.RecScreenArea.Height))
             ' The cursor put in the middle of the area is moved past the guard, 10 beyond its bottom-right corner.
             Cursor.Position = New Point(area.X + area.Width \ 2, area.Y + area.Height \ 2)
             Pump(1500)
@@ -259,7 +259,7 @@ Public Class RecordingTests
             Dim v As WMEncoderLib.WMEncVideoSource = EncoderState.VideoSource
             Assert.Equal(New Integer() {0, 0, 0, 0}, New Integer() {v.CroppingTopMargin, v.CroppingBottomMargin, v.CroppingLeftMargin, v.CroppingRightMargin})
             ' The cursor guard is the screen widened by 10 on each side.
-            Assert.Equal(New Integer() {-10, screen.Width + 10, -10, screen.Height + 10}, New Integer() {NativeMethods.MIDLE_responLeft, NativeMethods.MIDLE_responRight, NativeMethods.MIDLE_responUp, NativeMethods.MIDLE_responDown})
+            Assert.Equal(New Integer() {-10, screen.Width + 10, -10, screen.Height + 10}, New Integer() {NativeMethods.MouseAreaLeft, NativeMethods.MouseAreaRight, NativeMethods.MouseAreaTop, NativeMethods.MouseAreaBottom})
             f.ButtonRecScreen.PerformClick()
             Assert.True(f.ButtonRecVoice.Enabled)
             ' A folder that can't be made: the tries give up, nothing is recorded and the buttons stay free.
@@ -298,7 +298,7 @@ Public Class RecordingTests
             ' Modifier names give RegisterHotKey's flags, combined ones their sums.
             NativeMethods.HotKeys.VoiceHotKeyEnabled = True
             For Each pair As Integer() In {New Integer() {2131692113, 4}, New Integer() {2131692109, 2}, New Integer() {2131692102, 1}, New Integer() {2131692080, 6}, New Integer() {2131692069, 5}, New Integer() {2131692055, 3}}
-                NativeMethods.HotKeys.VoiceMainKey = StringResolver.GetString(pair(0))
+                NativeMethods.HotKeys.VoiceModifiersText = StringResolver.GetString(pair(0))
                 f.RegSystemWideHotKeyRecVoice()
                 Assert.Equal(pair(1), CInt(NativeMethods.HotKeys.VoiceModifiers))
             Next

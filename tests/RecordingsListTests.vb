@@ -131,17 +131,17 @@ Public Class RecordingsListTests
             Dim right As New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)
             Raise(f.FileListBoxRecFileList, "OnMouseDown", right)
             Assert.True(f.m_RecFileList_Rename.Enabled And f.m_RecFileList_Delete.Enabled)
-            Assert.Equal(UiStrings.em & StringResolver.GetString(2131704981) & Name, f.m_RecFileList_Delete.Text)
+            Assert.Equal(UiStrings.RecFileDeleteMenuText & StringResolver.GetString(2131704981) & Name, f.m_RecFileList_Delete.Text)
             ' The name's last four characters are not one of the (placeholder) extensions: no split or cut.
             Assert.False(f.m_RecFileList_AverageSplit.Enabled Or f.m_RecFileList_GetPartOf.Enabled)
-            Assert.Equal(UiStrings.ep, f.m_RecFileList_AverageSplit.Text)
+            Assert.Equal(UiStrings.RecFileAverageSplitMenuText, f.m_RecFileList_AverageSplit.Text)
             ' The folder command is a hidden string: the run fails and the exception reaches the user.
             Assert.Throws(Of IO.FileNotFoundException)(Sub() f.m_RecFileList_OpenFolder.PerformClick())
 
             f.FileListBoxRecFileList.SelectedIndex = -1
             Raise(f.FileListBoxRecFileList, "OnMouseDown", right)
             Assert.False(f.m_RecFileList_Rename.Enabled Or f.m_RecFileList_Delete.Enabled)
-            Assert.Equal(UiStrings.em, f.m_RecFileList_Delete.Text)
+            Assert.Equal(UiStrings.RecFileDeleteMenuText, f.m_RecFileList_Delete.Text)
         End Using
     End Sub
 
