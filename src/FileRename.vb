@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Renames the recording selected in the main window's recordings list. Opened by MainForm
-''' ShowFileInfo (default instance, ShowDialog) after ChangeMainFormTopMost; nothing else is read
+''' OpenFileRenameDialog (default instance, ShowDialog) after ChangeMainFormTopMost; nothing else is read
 ''' from or written to it.
 ''' </summary>
 Public Class FileRename

@@ -21,7 +21,7 @@ Partial Public Class MainForm
 
 
 
-    Private Sub PaintMarker(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecVoice.Paint
+    Private Sub ButtonRecVoice_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecVoice.Paint
         If NativeMethods.UnderlineFlag Then
 
             Dim sgPen As New Pen(Color.Black, 1)
@@ -115,7 +115,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub VolumeThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVolumeBack.MouseDown
+    Private Sub VolumeTrackMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelVolumeBack.MouseDown
         Me.ButtonMute.Image = ButtonImages.NoVoiceImage()
         Me.ButtonMute.ToolTipText = UiStrings.MuteTip
         ' e.X is relative to LabelVolumeBack, so the panel's X is added to place the thumb in form
@@ -574,7 +574,7 @@ ErrorExit:
 
         ' Only the first matching test applies, because each branch returns. If none matches, the
         ' window is not moved.
-        If EdgesFitWithin(Top, Left, Top + Bottom, Left, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+        If EdgesCross(Top, Left, Top + Bottom, Left, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -583,7 +583,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Top, Left, Top + Bottom, Left, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+        If EdgesCross(Top, Left, Top + Bottom, Left, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -592,7 +592,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Top, Left + Right, Top + Bottom, Left + Right, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+        If EdgesCross(Top, Left + Right, Top + Bottom, Left + Right, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -601,7 +601,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Top, Left + Right, Top + Bottom, Left + Right, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+        If EdgesCross(Top, Left + Right, Top + Bottom, Left + Right, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -610,7 +610,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Me.Left, Me.Top, Me.Right, Me.Top, Top, Left, Top, Left + Right) Then
+        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, Top, Left, Top, Left + Right) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -619,7 +619,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top, Left, Top, Left + Right) Then
+        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top, Left, Top, Left + Right) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -628,7 +628,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Me.Left, Me.Top, Me.Right, Me.Top, Top + Bottom, Left, Top + Bottom, Left + Right) Then
+        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, Top + Bottom, Left, Top + Bottom, Left + Right) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -637,7 +637,7 @@ ErrorExit:
             Return
         End If
 
-        If EdgesFitWithin(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top + Bottom, Left, Top + Bottom, Left + Right) Then
+        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top + Bottom, Left, Top + Bottom, Left + Right) Then
             If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
                 Me.Left = Top + Bottom + 10
                 Return
@@ -691,7 +691,7 @@ ErrorExit:
     ''' True when the segment's x range lies within Rectright..RectLeft and its y range within
     ''' RectTop..RectBottom, edges included.
     ''' </summary>
-    Private Function EdgesFitWithin(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer, ByVal LineStartX As Integer, ByVal LineStartY As Integer, ByVal LineEndX As Integer, ByVal LineEndY As Integer) As Boolean
+    Private Function EdgesCross(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer, ByVal LineStartX As Integer, ByVal LineStartY As Integer, ByVal LineEndX As Integer, ByVal LineEndY As Integer) As Boolean
         Dim flag As Boolean = False
         If Rectright <= LineStartX And RectLeft >= LineEndX And RectTop >= LineStartY And RectBottom <= LineEndY Then
             flag = True
@@ -702,9 +702,9 @@ ErrorExit:
 
     ''' <summary>
     ''' Each delete ignores its own failure, so a missing file does not stop the update check. The
-    ''' page result is handled in OnBrowserDocumentCompleted.
+    ''' page result is handled in OnUpdateCheckCompleted.
     ''' </summary>
-    Private Sub ClearCacheAndNavigate(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerCheckUpdate.Tick
+    Private Sub OnCheckUpdateTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerCheckUpdate.Tick
         On Error Resume Next
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131700590))
         File.Delete(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693538))
@@ -720,7 +720,7 @@ ErrorExit:
     ''' A missing marker leaves the labels unchanged. A short page, non-numeric text or a value that
     ''' does not fit ends at ErrorExit without changes.
     ''' </summary>
-    Private Sub OnBrowserDocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserUpdate.DocumentCompleted
+    Private Sub OnUpdateCheckCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserUpdate.DocumentCompleted
         On Error GoTo ErrorExit
         Dim htmlResult As String = Me.WebBrowserUpdate.DocumentText
         Dim originPoint As Integer = htmlResult.IndexOf(StringResolver.GetString(2131693495))

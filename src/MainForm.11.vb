@@ -149,7 +149,7 @@ Partial Public Class MainForm
         End Select
     End Sub
 
-    Private Sub OnBrowserDocumentCompleted2(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAdsCheck.DocumentCompleted
+    Private Sub OnAdsCheckCompleted(ByVal sender As System.Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles WebBrowserAdsCheck.DocumentCompleted
 
         On Error GoTo ErrExit_Sub
 
@@ -313,11 +313,11 @@ ErrExit_Sub:
         Exit Sub
     End Sub
 
-    Private Sub OpenWebsite(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_HelpOnline.Click
+    Private Sub OpenHelpOnline(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_HelpOnline.Click
         System.Diagnostics.Process.Start(UiStrings.HomeSite + StringResolver.GetString(2131700565))
     End Sub
 
-    Private Sub OpenOptionsDialog2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_SystemWideHotkey.Click
+    Private Sub OpenSystemWideHotkeyDialog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_M_SystemWideHotkey.Click
         ChangeMainFormTopMost()
         My.Forms.SystemWideHotkeyForm.ShowDialog()
     End Sub

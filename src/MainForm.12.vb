@@ -142,7 +142,7 @@ Partial Public Class MainForm
     End Function
 #End Region
 
-    Private Sub OnShowFormClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerShowHelp.Tick
+    Private Sub OnShowHelpTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerShowHelp.Tick
         ' Every error in this handler is skipped silently, including a failure to show the
         ' settings form.
         On Error Resume Next
@@ -152,7 +152,7 @@ Partial Public Class MainForm
         My.Forms.HowToWork.Show()
     End Sub
 
-    Private Sub OnToggleOptionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_LivePlaybackRecScreen.Click
+    Private Sub ToggleLivePlaybackRecScreen(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_LivePlaybackRecScreen.Click
         ' The menu check mark and the stored option are always flipped together, so they stay in
         ' step.
         If m_M_LivePlaybackRecScreen.Checked Then
@@ -164,7 +164,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnShowDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_About.Click
+    Private Sub OpenAboutDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_About.Click
         ChangeMainFormTopMost()
         My.Forms.AboutForm.ShowDialog()
     End Sub
@@ -193,7 +193,7 @@ Partial Public Class MainForm
                     TopMost = True
                 End If
             ElseIf ButtonRecTVCam.Enabled Then
-                ToggleRecording2(ButtonRecTVCam, New System.EventArgs)
+                ToggleTVCamRecording(ButtonRecTVCam, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
@@ -202,7 +202,7 @@ Partial Public Class MainForm
                     TopMost = True
                 End If
             ElseIf ButtonRecScreen.Enabled Then
-                OnStopClick(ButtonRecScreen, New System.EventArgs)
+                ToggleScreenRecording(ButtonRecScreen, New System.EventArgs)
                 TopMost = False
                 If MessageBox.Show(UiStrings.TrialLimitMessage, NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     Process.Start(NativeMethods.AppInfo.WebSite & StringResolver.GetString(2131691550))
@@ -214,7 +214,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnQuickTimerTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLimitedUserDefinition.Tick
+    Private Sub OnRecordTimeLengthTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLimitedUserDefinition.Tick
         ' StopAfterSeconds is in seconds. For example, 90 becomes 90000 ms against the stopwatch.
         If _elapsedWatch.ElapsedMilliseconds > NativeMethods.RecordSettings.FileSize * 1000 Then
             TimerLimitedUserDefinition.Enabled = False
@@ -226,13 +226,13 @@ Partial Public Class MainForm
                     TopMost = True
                 End If
             ElseIf ButtonRecTVCam.Enabled Then
-                ToggleRecording2(ButtonRecTVCam, New System.EventArgs)
+                ToggleTVCamRecording(ButtonRecTVCam, New System.EventArgs)
                 TopMost = False
                 If m_M_TopMost.Checked Then
                     TopMost = True
                 End If
             ElseIf ButtonRecScreen.Enabled Then
-                OnStopClick(ButtonRecScreen, New System.EventArgs)
+                ToggleScreenRecording(ButtonRecScreen, New System.EventArgs)
                 TopMost = False
                 If m_M_TopMost.Checked Then
                     TopMost = True
@@ -241,7 +241,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FileListBoxRecFileList.KeyDown
+    Private Sub OnRecFileListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FileListBoxRecFileList.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' The Delete key goes through the delete-file menu action, so it behaves the same as
             ' the menu item.
@@ -249,7 +249,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnRecordingListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+    Private Sub OnChannelListKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
         Handles ListBoxChannels.KeyDown
         If e.KeyCode = Keys.Delete Then
             ' The Delete key removes the channel through the same handler as the channel menu
@@ -325,7 +325,7 @@ Partial Public Class MainForm
     Protected Overrides Sub WndProc(ByRef m As Message)
         If m.Msg = &H312 Then
             If m.WParam.ToInt32() = NativeMethods.HotKeys.VoiceAtomId AndAlso ButtonRecVoice.Enabled Then ToggleRecording(ButtonRecVoice, EventArgs.Empty)
-            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId AndAlso ButtonRecScreen.Enabled Then OnStopClick(ButtonRecScreen, EventArgs.Empty)
+            If m.WParam.ToInt32() = NativeMethods.HotKeys.ScreenAtomId AndAlso ButtonRecScreen.Enabled Then ToggleScreenRecording(ButtonRecScreen, EventArgs.Empty)
         End If
         MyBase.WndProc(m)
     End Sub

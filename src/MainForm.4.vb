@@ -439,7 +439,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OpenOptionsDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_OpenURL.Click
+    Private Sub OpenURLDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_OpenURL.Click
         ChangeMainFormTopMost()
         My.Forms.OpenURLForm.ShowDialog()
     End Sub

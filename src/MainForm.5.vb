@@ -631,7 +631,7 @@ ERR_H:
         LabelRecFileSize.Text = FormatFileSize(NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & FileListBoxRecFileList.FileName)
     End Sub
 
-    Private Sub ShowFileInfo(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_Rename.Click
+    Private Sub OpenFileRenameDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_Rename.Click
         If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If
@@ -703,7 +703,7 @@ ERR_H:
 
     End Sub
 
-    Private Sub ShowEncoderSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_AverageSplit.Click
+    Private Sub OpenAverageSplitDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_AverageSplit.Click
         If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If
@@ -711,7 +711,7 @@ ERR_H:
         My.Forms.AverageSplitForm.ShowDialog()
     End Sub
 
-    Private Sub ShowProfileSettings(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_GetPartOf.Click
+    Private Sub OpenGetPartOfDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_RecFileList_GetPartOf.Click
         If FileListBoxRecFileList.FileName.Length = 0 Then
             Exit Sub
         End If

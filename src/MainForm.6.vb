@@ -8,7 +8,7 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
     ' MINE GLOBALS
 
-    Private Sub ToggleRecording2(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonRecTVCam.Click
+    Private Sub ToggleTVCamRecording(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonRecTVCam.Click
         Dim heightSav As Integer
         Dim widthSav As Integer
         ' The camera path runs only when the player is hidden and the camera preview is shown;
@@ -21,10 +21,10 @@ Partial Public Class MainForm
             Else
                 ' This button text means no recording is running, so a click starts one.
                 If ButtonRecTVCam.Text = UiStrings.TVCamRecIdleText Then
-                    StartNewRecording()
+                    StartCamRecording()
                 Else
                     ' Otherwise the camera encoder is stopped, prepared again and restarted. As in
-                    ' StartNewRecording, the preview is attached after Start.
+                    ' StartCamRecording, the preview is attached after Start.
                     EncoderState.WmeCam.Stop()
                     EncoderState.UpdateCapturePreview(9998)
                     EncoderState.WmeCam.Start()
@@ -130,13 +130,13 @@ Partial Public Class MainForm
                     TimerRecFileSize.Enabled = False
                     EncoderState.Encoder3.Stop()
                     TimerRestricMouse.Enabled = False
-                    StopProcess()
+                    StopRestrictMouseProcess()
                 End If
             End If
         End If
     End Sub
 
-    Private Sub StartNewRecording()
+    Private Sub StartCamRecording()
         Dim dayText As String
         Dim hourText As String
         Dim minuteText As String
@@ -185,7 +185,7 @@ Partial Public Class MainForm
         _currentUrl = StringResolver.GetString(2131689740)
         ' Retries setting the capture size until StartCroppedRecording returns 0, or gives up
         ' after a full 42-try cycle. Each failed try moves the window one pixel through
-        ' ApplyTimerAction, and every 21st try flips the direction and lifts Top by one more. Over
+        ' NudgeRecordArea, and every 21st try flips the direction and lifts Top by one more. Over
         ' the cycle Left ends where it started and Top ends 2 px higher.
         Do
             ' CUShort throws OverflowException for sizes outside 0 to 65535. If the profile
@@ -208,7 +208,7 @@ Partial Public Class MainForm
                         Exit Do
                     End If
                 End If
-                ApplyTimerAction(StringResolver.GetString(2131693310), _currentUrl)
+                NudgeRecordArea(StringResolver.GetString(2131693310), _currentUrl)
                 ' Shows 0 to 20, because the count goes back to 0 at each direction flip.
                 Label1.Text = CStr(waitCount)
             Else
@@ -217,7 +217,7 @@ Partial Public Class MainForm
         Loop
     End Sub
 
-    Private Sub ApplyTimerAction(ByVal action As String, ByVal signal As String)
+    Private Sub NudgeRecordArea(ByVal action As String, ByVal signal As String)
         Select Case action
             Case StringResolver.GetString(2131693310)
                 Select Case signal

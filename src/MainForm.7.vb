@@ -92,7 +92,7 @@ Partial Public Class MainForm
             _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
             _encoderProcess.StartInfo.Arguments = TT
 
-            StartProcess()
+            StartRestrictMouseProcess()
 
          End If
       End If
@@ -168,7 +168,7 @@ Starting:
 GOER:
       TimerRecFileSize.Enabled = False
 
-      ApplyTimerAction(StringResolver.GetString(2131693289), String.Empty)
+      NudgeRecordArea(StringResolver.GetString(2131693289), String.Empty)
 
       ' Shows the retry count before this retry, so the first failure shows 0.
       Label1.Text = StartingTime

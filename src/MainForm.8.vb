@@ -153,7 +153,7 @@ Partial Public Class MainForm
                 _encoderProcess = New Process
                 _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
                 _encoderProcess.StartInfo.Arguments = DelimCoords
-                StartProcess()
+                StartRestrictMouseProcess()
             End If
         End If
 
@@ -186,7 +186,7 @@ MainErrHandle:
         Exit Function
     End Function
 
-    Private Sub OnStopClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButtonRecScreen.Click
+    Private Sub ToggleScreenRecording(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButtonRecScreen.Click
         ' Errors are ignored so that the remaining stop steps still run after one of them fails.
         On Error Resume Next
         ' The button text decides which branch runs: the preview branch or the recording branch.
@@ -204,7 +204,7 @@ MainErrHandle:
             ' The encoder is stopped before the status timer and the helper process.
             EncoderState.Encoder.Stop()
             TimerRestricMouse.Enabled = False
-            StopProcess()
+            StopRestrictMouseProcess()
             ApplyIdleState(3)
         End If
     End Sub
@@ -214,7 +214,7 @@ MainErrHandle:
     ''' by Ofset - 1. When unchecked, both are restored. With an Ofset of 200, the form changes by
     ''' 199 and the panel switches between 1 and 200.
     ''' </summary>
-    Private Sub LaunchViewer(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideChannels.Click
+    Private Sub ToggleChannelPanel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideChannels.Click
         If m_M_HideChannels.Checked Then
             m_M_HideChannels.Checked = False
             NativeMethods.Options.HideChannels = False
@@ -233,7 +233,7 @@ MainErrHandle:
     ''' <summary>
     ''' Same toggle as the export column, applied to the import column.
     ''' </summary>
-    Private Sub OnToggleHeightClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideRecFiles.Click
+    Private Sub ToggleRecFilePanel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideRecFiles.Click
         If m_M_HideRecFiles.Checked Then
             Me.m_M_HideRecFiles.Checked = False
             NativeMethods.Options.HideRecFiles = False
@@ -279,7 +279,7 @@ MainErrHandle:
         ExitTheApp()
     End Sub
 
-    Private Sub OnOptionsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_RecordingDevices.Click
+    Private Sub OpenAudioDeviceDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_RecordingDevices.Click
 
         ChangeMainFormTopMost()
 
@@ -313,7 +313,7 @@ MainErrHandle:
     End Sub
 
 #Region "SelectingWindowText"
-    Private Sub OnSettingsClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HowToWork.Click
+    Private Sub OpenHowToWorkDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HowToWork.Click
         ChangeMainFormTopMost()
         ' The first-start watchdog shows the same form modeless; then it is only brought forward.
         If My.Forms.HowToWork.Visible Then
@@ -324,7 +324,7 @@ MainErrHandle:
     End Sub
 
 
-    Private Sub OnHelpClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Rec_A_Format.Click
+    Private Sub OpenRecAFormatDialog(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_Rec_A_Format.Click
         ChangeMainFormTopMost()
         UiStrings.RecordFormatKind = StringResolver.GetString(2131693163)
         My.Forms.RecordFormatForm.ShowDialog()

@@ -6,7 +6,7 @@ Partial Public Class MainForm
     '---------------------------------------------------------------------------------------------------------
     '  CLASS EVENT handlers
     '---------------------------------------------------------------------------------------------------------
-    Private Sub OnRightClickMenuOpening(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles FileListBoxRecFileList.MouseDown
+    Private Sub ShowRecFileContextMenu(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles FileListBoxRecFileList.MouseDown
         '右クリックでコンテキストメニュー表示、デフォルトログファイルによってメニュー制御
         If i.Button = MouseButtons.Right Then
             '監視ログファイル名、ツールチップ変更
@@ -61,7 +61,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ShowOptionsDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AV_Format.Click
+    Private Sub OpenRecAVFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AV_Format.Click
         ChangeMainFormTopMost()
         ' RecordFormatKind is set before ShowDialog; the four record-format handlers differ only in
         ' this value.
@@ -81,7 +81,7 @@ Partial Public Class MainForm
         TimerReconnect.Enabled = m_M_AutoReconnect.Checked
     End Sub
 
-    Private Sub ToggleSettingB(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoPlayLastChannel.Click
+    Private Sub ToggleAutoPlayLastChannel(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoPlayLastChannel.Click
         '枠内コントロール表示非表示
         If m_M_AutoPlayLastChannel.Checked = True Then
             m_M_AutoPlayLastChannel.Checked = False
@@ -93,13 +93,13 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub ShowAboutDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AC_Format.Click
+    Private Sub OpenRecACFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AC_Format.Click
         ChangeMainFormTopMost()
         UiStrings.RecordFormatKind = StringResolver.GetString(2131693069)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ShowLicenseDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AS_Format.Click
+    Private Sub OpenRecASFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AS_Format.Click
         ChangeMainFormTopMost()
         UiStrings.RecordFormatKind = StringResolver.GetString(2131693563)
         My.Forms.RecordFormatForm.ShowDialog()
@@ -186,7 +186,7 @@ L0:
         EncoderState.UpdateCapturePreview(9999)
     End Sub
 
-    Private Sub HandleCursorHover(ByVal e As Object, ByVal i As System.EventArgs) Handles TimerRestricMouse.Tick
+    Private Sub OnRestrictMouseTick(ByVal e As Object, ByVal i As System.EventArgs) Handles TimerRestricMouse.Tick
         Dim pos As System.Drawing.Point
         pos = Windows.Forms.Cursor.Position  '現在のカーソルの位置
 
@@ -198,7 +198,7 @@ L0:
         End If
     End Sub
 
-    Private Sub ToggleSettingC(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
+    Private Sub ToggleRestrictMouseArea(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
         If m_M_RestrictMouseAreaOnScreen.Checked = True Then
             m_M_RestrictMouseAreaOnScreen.Checked = False
             NativeMethods.Options.RestrictMouseArea = False
@@ -208,7 +208,7 @@ L0:
         End If
     End Sub
 
-    Private Sub StopProcess() '本体停止
+    Private Sub StopRestrictMouseProcess() '本体停止
         ' Errors are swallowed, e.g. Kill on a process that has already exited or was never
         ' started.
         On Error Resume Next
@@ -217,7 +217,7 @@ L0:
 
     End Sub
 
-    Private Sub StartProcess()  '本体再生
+    Private Sub StartRestrictMouseProcess()  '本体再生
         ' Start errors are ignored as well; the caller gets no sign that the process failed to
         ' start.
         On Error Resume Next
@@ -238,7 +238,7 @@ L0:
                 EncoderState.Encoder3.Stop()
                 ApplyIdleState(2)
                 TimerRestricMouse.Enabled = False
-                StopProcess()
+                StopRestrictMouseProcess()
             End If
         End If
         ' Duration above zero means media with a known length. A live stream reports 0 and takes
@@ -461,7 +461,7 @@ L0:
         End If
     End Sub
 
-    Private Sub ShowOptionsPanel(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_CameraDevices.Click
+    Private Sub OpenCameraDeviceDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_CameraDevices.Click
         ChangeMainFormTopMost()
         My.Forms.CameraDeviceForm.ShowDialog()
     End Sub
@@ -518,7 +518,7 @@ L0:
         LabelMediaInfo.Width = LabelPlayingTime.Left - PanelButton.Left
     End Sub
 
-    Private Sub DrawSeparatorLine(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
+    Private Sub ButtonRecScreen_Paint(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
         ' Lines are drawn only while UnderlineFlag is True. Each is horizontal, running from x to x + 9 at
         ' one y.
         If NativeMethods.UnderlineFlag = True Then
@@ -540,12 +540,12 @@ L0:
         End If
     End Sub
 
-    Private Sub DrawSecondarySeparator(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
+    Private Sub ButtonRecTVCam_Paint(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
         If NativeMethods.UnderlineFlag = True Then
 
             Dim p As New Pen(Color.Black, 1)
 
-            ' Same pattern as DrawSeparatorLine, keyed on ButtonRecTVCam showing TVCamRecLineText.
+            ' Same pattern as ButtonRecScreen_Paint, keyed on ButtonRecTVCam showing TVCamRecLineText.
             If ButtonRecTVCam.Text = UiStrings.TVCamRecLineText Then
 
                 i.Graphics.DrawLine(p, UiStrings.TVCamRecLineX, UiStrings.TVCamRecLineY, UiStrings.TVCamRecLineX + 9, UiStrings.TVCamRecLineY)
