@@ -29,7 +29,7 @@ Module HandlePublicConst
     Public Const ChannelURLTypeTV As String = "T"
 
     ''' <summary>
-    ''' Language of the captions and tool tips set by MainForm.ButtonTextAndTip(..., i_UShort).
+    ''' Language of the captions and tool tips set by MainForm.ButtonTextAndTip(..., captionSet).
     ''' </summary>
     Public Enum e0Language
         simpChnese = 0

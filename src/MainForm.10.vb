@@ -25,8 +25,8 @@ Partial Public Class MainForm
         If NativeMethods.UnderlineFlag Then
 
             Dim sgPen As New Pen(Color.Black, 1)
-            ' The marker is a horizontal line from X to X + 9, placed by which text the play
-            ' button shows.
+            ' The marker is a horizontal line from X to X + 9, placed by which text the voice
+            ' record button shows.
             If Me.ButtonRecVoice.Text = UiStrings.VoiceRecLineText Then
 
                 e.Graphics.DrawLine(sgPen, UiStrings.VoiceRecLineX, UiStrings.VoiceRecLineY, UiStrings.VoiceRecLineX + 9, UiStrings.VoiceRecLineY)
@@ -44,21 +44,21 @@ Partial Public Class MainForm
     End Sub
     '音量调节
     Private Sub VolumeSliderMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseDown
-        Me._isRestricted = True
-        Me._savedCursorPosition = e.Location
+        Me._isVolumeDragging = True
+        Me._volumeDragStart = e.Location
     End Sub
 
     Private Sub VolumeSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseUp
-        Me._isRestricted = False
+        Me._isVolumeDragging = False
         ' The thumb X is kept between 90 and 140, which gives a volume of 0 to 100. For example, X
         ' = 115 gives 50.
         AxWindowsMediaPlayer1.settings.volume = (Me.PictureBoxVolumeTop.Location.X - 90) * 2
     End Sub
 
     Private Sub VolumeSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxVolumeTop.MouseMove
-        If Me._isRestricted Then
+        If Me._isVolumeDragging Then
             ' deltaY is never assigned, so it stays 0 and the thumb moves only horizontally.
-            Dim deltaX As Integer = Me._savedCursorPosition.X - e.X
+            Dim deltaX As Integer = Me._volumeDragStart.X - e.X
             Dim deltaY As Integer
 
             If Me.PictureBoxVolumeTop.Location.X > 89 And Me.PictureBoxVolumeTop.Location.X < 141 Then
@@ -203,13 +203,13 @@ ResetRate:
 
 
     Private Sub SeekThumbMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseDown
-        Me._isLimitedUser = True
-        Me._formLocation = e.Location
+        Me._isSeekDragging = True
+        Me._seekDragStart = e.Location
     End Sub
 
     Private Sub SeekSliderMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseUp
         On Error Resume Next
-        Me._isLimitedUser = False
+        Me._isSeekDragging = False
         ' The thumb offset becomes a position. For example, width 200, offset 50 and duration 400
         ' give 100 seconds. Any error, such as no current media, is ignored.
         Me.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition = (Me.AxWindowsMediaPlayer1.currentMedia.duration * (Me.LabelProgressTop.Left - LabelProgressBack.Left)) / LabelProgressBack.Width
@@ -217,8 +217,8 @@ ResetRate:
 
     Private Sub SeekSliderMouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelProgressTop.MouseMove
 
-        If Me._isLimitedUser Then
-            Dim deltaX As Integer = Me._formLocation.X - e.X
+        If Me._isSeekDragging Then
+            Dim deltaX As Integer = Me._seekDragStart.X - e.X
             ' The thumb follows the drag and is then limited to LabelProgressBack.Left through
             ' LabelProgressBack.Left + LabelProgressBack.Width.
             If Me.LabelProgressTop.Left >= LabelProgressBack.Left And Me.LabelProgressTop.Left <= LabelProgressBack.Left + LabelProgressBack.Width Then
@@ -257,7 +257,7 @@ ErrorExit:
         If AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsPlaying Then Exit Sub
 
 
-        ' _captions must hold at least 8 entries (0 to 7). Each tick shows the first non-empty
+        ' _mediaInfoNames must hold at least 8 entries (0 to 7). Each tick shows the first non-empty
         ' item from the current index and saves the next index. If all remaining items are empty,
         ' the index goes back to 0 for the next tick.
         If _mediaInfoIndex > 7 Then _mediaInfoIndex = 0
@@ -265,7 +265,7 @@ ErrorExit:
         For index As UShort = _mediaInfoIndex To 7
 
             _currentMediaInfo = String.Empty
-            _currentMediaInfo = Me.AxWindowsMediaPlayer1.currentMedia.getItemInfo(CStr(_captions(index)))
+            _currentMediaInfo = Me.AxWindowsMediaPlayer1.currentMedia.getItemInfo(CStr(_mediaInfoNames(index)))
             If _currentMediaInfo.Length > 0 Then
                 Me.LabelMediaInfo.Text = Space(4) + _currentMediaInfo
                 _mediaInfoIndex = index + 1
@@ -281,27 +281,26 @@ ErrorExit:
     End Sub
 
     ''' <summary>
-    ''' The local names are shifted by one unit: secondTemp ends as whole minutes, minuteTemp as
-    ''' whole hours and hourTemp as whole days, while totalSeconds keeps only the leftover seconds.
-    ''' For 3725 seconds: secondTemp = 62, minuteTemp = 1, hourTemp = 0; after the Mod steps the
+    ''' minutes, hours and days first hold whole totals and are then reduced by Mod, while
+    ''' totalSeconds keeps only the leftover seconds.
+    ''' For 3725 seconds: minutes = 62, hours = 1, days = 0; after the Mod steps the
     ''' parts are 5 s, 2 min, 1 h, 0 days.
     ''' </summary>
     Private Function FormatTimecode(ByVal totalSeconds As Double) As String
-        Dim secondTemp As Double
-        Dim minuteTemp As Double
-        Dim hourTemp As Double
-        secondTemp = Fix(totalSeconds / 60)
-        minuteTemp = Fix(secondTemp / 60)
-        hourTemp = Fix(minuteTemp / 24)
+        Dim minutes As Double
+        Dim hours As Double
+        Dim days As Double
+        minutes = Fix(totalSeconds / 60)
+        hours = Fix(minutes / 60)
+        days = Fix(hours / 24)
         totalSeconds = totalSeconds Mod 60
-        secondTemp = secondTemp Mod 60
-        minuteTemp = minuteTemp Mod 24
+        minutes = minutes Mod 60
+        hours = hours Mod 24
 
         Dim secondResult As String
         Dim minuteResult As String
         Dim hourResult As String
         Dim dayResult As String
-        Dim timeResult As String
 
         ' Each part below 10 gets the string for 2131697767 in front, and the days part gets it
         ' once more if still shorter than 3 characters. The string for 2131701409 follows days,
@@ -313,23 +312,23 @@ ErrorExit:
 
         End If
 
-        If secondTemp < 10 Then
-            minuteResult = StringResolver.GetString(2131697767) & secondTemp & StringResolver.GetString(2131701409)
+        If minutes < 10 Then
+            minuteResult = StringResolver.GetString(2131697767) & minutes & StringResolver.GetString(2131701409)
         Else
-            minuteResult = secondTemp & StringResolver.GetString(2131701409)
+            minuteResult = minutes & StringResolver.GetString(2131701409)
         End If
 
-        If minuteTemp < 10 Then
-            hourResult = StringResolver.GetString(2131697767) & minuteTemp
+        If hours < 10 Then
+            hourResult = StringResolver.GetString(2131697767) & hours
         Else
-            hourResult = minuteTemp
+            hourResult = hours
         End If
         hourResult = hourResult & StringResolver.GetString(2131701409)
 
-        If hourTemp < 10 Then
-            dayResult = StringResolver.GetString(2131697767) & hourTemp
+        If days < 10 Then
+            dayResult = StringResolver.GetString(2131697767) & days
         Else
-            dayResult = hourTemp
+            dayResult = days
         End If
 
         If dayResult.Length < 3 Then
@@ -339,14 +338,13 @@ ErrorExit:
 
         dayResult = dayResult & StringResolver.GetString(2131701409)
 
-        timeResult = dayResult & hourResult & minuteResult & secondResult
+        Return dayResult & hourResult & minuteResult & secondResult
 
-        Return timeResult
 
     End Function
 
 
-    Private Sub ApplyRecordingState(ByVal PlayState As UShort)
+    Private Sub ApplyRecordingState(ByVal RecordMode As UShort)
 
         ' Both branches start a new Stopwatch but enable different timers. With a FileSize of 0,
         ' the second branch starts nothing.
@@ -363,9 +361,9 @@ ErrorExit:
             End If
         End If
 
-        ' PlayState 1 to 4 selects which control group is locked. ApplyIdleState with the same
+        ' RecordMode 1 to 4 (voice, TV, screen, camera) selects which control group is locked. ApplyIdleState with the same
         ' value reverses it, so both must be called with matching numbers.
-        Select Case PlayState
+        Select Case RecordMode
             Case 1
                 Me.ButtonRecVoice.BackColor = Color.Red
                 ButtonTextAndTip(StringResolver.GetString(2131698664), 1)
@@ -392,12 +390,12 @@ ErrorExit:
                 NativeMethods.RecordAllowed = False
                 ' MinimumSize and MaximumSize are set to the current size, which stops resizing
                 ' while this state is active.
-                _normalSize.Height = Me.Height
-                _normalSize.Width = Me.Width
-                Me.MinimumSize = _normalSize
-                _formSize.Height = Me.Height
-                _formSize.Width = Me.Width
-                Me.MaximumSize = _formSize
+                _minimumSize.Height = Me.Height
+                _minimumSize.Width = Me.Width
+                Me.MinimumSize = _minimumSize
+                _maximumSize.Height = Me.Height
+                _maximumSize.Width = Me.Width
+                Me.MaximumSize = _maximumSize
                 NativeMethods.RecordAllowed = False
             Case 3
                 Me.ButtonRecScreen.BackColor = Color.Red
@@ -436,7 +434,7 @@ ErrorExit:
         ' The file-size timer runs only between ApplyRecordingState and ApplyIdleState.
         Me.TimerRecFileSize.Enabled = True
     End Sub
-    Private Sub ApplyIdleState(ByVal PlayState As UShort)
+    Private Sub ApplyIdleState(ByVal RecordMode As UShort)
 
         ' This mirrors the start conditions in ApplyRecordingState, so _elapsedWatch is expected
         ' to exist whenever this test passes.
@@ -447,7 +445,7 @@ ErrorExit:
             Me.TimerLimitedUserDefinition.Enabled = False
 
         End If
-        Select Case PlayState
+        Select Case RecordMode
             Case 1
                 Me.ButtonRecVoice.BackColor = Color.LightGray
 
@@ -476,12 +474,12 @@ ErrorExit:
                 Me.MaximizeBox = True
                 Me.ControlBox = True
                 ' A size of 0 by 0 removes the limits set in ApplyRecordingState.
-                _normalSize.Height = 0
-                _normalSize.Width = 0
-                Me.MinimumSize = _normalSize
-                _formSize.Height = 0
-                _formSize.Width = 0
-                Me.MaximumSize = _formSize
+                _minimumSize.Height = 0
+                _minimumSize.Width = 0
+                Me.MinimumSize = _minimumSize
+                _maximumSize.Height = 0
+                _maximumSize.Width = 0
+                Me.MaximumSize = _maximumSize
                 NativeMethods.RecordAllowed = True
             Case 3
                 Me.ButtonRecScreen.BackColor = Color.SeaGreen
@@ -546,103 +544,103 @@ ErrorExit:
     End Sub
 
     ''' <summary>
-    ''' Top and Bottom act as the rectangle's x and width, and Left and Right as its y and height.
+    ''' The rectangle is given as its top, left, height and width.
     ''' Every branch moves only Me.Left: 10 pixels right of the rectangle when its centre x is in
     ''' the left half of the primary screen, otherwise 10 pixels left of it.
     ''' </summary>
-    Private Sub PlaceBesideRect(ByVal Left As Integer, ByVal Top As Integer, ByVal Right As Integer, ByVal Bottom As Integer)
+    Private Sub PlaceBesideRect(ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectHeight As Integer, ByVal RectWidth As Integer)
 
-        If IsWindowInsideRect(Left, Top, Right, Bottom) Then
-            ' Bottom / 2 is evaluated before the addition, so this compares the rectangle's centre
+        If IsWindowInsideRect(RectTop, RectLeft, RectHeight, RectWidth) Then
+            ' RectWidth / 2 is evaluated before the addition, so this compares the rectangle's centre
             ' x with half the screen width.
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If WindowEnclosesRect(Left, Top, Right, Bottom) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If WindowEnclosesRect(RectTop, RectLeft, RectHeight, RectWidth) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
         ' Only the first matching test applies, because each branch returns. If none matches, the
         ' window is not moved.
-        If EdgesCross(Top, Left, Top + Bottom, Left, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(RectLeft, RectTop, RectLeft + RectWidth, RectTop, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Top, Left, Top + Bottom, Left, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(RectLeft, RectTop, RectLeft + RectWidth, RectTop, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Top, Left + Right, Top + Bottom, Left + Right, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(RectLeft, RectTop + RectHeight, RectLeft + RectWidth, RectTop + RectHeight, Me.Right, Me.Top, Me.Right, Me.Bottom) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Top, Left + Right, Top + Bottom, Left + Right, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(RectLeft, RectTop + RectHeight, RectLeft + RectWidth, RectTop + RectHeight, Me.Left, Me.Top, Me.Left, Me.Bottom) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, Top, Left, Top, Left + Right) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, RectLeft, RectTop, RectLeft, RectTop + RectHeight) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top, Left, Top, Left + Right) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, RectLeft, RectTop, RectLeft, RectTop + RectHeight) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, Top + Bottom, Left, Top + Bottom, Left + Right) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(Me.Left, Me.Top, Me.Right, Me.Top, RectLeft + RectWidth, RectTop, RectLeft + RectWidth, RectTop + RectHeight) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
-        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, Top + Bottom, Left, Top + Bottom, Left + Right) Then
-            If Top + Bottom / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
-                Me.Left = Top + Bottom + 10
+        If EdgesCross(Me.Left, Me.Bottom, Me.Right, Me.Bottom, RectLeft + RectWidth, RectTop, RectLeft + RectWidth, RectTop + RectHeight) Then
+            If RectLeft + RectWidth / 2 < Screen.PrimaryScreen.Bounds.Width / 2 Then
+                Me.Left = RectLeft + RectWidth + 10
                 Return
             End If
-            Me.Left = Top - Me.Width - 10
+            Me.Left = RectLeft - Me.Width - 10
             Return
         End If
 
@@ -650,12 +648,12 @@ ErrorExit:
     End Sub
 
     ''' <summary>
-    ''' Parameters are read as Top = x, Bottom = width, Right = y and Left = height. The result is
-    ''' True only when the whole window lies inside that rectangle, edges included.
+    ''' The rectangle is given as its top, left, height and width. The result is True only when
+    ''' the whole window lies inside that rectangle, edges included.
     ''' </summary>
-    Private Function IsWindowInsideRect(ByVal Right As Integer, ByVal Top As Integer, ByVal Left As Integer, ByVal Bottom As Integer) As Boolean
+    Private Function IsWindowInsideRect(ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectHeight As Integer, ByVal RectWidth As Integer) As Boolean
         Dim flag As Boolean
-        If Me.Left >= Top And Me.Left + Me.Width <= Top + Bottom And Me.Top >= Right And Me.Top + Me.Height <= Right + Left Then
+        If Me.Left >= RectLeft And Me.Left + Me.Width <= RectLeft + RectWidth And Me.Top >= RectTop And Me.Top + Me.Height <= RectTop + RectHeight Then
             flag = True
             Return flag
         End If
@@ -664,12 +662,12 @@ ErrorExit:
     End Function
 
     ''' <summary>
-    ''' Same parameter reading as IsWindowInsideRect. The result is True when the window covers the
+    ''' Same parameters as IsWindowInsideRect. The result is True when the window covers the
     ''' whole rectangle, edges included.
     ''' </summary>
-    Private Function WindowEnclosesRect(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer) As Boolean
+    Private Function WindowEnclosesRect(ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectHeight As Integer, ByVal RectWidth As Integer) As Boolean
         Dim flag As Boolean
-        If Me.Left <= RectTop And Me.Left + Me.Width >= RectTop + RectBottom And Me.Top <= Rectright And Me.Top + Me.Height >= Rectright + RectLeft Then
+        If Me.Left <= RectLeft And Me.Left + Me.Width >= RectLeft + RectWidth And Me.Top <= RectTop And Me.Top + Me.Height >= RectTop + RectHeight Then
             flag = True
             Return flag
         End If
@@ -677,9 +675,9 @@ ErrorExit:
         Return flag
     End Function
 
-    Private Function WindowEnclosesRectAlt(ByVal Right As Integer, ByVal Top As Integer, ByVal Left As Integer, ByVal Bottom As Integer) As Boolean
+    Private Function WindowEnclosesRectAlt(ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectHeight As Integer, ByVal RectWidth As Integer) As Boolean
         Dim flag As Boolean
-        If Me.Left <= Top And Me.Left + Me.Width >= Top + Bottom And Me.Top <= Right And Me.Top + Me.Height >= Right + Left Then
+        If Me.Left <= RectLeft And Me.Left + Me.Width >= RectLeft + RectWidth And Me.Top <= RectTop And Me.Top + Me.Height >= RectTop + RectHeight Then
             flag = True
             Return flag
         End If
@@ -688,12 +686,12 @@ ErrorExit:
     End Function
 
     ''' <summary>
-    ''' True when the segment's x range lies within Rectright..RectLeft and its y range within
-    ''' RectTop..RectBottom, edges included.
+    ''' True when the horizontal edge and the vertical line cross: the line's x lies within the edge's
+    ''' x range and the edge's y within the line's y range, ends included.
     ''' </summary>
-    Private Function EdgesCross(ByVal Rectright As Integer, ByVal RectTop As Integer, ByVal RectLeft As Integer, ByVal RectBottom As Integer, ByVal LineStartX As Integer, ByVal LineStartY As Integer, ByVal LineEndX As Integer, ByVal LineEndY As Integer) As Boolean
+    Private Function EdgesCross(ByVal EdgeStartX As Integer, ByVal EdgeStartY As Integer, ByVal EdgeEndX As Integer, ByVal EdgeEndY As Integer, ByVal LineStartX As Integer, ByVal LineStartY As Integer, ByVal LineEndX As Integer, ByVal LineEndY As Integer) As Boolean
         Dim flag As Boolean = False
-        If Rectright <= LineStartX And RectLeft >= LineEndX And RectTop >= LineStartY And RectBottom <= LineEndY Then
+        If EdgeStartX <= LineStartX And EdgeEndX >= LineEndX And EdgeStartY >= LineStartY And EdgeEndY <= LineEndY Then
             flag = True
         End If
         Return flag
@@ -727,10 +725,10 @@ ErrorExit:
 
         If originPoint >= 0 Then
             htmlResult = htmlResult.Substring(originPoint + 16, 8)
-            Dim httpresult2 As UInteger = CInt(htmlResult)
+            Dim webBuildNumber As UInteger = CInt(htmlResult)
             ' The update link appears only for a strictly greater number. An equal version keeps
             ' the current labels.
-            If httpresult2 > NativeMethods.AppInfo.BuildNumber Then
+            If webBuildNumber > NativeMethods.AppInfo.BuildNumber Then
                 Me.LinkLabelNewVersion.Visible = True
                 Me.PictureBoxOS.Visible = False
                 Me.WebBrowserAds.Visible = False

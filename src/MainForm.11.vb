@@ -5,10 +5,10 @@ Partial Public Class MainForm
 
     Private Sub LoadChannelsFromFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ListBoxChannels_ImportChannels.Click
         Dim myOpenFileDialog As System.Windows.Forms.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
-        Dim myString(1000) As String
-        Dim myString_r As String = String.Empty
+        Dim fileLines(1000) As String
+        Dim fileLine As String = String.Empty
         Dim i As Integer = 0
-        Dim i_EI As Integer = 0
+        Dim lineCount As Integer = 0
         myOpenFileDialog.InitialDirectory = NativeMethods.Display.ChannelFileFolder
         myOpenFileDialog.Filter = UiStrings.TextFilesFilter + StringResolver.GetString(2131693468)
         If (myOpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
@@ -17,33 +17,33 @@ Partial Public Class MainForm
                 ' false for both a null line and an empty one, so neither is stored or counted:
                 ' the non-empty lines are stored one after another.
                 Do While (i <= 999)
-                    myString_r = myStream.ReadLine()
-                    If myString_r <> Nothing AndAlso myString_r.Length > 0 Then
-                        myString(i_EI) = myString_r
-                        i_EI = i_EI + 1
+                    fileLine = myStream.ReadLine()
+                    If fileLine <> Nothing AndAlso fileLine.Length > 0 Then
+                        fileLines(lineCount) = fileLine
+                        lineCount = lineCount + 1
                     End If
                     i = i + 1
-                    If myString_r Is Nothing Then Exit Do
+                    If fileLine Is Nothing Then Exit Do
                 Loop
                 myStream.Close()
             End Using
             ' The file needs at least 3 non-empty lines: the header and one name/value pair.
-            If i_EI < 3 Then
+            If lineCount < 3 Then
                 System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.AppInfo.ProductName)
                 Exit Sub
             End If
-            If myString(0) <> StringResolver.GetString(2131693440) Then
+            If fileLines(0) <> StringResolver.GetString(2131693440) Then
                 System.Windows.Forms.MessageBox.Show(UiStrings.OnlyTextFileMessage, NativeMethods.AppInfo.ProductName)
                 Exit Sub
             End If
             i = 1
-            Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131698416))
+            Dim myKey As RegistryKey = Registry.CurrentUser.CreateSubKey(RegKey)
             ' Names sit at odd indexes and values at the following index. For example, a header
-            ' plus two pairs gives i_EI = 5, so i takes 1 and 3. A last name with no value line
+            ' plus two pairs gives lineCount = 5, so i takes 1 and 3. A last name with no value line
             ' after it is left out. Existing names are overwritten, and names absent from the file
             ' stay in the key.
-            For i = 1 To i_EI - 2 Step 2
-                myKey.SetValue(myString(i), myString(i + 1), RegistryValueKind.String)
+            For i = 1 To lineCount - 2 Step 2
+                myKey.SetValue(fileLines(i), fileLines(i + 1), RegistryValueKind.String)
             Next
             ' The list is rebuilt from every value name in the key, so it shows the merged set,
             ' not just the imported names.
@@ -68,13 +68,13 @@ Partial Public Class MainForm
                 ' Writes the header line and then alternating name and value lines, the same
                 ' layout LoadChannelsFromFile expects.
                 myStream.WriteLine(StringResolver.GetString(2131693440))
-                Dim myKey As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
+                Dim myKey As RegistryKey = Registry.CurrentUser.OpenSubKey(RegKey, False)
                 Dim i As Integer
-                Dim myString As String
+                Dim channelURL As String
                 For i = 0 To Me.ListBoxChannels.Items.Count - 1
                     myStream.WriteLine(Me.ListBoxChannels.Items(i).ToString())
-                    myString = myKey.GetValue(Me.ListBoxChannels.Items(i).ToString())
-                    myStream.WriteLine(myString)
+                    channelURL = myKey.GetValue(Me.ListBoxChannels.Items(i).ToString())
+                    myStream.WriteLine(channelURL)
                 Next
                 myKey.Close()
                 myStream.Close()
@@ -88,31 +88,31 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Content_String selects which button to update, and i_UShort selects the language. Unknown
+    ''' buttonKey selects which button to update, and captionSet which of its two captions and tool tips. Unknown
     ''' content strings do nothing.
     ''' </summary>
-    Public Sub ButtonTextAndTip(ByVal Content_String As String, ByVal i_UShort As UShort)
-        Dim strOften As String = String.Empty
-        Select Case Content_String
+    Public Sub ButtonTextAndTip(ByVal buttonKey As String, ByVal captionSet As UShort)
+        Dim hotKeyText As String = String.Empty
+        Select Case buttonKey
             Case StringResolver.GetString(2131698664)
                 ' And evaluates both sides, so VoiceModifiersText must not be Nothing. The hotkey text
                 ' appears only when the hotkey is enabled and has a main key.
-                If NativeMethods.HotKeys.VoiceHotKeyEnabled And NativeMethods.HotKeys.VoiceModifiersText.Length > 0 Then strOften = NativeMethods.HotKeys.VoiceModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.VoiceKeyText Else strOften = String.Empty
+                If NativeMethods.HotKeys.VoiceHotKeyEnabled And NativeMethods.HotKeys.VoiceModifiersText.Length > 0 Then hotKeyText = NativeMethods.HotKeys.VoiceModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.VoiceKeyText Else hotKeyText = String.Empty
                 ' Language values other than the two handled here leave the caption and tooltip
                 ' unchanged.
-                Select Case i_UShort
+                Select Case captionSet
                     Case e0Language.simpChnese
                         Me.ButtonRecVoice.Text = UiStrings.VoiceRecStartText
-                        ' PlayerSource must be at least 9 characters long, or Substring(9) throws.
+                        ' AudioInputDevice must be at least 9 characters long, or Substring(9) throws.
                         ' Only the text after the first 9 characters is shown.
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStartTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + hotKeyText)
                     Case e0Language.English
                         Me.ButtonRecVoice.Text = UiStrings.VoiceRecStopText
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStopTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecVoice, UiStrings.VoiceRecStopTip + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + hotKeyText)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698673)
-                Select Case i_UShort
+                Select Case captionSet
                     Case e0Language.simpChnese
                         Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStartText
                         Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.VoiceTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.VoiceRecFormat)
@@ -122,21 +122,21 @@ Partial Public Class MainForm
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698660)
-                If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenModifiersText.Length > 0 Then strOften = NativeMethods.HotKeys.ScreenModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenKeyText Else strOften = String.Empty
-                Select Case i_UShort
+                If NativeMethods.HotKeys.ScreenHotKeyEnabled And NativeMethods.HotKeys.ScreenModifiersText.Length > 0 Then hotKeyText = NativeMethods.HotKeys.ScreenModifiersText + StringResolver.GetString(2131693403) + NativeMethods.HotKeys.ScreenKeyText Else hotKeyText = String.Empty
+                Select Case captionSet
                     Case e0Language.simpChnese
                         Me.ButtonRecScreen.Text = UiStrings.ScreenRecStartText
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + hotKeyText)
                     Case e0Language.English
                         Me.ButtonRecScreen.Text = UiStrings.ScreenRecStopText
-                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStopTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + strOften)
+                        Me.ToolTip1.SetToolTip(Me.ButtonRecScreen, UiStrings.ScreenRecStopTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + UiStrings.ScreenTypeName + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.ScreenRecFormat + StringResolver.GetString(2131693397) + UiStrings.HotKeyLabel + hotKeyText)
                 End Select
                 Exit Sub
             Case StringResolver.GetString(2131698183)
-                Select Case i_UShort
+                Select Case captionSet
                     Case e0Language.simpChnese
                         Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStartText
-                        ' LiveSource carries the same 9-character minimum as PlayerSource.
+                        ' VideoInputDevice carries the same 9-character minimum as AudioInputDevice.
                         Me.ToolTip1.SetToolTip(Me.ButtonRecTVCam, UiStrings.TVCamRecStartTip + StringResolver.GetString(2131693397) + UiStrings.RecordTypeLabel + EncoderState._profileSettings.VideoInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.SourceLabel + EncoderState._profileSettings.AudioInputDevice.Substring(9) + StringResolver.GetString(2131693397) + UiStrings.OutputLabel + EncoderState._profileInfo.TVRecFormat)
                     Case e0Language.English
                         Me.ButtonRecTVCam.Text = UiStrings.TVCamRecStopText
@@ -251,7 +251,7 @@ ErrExit_Sub:
             Case (StringResolver.GetString(2131693004))
             Case (StringResolver.GetString(2131692989))
             Case Else
-                ' A completed page outside the prefix list shows the Flash control again, undoing
+                ' A completed page outside the prefix list shows the ads browser again, undoing
                 ' the swap made when the timer started a refresh.
                 Me.WebBrowserAds.Visible = True
                 Me.PictureBoxOS.Visible = False
@@ -418,8 +418,7 @@ ErrExit_Sub:
                 ' hotkey id, and hotkey messages arrive at this form's window handle.
                 NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.VoiceAtomId)
                 NativeMethods.HotKeys.VoiceAtomId = NativeMethods.GlobalAddAtomA(StringResolver.GetString(2131692038))
-                Dim key As System.IntPtr = Me.Handle
-                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.VoiceAtomId, CInt(NativeMethods.HotKeys.VoiceModifiers), GetKeyCode(NativeMethods.HotKeys.VoiceKeyText))
+                imode = NativeMethods.RegisterHotKey(Me.Handle.ToInt32(), NativeMethods.HotKeys.VoiceAtomId, CInt(NativeMethods.HotKeys.VoiceModifiers), GetKeyCode(NativeMethods.HotKeys.VoiceKeyText))
             End If
         End If
         Exit Sub
@@ -452,8 +451,7 @@ ErrExit_Sub:
 
                 NativeMethods.GlobalDeleteAtom(NativeMethods.HotKeys.ScreenAtomId)
                 NativeMethods.HotKeys.ScreenAtomId = NativeMethods.GlobalAddAtomA(StringResolver.GetString(2131692519))
-                Dim key As System.IntPtr = Me.Handle
-                imode = NativeMethods.RegisterHotKey(key.ToInt32(), NativeMethods.HotKeys.ScreenAtomId, CInt(NativeMethods.HotKeys.ScreenModifiers), GetKeyCode(NativeMethods.HotKeys.ScreenKeyText))
+                imode = NativeMethods.RegisterHotKey(Me.Handle.ToInt32(), NativeMethods.HotKeys.ScreenAtomId, CInt(NativeMethods.HotKeys.ScreenModifiers), GetKeyCode(NativeMethods.HotKeys.ScreenKeyText))
             End If
         End If
         Exit Sub
@@ -465,7 +463,7 @@ ErrExit_Sub:
         On Error GoTo ErrExit_Sub
 
         ' The fields are reset first so that a missing key or a bad value leaves the later ones at
-        ' 0. RecTimeAllowSecs is assigned only when all four reads succeed; otherwise it keeps its
+        ' 0. RecordSettings.FileSize is assigned only when all four reads succeed; otherwise it keeps its
         ' previous value.
         NativeMethods.RecordSettings.Day = 0
         NativeMethods.RecordSettings.Hour = 0

@@ -144,10 +144,10 @@ Partial Public Class MainForm
 
     Private Sub OnShowHelpTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerShowHelp.Tick
         ' Every error in this handler is skipped silently, including a failure to show the
-        ' settings form.
+        ' help form.
         On Error Resume Next
         ' This handler only turns the watchdog off; nothing here turns it back on after the
-        ' settings form closes.
+        ' help form closes.
         TimerShowHelp.Enabled = False
         My.Forms.HowToWork.Show()
     End Sub
@@ -215,7 +215,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnRecordTimeLengthTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLimitedUserDefinition.Tick
-        ' StopAfterSeconds is in seconds. For example, 90 becomes 90000 ms against the stopwatch.
+        ' RecordSettings.FileSize is in seconds. For example, 90 becomes 90000 ms against the stopwatch.
         If _elapsedWatch.ElapsedMilliseconds > NativeMethods.RecordSettings.FileSize * 1000 Then
             TimerLimitedUserDefinition.Enabled = False
             ' Uses the same button order as the trial check, but shows no message box.
@@ -283,7 +283,7 @@ Partial Public Class MainForm
         RegSystemWideHotKeyRecVoice()
         RegSystemWideHotKeyRecScreen()
         ApplyLocalizedTexts()
-        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(RegKey, False)
         If key IsNot Nothing Then
             ListBoxChannels.Items.AddRange(key.GetValueNames())
             key.Close()

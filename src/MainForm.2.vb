@@ -631,7 +631,7 @@ Partial Public Class MainForm
         'ButtonMute
         '
         Me.ButtonMute.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ButtonMute.Image = CType(ButtonImages.tt(), System.Drawing.Image)
+        Me.ButtonMute.Image = ButtonImages.tt()
         Me.ButtonMute.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ButtonMute.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ButtonMute.Name = StringResolver.GetString(2131702128)
@@ -641,7 +641,7 @@ Partial Public Class MainForm
         'ButtonStop
         '
         Me.ButtonStop.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ButtonStop.Image = CType(ButtonImages.ub(), System.Drawing.Image)
+        Me.ButtonStop.Image = ButtonImages.ub()
         Me.ButtonStop.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ButtonStop.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ButtonStop.Name = StringResolver.GetString(2131698123)
@@ -651,7 +651,7 @@ Partial Public Class MainForm
         'LabelProgressTop
         '
         Me.LabelProgressTop.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.LabelProgressTop.Image = CType(ButtonImages.ua(), System.Drawing.Image)
+        Me.LabelProgressTop.Image = ButtonImages.ua()
         Me.LabelProgressTop.Location = New System.Drawing.Point(230, 11)
         Me.LabelProgressTop.Margin = New System.Windows.Forms.Padding(0)
         Me.LabelProgressTop.Name = StringResolver.GetString(2131702088)
@@ -724,7 +724,7 @@ Partial Public Class MainForm
         'ButtonPlay
         '
         Me.ButtonPlay.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ButtonPlay.Image = CType(ButtonImages.tx(), System.Drawing.Image)
+        Me.ButtonPlay.Image = ButtonImages.tx()
         Me.ButtonPlay.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.ButtonPlay.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ButtonPlay.Name = StringResolver.GetString(2131705472)
@@ -734,8 +734,8 @@ Partial Public Class MainForm
         'PictureBoxVolumeTop
         '
         Me.PictureBoxVolumeTop.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBoxVolumeTop.ErrorImage = CType(ButtonImages.ua(), System.Drawing.Image)
-        Me.PictureBoxVolumeTop.Image = CType(ButtonImages.ud(), System.Drawing.Image)
+        Me.PictureBoxVolumeTop.ErrorImage = ButtonImages.ua()
+        Me.PictureBoxVolumeTop.Image = ButtonImages.ud()
         Me.PictureBoxVolumeTop.Location = New System.Drawing.Point(130, 10)
         Me.PictureBoxVolumeTop.Name = StringResolver.GetString(2131705459)
         Me.PictureBoxVolumeTop.Size = New System.Drawing.Size(10, 11)

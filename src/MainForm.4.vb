@@ -49,8 +49,8 @@ Partial Public Class MainForm
             ' At 10 px or less the slider grows by one pixel per resize rather than being
             ' recomputed.
             If LabelProgressBack.Width > 10 Then
-                ' Abs keeps the width positive. With a 600 px panel and an 80 px volume slider the
-                ' width is 600-230-160 = 210. With a 300 px panel it is |-90| = 90.
+                ' Abs keeps the width positive. With a 600 px panel and the 21 px fast-forward label
+                ' the width is 600-230-42 = 328. With a 250 px panel it is |-22| = 22.
                 LabelProgressBack.Width = System.Math.Abs(Me.PanelButton.Width - 230 - LabelFastForward.Width * 2)
                 Me.LabelFastForward.Left = Me.LabelProgressBack.Right + 3
             Else
@@ -60,7 +60,7 @@ Partial Public Class MainForm
 
             ' Side panels go on whichever side is nearer the primary screen's centre. With a 1920
             ' px screen, a form at Left 100 and 800 px wide has its centre at 500 < 960, so the
-            ' channel tabs and video panel sit on the left and the player on the right. Otherwise
+            ' channel and recordings panels sit on the left and the player on the right. Otherwise
             ' the layout is mirrored.
             If Me.Left + CInt((Me.Width / 2)) < (Screen.PrimaryScreen.Bounds.Width / 2) Then
                 Me.PanelChannel.Left = 0
@@ -97,8 +97,8 @@ Partial Public Class MainForm
             Me.LabelMediaInfo.Width = Me.LabelPlayingTime.Left - Me.PanelButton.Left
             ' PanelAds spans both side panels, under them.
             Me.PanelAds.Width = Me.PanelRecFile.Width + Me.PanelChannel.Width
-            ' The fixed 130 is used in place of the bar's width. For a 330 px panel the bar's Left
-            ' is (330-130)/2 = 100. At 130 px or less, the bar and label keep their previous
+            ' The fixed 130 is used in place of the logo's width. For a 330 px panel the logo's Left
+            ' is (330-130)/2 = 100. At 130 px or less, the logo and the link keep their previous
             ' positions.
             If Me.PanelAds.Width > 130 Then
                 Me.PictureBoxOS.Left = CInt(((Me.PanelAds.Width - 130) / 2))
@@ -294,7 +294,7 @@ Partial Public Class MainForm
     ''' The argument is never changed, despite ByRef. On Error Resume Next lets playback start even
     ''' if stopping the encoder fails.
     ''' </summary>
-    Public Sub ToPlay(ByRef tmpFileURL As String)
+    Public Sub ToPlay(ByRef fileURL As String)
         On Error Resume Next
         ' Saves the auto-reconnect menu state each time playback starts.
         NativeMethods.Options.AutoReconnect = m_M_AutoReconnect.Checked
@@ -306,7 +306,7 @@ Partial Public Class MainForm
         LabelMediaInfo.Visible = True
         LabelPlayingTime.Visible = True
         AxWindowsMediaPlayer1.Visible = True
-        AxWindowsMediaPlayer1.URL = tmpFileURL
+        AxWindowsMediaPlayer1.URL = fileURL
         AxWindowsMediaPlayer1.Ctlcontrols.play()
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class MainForm
 
     ''' <summary>
     ''' Under On Error Resume Next, if the channel key cannot be opened, the assignment to
-    ''' CurrentChannelURL is skipped. ToPlay then receives whatever URL it already held.
+    ''' NativeMethods.PlayFile is skipped. ToPlay then receives whatever it already held.
     ''' </summary>
     Private Sub RestoreUiState()
         On Error Resume Next
@@ -335,7 +335,7 @@ Partial Public Class MainForm
         m_M_RestrictMouseAreaOnScreen.Checked = NativeMethods.Options.RestrictMouseArea
         m_M_LivePlaybackRecScreen.Checked = NativeMethods.Options.LivePlaybackRecScreen
         m_M_RecordingMute.Checked = NativeMethods.Options.RecordingMute
-        Dim cuServKey As RegistryKey
+        Dim key As RegistryKey
         Dim i As Integer
         ' The thumb moves half a pixel per volume unit. Volume 100 puts it 50 px right of the
         ' track's X.
@@ -370,9 +370,9 @@ Partial Public Class MainForm
                     ListBoxChannels.SelectedIndex = i
                 End If
             Next
-            cuServKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
-            NativeMethods.PlayFile = CStr(cuServKey.GetValue(NativeMethods.Options.LastChannel))
-            cuServKey.Close()
+            key = Registry.CurrentUser.OpenSubKey(RegKey, False)
+            NativeMethods.PlayFile = CStr(key.GetValue(NativeMethods.Options.LastChannel))
+            key.Close()
             ToPlay(NativeMethods.PlayFile)
         End If
     End Sub
@@ -381,12 +381,12 @@ Partial Public Class MainForm
     ''' A missing value yields an empty string, because CStr(Nothing) is "". A missing key makes
     ''' GetValue throw to the caller.
     ''' </summary>
-    Public Function GetChannelURL(ByVal ChannelName_S As String) As String
+    Public Function GetChannelURL(ByVal channelName As String) As String
 
         Dim ChannelURL_Reg As String
-        Dim cuServKey As RegistryKey = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
-        ChannelURL_Reg = CStr(cuServKey.GetValue(ChannelName_S))
-        cuServKey.Close()
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey(RegKey, False)
+        ChannelURL_Reg = CStr(key.GetValue(channelName))
+        key.Close()
         GetChannelURL = ChannelURL_Reg
 
     End Function

@@ -8,7 +8,6 @@ Imports Microsoft.Win32
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    '>>>>>Local Variable
 
     '''''''''Record begin and end
     Private Sub ToggleRecording(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRecVoice.Click
@@ -95,20 +94,17 @@ ERR_H:
     End Sub
 
     ''' <summary>
-    ''' Prefixes the value with a padding string, then keeps the rightmost strNumber characters.
+    ''' Prefixes the value with a padding string, then keeps the rightmost digits characters.
     ''' Longer values are cut from the left.
     ''' </summary>
-    Private Function ZeroPad(ByVal v_String As String, ByVal strNumber As UShort) As String
-        Dim tmp_RightX As String
-        tmp_RightX = Microsoft.VisualBasic.Right(StringResolver.GetString(2131704984) & v_String, strNumber)
-        Return tmp_RightX
+    Private Function ZeroPad(ByVal value As String, ByVal digits As UShort) As String
+        Return Microsoft.VisualBasic.Right(StringResolver.GetString(2131704984) & value, digits)
     End Function
 
     Private Sub ShowChannelContextMenu(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles ListBoxChannels.MouseDown
-        Dim Button As Integer = eventArgs.Button
         ' Only a right click updates the shared selection and the menu labels. The selection
         ' is copied to NativeMethods so other forms can read it.
-        If Button = System.Windows.Forms.MouseButtons.Right Then
+        If eventArgs.Button = System.Windows.Forms.MouseButtons.Right Then
             _selectedChannel = ListBoxChannels.Text
             NativeMethods.SelectedChannelIndex = ListBoxChannels.SelectedIndex
             NativeMethods.SelectedChannel = _selectedChannel
@@ -158,7 +154,7 @@ ERR_H:
         ans = MessageBox.Show(String.Concat(Temp), NativeMethods.AppInfo.Title, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If ans = Windows.Forms.DialogResult.Yes Then
             ' Each channel is stored as a value named after the channel under this key.
-            key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), True)
+            key = Registry.CurrentUser.OpenSubKey(RegKey, True)
             key.DeleteValue(_selectedChannel)
             key.Close()
             ' The list item is removed only after the registry value has been deleted. If the
@@ -202,9 +198,9 @@ ERR_H:
             Exit Sub
         End If
         Dim key As RegistryKey
-        key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), False)
+        key = Registry.CurrentUser.OpenSubKey(RegKey, False)
         ' The stored value for the channel is loaded before the dialog opens, so the dialog
-        ' can read it from SelectedChannelQuality. A missing key ends the sub silently.
+        ' can read it from SelectedChannelURL. A missing key ends the sub silently.
         NativeMethods.SelectedChannelURL = key.GetValue(NativeMethods.SelectedChannel)
         key.Close()
         ChangeMainFormTopMost()
@@ -220,23 +216,23 @@ ERR_H:
         _channelCount = ListBoxChannels.Items.Count
         ' The arrays are 1-based, with element 0 unused. Their size is Count + 1.
         ReDim _channelNames(_channelCount)
-        ReDim _channelNames2(_channelCount)
+        ReDim _channelURLs(_channelCount)
 
         Dim tmp_key As RegistryKey
-        tmp_key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131698416), True)
+        tmp_key = Registry.CurrentUser.OpenSubKey(RegKey, True)
         Dim i As Integer = 1
         ' Every value is read into memory and deleted first. They are then written back in
         ' list order, so the stored values follow the list's order. Each list item is expected
         ' to name an existing value under this key.
         For i = 1 To _channelCount     '先将所有KEY值及内容读到内存中
             _channelNames(i) = ListBoxChannels.Items.Item(i - 1)
-            _channelNames2(i) = tmp_key.GetValue(_channelNames(i))
+            _channelURLs(i) = tmp_key.GetValue(_channelNames(i))
             tmp_key.DeleteValue(_channelNames(i))
         Next i
 
         i = 1
         For i = 1 To _channelCount     '再将内存内容塞入
-            tmp_key.SetValue(_channelNames(i), _channelNames2(i), RegistryValueKind.String)
+            tmp_key.SetValue(_channelNames(i), _channelURLs(i), RegistryValueKind.String)
         Next i
         tmp_key.Close()
     End Sub
@@ -245,7 +241,7 @@ ERR_H:
         On Error GoTo ERR_H
         Dim key As RegistryKey
         With NativeMethods.Display
-            ' The distance of the splitter from 90 is doubled. X = 110 and X = 70 both give
+            ' The volume thumb's distance from X = 90 is doubled. X = 110 and X = 70 both give
             ' 40, because of Abs.
             .Volume = CUInt(Math.Abs(PictureBoxVolumeTop.Location.X - 90) * 2)
         End With

@@ -6,7 +6,6 @@ Imports WMPLib
 
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
-    ' MINE GLOBALS
 
     Private Sub ToggleTVCamRecording(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonRecTVCam.Click
         Dim heightSav As Integer
@@ -58,35 +57,35 @@ Partial Public Class MainForm
                         Me.Top = 0
                         Me.Left = 0
                     End If
-                    ' Despite their names, these two fields hold the source height and width here;
+                    ' These two fields start as the source height and width;
                     ' the full-size case below starts from them.
-                    _fileSizeMb = AxWindowsMediaPlayer1.currentMedia.imageSourceHeight
-                    _elapsedSeconds = AxWindowsMediaPlayer1.currentMedia.imageSourceWidth
+                    _videoHeight = AxWindowsMediaPlayer1.currentMedia.imageSourceHeight
+                    _videoWidth = AxWindowsMediaPlayer1.currentMedia.imageSourceWidth
                     Select Case EncoderState._profileInfo.TVRecFormat
                         Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                             ' Half size: 1280x720 gives 640x360. CInt rounds half to even, so a
                             ' 641-pixel width gives 320.
-                            _elapsedSeconds = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth / 2)
-                            _fileSizeMb = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight / 2)
-                            _captureWidth = _elapsedSeconds
-                            _captureHeight = _fileSizeMb
+                            _videoWidth = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth / 2)
+                            _videoHeight = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight / 2)
+                            _captureWidth = _videoWidth
+                            _captureHeight = _videoHeight
                         Case StringResolver.GetString(2131704206), StringResolver.GetString(2131704160), StringResolver.GetString(2131704131), StringResolver.GetString(2131704098), StringResolver.GetString(2131704069), StringResolver.GetString(2131691236), StringResolver.GetString(2131691207)
                             ' Three-quarter size: 1280x720 gives 960x540.
-                            _elapsedSeconds = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth * 3 / 4)
-                            _fileSizeMb = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight * 3 / 4)
-                            _captureWidth = _elapsedSeconds
-                            _captureHeight = _fileSizeMb
+                            _videoWidth = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceWidth * 3 / 4)
+                            _videoHeight = CInt(AxWindowsMediaPlayer1.currentMedia.imageSourceHeight * 3 / 4)
+                            _captureWidth = _videoWidth
+                            _captureHeight = _videoHeight
                         Case StringResolver.GetString(2131691174), StringResolver.GetString(2131691131), StringResolver.GetString(2131691101), StringResolver.GetString(2131691071), StringResolver.GetString(2131691025), StringResolver.GetString(2131691507), StringResolver.GetString(2131691477)
                             ' Full size, unless the player control is smaller in either dimension;
                             ' then the control size is used. A 1920x1080 source in a 1280x700
                             ' control gives 1280x700.
                             If AxWindowsMediaPlayer1.Width < AxWindowsMediaPlayer1.currentMedia.imageSourceWidth Or AxWindowsMediaPlayer1.Height < AxWindowsMediaPlayer1.currentMedia.imageSourceHeight Then
-                                ' picBox is smaller in one dimension, which means form has been maximized to a screen that is bigger than original 
-                                _elapsedSeconds = AxWindowsMediaPlayer1.Width
-                                _fileSizeMb = AxWindowsMediaPlayer1.Height
+                                ' The player is smaller in one dimension, which means the form has been maximized to a screen that is bigger than original 
+                                _videoWidth = AxWindowsMediaPlayer1.Width
+                                _videoHeight = AxWindowsMediaPlayer1.Height
                             End If
-                            _captureWidth = _elapsedSeconds
-                            _captureHeight = _fileSizeMb
+                            _captureWidth = _videoWidth
+                            _captureHeight = _videoHeight
                         Case StringResolver.GetString(2131691447), StringResolver.GetString(2131691420), StringResolver.GetString(2131691394), StringResolver.GetString(2131691368), StringResolver.GetString(2131691358), StringResolver.GetString(2131691332)
                             ' The fixed-size profiles ignore the source size.
                             _captureWidth = 640
@@ -180,9 +179,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub NudgeWindowUntilReady()
-        Dim sizeResult As Long
+        Dim startResult As Long
         Dim waitCount As UInteger
-        _currentUrl = StringResolver.GetString(2131689740)
+        _nudgeDirection = StringResolver.GetString(2131689740)
         ' Retries setting the capture size until StartCroppedRecording returns 0, or gives up
         ' after a full 42-try cycle. Each failed try moves the window one pixel through
         ' NudgeRecordArea, and every 21st try flips the direction and lifts Top by one more. Over
@@ -192,8 +191,8 @@ Partial Public Class MainForm
             ' matched no case above, the capture size is still whatever the previous call left, or
             ' 0 on the first call.
             EncoderState.SetWmeVideoSize(CUShort(EncoderState.VideoSourceIndex), CUShort(_captureWidth), CUShort(_captureHeight))
-            sizeResult = StartCroppedRecording()
-            If sizeResult <> 0 Then
+            startResult = StartCroppedRecording()
+            If startResult <> 0 Then
                 TimerRecFileSize.Enabled = False
                 ' UInteger plus an Integer literal widens to Long, so CUInt is needed under Option
                 ' Strict.
@@ -201,14 +200,14 @@ Partial Public Class MainForm
                 If waitCount > 20 Then
                     waitCount = 0
                     Me.Top = Me.Top - 1
-                    If _currentUrl = StringResolver.GetString(2131689740) Then
-                        _currentUrl = StringResolver.GetString(2131689735)
+                    If _nudgeDirection = StringResolver.GetString(2131689740) Then
+                        _nudgeDirection = StringResolver.GetString(2131689735)
                     Else
-                        _currentUrl = StringResolver.GetString(2131689740)
+                        _nudgeDirection = StringResolver.GetString(2131689740)
                         Exit Do
                     End If
                 End If
-                NudgeRecordArea(StringResolver.GetString(2131693310), _currentUrl)
+                NudgeRecordArea(StringResolver.GetString(2131693310), _nudgeDirection)
                 ' Shows 0 to 20, because the count goes back to 0 at each direction flip.
                 Label1.Text = CStr(waitCount)
             Else
@@ -217,12 +216,12 @@ Partial Public Class MainForm
         Loop
     End Sub
 
-    Private Sub NudgeRecordArea(ByVal action As String, ByVal signal As String)
+    Private Sub NudgeRecordArea(ByVal action As String, ByVal direction As String)
         Select Case action
             Case StringResolver.GetString(2131693310)
-                Select Case signal
+                Select Case direction
                     Case StringResolver.GetString(2131689740)
-                        ' Moves the window one pixel down and right; the other signal moves it one
+                        ' Moves the window one pixel down and right; the other direction moves it one
                         ' pixel up and left.
                         Me.Top = Me.Top + 1
                         Me.Left = Me.Left + 1

@@ -15,44 +15,44 @@ Partial Public Class MainForm
       On Error GoTo DoErr
 
       Dim clientRect As New Rectangle(PointToScreen(Me.AxWindowsMediaPlayer1.Location), Me.AxWindowsMediaPlayer1.Size)
-      ' Centres the recorded area inside the player, using _fileSizeMb as the height to keep. For
-      ' example, a player height of 480 and _fileSizeMb of 360 add 60 to the top edge.
-      Dim H_i As Integer = clientRect.Top + CInt((AxWindowsMediaPlayer1.Height - _fileSizeMb) / 2) '防止视频拉伸变形
+      ' Centres the recorded area inside the player, using _videoHeight as the height to keep. For
+      ' example, a player height of 480 and _videoHeight of 360 add 60 to the top edge.
+      Dim topMargin As Integer = clientRect.Top + CInt((AxWindowsMediaPlayer1.Height - _videoHeight) / 2) '防止视频拉伸变形
 
-      Dim H_y As Integer = Screen.PrimaryScreen.Bounds.Height - clientRect.Bottom + CInt((AxWindowsMediaPlayer1.Height - _fileSizeMb) / 2)
+      Dim bottomMargin As Integer = Screen.PrimaryScreen.Bounds.Height - clientRect.Bottom + CInt((AxWindowsMediaPlayer1.Height - _videoHeight) / 2)
 
-      Dim V_i As Integer = clientRect.Left + CInt((AxWindowsMediaPlayer1.Width - _elapsedSeconds) / 2)
+      Dim leftMargin As Integer = clientRect.Left + CInt((AxWindowsMediaPlayer1.Width - _videoWidth) / 2)
 
-      Dim V_y As Integer = Screen.PrimaryScreen.Bounds.Width - clientRect.Right + CInt((AxWindowsMediaPlayer1.Width - _elapsedSeconds) / 2)
+      Dim rightMargin As Integer = Screen.PrimaryScreen.Bounds.Width - clientRect.Right + CInt((AxWindowsMediaPlayer1.Width - _videoWidth) / 2)
 
       ' These bounds are taken from the offsets before they are made even below, so they can
       ' differ from the crop margins by one pixel.
-      NativeMethods.MouseAreaLeft = V_i - 16
-      NativeMethods.MouseAreaRight = V_i + _elapsedSeconds + 2
-      NativeMethods.MouseAreaCenterX = V_i + CInt(_elapsedSeconds / 2)
-      NativeMethods.MouseAreaTop = H_i - 28
-      NativeMethods.MouseAreaBottom = H_i + _fileSizeMb + 2
-      NativeMethods.MouseAreaCenterY = H_i + CInt(_fileSizeMb / 2)
+      NativeMethods.MouseAreaLeft = leftMargin - 16
+      NativeMethods.MouseAreaRight = leftMargin + _videoWidth + 2
+      NativeMethods.MouseAreaCenterX = leftMargin + CInt(_videoWidth / 2)
+      NativeMethods.MouseAreaTop = topMargin - 28
+      NativeMethods.MouseAreaBottom = topMargin + _videoHeight + 2
+      NativeMethods.MouseAreaCenterY = topMargin + CInt(_videoHeight / 2)
 
       ' Each crop margin is made even by dropping one pixel, so 61 becomes 60.
-      If H_y Mod 2 <> 0 Then
-         H_y -= 1
+      If bottomMargin Mod 2 <> 0 Then
+         bottomMargin -= 1
       End If
-      If H_i Mod 2 <> 0 Then
-         H_i -= 1
-      End If
-
-      If V_i Mod 2 <> 0 Then
-         V_i -= 1
-      End If
-      If V_y Mod 2 <> 0 Then
-         V_y -= 1
+      If topMargin Mod 2 <> 0 Then
+         topMargin -= 1
       End If
 
-      EncoderState.VideoSource3.CroppingBottomMargin = H_y
-      EncoderState.VideoSource3.CroppingTopMargin = H_i
-      EncoderState.VideoSource3.CroppingLeftMargin = V_i
-      EncoderState.VideoSource3.CroppingRightMargin = V_y
+      If leftMargin Mod 2 <> 0 Then
+         leftMargin -= 1
+      End If
+      If rightMargin Mod 2 <> 0 Then
+         rightMargin -= 1
+      End If
+
+      EncoderState.VideoSource3.CroppingBottomMargin = bottomMargin
+      EncoderState.VideoSource3.CroppingTopMargin = topMargin
+      EncoderState.VideoSource3.CroppingLeftMargin = leftMargin
+      EncoderState.VideoSource3.CroppingRightMargin = rightMargin
 
       EncoderState.OutputFile3 = EncoderState.Encoder3.File
 
@@ -66,8 +66,8 @@ Partial Public Class MainForm
       mi = ZeroPad(Minute(startTime), 2)
       ss = ZeroPad(Second(startTime), 2)
 
-      Dim endfix As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
-      NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & endfix
+      Dim fileName As String = yy & MM & dd & HH & mi & ss & StringResolver.GetString(2131689747) '新的文件
+      NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & fileName
 
       EncoderState.OutputFile3.LocalFileName = NativeMethods.RecFileName
 
@@ -76,10 +76,10 @@ Partial Public Class MainForm
       EncoderState.Encoder3.Start()
       If NativeMethods.Options.RestrictMouseArea = True Then
 
-         Dim TT As String
+         Dim DelimCoords As String
          ' Each coordinate keeps only the last five characters of its prefixed text. A combined
          ' length under five raises an error that ends in DoErr.
-         TT = StringResolver.GetString(2131693280) & _
+         DelimCoords = StringResolver.GetString(2131693280) & _
             (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaLeft).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaLeft).Length - 5, 5) & _
             (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaTop).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaTop).Length - 5, 5) & _
             (StringResolver.GetString(2131693267) & NativeMethods.MouseAreaRight).Substring((StringResolver.GetString(2131693267) & NativeMethods.MouseAreaRight).Length - 5, 5) & _
@@ -88,9 +88,9 @@ Partial Public Class MainForm
          TimerRestricMouse.Enabled = True
 
          If System.IO.File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
-            _encoderProcess = New Process()
-            _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
-            _encoderProcess.StartInfo.Arguments = TT
+            _restrictMouseProcess = New Process()
+            _restrictMouseProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
+            _restrictMouseProcess.StartInfo.Arguments = DelimCoords
 
             StartRestrictMouseProcess()
 
@@ -117,7 +117,7 @@ Partial Public Class MainForm
             FileListBoxRecFileList.SelectedIndex = m
 
             ' If no entry matches, the last entry stays selected.
-            If FileListBoxRecFileList.FileName = endfix Then
+            If FileListBoxRecFileList.FileName = fileName Then
                Exit For
             End If
 
@@ -154,8 +154,8 @@ DoErr:
 
       My.Forms.RecScreenOverlayForm.Close()
       Dim R As Long
-      Dim StartingTime As UInt32
-      StartingTime = 0
+      Dim retryCount As UInt32
+      retryCount = 0
 Starting:
       R = 0
 
@@ -171,9 +171,9 @@ GOER:
       NudgeRecordArea(StringResolver.GetString(2131693289), String.Empty)
 
       ' Shows the retry count before this retry, so the first failure shows 0.
-      Label1.Text = StartingTime
-      StartingTime += 1
-      If StartingTime > 20 Then Return
+      Label1.Text = retryCount
+      retryCount += 1
+      If retryCount > 20 Then Return
 
       GoTo Starting
 

@@ -25,8 +25,8 @@ Partial Public Class MainForm
         ' The output video size depends on the profile's mode name. Each Case lists several names
         ' that share one size. If no name matches, the size fields keep the values from the
         ' previous call, or 0 on the first call.
-        Dim RecFileSize_AS As String = EncoderState._profileInfo.ScreenRecFormat
-        Select Case RecFileSize_AS
+        Dim RecProfile_AS As String = EncoderState._profileInfo.ScreenRecFormat
+        Select Case RecProfile_AS
             Case StringResolver.GetString(2131703926), StringResolver.GetString(2131703880), StringResolver.GetString(2131703851), StringResolver.GetString(2131703818), StringResolver.GetString(2131704301), StringResolver.GetString(2131704268), StringResolver.GetString(2131704239)
                 ' A 1000 x 600 region gives 500 x 300. CInt rounds halves to even, so a width of
                 ' 1001 gives 500 and 1003 gives 502.
@@ -80,26 +80,26 @@ Partial Public Class MainForm
         ' Each margin is the distance from a screen edge to the region plus a per-edge adjustment.
         ' On a 1080-high screen, a region at top 100 with height 500 leaves a bottom margin of
         ' 1080 - 100 - 500 = 480 before adjustment.
-        Dim RecPixelLeftTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenTopAdd
-        Dim RecPixelRightBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenBottomAdd
-        Dim RecPixelLeftRight_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenLeftAdd
-        Dim RecPixelLeftBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenRightAdd
+        Dim RecPixelTop_AS As Integer = RecScreenOverlayFormTop + NativeMethods.RecScreenTopAdd
+        Dim RecPixelBottom_AS As Integer = Screen.PrimaryScreen.Bounds.Height - RecScreenOverlayFormTop - RecScreenOverlayFormHeight + NativeMethods.RecScreenBottomAdd
+        Dim RecPixelLeft_AS As Integer = RecScreenOverlayFormLeft + NativeMethods.RecScreenLeftAdd
+        Dim RecPixelRight_AS As Integer = Screen.PrimaryScreen.Bounds.Width - RecScreenOverlayFormLeft - RecScreenOverlayFormWidth + NativeMethods.RecScreenRightAdd
         ' A region that reaches past a screen edge would give a negative margin, so margins are
         ' clamped to zero.
-        If RecPixelLeftTop_AS < 0 Then RecPixelLeftTop_AS = 0
-        If RecPixelRightBottom_AS < 0 Then RecPixelRightBottom_AS = 0
-        If RecPixelLeftRight_AS < 0 Then RecPixelLeftRight_AS = 0
-        If RecPixelLeftBottom_AS <= 0 Then RecPixelLeftBottom_AS = 0
+        If RecPixelTop_AS < 0 Then RecPixelTop_AS = 0
+        If RecPixelBottom_AS < 0 Then RecPixelBottom_AS = 0
+        If RecPixelLeft_AS < 0 Then RecPixelLeft_AS = 0
+        If RecPixelRight_AS <= 0 Then RecPixelRight_AS = 0
 
         ' Each margin is rounded down to an even number, so 481 becomes 480. Zero stays zero.
-        If RecPixelRightBottom_AS Mod 2 <> 0 Then RecPixelRightBottom_AS = RecPixelRightBottom_AS - 1
-        If RecPixelLeftTop_AS Mod 2 <> 0 Then RecPixelLeftTop_AS = RecPixelLeftTop_AS - 1
-        If RecPixelLeftRight_AS Mod 2 <> 0 Then RecPixelLeftRight_AS = RecPixelLeftRight_AS - 1
-        If RecPixelLeftBottom_AS Mod 2 <> 0 Then RecPixelLeftBottom_AS = RecPixelLeftBottom_AS - 1
-        EncoderState.VideoSource.CroppingTopMargin = RecPixelLeftTop_AS
-        EncoderState.VideoSource.CroppingBottomMargin = RecPixelRightBottom_AS
-        EncoderState.VideoSource.CroppingLeftMargin = RecPixelLeftRight_AS
-        EncoderState.VideoSource.CroppingRightMargin = RecPixelLeftBottom_AS
+        If RecPixelBottom_AS Mod 2 <> 0 Then RecPixelBottom_AS = RecPixelBottom_AS - 1
+        If RecPixelTop_AS Mod 2 <> 0 Then RecPixelTop_AS = RecPixelTop_AS - 1
+        If RecPixelLeft_AS Mod 2 <> 0 Then RecPixelLeft_AS = RecPixelLeft_AS - 1
+        If RecPixelRight_AS Mod 2 <> 0 Then RecPixelRight_AS = RecPixelRight_AS - 1
+        EncoderState.VideoSource.CroppingTopMargin = RecPixelTop_AS
+        EncoderState.VideoSource.CroppingBottomMargin = RecPixelBottom_AS
+        EncoderState.VideoSource.CroppingLeftMargin = RecPixelLeft_AS
+        EncoderState.VideoSource.CroppingRightMargin = RecPixelRight_AS
 
         EncoderState.EncoderFile = EncoderState.Encoder.File
 
@@ -115,7 +115,7 @@ Partial Public Class MainForm
         MinuteNow_AS = ZeroPad(CStr(Minute(StartTime_AS)), 2)
         SecondNow_AS = ZeroPad(CStr(Second(StartTime_AS)), 2)
         Dim RecFileNameAS As String = YearNow_AS & MonNow_AS & DayNow_AS & HourNow_As & MinuteNow_AS & SecondNow_AS & StringResolver.GetString(2131689747) 'For the file rec.name.
-        ' The full path is kept in gFullDefaultRecPath because playback below reads it after
+        ' The full path is kept in NativeMethods.RecFileName because playback below reads it after
         ' recording starts.
         NativeMethods.RecFileName = NativeMethods.Display.RecordFolder & StringResolver.GetString(2131697972) & RecFileNameAS
         ' The output file is set before PrepareToEncode so that the prepared session writes to it.
@@ -150,9 +150,9 @@ Partial Public Class MainForm
             ' The helper program is started only when it exists in the installation directory. It
             ' receives the coordinate string as its arguments.
             If File.Exists(NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)) Then
-                _encoderProcess = New Process
-                _encoderProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
-                _encoderProcess.StartInfo.Arguments = DelimCoords
+                _restrictMouseProcess = New Process
+                _restrictMouseProcess.StartInfo.FileName = NativeMethods.AppInfo.AppPath & StringResolver.GetString(2131693263)
+                _restrictMouseProcess.StartInfo.Arguments = DelimCoords
                 StartRestrictMouseProcess()
             End If
         End If
@@ -172,7 +172,7 @@ Partial Public Class MainForm
         ' An empty list would take the UShort counter to -1, an overflow that StartRec_AS_Pre would retry.
         If FileListBoxRecFileList.Items.Count > 0 Then
             For IAS = 0 To FileListBoxRecFileList.Items.Count - 1
-                CType(FileListBoxRecFileList, System.Windows.Forms.ListBox).SelectedIndex = IAS
+                FileListBoxRecFileList.SelectedIndex = IAS
                 If FileListBoxRecFileList.FileName = RecFileNameAS Then Exit For
             Next IAS
         End If
@@ -189,7 +189,7 @@ MainErrHandle:
     Private Sub ToggleScreenRecording(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ButtonRecScreen.Click
         ' Errors are ignored so that the remaining stop steps still run after one of them fails.
         On Error Resume Next
-        ' The button text decides which branch runs: the preview branch or the recording branch.
+        ' The button text decides which branch runs: start (the area overlay) or stop the screen recording.
         If ButtonRecScreen.Text = UiStrings.ScreenRecIdleText Then
             PictureBoxCam.Visible = False
             m_M_PreviewCamera.Checked = False
@@ -210,9 +210,9 @@ MainErrHandle:
     End Sub
 
     ''' <summary>
-    ''' Toggles the export column. When checked, the panel shrinks to width 1 and the form narrows
-    ''' by Ofset - 1. When unchecked, both are restored. With an Ofset of 200, the form changes by
-    ''' 199 and the panel switches between 1 and 200.
+    ''' Toggles the channel side panel. When checked, the panel shrinks to width 1 and the form
+    ''' narrows by SidePanelWidth - 1. When unchecked, both are restored. With a SidePanelWidth of
+    ''' 200, the form changes by 199 and the panel switches between 1 and 200.
     ''' </summary>
     Private Sub ToggleChannelPanel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideChannels.Click
         If m_M_HideChannels.Checked Then
@@ -231,7 +231,7 @@ MainErrHandle:
     End Sub
 
     ''' <summary>
-    ''' Same toggle as the export column, applied to the import column.
+    ''' Same toggle as ToggleChannelPanel, applied to the recordings side panel.
     ''' </summary>
     Private Sub ToggleRecFilePanel(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles m_M_HideRecFiles.Click
         If m_M_HideRecFiles.Checked Then

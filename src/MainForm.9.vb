@@ -6,13 +6,13 @@ Partial Public Class MainForm
     '---------------------------------------------------------------------------------------------------------
     '  CLASS EVENT handlers
     '---------------------------------------------------------------------------------------------------------
-    Private Sub ShowRecFileContextMenu(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles FileListBoxRecFileList.MouseDown
-        '右クリックでコンテキストメニュー表示、デフォルトログファイルによってメニュー制御
-        If i.Button = MouseButtons.Right Then
-            '監視ログファイル名、ツールチップ変更
+    Private Sub ShowRecFileContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FileListBoxRecFileList.MouseDown
+        ' A right click sets the recordings menu from the selected file.
+        If e.Button = MouseButtons.Right Then
+            ' The open-folder item.
             m_RecFileList_OpenFolder.Text = UiStrings.RecFileOpenFolderMenuText
             m_RecFileList_OpenFolder.ToolTipText = UiStrings.RecFileOpenFolderMenuTip
-            '監視ログファイルが存在する場合（デフォルトログバインドがある場合）bindログ項目表示
+            ' With a file selected, the file items are enabled and name it.
             If FileListBoxRecFileList.FileName.Length > 0 Then
                 m_RecFileList_Rename.Enabled = True
                 m_RecFileList_Delete.Enabled = True
@@ -24,13 +24,13 @@ Partial Public Class MainForm
                 m_RecFileList_Rename.ToolTipText = UiStrings.RecFileRenameMenuTip
                 m_RecFileList_Delete.Text = UiStrings.RecFileDeleteMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
                 m_RecFileList_Delete.ToolTipText = UiStrings.RecFileDeleteMenuTip
-                'ログファイル名から拡張子を抜き出し取得
+                ' The extension of the selected file.
                 Dim FileExtension As String = FileListBoxRecFileList.FileName
                 ' Keeps the last four characters, e.g. "notice.txt" gives ".txt". The ToUpper
                 ' below makes the match ignore case on the file name side.
                 FileExtension = FileExtension.Substring(FileExtension.Length - 4)
-                ' When none of the three matches, the two open items are disabled even though a
-                ' log is bound.
+                ' When none of the three matches, the split and cut items are disabled even though
+                ' a file is selected.
                 If FileExtension.ToUpper = StringResolver.GetString(2131693119) Or FileExtension.ToUpper = StringResolver.GetString(2131693096) Or FileExtension.ToUpper = StringResolver.GetString(2131693093) Then
                     m_RecFileList_AverageSplit.Text = UiStrings.RecFileAverageSplitMenuText & StringResolver.GetString(2131704981) & FileListBoxRecFileList.FileName
                     m_RecFileList_AverageSplit.ToolTipText = UiStrings.RecFileAverageSplitMenuTip
@@ -43,25 +43,25 @@ Partial Public Class MainForm
                     m_RecFileList_GetPartOf.Enabled = False
                 End If
             Else
-                '監視ログファイルがない場合(デフォルトログバインドがない場合）
+                ' No file selected.
                 m_RecFileList_Rename.Text = UiStrings.RecFileRenameMenuText
                 m_RecFileList_Delete.Text = UiStrings.RecFileDeleteMenuText
                 m_RecFileList_AverageSplit.Text = UiStrings.RecFileAverageSplitMenuText
                 m_RecFileList_GetPartOf.Text = UiStrings.RecFileGetPartOfMenuText
-                ' With no bound log, every log item is disabled and shows its bare label.
+                ' With no file selected, every file item is disabled and shows its bare label.
                 m_RecFileList_Rename.Enabled = False
                 m_RecFileList_Delete.Enabled = False
                 m_RecFileList_AverageSplit.Enabled = False
                 m_RecFileList_GetPartOf.Enabled = False
             End If
 
-            'ログ観フォルダーを表示,開く
+            ' The select-output-folder item.
             m_RecFileList_SelectOutFolder.Text = UiStrings.RecFileSelectOutFolderMenuText
             m_RecFileList_SelectOutFolder.ToolTipText = UiStrings.RecFileSelectOutFolderMenuTip
         End If
     End Sub
 
-    Private Sub OpenRecAVFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AV_Format.Click
+    Private Sub OpenRecAVFormatDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_Rec_AV_Format.Click
         ChangeMainFormTopMost()
         ' RecordFormatKind is set before ShowDialog; the four record-format handlers differ only in
         ' this value.
@@ -69,23 +69,22 @@ Partial Public Class MainForm
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ToggleReconnect(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoReconnect.Click
+    Private Sub ToggleReconnect(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_AutoReconnect.Click
         If m_M_AutoReconnect.Checked = True Then
             m_M_AutoReconnect.Checked = False
         Else
             m_M_AutoReconnect.Checked = True
         End If
-        ' The check is copied to rb.xa and also drives TimerReconnect, so that timer runs only
+        ' The check is copied to Options.AutoReconnect and also drives TimerReconnect, so that timer runs only
         ' while the item is checked.
         NativeMethods.Options.AutoReconnect = m_M_AutoReconnect.Checked
         TimerReconnect.Enabled = m_M_AutoReconnect.Checked
     End Sub
 
-    Private Sub ToggleAutoPlayLastChannel(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_AutoPlayLastChannel.Click
-        '枠内コントロール表示非表示
+    Private Sub ToggleAutoPlayLastChannel(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_AutoPlayLastChannel.Click
         If m_M_AutoPlayLastChannel.Checked = True Then
             m_M_AutoPlayLastChannel.Checked = False
-            ' The check and rb.xb always flip together.
+            ' The check and Options.AutoPlayLastChannel always flip together.
             NativeMethods.Options.AutoPlayLastChannel = False
         Else
             m_M_AutoPlayLastChannel.Checked = True
@@ -93,19 +92,19 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OpenRecACFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AC_Format.Click
+    Private Sub OpenRecACFormatDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_Rec_AC_Format.Click
         ChangeMainFormTopMost()
         UiStrings.RecordFormatKind = StringResolver.GetString(2131693069)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub OpenRecASFormatDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_Rec_AS_Format.Click
+    Private Sub OpenRecASFormatDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_Rec_AS_Format.Click
         ChangeMainFormTopMost()
         UiStrings.RecordFormatKind = StringResolver.GetString(2131693563)
         My.Forms.RecordFormatForm.ShowDialog()
     End Sub
 
-    Private Sub ToggleTopMost(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_TopMost.Click
+    Private Sub ToggleTopMost(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_TopMost.Click
         If m_M_TopMost.Checked = True Then
             m_M_TopMost.Checked = False
             NativeMethods.Options.AlwaysOnTop = False
@@ -113,11 +112,11 @@ Partial Public Class MainForm
             m_M_TopMost.Checked = True
             NativeMethods.Options.AlwaysOnTop = True
         End If
-        ' TopMost follows the check, which rb.wx also records.
+        ' TopMost follows the check, which Options.AlwaysOnTop also records.
         Me.TopMost = m_M_TopMost.Checked
     End Sub
 
-    Private Sub ToggleEncodingPreview(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_PreviewCamera.Click
+    Private Sub ToggleEncodingPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_PreviewCamera.Click
         If m_M_PreviewCamera.Checked = True Then
             m_M_PreviewCamera.Checked = False
             NativeMethods.Display.PreviewCamera = False
@@ -125,7 +124,7 @@ Partial Public Class MainForm
             LabelMediaInfo.Visible = True
             LabelPlayingTime.Visible = True
             PictureBoxCam.Visible = False
-            ' Turning the preview off stops sw and shows the player and both labels again.
+            ' Turning the preview off stops EncoderState.WmeCam and shows the player and both labels again.
             EncoderState.WmeCam.Stop()
 
             ButtonTextAndTip(StringResolver.GetString(2131698673), 0)
@@ -139,7 +138,7 @@ Partial Public Class MainForm
             LabelPlayingTime.Visible = False
             PictureBoxCam.Visible = True
             ' The player and labels are hidden and the player is closed before StartPreview, which
-            ' on failure turns the check and ra.wk back off.
+            ' on failure turns the check and Display.PreviewCamera back off.
             AxWindowsMediaPlayer1.close()
             ButtonTextAndTip(StringResolver.GetString(2131698183), 0)
 
@@ -178,7 +177,7 @@ L0:
             Case Else
                 MessageBox.Show(Err.Number & StringResolver.GetString(2131698785) & Err.Description, NativeMethods.AppInfo.Title)
         End Select
-        ' Clears the menu check and ra.wk so they again match a visible player.
+        ' Clears the menu check and Display.PreviewCamera so they again match a visible player.
         m_M_PreviewCamera.Checked = False
         NativeMethods.Display.PreviewCamera = False
         AxWindowsMediaPlayer1.Visible = True
@@ -186,19 +185,20 @@ L0:
         EncoderState.UpdateCapturePreview(9999)
     End Sub
 
-    Private Sub OnRestrictMouseTick(ByVal e As Object, ByVal i As System.EventArgs) Handles TimerRestricMouse.Tick
+    Private Sub OnRestrictMouseTick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerRestricMouse.Tick
         Dim pos As System.Drawing.Point
         pos = Windows.Forms.Cursor.Position  '現在のカーソルの位置
 
-        ' Bounds are inclusive on all four sides. A cursor inside qh..qj by qk..qm is moved two
-        ' pixels past the bottom-right corner, e.g. qj=100 and qm=50 put it at (102, 52).
+        ' Bounds are inclusive on all four sides. A cursor inside MouseAreaLeft..MouseAreaRight by
+        ' MouseAreaTop..MouseAreaBottom is moved two pixels past the bottom-right corner, e.g.
+        ' MouseAreaRight = 100 and MouseAreaBottom = 50 put it at (102, 52).
         If (pos.X >= NativeMethods.MouseAreaLeft And Windows.Forms.Cursor.Position.X <= NativeMethods.MouseAreaRight And _
             Windows.Forms.Cursor.Position.Y >= NativeMethods.MouseAreaTop And Windows.Forms.Cursor.Position.Y <= NativeMethods.MouseAreaBottom) Then
             NativeMethods.SetCursorPos(NativeMethods.MouseAreaRight + 2, NativeMethods.MouseAreaBottom + 2)
         End If
     End Sub
 
-    Private Sub ToggleRestrictMouseArea(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
+    Private Sub ToggleRestrictMouseArea(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_RestrictMouseAreaOnScreen.Click
         If m_M_RestrictMouseAreaOnScreen.Checked = True Then
             m_M_RestrictMouseAreaOnScreen.Checked = False
             NativeMethods.Options.RestrictMouseArea = False
@@ -213,7 +213,7 @@ L0:
         ' started.
         On Error Resume Next
 
-        _encoderProcess.Kill()
+        _restrictMouseProcess.Kill()
 
     End Sub
 
@@ -221,11 +221,11 @@ L0:
         ' Start errors are ignored as well; the caller gets no sign that the process failed to
         ' start.
         On Error Resume Next
-        _encoderProcess.Start()
+        _restrictMouseProcess.Start()
 
     End Sub
 
-    Private Sub UpdatePlaybackButtons(ByVal e As System.Object, ByVal i As System.EventArgs) Handles AxWindowsMediaPlayer1.StatusChange
+    Private Sub UpdatePlaybackButtons(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AxWindowsMediaPlayer1.StatusChange
         ' These are separate If statements, not ElseIf, so for an idle state both this step and
         ' that state's own block below run.
         If AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsMediaEnded Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsStopped Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady Or AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsUndefined Then
@@ -431,7 +431,7 @@ L0:
             LabelProgressTop.Enabled = False
             LabelProgressTop.Left = LabelProgressBack.Left
         End If
-        ' Runs after every state block, so when the file at qs is missing the pause and stop
+        ' Runs after every state block, so when the file at PlayFile is missing the pause and stop
         ' buttons fall back to the tq and arj images with Tag 1, whatever the play state set
         ' above.
         If System.IO.File.Exists(NativeMethods.PlayFile) = False Then
@@ -461,7 +461,7 @@ L0:
         End If
     End Sub
 
-    Private Sub OpenCameraDeviceDialog(ByVal e As Object, ByVal i As System.EventArgs) Handles m_M_CameraDevices.Click
+    Private Sub OpenCameraDeviceDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_M_CameraDevices.Click
         ChangeMainFormTopMost()
         My.Forms.CameraDeviceForm.ShowDialog()
     End Sub
@@ -518,7 +518,7 @@ L0:
         LabelMediaInfo.Width = LabelPlayingTime.Left - PanelButton.Left
     End Sub
 
-    Private Sub ButtonRecScreen_Paint(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
+    Private Sub ButtonRecScreen_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecScreen.Paint
         ' Lines are drawn only while UnderlineFlag is True. Each is horizontal, running from x to x + 9 at
         ' one y.
         If NativeMethods.UnderlineFlag = True Then
@@ -528,11 +528,11 @@ L0:
             ' Which coordinate pair is used depends on whether ButtonRecScreen currently shows ScreenRecLineText.
             If ButtonRecScreen.Text = UiStrings.ScreenRecLineText Then
 
-                i.Graphics.DrawLine(p, UiStrings.ScreenRecLineX, UiStrings.ScreenRecLineY, UiStrings.ScreenRecLineX + 9, UiStrings.ScreenRecLineY)
+                e.Graphics.DrawLine(p, UiStrings.ScreenRecLineX, UiStrings.ScreenRecLineY, UiStrings.ScreenRecLineX + 9, UiStrings.ScreenRecLineY)
 
             Else
 
-                i.Graphics.DrawLine(p, UiStrings.ScreenRecOtherLineX, UiStrings.ScreenRecOtherLineY, UiStrings.ScreenRecOtherLineX + 9, UiStrings.ScreenRecOtherLineY)
+                e.Graphics.DrawLine(p, UiStrings.ScreenRecOtherLineX, UiStrings.ScreenRecOtherLineY, UiStrings.ScreenRecOtherLineX + 9, UiStrings.ScreenRecOtherLineY)
 
             End If
             p.Dispose()
@@ -540,7 +540,7 @@ L0:
         End If
     End Sub
 
-    Private Sub ButtonRecTVCam_Paint(ByVal e As Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
+    Private Sub ButtonRecTVCam_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles ButtonRecTVCam.Paint
         If NativeMethods.UnderlineFlag = True Then
 
             Dim p As New Pen(Color.Black, 1)
@@ -548,11 +548,11 @@ L0:
             ' Same pattern as ButtonRecScreen_Paint, keyed on ButtonRecTVCam showing TVCamRecLineText.
             If ButtonRecTVCam.Text = UiStrings.TVCamRecLineText Then
 
-                i.Graphics.DrawLine(p, UiStrings.TVCamRecLineX, UiStrings.TVCamRecLineY, UiStrings.TVCamRecLineX + 9, UiStrings.TVCamRecLineY)
+                e.Graphics.DrawLine(p, UiStrings.TVCamRecLineX, UiStrings.TVCamRecLineY, UiStrings.TVCamRecLineX + 9, UiStrings.TVCamRecLineY)
 
             Else
 
-                i.Graphics.DrawLine(p, UiStrings.TVCamRecOtherLineX, UiStrings.TVCamRecOtherLineY, UiStrings.TVCamRecOtherLineX + 9, UiStrings.TVCamRecOtherLineY)
+                e.Graphics.DrawLine(p, UiStrings.TVCamRecOtherLineX, UiStrings.TVCamRecOtherLineY, UiStrings.TVCamRecOtherLineX + 9, UiStrings.TVCamRecOtherLineY)
 
             End If
             p.Dispose()

@@ -136,29 +136,29 @@ Partial Public Class MainForm
     Private _selectedChannel As String
     Private _channelCount As Integer
     Private _channelNames As String()
-    Private _channelNames2 As String()
+    Private _channelURLs As String()
     Private _isRecording As Boolean
-    Private _encoderProcess As System.Diagnostics.Process
+    Private _restrictMouseProcess As System.Diagnostics.Process
     Private _encoder As WMEncoderLib.WMEncoder
     Private _profileManager As WMEncoderLib.WMEncProfileManager
-    Private _isRestricted As Boolean = False
-    Private _savedCursorPosition As System.Drawing.Point
-    Private _isLimitedUser As Boolean = False
-    Private _formLocation As System.Drawing.Point
-    Private _captions As Object()
+    Private _isVolumeDragging As Boolean = False
+    Private _volumeDragStart As System.Drawing.Point
+    Private _isSeekDragging As Boolean = False
+    Private _seekDragStart As System.Drawing.Point
+    Private _mediaInfoNames As Object()
     ''' <summary>
     ''' UShort covers 0 to 65535. Under Visual Basic's default integer overflow checks, arithmetic
     ''' that goes past either end raises an OverflowException instead of wrapping.
     ''' </summary>
     Private _mediaInfoIndex As UShort
     Private _currentMediaInfo As String
-    Private _normalSize As System.Drawing.Size
-    Private _formSize As System.Drawing.Size
-    Private _fileSizeMb As Integer
-    Private _elapsedSeconds As Integer
+    Private _minimumSize As System.Drawing.Size
+    Private _maximumSize As System.Drawing.Size
+    Private _videoHeight As Integer
+    Private _videoWidth As Integer
     Private _captureWidth As Integer
     Private _captureHeight As Integer
-    Private _currentUrl As String
+    Private _nudgeDirection As String
     ''' <summary>
     ''' No Stopwatch is created here, so this field is Nothing until one is assigned.
     ''' </summary>
@@ -168,13 +168,13 @@ Partial Public Class MainForm
     Sub New()
 
         ' New Object(7) sets the upper bound to 7, so this holds eight captions at indices 0 to 7.
-        ' Any index used to read _captions must stay within that range, or an
+        ' Any index used to read _mediaInfoNames must stay within that range, or an
         ' IndexOutOfRangeException is raised. Each form instance resolves these strings once, at
         ' construction.
-        _captions = New Object(7) {StringResolver.GetString(2131700546), StringResolver.GetString(2131700532), StringResolver.GetString(2131700515), StringResolver.GetString(2131700499), StringResolver.GetString(2131700495), StringResolver.GetString(2131699964), StringResolver.GetString(2131699944), StringResolver.GetString(2131699943)}
+        _mediaInfoNames = New Object(7) {StringResolver.GetString(2131700546), StringResolver.GetString(2131700532), StringResolver.GetString(2131700515), StringResolver.GetString(2131700499), StringResolver.GetString(2131700495), StringResolver.GetString(2131699964), StringResolver.GetString(2131699944), StringResolver.GetString(2131699943)}
 
         ' The captions are filled before this call, so anything run during it can already read
-        ' _captions without meeting Nothing.
+        ' _mediaInfoNames without meeting Nothing.
         Me.InitializeComponent()
 
     End Sub 'New
