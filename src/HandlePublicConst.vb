@@ -29,7 +29,8 @@ Module HandlePublicConst
     Public Const ChannelURLTypeTV As String = "T"
 
     ''' <summary>
-    ''' Language of the captions and tool tips set by MainForm.ButtonTextAndTip(..., captionSet).
+    ''' The two caption and tool tip sets of MainForm.ButtonTextAndTip(..., captionSet): its callers
+    ''' pass 0 (simpChnese) for a record button at rest and 1 (English) while it records.
     ''' </summary>
     Public Enum e0Language
         simpChnese = 0

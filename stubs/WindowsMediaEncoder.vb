@@ -119,23 +119,12 @@ Namespace WMEncoderLib
         End Function
     End Class
 
-    Public Interface IWMEncoder2
-        ReadOnly Property SourcePluginInfoManager As IWMEncSourcePluginInfoManager
-        ReadOnly Property DeviceControlPluginInfoManager As IWMEncDeviceControlPluginInfoManager
-        ReadOnly Property File As IWMEncFile
-        ReadOnly Property RunState As WMENC_ENCODER_STATE
-        Sub PrepareToEncode(ByVal prepare As Boolean)
-        Sub Start()
-        Sub [Stop]()
-    End Interface
-
     ''' <summary>
     ''' Start creates File.LocalFileName (and its folder) as a PCM WAV file and, while running, appends
     ''' silence once a second so the data length follows the time recorded. Stop brings the file up to
     ''' date and leaves a finished WAV file. An empty LocalFileName runs without writing a file.
     ''' </summary>
     Public Class WMEncoder
-        Implements IWMEncoder2
         Private Const SampleRate As Integer = 8000, BlockAlign As Integer = 2
         Private ReadOnly m_file As New WMEncFile
         Private ReadOnly m_lock As New Object
@@ -145,7 +134,7 @@ Namespace WMEncoderLib
         Private m_written As Long
         Private m_timer As Threading.Timer
 
-        Public ReadOnly Property SourcePluginInfoManager As IWMEncSourcePluginInfoManager Implements IWMEncoder2.SourcePluginInfoManager
+        Public ReadOnly Property SourcePluginInfoManager As IWMEncSourcePluginInfoManager
             Get
                 Return New WMEncPluginInfoManager(
                     New WMEncPluginInfo("{3b21eacd-02fe-11d2-aae1-00805fc2ed9d}", WMENC_SOURCE_TYPE.WMENC_AUDIO, "Stand-in Audio Device"),
@@ -153,28 +142,28 @@ Namespace WMEncoderLib
             End Get
         End Property
 
-        Public ReadOnly Property DeviceControlPluginInfoManager As IWMEncDeviceControlPluginInfoManager Implements IWMEncoder2.DeviceControlPluginInfoManager
+        Public ReadOnly Property DeviceControlPluginInfoManager As IWMEncDeviceControlPluginInfoManager
             Get
                 Return New WMEncPluginInfoManager()
             End Get
         End Property
 
-        Public ReadOnly Property File As IWMEncFile Implements IWMEncoder2.File
+        Public ReadOnly Property File As IWMEncFile
             Get
                 Return m_file
             End Get
         End Property
 
-        Public ReadOnly Property RunState As WMENC_ENCODER_STATE Implements IWMEncoder2.RunState
+        Public ReadOnly Property RunState As WMENC_ENCODER_STATE
             Get
                 Return m_state
             End Get
         End Property
 
-        Public Sub PrepareToEncode(ByVal prepare As Boolean) Implements IWMEncoder2.PrepareToEncode
+        Public Sub PrepareToEncode(ByVal prepare As Boolean)
         End Sub
 
-        Public Sub Start() Implements IWMEncoder2.Start
+        Public Sub Start()
             SyncLock m_lock
                 If m_state = WMENC_ENCODER_STATE.WMENC_ENCODER_RUNNING Then Return
                 m_clock.Reset() : m_written = 0 : m_path = Nothing
@@ -194,7 +183,7 @@ Namespace WMEncoderLib
             End SyncLock
         End Sub
 
-        Public Sub [Stop]() Implements IWMEncoder2.Stop
+        Public Sub [Stop]()
             SyncLock m_lock
                 If m_state = WMENC_ENCODER_STATE.WMENC_ENCODER_STOPPED Then Return
                 m_clock.Stop()

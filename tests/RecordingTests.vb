@@ -1,4 +1,4 @@
-''' <summary>Recording jobs J7-J12 through the main window, with the encoder stand-in, and the rules they rest on.</summary>
+''' <summary>Recording jobs through the main window, with the encoder stand-in, and the rules they rest on.</summary>
 Public Class RecordingTests
     Private Shared Function NewFolder() As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The recordings list (J13), split (J14) and cut (J15), on files laid out as the README says: the list
+''' The recordings list, split and cut, on files laid out as the README says: the list
 ''' shows folder/&lt;pattern placeholder&gt;; the list's actions use folder &amp; &lt;separator placeholder&gt; &amp; name;
 ''' split and cut read folder &amp; "\" &amp; name and write their parts beside it.
 ''' </summary>
