@@ -13,16 +13,16 @@ Friend Module ButtonImages
     Public Function VolumeUpImage() As Image
         Return Blank(16, 16)
     End Function
-    Public Function PauseImage() As Image
+    Public Function FastForwardImage() As Image
         Return Blank(21, 12)
     End Function
-    Public Function PauseHoverImage() As Image
+    Public Function FastForwardHoverImage() As Image
         Return Blank(21, 12)
     End Function
-    Public Function StopImage() As Image
+    Public Function FastReverseImage() As Image
         Return Blank(21, 12)
     End Function
-    Public Function StopHoverImage() As Image
+    Public Function FastReverseHoverImage() As Image
         Return Blank(21, 12)
     End Function
     Public Function arj() As Image

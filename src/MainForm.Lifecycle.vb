@@ -276,7 +276,7 @@ Partial Public Class MainForm
         ReadMainFormSet()
         ReadInputDevice()
         ReadRecFormat()
-        LoadTimingSettings()
+        LoadRecScreenArea()
         LoadRecordTimeLength()
         ReadSystemWideHotKeyRecVoice()
         ReadSystemWideHotKeyRecScreen()
@@ -310,7 +310,7 @@ Partial Public Class MainForm
         SaveInputDevice()
         SaveRecFormat()
         SaveOptions()
-        SaveTimingSettings()
+        SaveRecScreenArea()
         SaveSystemWideHotKeyRecVoice()
         SaveSystemWideHotKeyRecScreen()
         On Error Resume Next

@@ -456,27 +456,27 @@ ERR_H:
 
     End Sub
 
-    Private Sub LoadTimingSettings()
+    Private Sub LoadRecScreenArea()
         On Error GoTo ERR_H
         Dim key As RegistryKey
-        ' The key is opened here only to test whether it exists. ReadTimingSettings opens it
+        ' The key is opened here only to test whether it exists. ReadRecScreenArea opens it
         ' again to read it.
         key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704057), False)
         If key Is Nothing Then
-            InitTimingSettings()
+            InitRecScreenArea()
             Exit Sub
         Else
             key.Close()
-            ReadTimingSettings()
+            ReadRecScreenArea()
         End If
 
         Exit Sub
 
 ERR_H:
-        InitTimingSettings()
+        InitRecScreenArea()
     End Sub
 
-    Private Sub ReadTimingSettings()
+    Private Sub ReadRecScreenArea()
         On Error GoTo ERR_H
         Dim key As RegistryKey
         key = Registry.CurrentUser.OpenSubKey(StringResolver.GetString(2131704057), False)
@@ -494,7 +494,7 @@ ERR_H:
         If key IsNot Nothing Then key.Close()
     End Sub
 
-    Private Sub SaveTimingSettings()
+    Private Sub SaveRecScreenArea()
         On Error GoTo ERR_H
         Dim key As RegistryKey
         key = Registry.CurrentUser.CreateSubKey(StringResolver.GetString(2131704057))
@@ -508,7 +508,7 @@ ERR_H:
 ERR_H:
     End Sub
 
-    Private Sub InitTimingSettings()
+    Private Sub InitRecScreenArea()
         NativeMethods.RecScreenArea.Top = 300
         NativeMethods.RecScreenArea.Height = 337
         NativeMethods.RecScreenArea.Left = 194

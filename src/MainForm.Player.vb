@@ -161,7 +161,7 @@ ResetRate:
 
     Private Sub RewindMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastReverse.MouseEnter
         If Me.LabelFastReverse.Tag = 2 Then
-            LabelFastReverse.Image = ButtonImages.StopHoverImage()
+            LabelFastReverse.Image = ButtonImages.FastReverseHoverImage()
         End If
     End Sub
 
@@ -169,7 +169,7 @@ ResetRate:
         ' The hover image stays while reverse scanning so the button still shows that it is
         ' active.
         If Me.LabelFastReverse.Tag = 2 AndAlso Me.AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsScanReverse Then
-            LabelFastReverse.Image = ButtonImages.StopImage()
+            LabelFastReverse.Image = ButtonImages.FastReverseImage()
         End If
     End Sub
 
@@ -177,13 +177,13 @@ ResetRate:
         ' The hover image stays while forward scanning so the button still shows that it is
         ' active.
         If Me.LabelFastForward.Tag = 2 AndAlso Me.AxWindowsMediaPlayer1.playState <> WMPPlayState.wmppsScanForward Then
-            LabelFastForward.Image = ButtonImages.PauseImage()
+            LabelFastForward.Image = ButtonImages.FastForwardImage()
         End If
     End Sub
 
     Private Sub ForwardMouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelFastForward.MouseEnter
         If Me.LabelFastForward.Tag = 2 Then
-            LabelFastForward.Image = ButtonImages.PauseHoverImage()
+            LabelFastForward.Image = ButtonImages.FastForwardHoverImage()
         End If
     End Sub
 
